@@ -1,0 +1,2 @@
+Partial Class dsByDay
+End Class

@@ -1,0 +1,37 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmCampaignsAdd
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        SuspendLayout()
+        ' 
+        ' frmCampaignsAdd
+        ' 
+        AutoScaleDimensions = New SizeF(9F, 19F)
+        AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        ClientSize = New Size(853, 601)
+        IconOptions.Image = My.Resources.Resources.boproduct_16x16
+        MaximizeBox = False
+        MinimizeBox = False
+        Name = "frmCampaignsAdd"
+        StartPosition = FormStartPosition.CenterParent
+        Text = " Add Campaign"
+        ResumeLayout(False)
+    End Sub
+End Class

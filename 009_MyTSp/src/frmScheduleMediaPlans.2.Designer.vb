@@ -1,0 +1,62 @@
+Partial Class frmScheduleMediaPlans
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents GridColumn45_Out As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridControl_spots As DevExpress.XtraGrid.GridControl
+    Friend WithEvents GridView_spots As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents GridColumn46 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn47 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn48 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn49_InOut As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn50 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn51 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn52 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn53 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn54_cmasrunh As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn55 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn56 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn57 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn58 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn59 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn60 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn61 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn62 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn63 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn64 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn65 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents barRefresh As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents barcmbMonth As DevExpress.XtraBars.BarEditItem
+    Friend WithEvents ricmbMonths As DevExpress.XtraEditors.Repository.RepositoryItemImageComboBox
+    Friend WithEvents GroupControl_mediaplan As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents GridColumn68_percentAired As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn67 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn66_NotAired As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn69_percentAired As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn70 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn71_NotAired As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn72 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn73_Aired As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn45 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn43 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents mbarExport As DevExpress.XtraBars.BarSubItem
+    Friend WithEvents BarStaticItem1 As DevExpress.XtraBars.BarStaticItem
+    Friend WithEvents barExportDetails As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents XtraTabPage_chart As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents DsByDayBindingSource As BindingSource
+    Friend WithEvents DsByDay As Global.MyTSp.dsByDay
+    Friend WithEvents PanelControl1 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents DockManager1 As DevExpress.XtraBars.Docking.DockManager
+    Friend WithEvents DockPanel_Filter As DevExpress.XtraBars.Docking.DockPanel
+    Friend WithEvents DockPanel1_Container As DevExpress.XtraBars.Docking.ControlContainer
+    Friend WithEvents XtraScrollableControl1 As DevExpress.XtraEditors.XtraScrollableControl
+    Friend WithEvents GroupControl_Media As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents lst_Media As DevExpress.XtraEditors.CheckedListBoxControl
+    Friend WithEvents cmdClearFilter As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents GroupControl_Channels As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents lst_Channels As DevExpress.XtraEditors.CheckedListBoxControl
+    Friend WithEvents GroupControl_Advertisers As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents lst_Advertisers As DevExpress.XtraEditors.CheckedListBoxControl
+    Friend WithEvents GroupControl_Campaigns As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents lst_Campaigns As DevExpress.XtraEditors.CheckedListBoxControl
+
+End Class

@@ -1,0 +1,52 @@
+Partial Class ucConvertMPGridToList
+    Inherits DevExpress.XtraEditors.XtraUserControl
+
+    Friend WithEvents GridColumn16 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn17 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn18 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn19 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn20 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn21 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn22 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn23 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn24 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn25 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn26 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn27 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn28 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn29 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn30 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents riSpotEdit As DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
+    Friend WithEvents lblColumn As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents riYesNoString As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents barSetFieldValues As DevExpress.XtraBars.BarSubItem
+    Friend WithEvents bar_choosebreak_ON As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bar_choosebreak_Off As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bar_solospot_ON As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bar_solospot_Off As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bar_splitscreen_ON As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bar_splitscreen_Off As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bar_graphicinsertion_ON As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bar_graphicinsertion_Off As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bar_nonpremiumprog_ON As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bar_nonpremiumprog_Off As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bar_PiB As DevExpress.XtraBars.BarEditItem
+    Friend WithEvents ribeText As DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
+    Friend WithEvents bar_tail_ON As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bar_tail_Off As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents bar_TailNotes As DevExpress.XtraBars.BarEditItem
+    Friend WithEvents RepositoryItemTextEditTailNotes As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents RepositoryItemTextEditPiB As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents bar_Notes As DevExpress.XtraBars.BarEditItem
+    Friend WithEvents RepositoryItemTextEditSpotNotes As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents SplitContainerControl2 As DevExpress.XtraEditors.SplitContainerControl
+    Friend WithEvents SpreadsheetControl2 As DevExpress.XtraSpreadsheet.SpreadsheetControl
+    Friend WithEvents UcSelectTemplate As MyTSpLibObj.ucSelect01
+    Friend WithEvents chkUseTemplate As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents ZoomTrackBarControl1 As DevExpress.XtraEditors.ZoomTrackBarControl
+    Friend WithEvents lblZoom As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents PanelControlZoom1 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents SplitContainerControl_SpreadsheetControl1 As DevExpress.XtraEditors.SplitContainerControl
+    Friend WithEvents PanelControl2 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents VGridControl1 As DevExpress.XtraVerticalGrid.VGridControl
+End Class

@@ -1,0 +1,62 @@
+Partial Class ucConvertMPGridToList
+    Inherits DevExpress.XtraEditors.XtraUserControl
+
+    Friend WithEvents riGet As DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
+    Friend WithEvents riProgDuration As DevExpress.XtraEditors.Repository.RepositoryItemImageComboBox
+    Friend WithEvents categoryStartTime As DevExpress.XtraVerticalGrid.Rows.CategoryRow
+    Friend WithEvents rowStartTime_C As DevExpress.XtraVerticalGrid.Rows.EditorRow
+    Friend WithEvents rowEndTime_C As DevExpress.XtraVerticalGrid.Rows.EditorRow
+    Friend WithEvents rowProgram As DevExpress.XtraVerticalGrid.Rows.EditorRow
+    Friend WithEvents categoryProgDuration As DevExpress.XtraVerticalGrid.Rows.CategoryRow
+    Friend WithEvents rowProgDuration As DevExpress.XtraVerticalGrid.Rows.EditorRow
+    Friend WithEvents categoryOptionalQuantity As DevExpress.XtraVerticalGrid.Rows.CategoryRow
+    Friend WithEvents rowBuyingRtg As DevExpress.XtraVerticalGrid.Rows.EditorRow
+    Friend WithEvents rowBuyingGRP As DevExpress.XtraVerticalGrid.Rows.EditorRow
+    Friend WithEvents rowRtg As DevExpress.XtraVerticalGrid.Rows.EditorRow
+    Friend WithEvents rowTRP As DevExpress.XtraVerticalGrid.Rows.EditorRow
+    Friend WithEvents rowid As DevExpress.XtraVerticalGrid.Rows.EditorRow
+    Friend WithEvents categoryRange As DevExpress.XtraVerticalGrid.Rows.CategoryRow
+    Friend WithEvents rowRange As DevExpress.XtraVerticalGrid.Rows.EditorRow
+    Friend WithEvents rowDate As DevExpress.XtraVerticalGrid.Rows.EditorRow
+    Friend WithEvents PanelControl3 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents cmdSaveTemplate As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmdGetTemplate As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents txtDateStart As MyTSpLibObj.ucDateEx
+    Friend WithEvents htmlGetDataMessage As DevExpress.XtraEditors.HtmlContentControl
+    Friend WithEvents SplitterControl1 As DevExpress.XtraEditors.SplitterControl
+    Friend WithEvents SpreadsheetFormulaBar1 As DevExpress.XtraSpreadsheet.SpreadsheetFormulaBar
+    Friend WithEvents SplitterControl2 As DevExpress.XtraEditors.SplitterControl
+    Friend WithEvents SpreadsheetFormulaBar2 As DevExpress.XtraSpreadsheet.SpreadsheetFormulaBar
+    Friend WithEvents categoryOptionalQuality As DevExpress.XtraVerticalGrid.Rows.CategoryRow
+    Friend WithEvents rowPositionInBreak As DevExpress.XtraVerticalGrid.Rows.EditorRow
+    Friend WithEvents rowTail As DevExpress.XtraVerticalGrid.Rows.EditorRow
+    Friend WithEvents rowTailNotes As DevExpress.XtraVerticalGrid.Rows.EditorRow
+    Friend WithEvents rowChooseBreak As DevExpress.XtraVerticalGrid.Rows.EditorRow
+    Friend WithEvents rowSoloSpot As DevExpress.XtraVerticalGrid.Rows.EditorRow
+    Friend WithEvents rowSplitScreen As DevExpress.XtraVerticalGrid.Rows.EditorRow
+    Friend WithEvents rowGraphicInsertion As DevExpress.XtraVerticalGrid.Rows.EditorRow
+    Friend WithEvents rowNonPremiumProg As DevExpress.XtraVerticalGrid.Rows.EditorRow
+    Friend WithEvents rowCode As DevExpress.XtraVerticalGrid.Rows.EditorRow
+    Friend WithEvents rowLength As DevExpress.XtraVerticalGrid.Rows.EditorRow
+    Friend WithEvents rowSpot As DevExpress.XtraVerticalGrid.Rows.EditorRow
+    Friend WithEvents rowNotes As DevExpress.XtraVerticalGrid.Rows.EditorRow
+    Friend WithEvents rowbroadcast_id As DevExpress.XtraVerticalGrid.Rows.EditorRow
+    Friend WithEvents rowSourceID As DevExpress.XtraVerticalGrid.Rows.EditorRow
+    Friend WithEvents categoryOther As DevExpress.XtraVerticalGrid.Rows.CategoryRow
+    Friend WithEvents LabelControl3 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtMediaPlanRange As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents brExportMediaPlanListAndGoToImport As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents ricmbimgTimeFormat As DevExpress.XtraEditors.Repository.RepositoryItemImageComboBox
+    Friend WithEvents ricmbTimeFormat As DevExpress.XtraEditors.Repository.RepositoryItemComboBox
+    Friend WithEvents ricmningDateFormat As DevExpress.XtraEditors.Repository.RepositoryItemImageComboBox
+    Friend WithEvents rowDateFormat As DevExpress.XtraVerticalGrid.Rows.EditorRow
+    Friend WithEvents rowTimeFormat As DevExpress.XtraVerticalGrid.Rows.EditorRow
+    Friend WithEvents ricmbDateSeparator As DevExpress.XtraEditors.Repository.RepositoryItemComboBox
+    Friend WithEvents rowDateSeparator As DevExpress.XtraVerticalGrid.Rows.EditorRow
+    Friend WithEvents lblCultureSpreadsheetControl1 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents PanelControl1 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents lbl_clear_colors As DevExpress.XtraEditors.HyperlinkLabelControl
+    Friend WithEvents lbl_colorit As DevExpress.XtraEditors.HyperlinkLabelControl
+
+    Public Event OnCloseCancel As OnCloseCancelEventHandler
+End Class

@@ -1,0 +1,52 @@
+Partial Class ucMediaPlanImportFromExcel
+    Inherits DevExpress.XtraEditors.XtraUserControl
+
+    Friend WithEvents WizardControl1 As DevExpress.XtraWizard.WizardControl
+    Friend WithEvents WizardPage_File As DevExpress.XtraWizard.WelcomeWizardPage
+    Friend WithEvents WizardPage_ReadFileResult As DevExpress.XtraWizard.WizardPage
+    Friend WithEvents CompletionWizardPage1 As DevExpress.XtraWizard.CompletionWizardPage
+    Friend WithEvents SplitContainerControl_main As DevExpress.XtraEditors.SplitContainerControl
+    Friend WithEvents SpreadsheetControl0 As DevExpress.XtraSpreadsheet.SpreadsheetControl
+    Friend WithEvents PanelControl1 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents lblCultureSpreadsheetControl0 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents PanelControlZoom1 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents ZoomTrackBarControl0 As DevExpress.XtraEditors.ZoomTrackBarControl
+    Friend WithEvents lblZoom0 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents cmdScreenShot As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents SplitterControl1 As DevExpress.XtraEditors.SplitterControl
+    Friend WithEvents SpreadsheetFormulaBar1 As DevExpress.XtraSpreadsheet.SpreadsheetFormulaBar
+    Friend WithEvents pcFile As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents XtraScrollableControl1 As DevExpress.XtraEditors.XtraScrollableControl
+    Friend WithEvents lblTutorial As DevExpress.XtraEditors.HyperlinkLabelControl
+    Friend WithEvents PanelControl4 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents chkTemplateL As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkTemplateG As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkTemplate1 As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents chkTemplate4 As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents LabelControl1 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtFile As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents PanelControl2 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents chkHasHeader As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents GroupControlTemplate As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents chkTShowImages As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents cmbTemplates As DevExpress.XtraEditors.GridLookUpEdit
+    Friend WithEvents GridLookUpEdit1View As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents GridColumn_ctgl_image As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents ripeT_image As DevExpress.XtraEditors.Repository.RepositoryItemPictureEdit
+    Friend WithEvents GridColumn59 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn60 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn22 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents richk_Owner As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents cmdSaveTemplate As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents cmdGetTemplate As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents LabelControl3 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtMediaPlanRange As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents PanelControl8 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents VGridControl1 As DevExpress.XtraVerticalGrid.VGridControl
+    Friend WithEvents riGet As DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
+    Friend WithEvents riProgDuration As DevExpress.XtraEditors.Repository.RepositoryItemImageComboBox
+    Friend WithEvents ricmbimgTimeFormat As DevExpress.XtraEditors.Repository.RepositoryItemImageComboBox
+    Friend WithEvents ricmbTimeFormat As DevExpress.XtraEditors.Repository.RepositoryItemComboBox
+    Friend WithEvents ricmningDateFormat As DevExpress.XtraEditors.Repository.RepositoryItemImageComboBox
+End Class
