@@ -4,10 +4,505 @@ Namespace DevExpress.XtraEditors
     Public Class XtraForm
         Inherits Form
         Public Overridable Property AllowFormSkin As Boolean = True
+        Public ReadOnly Property Appearance As New DevExpress.Utils.AppearanceObject
+        Public ReadOnly Property IconOptions As New FormIconOptions(Me)
+        Public ReadOnly Property LookAndFeel As New DevExpress.LookAndFeel.UserLookAndFeel
+    End Class
+
+    ''' <summary>The form's icon: Icon sets the form's own icon.</summary>
+    Public Class FormIconOptions
+        Private ReadOnly mForm As Form
+        Public Sub New(ByVal f As Form)
+            mForm = f
+        End Sub
+        Public Property Image As Image
+        Public Property ShowIcon As Boolean = True
+        Public Property Icon As Icon
+            Get
+                Return mForm.Icon
+            End Get
+            Set(value As Icon)
+                If value IsNot Nothing Then mForm.Icon = value
+            End Set
+        End Property
     End Class
 
     Public Class XtraUserControl
         Inherits UserControl
+    End Class
+
+    Public Enum ImageLocation
+        [Default]
+        TopCenter
+        TopLeft
+        TopRight
+        MiddleCenter
+        MiddleLeft
+        MiddleRight
+        BottomCenter
+        BottomLeft
+        BottomRight
+    End Enum
+
+    Public Class SimpleButtonImageOptions
+        Public Property Image As Image
+        Public Property ImageIndex As Integer = -1
+        Public Property Location As ImageLocation
+    End Class
+
+    Public Class SimpleButton
+        Inherits Button
+        Public Property ImageLocation As ImageLocation
+        Public ReadOnly Property ImageOptions As New SimpleButtonImageOptions
+        Public Property ToolTip As String = ""
+        Public Property ToolTipController As DevExpress.Utils.ToolTipController
+        Public Property SuperTip As DevExpress.Utils.SuperToolTip
+        Public ReadOnly Property LookAndFeel As New DevExpress.LookAndFeel.UserLookAndFeel
+        Public ReadOnly Property Appearance As New DevExpress.Utils.AppearanceObject
+        Public Property StyleController As Object
+    End Class
+
+    Public Class LabelControl
+        Inherits Label
+        Public Sub New()
+            AutoSize = True
+        End Sub
+        Public ReadOnly Property Appearance As New DevExpress.Utils.AppearanceObject
+        Public Property AllowHtmlString As Boolean
+        Public Property ToolTip As String = ""
+        Public Property AutoSizeMode As LabelAutoSizeMode
+    End Class
+
+    Public Class PanelControl
+        Inherits Panel
+        Implements System.ComponentModel.ISupportInitialize
+        Public ReadOnly Property Appearance As New DevExpress.Utils.AppearanceObject
+        Public ReadOnly Property LookAndFeel As New DevExpress.LookAndFeel.UserLookAndFeel
+        Public Shadows Property BorderStyle As DevExpress.XtraEditors.Controls.BorderStyles
+        ''' <summary>Shown as the panel's background image.</summary>
+        Public Property ContentImage As Image
+            Get
+                Return BackgroundImage
+            End Get
+            Set(value As Image)
+                BackgroundImage = value
+            End Set
+        End Property
+        Public Sub BeginInit() Implements System.ComponentModel.ISupportInitialize.BeginInit
+        End Sub
+        Public Sub EndInit() Implements System.ComponentModel.ISupportInitialize.EndInit
+        End Sub
+    End Class
+
+    Public Class GroupControl
+        Inherits GroupBox
+        Implements System.ComponentModel.ISupportInitialize
+        Public ReadOnly Property Appearance As New DevExpress.Utils.AppearanceObject
+        Public ReadOnly Property AppearanceCaption As New DevExpress.Utils.AppearanceObject
+        Public ReadOnly Property LookAndFeel As New DevExpress.LookAndFeel.UserLookAndFeel
+        Public Sub BeginInit() Implements System.ComponentModel.ISupportInitialize.BeginInit
+        End Sub
+        Public Sub EndInit() Implements System.ComponentModel.ISupportInitialize.EndInit
+        End Sub
+
+        ' Header buttons: a strip of buttons at the top; a click raises CustomButtonClick, a check
+        ' button also toggles Checked and raises CustomButtonChecked/Unchecked.
+        Public Event CustomButtonClick As DevExpress.XtraBars.Docking2010.BaseButtonEventHandler
+        Public Event CustomButtonChecked As DevExpress.XtraBars.Docking2010.BaseButtonEventHandler
+        Public Event CustomButtonUnchecked As DevExpress.XtraBars.Docking2010.BaseButtonEventHandler
+        Public Property CaptionLocation As DevExpress.Utils.Locations
+        Public Property CustomHeaderButtonsLocation As DevExpress.Utils.GroupElementLocation
+        Public Property AllowHtmlText As Boolean
+        Private mHeaderButtons As DevExpress.XtraEditors.ButtonPanel.BaseButtonCollection
+        Private mHeader As FlowLayoutPanel
+        Public ReadOnly Property CustomHeaderButtons As DevExpress.XtraEditors.ButtonPanel.BaseButtonCollection
+            Get
+                If mHeaderButtons Is Nothing Then mHeaderButtons = New DevExpress.XtraEditors.ButtonPanel.BaseButtonCollection(AddressOf ShowHeaderButtons)
+                Return mHeaderButtons
+            End Get
+        End Property
+        Private Sub ShowHeaderButtons()
+            If mHeader Is Nothing Then
+                mHeader = New FlowLayoutPanel With {.Dock = DockStyle.Top, .AutoSize = True, .FlowDirection = FlowDirection.RightToLeft}
+                Controls.Add(mHeader)
+            End If
+            mHeader.Controls.Clear()
+            For Each b As DevExpress.XtraEditors.ButtonPanel.IBaseButton In mHeaderButtons
+                Dim p = b.Properties
+                Dim c As ButtonBase
+                If p.Style = DevExpress.XtraBars.Docking2010.ButtonStyle.CheckButton Then
+                    c = New CheckBox With {.Appearance = System.Windows.Forms.Appearance.Button, .Checked = p.Checked}
+                Else
+                    c = New Button()
+                End If
+                c.Text = If(String.IsNullOrWhiteSpace(p.Caption), p.ToolTip, p.Caption.Trim())
+                c.AutoSize = True
+                c.Visible = p.Visible
+                c.Enabled = p.Enabled
+                AddHandler c.Click, Sub() OnHeaderButtonClick(b, c)
+                mHeader.Controls.Add(c)
+            Next
+        End Sub
+        Private Sub OnHeaderButtonClick(ByVal b As DevExpress.XtraEditors.ButtonPanel.IBaseButton, ByVal c As ButtonBase)
+            Dim e As New DevExpress.XtraBars.Docking2010.BaseButtonEventArgs(b)
+            If TypeOf c Is CheckBox Then
+                b.Properties.Checked = CType(c, CheckBox).Checked
+                If b.Properties.Checked Then RaiseEvent CustomButtonChecked(Me, e) Else RaiseEvent CustomButtonUnchecked(Me, e)
+            End If
+            RaiseEvent CustomButtonClick(Me, e)
+        End Sub
+    End Class
+
+    Public Class ListBoxControl
+        Inherits ListBox
+        Implements System.ComponentModel.ISupportInitialize
+        Public Sub BeginInit() Implements System.ComponentModel.ISupportInitialize.BeginInit
+        End Sub
+        Public Sub EndInit() Implements System.ComponentModel.ISupportInitialize.EndInit
+        End Sub
+    End Class
+
+    ''' <summary>Text editor over a TextBox: EditValue is its text; Properties apply to it.</summary>
+    Public Class TextEdit
+        Inherits TextBox
+        Private ReadOnly mProperties As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+        Public Event EditValueChanged As EventHandler
+        Public Property ToolTip As String = ""
+        Public Property ToolTipController As DevExpress.Utils.ToolTipController
+        Public Property SuperTip As DevExpress.Utils.SuperToolTip
+        Public Property StyleController As Object
+
+        Public Sub New()
+            mProperties = CreateProperties()
+            mProperties.OwnerEdit = Me
+        End Sub
+
+        Protected Overridable Function CreateProperties() As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+            Return New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+        End Function
+
+        Public ReadOnly Property Properties As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+            Get
+                Return mProperties
+            End Get
+        End Property
+
+        Public Property EditValue As Object
+            Get
+                Return Text
+            End Get
+            Set(value As Object)
+                Text = If(value Is Nothing OrElse value Is DBNull.Value, "", value.ToString)
+            End Set
+        End Property
+
+        Protected Overrides Sub OnTextChanged(e As EventArgs)
+            MyBase.OnTextChanged(e)
+            RaiseEvent EditValueChanged(Me, EventArgs.Empty)
+        End Sub
+    End Class
+
+    ''' <summary>Text editor with buttons at its right edge; a click raises ButtonClick.</summary>
+    Public Class ButtonEdit
+        Inherits TextEdit
+        Public Event ButtonClick As DevExpress.XtraEditors.Controls.ButtonPressedEventHandler
+        Public Event ButtonPressed As DevExpress.XtraEditors.Controls.ButtonPressedEventHandler
+
+        Public Sub New()
+            AddHandler Properties.Buttons.CollectionChanged, AddressOf ShowButtons
+        End Sub
+
+        Protected Overrides Function CreateProperties() As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+            Return New DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
+        End Function
+
+        Public Shadows ReadOnly Property Properties As DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
+            Get
+                Return DirectCast(MyBase.Properties, DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit)
+            End Get
+        End Property
+
+        Private Sub ShowButtons(sender As Object, e As EventArgs)
+            For Each b In Controls.OfType(Of Button)().ToList()
+                Controls.Remove(b)
+            Next
+            For i As Integer = 0 To Properties.Buttons.Count - 1
+                Dim eb = Properties.Buttons(i)
+                Dim b As New Button With {.Text = eb.DisplayText, .Dock = DockStyle.Right, .Visible = eb.Visible,
+                    .Enabled = eb.Enabled, .Width = If(eb.Width > 0, eb.Width, 22), .Tag = eb, .Cursor = Cursors.Default}
+                AddHandler b.Click, Sub(s, a) PerformClick(DirectCast(DirectCast(s, Button).Tag, DevExpress.XtraEditors.Controls.EditorButton))
+                Controls.Add(b)
+            Next
+        End Sub
+
+        Public Sub PerformClick(ByVal button As DevExpress.XtraEditors.Controls.EditorButton)
+            Dim e As New DevExpress.XtraEditors.Controls.ButtonPressedEventArgs(button)
+            RaiseEvent ButtonPressed(Me, e)
+            RaiseEvent ButtonClick(Me, e)
+            Properties.RaiseButtonClick(e)
+        End Sub
+    End Class
+
+    Public Class MemoEdit
+        Inherits TextEdit
+        Public Sub New()
+            Multiline = True
+            ScrollBars = ScrollBars.Vertical
+        End Sub
+        Protected Overrides Function CreateProperties() As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+            Return New DevExpress.XtraEditors.Repository.RepositoryItemMemoEdit
+        End Function
+        Public Shadows ReadOnly Property Properties As DevExpress.XtraEditors.Repository.RepositoryItemMemoEdit
+            Get
+                Return DirectCast(MyBase.Properties, DevExpress.XtraEditors.Repository.RepositoryItemMemoEdit)
+            End Get
+        End Property
+        Public Property UseOptimizedRendering As Boolean
+    End Class
+
+    ''' <summary>Drop-down editor over a ComboBox: Properties.Items are its items, EditValue its text.</summary>
+    Public Class ComboBoxEdit
+        Inherits ComboBox
+        Public Event EditValueChanged As EventHandler
+        Public ReadOnly Property Properties As New DevExpress.XtraEditors.Repository.RepositoryItemComboBox
+        Public Property ToolTip As String = ""
+        Public Property SuperTip As DevExpress.Utils.SuperToolTip
+
+        Public Sub New()
+            Properties.OwnerEdit = Me
+            AddHandler Properties.Items.Changed, Sub()
+                                                     Dim t = Text
+                                                     Items.Clear()
+                                                     Items.AddRange(Properties.Items.ToArray())
+                                                     Text = t
+                                                 End Sub
+        End Sub
+
+        Public Property EditValue As Object
+            Get
+                Return If(SelectedItem, CObj(Text))
+            End Get
+            Set(value As Object)
+                Dim s = If(value Is Nothing OrElse value Is DBNull.Value, "", value.ToString)
+                Dim i = Items.IndexOf(value)
+                If i >= 0 Then SelectedIndex = i Else Text = s
+            End Set
+        End Property
+
+        Protected Overrides Sub OnTextChanged(e As EventArgs)
+            MyBase.OnTextChanged(e)
+            RaiseEvent EditValueChanged(Me, EventArgs.Empty)
+        End Sub
+    End Class
+
+    ''' <summary>Drop-down of ImageComboBoxItems: shows Description, EditValue is the item's Value.</summary>
+    Public Class ImageComboBoxEdit
+        Inherits ComboBox
+        Public Event EditValueChanged As EventHandler
+        Public ReadOnly Property Properties As New DevExpress.XtraEditors.Repository.RepositoryItemImageComboBox
+
+        Public Sub New()
+            DropDownStyle = ComboBoxStyle.DropDownList
+            Properties.OwnerEdit = Me
+            AddHandler Properties.Items.Changed, Sub()
+                                                     Dim v = EditValue
+                                                     Items.Clear()
+                                                     Items.AddRange(Properties.Items.ToArray())
+                                                     EditValue = v
+                                                 End Sub
+        End Sub
+
+        Public Property EditValue As Object
+            Get
+                Dim it = TryCast(SelectedItem, DevExpress.XtraEditors.Controls.ImageComboBoxItem)
+                Return If(it Is Nothing, Nothing, it.Value)
+            End Get
+            Set(value As Object)
+                SelectedIndex = -1
+                For i As Integer = 0 To Items.Count - 1
+                    If Object.Equals(DirectCast(Items(i), DevExpress.XtraEditors.Controls.ImageComboBoxItem).Value, value) OrElse
+                       (value IsNot Nothing AndAlso value IsNot DBNull.Value AndAlso CStr(DirectCast(Items(i), DevExpress.XtraEditors.Controls.ImageComboBoxItem).Value) = CStr(value)) Then
+                        SelectedIndex = i
+                        Exit For
+                    End If
+                Next
+            End Set
+        End Property
+
+        Protected Overrides Sub OnSelectedIndexChanged(e As EventArgs)
+            MyBase.OnSelectedIndexChanged(e)
+            RaiseEvent EditValueChanged(Me, EventArgs.Empty)
+        End Sub
+    End Class
+
+    ''' <summary>Look-up over a ComboBox bound to Properties.DataSource; EditValue is the ValueMember value.</summary>
+    Public Class LookUpEdit
+        Inherits ComboBox
+        Public Event EditValueChanged As EventHandler
+        Public ReadOnly Property Properties As New DevExpress.XtraEditors.Repository.RepositoryItemLookUpEdit
+        Public Property ToolTip As String = ""
+        Public Property SuperTip As DevExpress.Utils.SuperToolTip
+        Public Property ToolTipController As DevExpress.Utils.ToolTipController
+        Private mPending As Object
+
+        Public Sub New()
+            DropDownStyle = ComboBoxStyle.DropDownList
+            Properties.OwnerEdit = Me
+        End Sub
+
+        Public Property EditValue As Object
+            Get
+                If DataSource Is Nothing Then Return mPending
+                Return SelectedValue
+            End Get
+            Set(value As Object)
+                mPending = value
+                If DataSource Is Nothing Then Return
+                If value Is Nothing OrElse value Is DBNull.Value Then SelectedIndex = -1 Else SelectedValue = value
+            End Set
+        End Property
+
+        Protected Overrides Sub OnDataSourceChanged(e As EventArgs)
+            MyBase.OnDataSourceChanged(e)
+            If DataSource IsNot Nothing AndAlso mPending IsNot Nothing Then EditValue = mPending
+        End Sub
+
+        Protected Overrides Sub OnSelectedValueChanged(e As EventArgs)
+            MyBase.OnSelectedValueChanged(e)
+            RaiseEvent EditValueChanged(Me, EventArgs.Empty)
+        End Sub
+    End Class
+
+    ''' <summary>Date editor over a DateTimePicker; EditValue Nothing or DBNull shows an empty box.</summary>
+    Public Class DateEdit
+        Inherits DateTimePicker
+        Public Event EditValueChanged As EventHandler
+        Public ReadOnly Property Properties As New DevExpress.XtraEditors.Repository.RepositoryItemDateEdit
+        Private mEmpty As Boolean = True
+
+        Public Sub New()
+            Properties.OwnerEdit = Me
+            Format = DateTimePickerFormat.Custom
+            CustomFormat = " "
+        End Sub
+
+        Public Property EditValue As Object
+            Get
+                If mEmpty Then Return Nothing
+                Return Value
+            End Get
+            Set(v As Object)
+                mEmpty = v Is Nothing OrElse v Is DBNull.Value OrElse (TypeOf v Is Date AndAlso CDate(v) = Date.MinValue)
+                If Not mEmpty Then Value = CDate(v)
+                CustomFormat = If(mEmpty, " ", Globalization.CultureInfo.CurrentCulture.DateTimeFormat.ShortDatePattern)
+                RaiseEvent EditValueChanged(Me, EventArgs.Empty)
+            End Set
+        End Property
+
+        Public Property DateTime As Date
+            Get
+                Return If(mEmpty, Date.MinValue, Value)
+            End Get
+            Set(v As Date)
+                EditValue = v
+            End Set
+        End Property
+
+        Protected Overrides Sub OnValueChanged(e As EventArgs)
+            MyBase.OnValueChanged(e)
+            If mEmpty Then
+                mEmpty = False
+                CustomFormat = Globalization.CultureInfo.CurrentCulture.DateTimeFormat.ShortDatePattern
+            End If
+            RaiseEvent EditValueChanged(Me, EventArgs.Empty)
+        End Sub
+    End Class
+
+    ''' <summary>Check box whose EditValue is Properties.ValueChecked / ValueUnchecked.</summary>
+    Public Class CheckEdit
+        Inherits CheckBox
+        Public Event EditValueChanged As EventHandler
+        Public ReadOnly Property Properties As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+        Public Property ToolTip As String = ""
+        Public Property SuperTip As DevExpress.Utils.SuperToolTip
+
+        Public Sub New()
+            Properties.OwnerEdit = Me
+        End Sub
+
+        Public Property EditValue As Object
+            Get
+                Select Case CheckState
+                    Case CheckState.Checked : Return Properties.ValueChecked
+                    Case CheckState.Unchecked : Return Properties.ValueUnchecked
+                    Case Else : Return Properties.ValueGrayed
+                End Select
+            End Get
+            Set(value As Object)
+                If Object.Equals(value, Properties.ValueChecked) OrElse (value IsNot Nothing AndAlso value IsNot DBNull.Value AndAlso CStr(value) = CStr(Properties.ValueChecked)) Then
+                    CheckState = CheckState.Checked
+                ElseIf Properties.AllowGrayed AndAlso (value Is Nothing OrElse value Is DBNull.Value OrElse Object.Equals(value, Properties.ValueGrayed)) Then
+                    CheckState = CheckState.Indeterminate
+                Else
+                    CheckState = CheckState.Unchecked
+                End If
+            End Set
+        End Property
+
+        Protected Overrides Sub OnCheckStateChanged(e As EventArgs)
+            MyBase.OnCheckStateChanged(e)
+            RaiseEvent EditValueChanged(Me, EventArgs.Empty)
+        End Sub
+
+        Protected Overrides Sub OnClick(e As EventArgs)
+            If Not Properties.ReadOnly Then MyBase.OnClick(e)
+        End Sub
+    End Class
+
+    ''' <summary>Picture box whose EditValue is its image.</summary>
+    Public Class PictureEdit
+        Inherits PictureBox
+        Public Event EditValueChanged As EventHandler
+        Public ReadOnly Property Properties As New DevExpress.XtraEditors.Repository.RepositoryItemPictureEdit
+        Public Property ToolTipController As DevExpress.Utils.ToolTipController
+        Public Property ToolTip As String = ""
+
+        Public Sub New()
+            Properties.OwnerEdit = Me
+            SizeMode = PictureBoxSizeMode.Zoom
+        End Sub
+
+        Public Property EditValue As Object
+            Get
+                Return Image
+            End Get
+            Set(value As Object)
+                Image = TryCast(value, Image)
+                RaiseEvent EditValueChanged(Me, EventArgs.Empty)
+            End Set
+        End Property
+    End Class
+
+    Public Enum LabelAutoSizeMode
+        [Default]
+        None
+        Horizontal
+        Vertical
+    End Enum
+
+    ' A label whose text is a link: raises HyperlinkClick when clicked.
+    Public Class HyperlinkLabelControl
+        Inherits LabelControl
+        Public Event HyperlinkClick(sender As Object, e As EventArgs)
+        Public Property LinkVisited As Boolean
+        Public Sub New()
+            ForeColor = Color.Blue
+            Cursor = Cursors.Hand
+        End Sub
+        Protected Overrides Sub OnClick(e As EventArgs)
+            MyBase.OnClick(e)
+            RaiseEvent HyperlinkClick(Me, e)
+        End Sub
     End Class
 
 End Namespace

@@ -1,0 +1,1 @@
+SELECT valoare FROM sys_LayoutSettings WHERE aria = @aria AND setare = @setare AND [user] = @user;

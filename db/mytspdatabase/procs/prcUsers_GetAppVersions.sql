@@ -1,0 +1,1 @@
+SELECT IFNULL(u_appversions, '') AS "@m_dbu_info2" FROM sys_Users WHERE u_id = @m_ID;

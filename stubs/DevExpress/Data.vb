@@ -1,0 +1,20 @@
+' Stand-in for DevExpress.Data (not to be had here): enums the designers set.
+Namespace DevExpress.Data
+
+    Public Enum ColumnSortOrder
+        None
+        Ascending
+        Descending
+    End Enum
+
+    Public Enum UnboundColumnType
+        Bound
+        [Integer]
+        [Decimal]
+        DateTime
+        [String]
+        [Boolean]
+        [Object]
+    End Enum
+
+End Namespace

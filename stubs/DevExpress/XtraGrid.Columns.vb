@@ -1,0 +1,71 @@
+' Stand-in for DevExpress.XtraGrid.Columns (not to be had here): grid columns.
+Namespace DevExpress.XtraGrid.Columns
+
+    Public Class OptionsColumn
+        Public Property AllowEdit As Boolean = True
+        Public Property AllowFocus As Boolean = True
+        Public Property AllowMove As Boolean = True
+        Public Property AllowSize As Boolean = True
+        Public Property AllowSort As DevExpress.Utils.DefaultBoolean = DevExpress.Utils.DefaultBoolean.Default
+        Public Property AllowGroup As DevExpress.Utils.DefaultBoolean = DevExpress.Utils.DefaultBoolean.Default
+        Public Property [ReadOnly] As Boolean
+        Public Property ShowInCustomizationForm As Boolean = True
+        Public Property FixedWidth As Boolean
+    End Class
+
+    Public Class OptionsColumnFilter
+        Public Property AllowFilter As Boolean = True
+        Public Property AllowAutoFilter As Boolean = True
+        Public Property ImmediateUpdateAutoFilter As Boolean = True
+    End Class
+
+    ''' <summary>Field, caption, visibility and place of one grid column.</summary>
+    Public Class GridColumn
+        Inherits System.ComponentModel.Component
+        Public Property FieldName As String = ""
+        Public Property Caption As String = ""
+        Public Property Name As String = ""
+        Public Property Visible As Boolean
+        Public Property VisibleIndex As Integer = -1
+        Public Property Width As Integer = 75
+        Public Property MinWidth As Integer
+        Public Property ColumnEdit As DevExpress.XtraEditors.Repository.RepositoryItem
+        Public Property Tag As Object
+        Public ReadOnly Property OptionsColumn As New OptionsColumn
+        Public ReadOnly Property OptionsFilter As New OptionsColumnFilter
+        Public ReadOnly Property AppearanceCell As New DevExpress.Utils.AppearanceObject
+        Public ReadOnly Property AppearanceHeader As New DevExpress.Utils.AppearanceObject
+        Public Property AbsoluteIndex As Integer
+        Public Overrides Function ToString() As String
+            Return If(Caption <> "", Caption, FieldName)
+        End Function
+    End Class
+
+    Public Class GridColumnCollection
+        Inherits System.Collections.ObjectModel.Collection(Of GridColumn)
+
+        Public Sub AddRange(ByVal cols As IEnumerable(Of GridColumn))
+            For Each c In cols
+                Add(c)
+            Next
+        End Sub
+
+        Protected Overrides Sub InsertItem(index As Integer, item As GridColumn)
+            MyBase.InsertItem(index, item)
+            For i As Integer = 0 To Count - 1
+                Me(i).AbsoluteIndex = i
+            Next
+        End Sub
+
+        Default Public Overloads ReadOnly Property Item(ByVal fieldName As String) As GridColumn
+            Get
+                Return ColumnByFieldName(fieldName)
+            End Get
+        End Property
+
+        Public Function ColumnByFieldName(ByVal fieldName As String) As GridColumn
+            Return Me.FirstOrDefault(Function(c) String.Equals(c.FieldName, fieldName, StringComparison.OrdinalIgnoreCase))
+        End Function
+    End Class
+
+End Namespace

@@ -1,0 +1,48 @@
+' Stand-in for DevExpress.XtraGrid.Views.Base (not to be had here): view base classes, event args.
+Namespace DevExpress.XtraGrid.Views.Base
+
+    Public Class FocusedRowChangedEventArgs
+        Inherits EventArgs
+        Public ReadOnly Property PrevFocusedRowHandle As Integer
+        Public ReadOnly Property FocusedRowHandle As Integer
+        Public Sub New(ByVal prev As Integer, ByVal focused As Integer)
+            PrevFocusedRowHandle = prev
+            FocusedRowHandle = focused
+        End Sub
+    End Class
+
+    Public Delegate Sub FocusedRowChangedEventHandler(ByVal sender As Object, ByVal e As FocusedRowChangedEventArgs)
+
+    Public Class BaseView
+        Inherits System.ComponentModel.Component
+        Implements System.ComponentModel.ISupportInitialize
+        Private mGrid As DevExpress.XtraGrid.GridControl
+        Public Property Name As String = ""
+        Public ReadOnly Property Appearance As New DevExpress.Utils.AppearanceObject
+
+        Public Property GridControl As DevExpress.XtraGrid.GridControl
+            Get
+                Return mGrid
+            End Get
+            Set(value As DevExpress.XtraGrid.GridControl)
+                If mGrid Is value Then Return
+                mGrid = value
+                OnGridControlChanged()
+            End Set
+        End Property
+
+        Protected Overridable Sub OnGridControlChanged()
+        End Sub
+
+        Public Sub BeginInit() Implements System.ComponentModel.ISupportInitialize.BeginInit
+        End Sub
+        Public Overridable Sub EndInit() Implements System.ComponentModel.ISupportInitialize.EndInit
+        End Sub
+    End Class
+
+    Public Class ColumnView
+        Inherits BaseView
+        Public ReadOnly Property Columns As New DevExpress.XtraGrid.Columns.GridColumnCollection
+    End Class
+
+End Namespace
