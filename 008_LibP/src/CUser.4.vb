@@ -223,7 +223,7 @@ Partial Public Class CUser : Inherits Component
         Catch exc As Exception
             merrorMessages = exc.ToString
 
-            MyErrorBox(exc, vbCrLf & "CUser.reg law")
+            oMyMsgBox.MsgError(exc, vbCrLf & "CUser.reg law")
             RaiseEvent Eroare()
         Finally
             cmd.Dispose()

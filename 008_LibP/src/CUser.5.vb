@@ -7,8 +7,6 @@ Imports LibMsg.XMsg
 Imports System.ComponentModel
 Partial Public Class CUser
     Inherits Component
-    Private Const UP As String = "<UP_KEY_PLACEHOLDER>"
-    Private Const UC As String = "<ENCRYPTED_CREDENTIAL_PLACEHOLDER>"
 
 
 

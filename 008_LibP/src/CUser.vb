@@ -15,7 +15,6 @@ Partial Public Class CUser
     Inherits System.ComponentModel.Component
 
     Private isInTeste As Boolean
-    Public oMyMsgBox As LibMsg.MyMsgBox
 
     ' GRANT SELECT,INSERT,UPDATE,DELETE on DATABASE::La8.06.LibP.
     ' basic rights
@@ -55,12 +54,8 @@ Partial Public Class CUser
     Private Const mprcUsers_SetDefaChannel As String = "prcUsers_SetDefaChannel"
     'end StoreProcedures
 
-    Private arRights As ArrayList
-    Private arChannels As ArrayList
 
     Private mADauthenticated As Boolean
-    Private mAD As String
-    Private mADinitialpath As String
     Private mAtuhentication As Integer
 
     Public Event Eroare As EroareEventHandler
@@ -76,32 +71,26 @@ Partial Public Class CUser
     '  LibP constante
     '-----------------------------------------------------------------------------
     '   stored procedures
-    Private mprcLayoutSettings_Write As String
     ''' <summary>
     ''' Unlike the procedure-name constants above, both layout procedure names are fields. They must
     ''' hold a name before any layout read or write, because every such command takes its text from
     ''' them.
     ''' </summary>
-    Private mprcLayoutSettings_Read As String
+    Private mprcLayoutSettings_Read As String = "prcLayoutSettings_Read"
     '-----------------------------------------------------------------------------
 
     '   LibP private declarations
-    Private mDateDispalyFormat As String
     ''' <summary>
     ''' Defaults to the short date pattern plus " HH:mm:ss" when no value is stored.
     ''' </summary>
-    Private mDateTimeDisplayFormat As String
+    Private mDateTimeDisplayFormat As String = "dd.MM.yyyy HH:mm:ss"
 
-    Private mDateMaskEditFormat As String
-    Private mDateTimeMaskEditFormat As String
 
     ''' <summary>
     ''' Kept here as a Boolean but stored as the text "true" or "false" under
     ''' Weekdays/WeekdaysFormat.
     ''' </summary>
     Private mWeekdaysDisplayFormat As Boolean
-    Private mLongTimeFormat As String
-    Private mShortTimeFormat As String
 
     '-----------------------------------------------------------------------------
 
@@ -113,7 +102,6 @@ Partial Public Class CUser
 #End Region
 
 #Region "CultureInfo LibP private declarations"
-    Private mCultureInfo As String
     Private _systemCultureInfo As String
 
     Public readonly InstanceID As Integer
@@ -123,10 +111,8 @@ Partial Public Class CUser
     Private Shared NextInstanceID As Integer = 0
     Private Shared ClassInstanceCount As Long = 0
 
-    Private mCultureInfoToUse As System.Globalization.CultureInfo
 
     Private mConn As SqlClient.SqlConnection
-    Private _updateDirClient As String
 
 #End Region ' CultureInfo LibP private declarations
 
@@ -144,27 +130,16 @@ Partial Public Class CUser
     Private _uUseSkins As Boolean
     Private _useOnlineUpdate As Integer
 
-    Private _AccessAllChanels As Boolean
 
     Private mmConnectString As String
-    Private mConnectionTimeout As Integer 'in secconds
     Public Server As String
     Public defdb As String
     Public mDB As String
     Public Sections As List(Of LibINI.Node)
 
     Public cApplication As String
-    Private cHost As String
-    Private mTR As String
 
-    Private mDefaultChannel As String  ' channels.uch_ID = Null if there no Channel filter
-    Private mMthCtrShowChannelName As Boolean
-    Private mMthCtrAccExecUseDefa As Boolean
 
-    Private mSalesAccountID As String
-    Private mSalesAccountName As String
-    Private mSalesAccountEmail As String
-    Private mTimeLimit As Integer
 
     Private mURights As String
     Private mURights2 As String
@@ -201,7 +176,6 @@ Partial Public Class CUser
     Private misCGM As Boolean
     Private misIM As Boolean
     Private mNrDaysBefore As Integer
-    Private mNrChannels As Integer
 
     '--------------
     Private _useMyTSp As Integer
@@ -213,13 +187,10 @@ Partial Public Class CUser
     '-----
     Private mLname As String
     Private mLserial As String
-    Private mSkinName As String
-    Public Event OnUseFensaTecChanged As OnUseFensaTecChangedEventHandler
+    Public Event OnUseRadioZetaChanged As OnUseRadioZetaChangedEventHandler
 
     Private _doNotShowHelpTips As Boolean
 
-    Private _myTSp_apiRoot As String
-    Private _myTS_apiRoot As String
 
     Public Event DoNotShowHelpTipsChanged As DoNotShowHelpTipsChangedEventHandler
 #End Region ' LicentaProgram Declarations

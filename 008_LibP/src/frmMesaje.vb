@@ -127,8 +127,8 @@ Public Class frmMesaje
 
     Private oMyMsgBox As New LibMsg.MyMsgBox
 
-    Private Function MyMsgBox(ByVal Prompt, Optional ByVal Buttons As VB.MsgBoxStyle = VB.MsgBoxStyle.OkOnly,
-    Optional ByVal Title = Nothing, Optional ByVal Timeout As Integer = 0) As VB.MsgBoxResult
+    Private Function MyMsgBox(ByVal Prompt As Object, Optional ByVal Buttons As VB.MsgBoxStyle = VB.MsgBoxStyle.OkOnly,
+    Optional ByVal Title As Object = Nothing, Optional ByVal Timeout As Integer = 0) As VB.MsgBoxResult
         If Title Is Nothing Then Title = "EvsaLio"
         Return oMyMsgBox.MsgBox(Prompt, Buttons, Title, Timeout, Nothing)
     End Function

@@ -207,6 +207,8 @@ Namespace DevExpress.Utils
     Public Class ToolTipControlInfo
         Public Property [Object] As Object
         Public Property Text As String
+        Public Property ToolTipType As ToolTipType
+        Public Property SuperTip As SuperToolTip
         Public Sub New(ByVal obj As Object, ByVal text As String)
             Me.Object = obj
             Me.Text = text
@@ -222,6 +224,8 @@ Namespace DevExpress.Utils
         Public Sub New(ByVal container As System.ComponentModel.IContainer)
             container.Add(Me)
         End Sub
+        Public Event GetActiveObjectInfo As ToolTipControllerGetActiveObjectInfoEventHandler
+        Public Property AllowHtmlText As Boolean
         Public Property InitialDelay As Integer
         Public Property ReshowDelay As Integer
         Public Property Rounded As Boolean
@@ -259,6 +263,24 @@ Namespace DevExpress.Utils
         Public Sub InsertImage(ByVal img As Image, ByVal name As String, ByVal resourceType As Type, ByVal index As Integer)
             mList.Images.Add(name, img)
         End Sub
+    End Class
+
+    ' Asks the controller's owner for the hint of the control under the mouse.
+    Public Class ToolTipControllerGetActiveObjectInfoEventArgs
+        Inherits EventArgs
+        Public Sub New(ByVal selectedControl As Control)
+            Me.SelectedControl = selectedControl
+        End Sub
+        Public ReadOnly Property SelectedControl As Control
+        Public Property Info As ToolTipControlInfo
+    End Class
+    Public Delegate Sub ToolTipControllerGetActiveObjectInfoEventHandler(ByVal sender As Object, ByVal e As ToolTipControllerGetActiveObjectInfoEventArgs)
+
+    ''' <summary>The link a HyperlinkLabelControl click was on.</summary>
+    Public Class HyperlinkClickEventArgs
+        Inherits EventArgs
+        Public Property Text As String
+        Public Property Link As String
     End Class
 
 End Namespace

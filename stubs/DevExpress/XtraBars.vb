@@ -136,6 +136,11 @@ Namespace DevExpress.XtraBars
         Inherits BarItem
     End Class
 
+    ''' <summary>A caption shown in a bar (no click job).</summary>
+    Public Class BarStaticItem
+        Inherits BarItem
+    End Class
+
     Public Class BarCheckItem
         Inherits BarItem
         Private mChecked As Boolean

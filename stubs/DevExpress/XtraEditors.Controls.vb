@@ -343,4 +343,10 @@ Namespace DevExpress.XtraEditors.Controls
         Inherits NotifyingCollection(Of LookUpColumnInfo)
     End Class
 
+    Public Class QueryResultValueEventArgs
+        Inherits EventArgs
+        Public Property Value As Object
+    End Class
+    Public Delegate Sub QueryResultValueEventHandler(ByVal sender As Object, ByVal e As QueryResultValueEventArgs)
+
 End Namespace

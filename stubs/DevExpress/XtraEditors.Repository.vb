@@ -14,6 +14,7 @@ Namespace DevExpress.XtraEditors.Repository
         Public ReadOnly Property Appearance As New DevExpress.Utils.AppearanceObject
         Public ReadOnly Property AppearanceReadOnly As New DevExpress.Utils.AppearanceObject
         Public Property [ReadOnly] As Boolean
+        Public ReadOnly Property LookAndFeel As New DevExpress.LookAndFeel.UserLookAndFeel
         ''' <summary>The editor these settings belong to, when they belong to one.</summary>
         Public Property OwnerEdit As Control
         Public Sub BeginInit() Implements System.ComponentModel.ISupportInitialize.BeginInit
@@ -24,6 +25,19 @@ Namespace DevExpress.XtraEditors.Repository
 
     Public Class RepositoryItemTextEdit
         Inherits RepositoryItem
+        Public ReadOnly Property Mask As New DevExpress.XtraEditors.Mask.MaskProperties
+        Public Property AllowFocused As Boolean = True
+        Private mCharacterCasing As CharacterCasing
+        Public Property CharacterCasing As CharacterCasing
+            Get
+                Return mCharacterCasing
+            End Get
+            Set(value As CharacterCasing)
+                mCharacterCasing = value
+                Dim tb = TryCast(OwnerEdit, TextBox)
+                If tb IsNot Nothing Then tb.CharacterCasing = value
+            End Set
+        End Property
         Private mPasswordChar As Char = ChrW(0)
         Private mMaxLength As Integer
         Public Property PasswordChar As Char
@@ -66,6 +80,9 @@ Namespace DevExpress.XtraEditors.Repository
     Public Class RepositoryItemImageComboBox
         Inherits RepositoryItemButtonEdit
         Public ReadOnly Property Items As New ImageComboBoxItemCollection
+        Public Property Sorted As Boolean
+        Public Property DropDownRows As Integer = 7
+        Public Property ExportMode As ExportMode
         Public Property SmallImages As Object
         Public Property LargeImages As Object
     End Class
@@ -124,12 +141,40 @@ Namespace DevExpress.XtraEditors.Repository
     Public Class RepositoryItemDateEdit
         Inherits RepositoryItemButtonEdit
         Public ReadOnly Property CalendarTimeProperties As New CalendarTimeProperties
+        Public Property AllowNullInput As DevExpress.Utils.DefaultBoolean = DevExpress.Utils.DefaultBoolean.Default
+        Public Property ValidateOnEnterKey As Boolean
+        Public Property EditMask As String = ""
+        Public ReadOnly Property DisplayFormat As New DevExpress.Utils.FormatInfo
+        Public ReadOnly Property EditFormat As New DevExpress.Utils.FormatInfo
+        ' The earliest and latest date the picker accepts.
+        Public Property MinValue As Date
+            Get
+                Dim dp = TryCast(OwnerEdit, DateTimePicker)
+                Return If(dp Is Nothing, Date.MinValue, dp.MinDate)
+            End Get
+            Set(value As Date)
+                Dim dp = TryCast(OwnerEdit, DateTimePicker)
+                If dp IsNot Nothing Then dp.MinDate = If(value < DateTimePicker.MinimumDateTime, DateTimePicker.MinimumDateTime, value)
+            End Set
+        End Property
+        Public Property MaxValue As Date
+            Get
+                Dim dp = TryCast(OwnerEdit, DateTimePicker)
+                Return If(dp Is Nothing, Date.MaxValue, dp.MaxDate)
+            End Get
+            Set(value As Date)
+                Dim dp = TryCast(OwnerEdit, DateTimePicker)
+                If dp IsNot Nothing Then dp.MaxDate = If(value > DateTimePicker.MaximumDateTime OrElse value = Date.MinValue, DateTimePicker.MaximumDateTime, value)
+            End Set
+        End Property
     End Class
 
     Public Class CheckEditImageOptions
         Public Property ImageChecked As Image
         Public Property ImageUnchecked As Image
         Public Property ImageGrayed As Image
+        Public Property ImageIndexChecked As Integer = -1
+        Public Property ImageIndexUnchecked As Integer = -1
     End Class
 
     Public Class RepositoryItemCheckEdit
@@ -181,5 +226,44 @@ Namespace DevExpress.XtraEditors.Repository
         End Sub
         Public ReadOnly Property Items As New List(Of RepositoryItem)
     End Class
+
+    ' Settings of a GridLookUpEdit: the list (DataSource), the shown column (DisplayMember), the value column (ValueMember) and the grid view of the popup.
+    Public Class RepositoryItemGridLookUpEdit
+        Inherits RepositoryItemButtonEdit
+        Public Property DataSource As Object
+        Public Property DisplayMember As String = ""
+        Public Property ValueMember As String = ""
+        Public Property PopupFormWidth As Integer
+        Public Property View As DevExpress.XtraGrid.Views.Grid.GridView = New DevExpress.XtraGrid.Views.Grid.GridView()
+        Public Property PopupView As DevExpress.XtraGrid.Views.Grid.GridView
+            Get
+                Return View
+            End Get
+            Set(value As DevExpress.XtraGrid.Views.Grid.GridView)
+                View = value
+            End Set
+        End Property
+        Public ReadOnly Property RepositoryItems As New List(Of RepositoryItem)
+    End Class
+
+    Public Class RepositoryItemPopupContainerEdit
+        Inherits RepositoryItemButtonEdit
+        Public Property PopupControl As DevExpress.XtraEditors.PopupContainerControl
+        Public Property ShowPopupCloseButton As Boolean = True
+    End Class
+
+    Public Class RepositoryItemProgressBar
+        Inherits RepositoryItem
+        Public Property ShowTitle As Boolean
+        Public Property Minimum As Integer = 0
+        Public Property Maximum As Integer = 100
+        Public Property PercentView As Boolean = True
+    End Class
+
+    Public Enum ExportMode
+        [Default]
+        Value
+        DisplayText
+    End Enum
 
 End Namespace

@@ -4,6 +4,7 @@ Namespace DevExpress.XtraEditors
     Public Class XtraForm
         Inherits Form
         Public Overridable Property AllowFormSkin As Boolean = True
+        Public Property CloseBox As Boolean = True
         Public ReadOnly Property Appearance As New DevExpress.Utils.AppearanceObject
         Public ReadOnly Property IconOptions As New FormIconOptions(Me)
         Public ReadOnly Property LookAndFeel As New DevExpress.LookAndFeel.UserLookAndFeel
@@ -300,6 +301,15 @@ Namespace DevExpress.XtraEditors
         Inherits ComboBox
         Public Event EditValueChanged As EventHandler
         Public ReadOnly Property Properties As New DevExpress.XtraEditors.Repository.RepositoryItemImageComboBox
+        Public Property [ReadOnly] As Boolean
+            Get
+                Return Properties.ReadOnly
+            End Get
+            Set(value As Boolean)
+                Properties.ReadOnly = value
+                Enabled = Not value
+            End Set
+        End Property
 
         Public Sub New()
             DropDownStyle = ComboBoxStyle.DropDownList
@@ -377,6 +387,16 @@ Namespace DevExpress.XtraEditors
     Public Class DateEdit
         Inherits DateTimePicker
         Public Event EditValueChanged As EventHandler
+        Public Property ToolTip As String = ""
+        Public Property ToolTipController As DevExpress.Utils.ToolTipController
+        ' Raised by PerformClick for one of Properties.Buttons (the picker draws only its own drop-down button).
+        Public Event ButtonPressed As DevExpress.XtraEditors.Controls.ButtonPressedEventHandler
+        Public Event ButtonClick As DevExpress.XtraEditors.Controls.ButtonPressedEventHandler
+        Public Sub PerformClick(ByVal button As DevExpress.XtraEditors.Controls.EditorButton)
+            Dim e As New DevExpress.XtraEditors.Controls.ButtonPressedEventArgs(button)
+            RaiseEvent ButtonPressed(Me, e)
+            RaiseEvent ButtonClick(Me, e)
+        End Sub
         Public ReadOnly Property Properties As New DevExpress.XtraEditors.Repository.RepositoryItemDateEdit
         Private mEmpty As Boolean = True
 
@@ -493,7 +513,7 @@ Namespace DevExpress.XtraEditors
     ' A label whose text is a link: raises HyperlinkClick when clicked.
     Public Class HyperlinkLabelControl
         Inherits LabelControl
-        Public Event HyperlinkClick(sender As Object, e As EventArgs)
+        Public Event HyperlinkClick(sender As Object, e As DevExpress.Utils.HyperlinkClickEventArgs)
         Public Property LinkVisited As Boolean
         Public Sub New()
             ForeColor = Color.Blue
@@ -501,7 +521,240 @@ Namespace DevExpress.XtraEditors
         End Sub
         Protected Overrides Sub OnClick(e As EventArgs)
             MyBase.OnClick(e)
-            RaiseEvent HyperlinkClick(Me, e)
+            RaiseEvent HyperlinkClick(Me, New DevExpress.Utils.HyperlinkClickEventArgs With {.Text = Text})
+        End Sub
+    End Class
+
+    ' A ButtonEdit whose drop-down shows the Properties.PopupControl; closing it asks QueryResultValue for the new EditValue.
+    Public Class PopupContainerEdit
+        Inherits ButtonEdit
+        Public Event QueryResultValue As DevExpress.XtraEditors.Controls.QueryResultValueEventHandler
+        Private mDrop As ToolStripDropDown
+
+        Public Sub New()
+            MyBase.[ReadOnly] = True
+            BackColor = SystemColors.Window
+            AddHandler ButtonClick, Sub(s, e) If e.Button.Kind = DevExpress.XtraEditors.Controls.ButtonPredefines.Combo Then ShowPopup()
+        End Sub
+        Protected Overrides Function CreateProperties() As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+            Return New DevExpress.XtraEditors.Repository.RepositoryItemPopupContainerEdit
+        End Function
+        Public Shadows ReadOnly Property Properties As DevExpress.XtraEditors.Repository.RepositoryItemPopupContainerEdit
+            Get
+                Return DirectCast(MyBase.Properties, DevExpress.XtraEditors.Repository.RepositoryItemPopupContainerEdit)
+            End Get
+        End Property
+        Public ReadOnly Property IsPopupOpen As Boolean
+            Get
+                Return mDrop IsNot Nothing AndAlso mDrop.Visible
+            End Get
+        End Property
+        Public Sub ShowPopup()
+            If Properties.PopupControl Is Nothing OrElse IsPopupOpen Then Return
+            Properties.PopupControl.Visible = True
+            mDrop = New ToolStripDropDown With {.Padding = Padding.Empty}
+            mDrop.Items.Add(New ToolStripControlHost(Properties.PopupControl) With {.Margin = Padding.Empty, .AutoSize = False, .Size = Properties.PopupControl.Size})
+            AddHandler mDrop.Closed, Sub(s, e)
+                                         Dim q As New DevExpress.XtraEditors.Controls.QueryResultValueEventArgs With {.Value = EditValue}
+                                         RaiseEvent QueryResultValue(Me, q)
+                                         EditValue = q.Value
+                                     End Sub
+            mDrop.Show(Me, New Point(0, Height))
+        End Sub
+        Public Sub ClosePopup()
+            If IsPopupOpen Then mDrop.Close()
+        End Sub
+    End Class
+
+    Public Class PopupContainerControl
+        Inherits PanelControl
+    End Class
+
+    ' Look-up whose drop-down is a grid (Properties.View) over Properties.DataSource; EditValue is the ValueMember value, the box shows the DisplayMember text.
+    Public Class GridLookUpEdit
+        Inherits ButtonEdit
+        Private mValue As Object
+        Private mDrop As ToolStripDropDown
+        Public Property ToolTipIconType As DevExpress.Utils.ToolTipIconType
+        Public Property CascadingOwner As Control
+
+        Public Sub New()
+            MyBase.[ReadOnly] = True
+            BackColor = SystemColors.Window
+            AddHandler ButtonClick, Sub(s, e) If e.Button.Kind = DevExpress.XtraEditors.Controls.ButtonPredefines.Combo Then ShowPopup()
+        End Sub
+        Protected Overrides Function CreateProperties() As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+            Return New DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
+        End Function
+        Public Shadows ReadOnly Property Properties As DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
+            Get
+                Return DirectCast(MyBase.Properties, DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit)
+            End Get
+        End Property
+        Public Shadows Property EditValue As Object
+            Get
+                Return mValue
+            End Get
+            Set(value As Object)
+                mValue = value
+                Text = If(FindRow(value)?.Item(Properties.DisplayMember)?.ToString, "")
+            End Set
+        End Property
+        Protected Overrides Sub OnTextChanged(e As EventArgs)
+            MyBase.OnTextChanged(e)
+        End Sub
+        Private Function Rows() As IEnumerable(Of DataRowView)
+            Dim list = TryCast(ListBindingHelper.GetList(Properties.DataSource), IList)
+            If list Is Nothing Then Return Enumerable.Empty(Of DataRowView)()
+            Return list.OfType(Of DataRowView)()
+        End Function
+        Private Function FindRow(ByVal value As Object) As DataRowView
+            If value Is Nothing OrElse value Is DBNull.Value OrElse Properties.ValueMember = "" Then Return Nothing
+            Return Rows().FirstOrDefault(Function(r) r.Row.Table.Columns.Contains(Properties.ValueMember) AndAlso String.Equals(Convert.ToString(r(Properties.ValueMember)), Convert.ToString(value)))
+        End Function
+        Public ReadOnly Property IsPopupOpen As Boolean
+            Get
+                Return mDrop IsNot Nothing AndAlso mDrop.Visible
+            End Get
+        End Property
+        Public Sub ShowPopup()
+            If Properties.DataSource Is Nothing OrElse Properties.ReadOnly OrElse IsPopupOpen Then Return
+            Dim grid As New DevExpress.XtraGrid.GridControl With {.Size = New Size(Math.Max(Width, Properties.PopupFormWidth), 250)}
+            grid.MainView = Properties.View
+            grid.DataSource = Properties.DataSource
+            AddHandler grid.CellDoubleClick, Sub(s, e)
+                                                 Dim r = TryCast(grid.CurrentRow?.DataBoundItem, DataRowView)
+                                                 If r Is Nothing Then Return
+                                                 EditValue = r(Properties.ValueMember)
+                                                 mDrop.Close()
+                                             End Sub
+            mDrop = New ToolStripDropDown With {.Padding = Padding.Empty}
+            mDrop.Items.Add(New ToolStripControlHost(grid) With {.Margin = Padding.Empty, .AutoSize = False, .Size = grid.Size})
+            mDrop.Show(Me, New Point(0, Height))
+        End Sub
+        Public Sub ClosePopup()
+            If IsPopupOpen Then mDrop.Close()
+        End Sub
+    End Class
+
+    ' Progress bar; EditValue is the position from Properties.Minimum to Properties.Maximum.
+    Public Class ProgressBarControl
+        Inherits ProgressBar
+        Public ReadOnly Property Properties As New DevExpress.XtraEditors.Repository.RepositoryItemProgressBar
+        Public Property EditValue As Object
+            Get
+                Return Value
+            End Get
+            Set(v As Object)
+                Minimum = Properties.Minimum
+                Maximum = Properties.Maximum
+                Dim n As Integer = If(v Is Nothing OrElse v Is DBNull.Value, Minimum, CInt(v))
+                Value = Math.Max(Minimum, Math.Min(Maximum, n))
+            End Set
+        End Property
+    End Class
+
+    ''' <summary>A panel that scrolls its children.</summary>
+    Public Class XtraScrollableControl
+        Inherits Panel
+        Public Sub New()
+            AutoScroll = True
+        End Sub
+        Public ReadOnly Property Appearance As New DevExpress.Utils.AppearanceObject
+        Public ReadOnly Property LookAndFeel As New DevExpress.LookAndFeel.UserLookAndFeel
+    End Class
+
+    Public Enum SplitFixedPanel
+        None = 0
+        Panel1 = 1
+        Panel2 = 2
+    End Enum
+
+    Public Enum SplitCollapsePanel
+        None = 0
+        Panel1 = 1
+        Panel2 = 2
+    End Enum
+
+    ''' <summary>One side of a SplitContainerControl (fills the WinForms splitter panel).</summary>
+    Public Class SplitGroupPanel
+        Inherits Panel
+        Implements System.ComponentModel.ISupportInitialize
+        Public Sub BeginInit() Implements System.ComponentModel.ISupportInitialize.BeginInit
+        End Sub
+        Public Sub EndInit() Implements System.ComponentModel.ISupportInitialize.EndInit
+        End Sub
+    End Class
+
+    ''' <summary>A WinForms SplitContainer: Horizontal puts the panels side by side; Collapsed hides CollapsePanel.</summary>
+    Public Class SplitContainerControl
+        Inherits SplitContainer
+        Implements System.ComponentModel.ISupportInitialize
+        Private mCollapsePanel As SplitCollapsePanel
+        Private mCollapsed As Boolean
+        Public Shadows ReadOnly Property Panel1 As New SplitGroupPanel With {.Dock = DockStyle.Fill}
+        Public Shadows ReadOnly Property Panel2 As New SplitGroupPanel With {.Dock = DockStyle.Fill}
+
+        Public Sub New()
+            MyBase.Panel1.Controls.Add(Panel1)
+            MyBase.Panel2.Controls.Add(Panel2)
+        End Sub
+
+        Public Property Horizontal As Boolean
+            Get
+                Return Orientation = Orientation.Vertical
+            End Get
+            Set(value As Boolean)
+                Orientation = If(value, Orientation.Vertical, Orientation.Horizontal)
+            End Set
+        End Property
+
+        Public Property SplitterPosition As Integer
+            Get
+                Return SplitterDistance
+            End Get
+            Set(value As Integer)
+                Try
+                    SplitterDistance = value
+                Catch ex As Exception When TypeOf ex Is ArgumentException OrElse TypeOf ex Is InvalidOperationException
+                    ' the control is not laid out yet: the WinForms default position stays
+                End Try
+            End Set
+        End Property
+
+        Public Shadows Property FixedPanel As SplitFixedPanel
+            Get
+                Return CType(CInt(MyBase.FixedPanel), SplitFixedPanel)
+            End Get
+            Set(value As SplitFixedPanel)
+                MyBase.FixedPanel = CType(CInt(value), FixedPanel)
+            End Set
+        End Property
+
+        Public Property CollapsePanel As SplitCollapsePanel
+            Get
+                Return mCollapsePanel
+            End Get
+            Set(value As SplitCollapsePanel)
+                mCollapsePanel = value
+                Collapsed = mCollapsed
+            End Set
+        End Property
+
+        Public Property Collapsed As Boolean
+            Get
+                Return mCollapsed
+            End Get
+            Set(value As Boolean)
+                mCollapsed = value
+                Panel1Collapsed = value AndAlso mCollapsePanel = SplitCollapsePanel.Panel1
+                Panel2Collapsed = value AndAlso mCollapsePanel = SplitCollapsePanel.Panel2
+            End Set
+        End Property
+
+        Public Sub BeginInit() Implements System.ComponentModel.ISupportInitialize.BeginInit
+        End Sub
+        Public Sub EndInit() Implements System.ComponentModel.ISupportInitialize.EndInit
         End Sub
     End Class
 

@@ -28,6 +28,11 @@ Namespace DevExpress.XtraGrid.Columns
         Public Property Visible As Boolean
         Public Property VisibleIndex As Integer = -1
         Public Property Width As Integer = 75
+        Public ReadOnly Property DisplayFormat As New DevExpress.Utils.FormatInfo
+        Public Property GroupIndex As Integer = -1
+        Public Sub Group()
+            GroupIndex = 0
+        End Sub
         Public Property MinWidth As Integer
         Public Property ColumnEdit As DevExpress.XtraEditors.Repository.RepositoryItem
         Public Property Tag As Object
@@ -36,6 +41,8 @@ Namespace DevExpress.XtraGrid.Columns
         Public ReadOnly Property AppearanceCell As New DevExpress.Utils.AppearanceObject
         Public ReadOnly Property AppearanceHeader As New DevExpress.Utils.AppearanceObject
         Public Property AbsoluteIndex As Integer
+        Public Property SortOrder As DevExpress.Data.ColumnSortOrder
+        Public Property ToolTip As String = ""
         Public Overrides Function ToString() As String
             Return If(Caption <> "", Caption, FieldName)
         End Function
@@ -66,6 +73,16 @@ Namespace DevExpress.XtraGrid.Columns
         Public Function ColumnByFieldName(ByVal fieldName As String) As GridColumn
             Return Me.FirstOrDefault(Function(c) String.Equals(c.FieldName, fieldName, StringComparison.OrdinalIgnoreCase))
         End Function
+    End Class
+
+    Public Class GridColumnSortInfo
+        Public Sub New(ByVal column As GridColumn, ByVal sortOrder As DevExpress.Data.ColumnSortOrder)
+            Me.Column = column
+            Me.SortOrder = sortOrder
+            column.SortOrder = sortOrder
+        End Sub
+        Public ReadOnly Property Column As GridColumn
+        Public ReadOnly Property SortOrder As DevExpress.Data.ColumnSortOrder
     End Class
 
 End Namespace

@@ -6,6 +6,8 @@ Imports DevExpress.XtraGrid.Columns
 Namespace DevExpress.XtraGrid.Views.Grid
 
     Public Class GridOptionsView
+        Public Property ShowColumnHeaders As Boolean = True
+        Public Property ShowPreviewRowLines As DevExpress.Utils.DefaultBoolean = DevExpress.Utils.DefaultBoolean.Default
         Public Property ShowGroupPanel As Boolean = True
         Public Property ColumnAutoWidth As Boolean = True
         Public Property EnableAppearanceOddRow As Boolean
@@ -13,9 +15,27 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public Property ShowFooter As Boolean
         Public Property ShowIndicator As Boolean = True
         Public Property ShowAutoFilterRow As Boolean
+        Public Property ShowGroupedColumns As Boolean
+        Public Property ShowHorizontalLines As DevExpress.Utils.DefaultBoolean = DevExpress.Utils.DefaultBoolean.Default
+        Public Property ShowVerticalLines As DevExpress.Utils.DefaultBoolean = DevExpress.Utils.DefaultBoolean.Default
+    End Class
+
+    Public Enum DrawFocusRectStyle
+        None
+        CellFocus
+        RowFocus
+        RowFullFocus
+    End Enum
+
+    Public Class GridOptionsCustomization
+        Public Property AllowColumnMoving As Boolean = True
+        Public Property AllowFilter As Boolean = True
+        Public Property AllowGroup As Boolean = True
+        Public Property AllowSort As Boolean = True
     End Class
 
     Public Class GridOptionsBehavior
+        Public Property AutoExpandAllGroups As Boolean
         Public Property Editable As Boolean = True
         Public Property [ReadOnly] As Boolean
         Public Property AllowIncrementalSearch As Boolean
@@ -59,6 +79,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
         End Sub
 
         Public ReadOnly Property OptionsView As New GridOptionsView
+        Public ReadOnly Property FormatRules As New DevExpress.XtraGrid.GridFormatRuleCollection
         Public ReadOnly Property OptionsBehavior As New GridOptionsBehavior
         Public ReadOnly Property OptionsMenu As New GridOptionsMenu
         Public ReadOnly Property OptionsSelection As New GridOptionsSelection
@@ -172,6 +193,10 @@ Namespace DevExpress.XtraGrid.Views.Grid
             End Get
         End Property
 
+        ' Print preview is not to be had here: the grid stays as it is.
+        Public Sub ShowPrintPreview()
+        End Sub
+
         Public Sub BestFitColumns()
             If GridControl IsNot Nothing Then GridControl.AutoResizeColumns(DataGridViewAutoSizeColumnsMode.AllCells)
         End Sub
@@ -180,9 +205,58 @@ Namespace DevExpress.XtraGrid.Views.Grid
             If GridControl IsNot Nothing Then GridControl.Refresh()
         End Sub
 
+        Public ReadOnly Property OptionsCustomization As New GridOptionsCustomization
+        Public Property FocusRectStyle As DrawFocusRectStyle
+        Public ReadOnly Property SortInfo As New List(Of GridColumnSortInfo)
+
+        ' The handle of the first row whose field holds the value (compared as text); Int32.MinValue when none.
+        Public Function LocateByValue(ByVal fieldName As String, ByVal value As Object) As Integer
+            If GridControl Is Nothing Then Return Int32.MinValue
+            For i As Integer = 0 To GridControl.Rows.Count - 1
+                Dim drv = TryCast(GridControl.Rows(i).DataBoundItem, DataRowView)
+                If drv IsNot Nothing AndAlso drv.Row.Table.Columns.Contains(fieldName) AndAlso String.Equals(Convert.ToString(drv(fieldName)), Convert.ToString(value)) Then Return i
+            Next
+            Return Int32.MinValue
+        End Function
+
+        ' The row and column under a point of the grid (client coordinates).
+        Public Function CalcHitInfo(ByVal pt As Point) As DevExpress.XtraGrid.Views.Grid.ViewInfo.GridHitInfo
+            Dim hi As New DevExpress.XtraGrid.Views.Grid.ViewInfo.GridHitInfo
+            If GridControl Is Nothing Then Return hi
+            Dim ht = GridControl.HitTest(pt.X, pt.Y)
+            If ht.RowIndex >= 0 Then hi.RowHandle = ht.RowIndex
+            If ht.ColumnIndex >= 0 Then
+                Dim dc = GridControl.Columns(ht.ColumnIndex)
+                hi.Column = If(TryCast(dc.Tag, GridColumn), New GridColumn With {.FieldName = dc.DataPropertyName, .Name = dc.Name})
+            End If
+            Return hi
+        End Function
+
+        Public Sub ClearSorting()
+            For Each c In Columns
+                c.SortOrder = DevExpress.Data.ColumnSortOrder.None
+            Next
+        End Sub
+
+        ' One visible column per field of the data source.
+        Public Sub PopulateColumns(ByVal dataSource As Object)
+            Columns.Clear()
+            Dim props = ListBindingHelper.GetListItemProperties(dataSource)
+            For i As Integer = 0 To props.Count - 1
+                Columns.Add(New GridColumn With {.FieldName = props(i).Name, .Caption = props(i).Name, .Name = props(i).Name, .Visible = True, .VisibleIndex = i})
+            Next
+            If GridControl IsNot Nothing Then ShowColumns(Me, EventArgs.Empty)
+        End Sub
+
         Public Sub BeginUpdate()
         End Sub
         Public Sub EndUpdate()
+        End Sub
+        ''' <summary>Ungroups every column (the stand-in grid shows rows ungrouped).</summary>
+        Public Sub ClearGrouping()
+            For Each c In Columns
+                c.GroupIndex = -1
+            Next
         End Sub
         Public Sub BeginDataUpdate()
         End Sub

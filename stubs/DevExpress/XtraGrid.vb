@@ -21,6 +21,7 @@ Namespace DevExpress.XtraGrid
         End Sub
 
         Public ReadOnly Property ViewCollection As New List(Of DevExpress.XtraGrid.Views.Base.BaseView)
+        Public ReadOnly Property RepositoryItems As New List(Of DevExpress.XtraEditors.Repository.RepositoryItem)
         Public ReadOnly Property EmbeddedNavigator As New EmbeddedNavigator
         Public Property UseEmbeddedNavigator As Boolean
         Public Property ExternalRepository As DevExpress.XtraEditors.Repository.PersistentRepository
@@ -43,6 +44,20 @@ Namespace DevExpress.XtraGrid
 
         Public Sub ForceInitialize()
         End Sub
+    End Class
+
+    ''' <summary>A conditional format of a grid view (kept, not painted by the stand-in).</summary>
+    Public Class GridFormatRule
+        Public Property Name As String = ""
+        Public Property ApplyToRow As Boolean
+        Public Property Enabled As Boolean = True
+        Public Property Column As DevExpress.XtraGrid.Columns.GridColumn
+        Public Property ColumnApplyTo As DevExpress.XtraGrid.Columns.GridColumn
+        Public Property Rule As DevExpress.XtraEditors.FormatConditionRuleBase
+    End Class
+
+    Public Class GridFormatRuleCollection
+        Inherits List(Of GridFormatRule)
     End Class
 
 End Namespace

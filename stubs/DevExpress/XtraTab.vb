@@ -19,6 +19,23 @@ Namespace DevExpress.XtraTab
         Implements System.ComponentModel.ISupportInitialize
         Private mHeaderLocation As TabHeaderLocation
         Public ReadOnly Property LookAndFeel As New DevExpress.LookAndFeel.UserLookAndFeel
+        Public Property BorderStyle As DevExpress.XtraEditors.Controls.BorderStyles
+        Public Property BorderStylePage As DevExpress.XtraEditors.Controls.BorderStyles
+        Private mShowTabHeader As DevExpress.Utils.DefaultBoolean = DevExpress.Utils.DefaultBoolean.Default
+        ' False hides the tab strip; pages are then switched through SelectedTabPage.
+        Public Property ShowTabHeader As DevExpress.Utils.DefaultBoolean
+            Get
+                Return mShowTabHeader
+            End Get
+            Set(value As DevExpress.Utils.DefaultBoolean)
+                mShowTabHeader = value
+                If value = DevExpress.Utils.DefaultBoolean.False Then
+                    Appearance = TabAppearance.FlatButtons
+                    ItemSize = New Size(0, 1)
+                    SizeMode = TabSizeMode.Fixed
+                End If
+            End Set
+        End Property
 
         Public Property SelectedTabPage As XtraTabPage
             Get

@@ -13,7 +13,7 @@ Public Class WaitDialogFormB
     Private fprogressTotal_old As Integer = 0
 
     Sub New(caption As String)
-        Me.New(caption, "")
+        Me.New(Nothing, caption, "", False, False)
     End Sub
 
     ''' <summary>

@@ -25,25 +25,21 @@ Imports DevExpress.XtraTreeList
 Imports System.Reflection
 #End Region
 
-Namespace Global.TorreVex
+Namespace Global.LibP
 Partial Public Class CUser
     Inherits Component
 
-    Dim isInTeste As Boolean = False 'Flag to mark the application as beeing in Teste fase - and give access to Teste Info 
 
     Public oMyMsgBox As New LibMsg.MyMsgBox 'clasa pentru dialoguri speciale
 
     Dim arRights As New ArrayList
     Dim arChannels As New ArrayList
 
-    Dim mADauthenticated As Boolean = False 'if user was checked for group mebership
     Dim mAD As String = "LDAP://directory.example" 'domeniu pentru autentificare myts
     Dim mADinitialpath As String = ""
 
     Dim mprcLayoutSettings_Write As String = "prcLayoutSettings_Write"
-    Dim mprcLayoutSettings_Read As String = "prcLayoutSettings_Read"
     Dim mDateDispalyFormat As String = "dd.MM.yyyy"
-    Dim mDateTimeDisplayFormat As String = "dd.MM.yyyy HH:mm:ss"
     Dim mDateMaskEditFormat As String = "dd.MM.yyyy"
     Dim mDateTimeMaskEditFormat As String = "dd.MM.yyyy HH:mm:ss"
     Dim mLongTimeFormat As String = "HH:mm:ss"
@@ -52,7 +48,6 @@ Partial Public Class CUser
     Dim mCultureInfo As String = ""
     Dim mCultureInfoToUse As New System.Globalization.CultureInfo("en-US", False)
 
-    Public WithEvents mfrmMsgs As frmMsgs 'form for displaying messages
 
     Dim _updateDirClient As String = ""
     Dim _AccessAllChanels As Boolean = True
@@ -192,7 +187,6 @@ Partial Public Class CUser
 
 
     ''SECTION (from myts.ini)
-    Dim Sections() As CSection = Nothing    'declared as array of CSection 
 
     Dim cHost As String = ""
 
@@ -392,26 +386,8 @@ Partial Public Class CUser
         End Get
     End Property
 
-    Dim mdbu_ID As String
-    Dim mdbu_uid As Short
 
-    Dim mdbu_acc As String
-    Dim mdbu_acc2 As String
-    Dim mdbu_channels As Integer
-    Dim mdbu_isrole As Short
-    Dim mdbu_isuser As Short
-    Dim mdbu_nume As String
-    Dim mdbu_functie As String
-    Dim mdbu_pass As Date
-    Dim mdbu_birthdate As Date = Nothing
-    Dim mdbu_change As Boolean
-    Dim mdbu_status As Short
-    Dim mdbu_passw As String
-    Dim mdbu_badcount As Short
-    Dim mdbu_cr_date As Date
-    Dim mdbu_md_date As Date
 
-    Dim merrorMessages As String
 
     ReadOnly Property errorMessages As String
         Get
@@ -444,10 +420,8 @@ Partial Public Class CUser
         End Get
     End Property
 
-    Dim mNrDaysBefore As Integer
     Dim mNrChannels As Integer = 9999
 
-    Dim _useMyTSp As Integer = 0 ' 1 if we are using Actions from mytsp
     Dim _useRadioZeta As Integer = 0 ' 1 if we are using Actions from radio zeta
 
     Dim mSkinName As String = ""

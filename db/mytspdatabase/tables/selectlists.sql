@@ -1,16 +1,19 @@
 -- Lists the selection controls (ucSelect01, ucDropDownSelect) offer: media groups, channels,
--- advertisers, campaigns and conversion templates. A status of 0 is active, any other disabled.
+-- advertisers, campaigns and conversion templates. A status of 0 is active, any other disabled;
+-- *_defa marks the item a selection control picks by default.
 CREATE TABLE tblMedia (
-    m_id int NOT NULL PRIMARY KEY,
+    m_id int IDENTITY(1,1) PRIMARY KEY,
     m_name nvarchar(100) NOT NULL,
     m_status int NOT NULL DEFAULT 0,
+    m_defa bit NOT NULL DEFAULT 0,
     m_cr_date datetime NULL,
     m_md_date datetime NULL
 );
 CREATE TABLE tblChannels (
-    ch_ID int NOT NULL PRIMARY KEY,
+    ch_ID int IDENTITY(1,1) PRIMARY KEY,
     ch_name varchar(100) NOT NULL,
     ch_status int NOT NULL DEFAULT 0,
+    ch_defa bit NOT NULL DEFAULT 0,
     ch_m_id int NULL,
     ch_link_id varchar(50) NULL,
     ch_MyTSp_link_id int NULL,
@@ -19,28 +22,30 @@ CREATE TABLE tblChannels (
     ch_md_date datetime NULL
 );
 CREATE TABLE tblAdvertisers (
-    adv_id int NOT NULL PRIMARY KEY,
+    adv_id int IDENTITY(1,1) PRIMARY KEY,
     adv_cy_id int NOT NULL,
     adv_name nvarchar(200) NOT NULL,
     adv_cui varchar(50) NULL,
     adv_link_id varchar(50) NULL,
     adv_status int NOT NULL DEFAULT 0,
+    adv_defa bit NOT NULL DEFAULT 0,
     adv_cr_date datetime NULL,
     adv_md_date datetime NULL
 );
 CREATE TABLE tblCampaigns (
-    cmp_id int NOT NULL PRIMARY KEY,
+    cmp_id int IDENTITY(1,1) PRIMARY KEY,
     cmp_cy_id int NOT NULL,
     cmp_name nvarchar(200) NOT NULL,
     cmp_cui varchar(50) NULL,
     cmp_link_id varchar(50) NULL,
     cmp_status int NOT NULL DEFAULT 0,
+    cmp_defa bit NOT NULL DEFAULT 0,
     cmp_cr_date datetime NULL,
     cmp_md_date datetime NULL
 );
 -- Templates that convert a media-plan grid into a list; ctgl_Public ones are offered to every user.
 CREATE TABLE ConvertTemplatesSettings (
-    ctgl_ID int NOT NULL PRIMARY KEY,
+    ctgl_ID int IDENTITY(1,1) PRIMARY KEY,
     ctgl_name nvarchar(200) NOT NULL,
     ctgl_description nvarchar(1000) NULL,
     ctgl_type int NOT NULL DEFAULT 0,
