@@ -915,7 +915,7 @@ Public Class CUser
                                         myMsg &= adminsInfo.Message
                                         myMsg &= "to approve your request." & vbCrLf
                                         myMsg = myMsg.Replace(vbCrLf, "<br/>")
-                                        Dim mEmail As New MyTSpEmail.clsFunctiiEmail(mAPIroot, "smtp.office365.com", 587, True, "mailer@company.example", "YOUR_SMTP_PASSWORD")
+                                        Dim mEmail As New MyTSpEmail.clsFunctiiEmail(mAPIroot, ConfigurationManager.AppSettings("Office365WebserivceURL"), CInt(ConfigurationManager.AppSettings("Office365WebserivcePort")), True, "mailer@company.example", "YOUR_SMTP_PASSWORD")
                                         mEmail.SendEmail_UserAccessRequest(adminsInfo.AdminEmails, "admin@company.example", mULogginName)
                                         MyHtmlMsgBox(myMsg)
                                     Else

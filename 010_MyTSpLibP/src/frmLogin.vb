@@ -122,8 +122,12 @@ Public Class frmLogin
 
     Private Sub frmLogin_MouseDown(sender As Object, e As MouseEventArgs) Handles Me.MouseDown
         If e.Button = MouseButtons.Left Then
-            ReleaseCapture()
-            SendMessage(Handle, WM_NCLBUTTONDOWN, HT_CAPTION, 0)
+            Try
+                ReleaseCapture()
+                SendMessage(Handle, WM_NCLBUTTONDOWN, HT_CAPTION, 0)
+            Catch ex As Exception When TypeOf ex Is DllNotFoundException OrElse TypeOf ex Is EntryPointNotFoundException
+                ' user32 is Windows-only: without it (Mono on Linux) the form is not dragged.
+            End Try
         End If
 
     End Sub
@@ -234,7 +238,7 @@ Public Class frmLogin
         If mCode <> "" Then
             If ResetPasswordInsertCode(mUser, mCode) = 1 Then
                 ret = 1
-                Dim obFunctiiEMail = New clsFunctiiEmail(mAPIroot, "smtp.office365.com", 587, True, "noreply@mailer.example", "<SMTP_PASSWORD>")
+                Dim obFunctiiEMail = New clsFunctiiEmail(mAPIroot, ConfigurationManager.AppSettings("Office365WebserivceURL"), CInt(ConfigurationManager.AppSettings("Office365WebserivcePort")), True, "noreply@mailer.example", "<SMTP_PASSWORD>")
                 obFunctiiEMail.SendEmail_PasswordResteCode(mUser, "noreply@mailer.example", mCode)
                 MyMsgBox($"You will receive by email a CODE to reset your password")
             Else
@@ -745,7 +749,7 @@ Public Class frmLogin
                     iQty = 1
                     Exit For
                 Else
-                    If CompareNames.g(cy_N1, cy_N2, maxError, maxErrorPercent, 0.2D).isOK Then
+                    If CompareNames.CompareNames(cy_N1, cy_N2, maxError, maxErrorPercent, 0.2D).isOK Then
                         dr("sel") = 1
                         iQty += 1
                     End If

@@ -7,6 +7,16 @@ Namespace DevExpress.Data
         Descending
     End Enum
 
+    Public Enum SummaryItemType
+        Sum
+        Min
+        Max
+        Count
+        Average
+        Custom
+        None
+    End Enum
+
     Public Enum UnboundColumnType
         Bound
         [Integer]

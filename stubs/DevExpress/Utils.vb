@@ -109,7 +109,7 @@ Namespace DevExpress.Utils
                 Return SystemFonts.DefaultFont
             End Get
         End Property
-        Public Property Font As Font
+        Public Property Font As Font = DefaultFont
         Public Property ForeColor As Color
         Public Property BackColor As Color
         Public Property BackColor2 As Color

@@ -137,12 +137,22 @@ Namespace DevExpress.XtraBars
     End Class
 
     ''' <summary>A caption shown in a bar (no click job).</summary>
+    Public Class BarItemAppearances
+        Public ReadOnly Property Normal As New DevExpress.Utils.AppearanceObject
+        Public ReadOnly Property Hovered As New DevExpress.Utils.AppearanceObject
+        Public ReadOnly Property Pressed As New DevExpress.Utils.AppearanceObject
+        Public ReadOnly Property Disabled As New DevExpress.Utils.AppearanceObject
+    End Class
+
     Public Class BarStaticItem
         Inherits BarItem
+        Public ReadOnly Property ItemAppearance As New BarItemAppearances
     End Class
 
     Public Class BarCheckItem
         Inherits BarItem
+        Public Property BindableChecked As Boolean
+        Public Property GroupIndex As Integer
         Private mChecked As Boolean
         Public Event CheckedChanged As ItemClickEventHandler
 
@@ -180,6 +190,7 @@ Namespace DevExpress.XtraBars
 
     Public Class BarOptions
         Public Property AllowQuickCustomization As Boolean = True
+        Public Property DisableCustomization As Boolean
         Public Property DrawDragBorder As Boolean = True
         Public Property MultiLine As Boolean
         Public Property UseWholeRow As Boolean

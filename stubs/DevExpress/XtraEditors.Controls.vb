@@ -101,6 +101,11 @@ Namespace DevExpress.XtraEditors.Controls
             Me.Kind = kind
         End Sub
 
+        ''' <summary>The designer's older 14-argument form (image location and image instead of image options).</summary>
+        Public Sub New(ByVal kind As ButtonPredefines, ByVal caption As String, ByVal width As Integer, ByVal enabled As Boolean, ByVal visible As Boolean, ByVal isLeft As Boolean, ByVal imageLocation As DevExpress.XtraEditors.ImageLocation, ByVal image As Image, ByVal shortcut As KeyShortcut, ByVal appearance As AppearanceObject, ByVal toolTip As String, ByVal tag As Object, ByVal superTip As SuperToolTip, ByVal enableImageTransparency As Boolean)
+            Me.New(kind, caption, width, enabled, visible, isLeft, New EditorButtonImageOptions With {.Image = image}, shortcut, appearance, Nothing, Nothing, Nothing, toolTip, tag, superTip, ToolTipAnchor.Default)
+        End Sub
+
         ''' <summary>The designer's 16-argument form.</summary>
         Public Sub New(ByVal kind As ButtonPredefines, ByVal caption As String, ByVal width As Integer, ByVal enabled As Boolean, ByVal visible As Boolean, ByVal isLeft As Boolean, ByVal imageOptions As EditorButtonImageOptions, ByVal shortcut As KeyShortcut, ByVal appearance As AppearanceObject, ByVal appearanceHovered As AppearanceObject, ByVal appearancePressed As AppearanceObject, ByVal appearanceDisabled As AppearanceObject, ByVal toolTip As String, ByVal tag As Object, ByVal superTip As SuperToolTip, ByVal toolTipAnchor As ToolTipAnchor)
             Me.Kind = kind
@@ -313,6 +318,9 @@ Namespace DevExpress.XtraEditors.Controls
         Inherits NotifyingCollection(Of ImageComboBoxItem)
         Public Overloads Sub Add(ByVal description As String, ByVal value As Object, ByVal imageIndex As Integer)
             Add(New ImageComboBoxItem(description, value, imageIndex))
+        End Sub
+        Public Overloads Sub Add(ByVal description As String, ByVal value As Object)
+            Add(New ImageComboBoxItem(description, value))
         End Sub
     End Class
 

@@ -177,8 +177,16 @@ Namespace DevExpress.XtraEditors.Repository
         Public Property ImageIndexUnchecked As Integer = -1
     End Class
 
+    Public Class CheckBoxOptionsObject
+        Public Property Style As DevExpress.XtraEditors.Controls.CheckBoxStyle
+    End Class
+
     Public Class RepositoryItemCheckEdit
         Inherits RepositoryItem
+        Public ReadOnly Property CheckBoxOptions As New CheckBoxOptionsObject
+        Public Property DisplayValueChecked As String = ""
+        Public Property DisplayValueGrayed As String = ""
+        Public Property DisplayValueUnchecked As String = ""
         Private mCaption As String = ""
         Public Property AllowGrayed As Boolean
         Public Property CheckStyle As CheckStyles
@@ -250,6 +258,42 @@ Namespace DevExpress.XtraEditors.Repository
         Inherits RepositoryItemButtonEdit
         Public Property PopupControl As DevExpress.XtraEditors.PopupContainerControl
         Public Property ShowPopupCloseButton As Boolean = True
+        Public Property ActionButtonIndex As Integer
+    End Class
+
+    ''' <summary>Settings of a SpinEdit; MinValue and MaxValue both 0 mean no limits.</summary>
+    Public Class RepositoryItemSpinEdit
+        Inherits RepositoryItemButtonEdit
+        Private mMin As Decimal
+        Private mMax As Decimal
+        Public Property AllowNullInput As DevExpress.Utils.DefaultBoolean = DevExpress.Utils.DefaultBoolean.Default
+        Public Property IsFloatValue As Boolean = True
+        Public Property Increment As Decimal = 1D
+        Public Property MinValue As Decimal
+            Get
+                Return mMin
+            End Get
+            Set(value As Decimal)
+                mMin = value
+                ApplyLimits()
+            End Set
+        End Property
+        Public Property MaxValue As Decimal
+            Get
+                Return mMax
+            End Get
+            Set(value As Decimal)
+                mMax = value
+                ApplyLimits()
+            End Set
+        End Property
+        Private Sub ApplyLimits()
+            Dim n = TryCast(OwnerEdit, NumericUpDown)
+            If n Is Nothing Then Return
+            Dim noLimits = mMin = 0D AndAlso mMax = 0D
+            n.Minimum = If(noLimits, Decimal.MinValue, mMin)
+            n.Maximum = If(noLimits OrElse mMax < mMin, Decimal.MaxValue, mMax)
+        End Sub
     End Class
 
     Public Class RepositoryItemProgressBar

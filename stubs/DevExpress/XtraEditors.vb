@@ -17,6 +17,7 @@ Namespace DevExpress.XtraEditors
             mForm = f
         End Sub
         Public Property Image As Image
+        Public Property LargeImage As Image
         Public Property ShowIcon As Boolean = True
         Public Property Icon As Icon
             Get
@@ -755,6 +756,38 @@ Namespace DevExpress.XtraEditors
         Public Sub BeginInit() Implements System.ComponentModel.ISupportInitialize.BeginInit
         End Sub
         Public Sub EndInit() Implements System.ComponentModel.ISupportInitialize.EndInit
+        End Sub
+    End Class
+
+    ''' <summary>Number editor over a NumericUpDown: EditValue and Value are its Decimal value.</summary>
+    Public Class SpinEdit
+        Inherits NumericUpDown
+        Public Event EditValueChanged As EventHandler
+        Public ReadOnly Property Properties As New DevExpress.XtraEditors.Repository.RepositoryItemSpinEdit
+        Public Property StyleController As Object
+        Public Property ToolTip As String = ""
+        Public Property SuperTip As DevExpress.Utils.SuperToolTip
+        Public Property MenuManager As Object
+
+        Public Sub New()
+            Minimum = Decimal.MinValue
+            Maximum = Decimal.MaxValue
+            DecimalPlaces = 0
+            Properties.OwnerEdit = Me
+        End Sub
+
+        Public Property EditValue As Object
+            Get
+                Return Value
+            End Get
+            Set(v As Object)
+                Value = If(v Is Nothing OrElse v Is DBNull.Value, 0D, Math.Max(Minimum, Math.Min(Maximum, CDec(v))))
+            End Set
+        End Property
+
+        Protected Overrides Sub OnValueChanged(e As EventArgs)
+            MyBase.OnValueChanged(e)
+            RaiseEvent EditValueChanged(Me, EventArgs.Empty)
         End Sub
     End Class
 

@@ -29,6 +29,7 @@ Namespace DevExpress.XtraGrid.Columns
         Public Property VisibleIndex As Integer = -1
         Public Property Width As Integer = 75
         Public ReadOnly Property DisplayFormat As New DevExpress.Utils.FormatInfo
+        Public ReadOnly Property Summary As New DevExpress.XtraGrid.GridColumnSummaryItemCollection
         Public Property GroupIndex As Integer = -1
         Public Sub Group()
             GroupIndex = 0

@@ -13,6 +13,39 @@ Namespace DevExpress.XtraGrid.Views.Base
 
     Public Delegate Sub FocusedRowChangedEventHandler(ByVal sender As Object, ByVal e As FocusedRowChangedEventArgs)
 
+    Public Class CellValueChangedEventArgs
+        Inherits EventArgs
+        Public Sub New(ByVal rowHandle As Integer, ByVal column As DevExpress.XtraGrid.Columns.GridColumn, ByVal value As Object)
+            Me.RowHandle = rowHandle
+            Me.Column = column
+            Me.Value = value
+        End Sub
+        Public ReadOnly Property RowHandle As Integer
+        Public ReadOnly Property Column As DevExpress.XtraGrid.Columns.GridColumn
+        Public ReadOnly Property Value As Object
+    End Class
+
+    Public Delegate Sub CellValueChangedEventHandler(ByVal sender As Object, ByVal e As CellValueChangedEventArgs)
+
+    ''' <summary>A cell about to be drawn: colours the handler sets on Appearance are used for the cell.</summary>
+    Public Class RowCellCustomDrawEventArgs
+        Inherits EventArgs
+        Public Sub New(ByVal rowHandle As Integer, ByVal column As DevExpress.XtraGrid.Columns.GridColumn, ByVal cellValue As Object)
+            Me.RowHandle = rowHandle
+            Me.Column = column
+            Me.CellValue = cellValue
+            Appearance.Font = Nothing
+        End Sub
+        Public ReadOnly Property RowHandle As Integer
+        Public ReadOnly Property Column As DevExpress.XtraGrid.Columns.GridColumn
+        Public ReadOnly Property CellValue As Object
+        Public Property DisplayText As String
+        Public Property Handled As Boolean
+        Public ReadOnly Property Appearance As New DevExpress.Utils.AppearanceObject
+    End Class
+
+    Public Delegate Sub RowCellCustomDrawEventHandler(ByVal sender As Object, ByVal e As RowCellCustomDrawEventArgs)
+
     Public Class BaseView
         Inherits System.ComponentModel.Component
         Implements System.ComponentModel.ISupportInitialize

@@ -28,10 +28,16 @@ Namespace DevExpress.XtraGrid.Views.Grid
     End Enum
 
     Public Class GridOptionsCustomization
+        Public Property AllowQuickHideColumns As Boolean = True
         Public Property AllowColumnMoving As Boolean = True
         Public Property AllowFilter As Boolean = True
         Public Property AllowGroup As Boolean = True
         Public Property AllowSort As Boolean = True
+    End Class
+
+    Public Class GridOptionsDetail
+        Public Property ShowDetailTabs As Boolean = True
+        Public Property EnableMasterViewMode As Boolean = True
     End Class
 
     Public Class GridOptionsBehavior
@@ -42,6 +48,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
     End Class
 
     Public Class GridOptionsMenu
+        Public Property ShowAutoFilterRowItem As Boolean = True
         Public Property EnableColumnMenu As Boolean = True
         Public Property EnableFooterMenu As Boolean = True
         Public Property EnableGroupPanelMenu As Boolean = True
@@ -67,8 +74,34 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public Property RepositoryItem As DevExpress.XtraEditors.Repository.RepositoryItem
     End Class
 
+    Public Enum GridMenuType
+        User
+        Summary
+        Column
+        Group
+        Row
+    End Enum
+
+    Public Class PopupMenuShowingEventArgs
+        Inherits EventArgs
+        Public Sub New(ByVal menuType As GridMenuType, ByVal menu As DevExpress.XtraGrid.Menu.GridViewMenu)
+            Me.MenuType = menuType
+            Me.Menu = menu
+        End Sub
+        Public ReadOnly Property MenuType As GridMenuType
+        Public Property Menu As DevExpress.XtraGrid.Menu.GridViewMenu
+        Public Property Allow As Boolean = True
+    End Class
+
+    Public Delegate Sub PopupMenuShowingEventHandler(ByVal sender As Object, ByVal e As PopupMenuShowingEventArgs)
+
     Public Class GridView
         Inherits DevExpress.XtraGrid.Views.Base.ColumnView
+
+        Public Event CellValueChanged As DevExpress.XtraGrid.Views.Base.CellValueChangedEventHandler
+        Public Event CustomDrawCell As DevExpress.XtraGrid.Views.Base.RowCellCustomDrawEventHandler
+        ''' <summary>Raised on a right click of a column header; the menu the handler fills is then shown.</summary>
+        Public Event PopupMenuShowing As PopupMenuShowingEventHandler
 
         Public Event FocusedRowChanged As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventHandler
         Public Event DoubleClick As EventHandler
@@ -80,6 +113,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
         Public ReadOnly Property OptionsView As New GridOptionsView
         Public ReadOnly Property FormatRules As New DevExpress.XtraGrid.GridFormatRuleCollection
+        Public ReadOnly Property OptionsDetail As New GridOptionsDetail
         Public ReadOnly Property OptionsBehavior As New GridOptionsBehavior
         Public ReadOnly Property OptionsMenu As New GridOptionsMenu
         Public ReadOnly Property OptionsSelection As New GridOptionsSelection
@@ -99,12 +133,18 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 RemoveHandler mOldGrid.DataSourceChanged, AddressOf ShowColumns
                 RemoveHandler mOldGrid.CurrentCellChanged, AddressOf GridCurrentChanged
                 RemoveHandler mOldGrid.DoubleClick, AddressOf GridDoubleClick
+                RemoveHandler mOldGrid.CellValueChanged, AddressOf GridCellValueChanged
+                RemoveHandler mOldGrid.CellFormatting, AddressOf GridCellFormatting
+                RemoveHandler mOldGrid.ColumnHeaderMouseClick, AddressOf GridHeaderClick
             End If
             mOldGrid = GridControl
             If GridControl Is Nothing Then Return
             AddHandler GridControl.DataSourceChanged, AddressOf ShowColumns
             AddHandler GridControl.CurrentCellChanged, AddressOf GridCurrentChanged
             AddHandler GridControl.DoubleClick, AddressOf GridDoubleClick
+            AddHandler GridControl.CellValueChanged, AddressOf GridCellValueChanged
+            AddHandler GridControl.CellFormatting, AddressOf GridCellFormatting
+            AddHandler GridControl.ColumnHeaderMouseClick, AddressOf GridHeaderClick
             If GridControl.MainView IsNot Me Then GridControl.MainView = Me
         End Sub
 
@@ -147,6 +187,48 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
         Private Sub GridDoubleClick(sender As Object, e As EventArgs)
             RaiseEvent DoubleClick(Me, e)
+        End Sub
+
+        Private Function ColumnAt(ByVal index As Integer) As GridColumn
+            Return If(index < 0, Nothing, TryCast(GridControl.Columns(index).Tag, GridColumn))
+        End Function
+
+        Private Sub GridCellValueChanged(sender As Object, e As DataGridViewCellEventArgs)
+            If e.RowIndex < 0 OrElse e.ColumnIndex < 0 Then Return
+            RaiseEvent CellValueChanged(Me, New DevExpress.XtraGrid.Views.Base.CellValueChangedEventArgs(e.RowIndex, ColumnAt(e.ColumnIndex), GridControl(e.ColumnIndex, e.RowIndex).Value))
+        End Sub
+
+        Private Sub GridCellFormatting(sender As Object, e As DataGridViewCellFormattingEventArgs)
+            If e.RowIndex < 0 OrElse e.ColumnIndex < 0 Then Return
+            Dim a As New DevExpress.XtraGrid.Views.Base.RowCellCustomDrawEventArgs(e.RowIndex, ColumnAt(e.ColumnIndex), e.Value)
+            RaiseEvent CustomDrawCell(Me, a)
+            If Not a.Appearance.ForeColor.IsEmpty Then e.CellStyle.ForeColor = a.Appearance.ForeColor
+            If Not a.Appearance.BackColor.IsEmpty Then e.CellStyle.BackColor = a.Appearance.BackColor
+            If a.Appearance.Font IsNot Nothing Then e.CellStyle.Font = a.Appearance.Font
+        End Sub
+
+        Private Sub GridHeaderClick(sender As Object, e As DataGridViewCellMouseEventArgs)
+            If e.Button <> MouseButtons.Right OrElse Not OptionsMenu.EnableColumnMenu Then Return
+            Dim a As New PopupMenuShowingEventArgs(GridMenuType.Column, New DevExpress.XtraGrid.Menu.GridViewColumnMenu(Me, ColumnAt(e.ColumnIndex)))
+            RaiseEvent PopupMenuShowing(Me, a)
+            If a.Allow AndAlso a.Menu IsNot Nothing Then a.Menu.Show(GridControl, GridControl.PointToClient(Control.MousePosition))
+        End Sub
+
+        ''' <summary>Repaints the grid, taking the columns' captions and header colours and fonts again.</summary>
+        Public Sub Invalidate()
+            If GridControl Is Nothing Then Return
+            For Each dc As DataGridViewColumn In GridControl.Columns
+                Dim c = TryCast(dc.Tag, GridColumn)
+                If c Is Nothing Then Continue For
+                dc.HeaderText = c.ToString
+                dc.HeaderCell.Style.Font = c.AppearanceHeader.Font
+                If Not c.AppearanceHeader.ForeColor.IsEmpty Then dc.HeaderCell.Style.ForeColor = c.AppearanceHeader.ForeColor
+            Next
+            GridControl.Invalidate()
+        End Sub
+
+        Public Sub PopulateColumns()
+            PopulateColumns(If(GridControl Is Nothing, Nothing, GridControl.DataSource))
         End Sub
 
         Public ReadOnly Property RowCount As Integer
@@ -248,11 +330,20 @@ Namespace DevExpress.XtraGrid.Views.Grid
             If GridControl IsNot Nothing Then ShowColumns(Me, EventArgs.Empty)
         End Sub
 
+        Public ReadOnly Property FormatConditions As New DevExpress.XtraGrid.StyleFormatConditionCollection
+        Public Property PreviewFieldName As String = ""
+        Public Sub Focus()
+            If GridControl IsNot Nothing Then GridControl.Focus()
+        End Sub
         Public Sub BeginUpdate()
         End Sub
         Public Sub EndUpdate()
         End Sub
         ''' <summary>Ungroups every column (the stand-in grid shows rows ungrouped).</summary>
+        Public Sub ExpandAllGroups()
+        End Sub
+        Public Sub CollapseAllGroups()
+        End Sub
         Public Sub ClearGrouping()
             For Each c In Columns
                 c.GroupIndex = -1

@@ -22,6 +22,7 @@ Namespace DevExpress.XtraGrid
 
         Public ReadOnly Property ViewCollection As New List(Of DevExpress.XtraGrid.Views.Base.BaseView)
         Public ReadOnly Property RepositoryItems As New List(Of DevExpress.XtraEditors.Repository.RepositoryItem)
+        Public ReadOnly Property LevelTree As New GridLevelNode
         Public ReadOnly Property EmbeddedNavigator As New EmbeddedNavigator
         Public Property UseEmbeddedNavigator As Boolean
         Public Property ExternalRepository As DevExpress.XtraEditors.Repository.PersistentRepository
@@ -42,6 +43,14 @@ Namespace DevExpress.XtraGrid
             If cm IsNot Nothing Then cm.Refresh()
         End Sub
 
+        Public Sub BeginUpdate()
+            SuspendLayout()
+        End Sub
+        Public Sub EndUpdate()
+            ResumeLayout()
+            Invalidate()
+        End Sub
+
         Public Sub ForceInitialize()
         End Sub
     End Class
@@ -56,8 +65,66 @@ Namespace DevExpress.XtraGrid
         Public Property Rule As DevExpress.XtraEditors.FormatConditionRuleBase
     End Class
 
+    Public Enum FormatConditionEnum
+        None
+        Equal
+        NotEqual
+        Between
+        NotBetween
+        Less
+        Greater
+        GreaterOrEqual
+        LessOrEqual
+        Expression
+    End Enum
+
+    ''' <summary>An older-style conditional format of a grid view (kept, not painted by the stand-in).</summary>
+    Public Class StyleFormatCondition
+        Public ReadOnly Property Appearance As New DevExpress.Utils.AppearanceObject
+        Public Property ApplyToRow As Boolean
+        Public Property Column As DevExpress.XtraGrid.Columns.GridColumn
+        Public Property Condition As FormatConditionEnum
+        Public Property Value1 As Object
+        Public Property Value2 As Object
+        Public Property Expression As String = ""
+    End Class
+
+    Public Class StyleFormatConditionCollection
+        Inherits List(Of StyleFormatCondition)
+    End Class
+
     Public Class GridFormatRuleCollection
         Inherits List(Of GridFormatRule)
+    End Class
+
+    ''' <summary>A footer summary of a grid column (kept, not computed by the stand-in grid).</summary>
+    Public Class GridSummaryItem
+        Public Property SummaryType As DevExpress.Data.SummaryItemType = DevExpress.Data.SummaryItemType.None
+        Public Property FieldName As String = ""
+        Public Property DisplayFormat As String = ""
+        Public Property Tag As Object
+    End Class
+
+    Public Class GridColumnSummaryItem
+        Inherits GridSummaryItem
+        Public Sub New()
+        End Sub
+        Public Sub New(ByVal summaryType As DevExpress.Data.SummaryItemType, ByVal fieldName As String, ByVal displayFormat As String)
+            Me.SummaryType = summaryType
+            Me.FieldName = fieldName
+            Me.DisplayFormat = displayFormat
+        End Sub
+    End Class
+
+    Public Class GridColumnSummaryItemCollection
+        Inherits List(Of GridSummaryItem)
+    End Class
+
+    ''' <summary>A detail level of a grid (master-detail is not shown by the stand-in grid).</summary>
+    Public Class GridLevelNode
+        Public Property RelationName As String = ""
+        Public Property LevelTemplate As DevExpress.XtraGrid.Views.Base.BaseView
+        Public ReadOnly Property Nodes As New List(Of GridLevelNode)
     End Class
 
 End Namespace

@@ -1,4 +1,3 @@
-Namespace MyBraveBexLibObj
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class ucPhoneNumber
     Inherits DevExpress.XtraEditors.XtraUserControl
@@ -74,4 +73,3 @@ Partial Class ucPhoneNumber
     Friend WithEvents txtPhone As DevExpress.XtraEditors.TextEdit
     Friend WithEvents LabelControl1 As DevExpress.XtraEditors.LabelControl
 End Class
-End Namespace

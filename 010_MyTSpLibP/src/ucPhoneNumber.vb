@@ -5,7 +5,6 @@ Imports System.Globalization
 Imports MyBraveBexLibP.ThisApp
 Imports MyBraveBexLibObj.Utils.ModuleUtils
 
-Namespace MyBraveBexLibObj
 Public Class ucPhoneNumber
 
 
@@ -32,7 +31,7 @@ Public Class ucPhoneNumber
         Dim cultures() As CultureInfo
 
         Dim CountryList As New ArrayList()
-        cultures = CultureInfo.GetCultures(CultureTypes.InstalledWin32Cultures)
+        cultures = CultureInfo.GetCultures(CultureTypes.SpecificCultures)
         For Each culture As CultureInfo In cultures
             ' Each installed culture is made current in turn so that RegionInfo.CurrentRegion
             ' yields that culture's region name and two-letter code.
@@ -169,4 +168,3 @@ Public Class clsUcSelectExtraParameters
     Public ExtraParameter_value As Object
 End Class
 
-End Namespace
