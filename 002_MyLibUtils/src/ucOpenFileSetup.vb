@@ -116,7 +116,6 @@ Partial Public Class ucOpenFileSetup
             Me.mDSfilefields.Dispose()
         End If
 
-        MyBase.Dispose()
 
     End Sub
 
