@@ -12,7 +12,7 @@ Imports DevExpress.XtraTreeList.Columns
 Imports DevExpress.XtraTreeList.Nodes
 Imports MyTSp.DBConnectorMsSQL
 Imports MyTSp.DBOperations
-Imports MyTSp.Functii
+Imports MyTSpLibP.Functii
 Imports MyTSp.NetOffice.PowerPointApi.Enums
 Imports MyTSp.clsClass
 Imports MyTSpLib.obiecte

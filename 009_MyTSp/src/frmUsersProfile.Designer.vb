@@ -26,7 +26,7 @@ Partial Class frmUsersProfile
         Me.LabelControl1 = New DevExpress.XtraEditors.LabelControl()
         Me.LabelControl2 = New DevExpress.XtraEditors.LabelControl()
         Me.LabelControl3 = New DevExpress.XtraEditors.LabelControl()
-        Me.txt_u_phone = New MyTSpLibObj.ucPhoneNumber()
+        Me.txt_u_phone = New MyTSpLibP.ucPhoneNumber()
         CType(Me.txt_u_first_name.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.txt_u_last_name.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
@@ -128,5 +128,5 @@ Partial Class frmUsersProfile
     Friend WithEvents LabelControl1 As DevExpress.XtraEditors.LabelControl
     Friend WithEvents LabelControl2 As DevExpress.XtraEditors.LabelControl
     Friend WithEvents LabelControl3 As DevExpress.XtraEditors.LabelControl
-    Friend WithEvents txt_u_phone As MyTSpLibObj.ucPhoneNumber
+    Friend WithEvents txt_u_phone As MyTSpLibP.ucPhoneNumber
 End Class

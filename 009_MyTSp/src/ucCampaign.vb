@@ -1,5 +1,5 @@
 Imports MyTSpLibObj
-Imports MyTSp.Functii
+Imports MyTSpLibP.Functii
 Imports MyTSpLibP
 
 Public Class ucCampaign

@@ -1,5 +1,5 @@
 Imports MyTSpLibP.Functii
-Imports MyTSpLibP.MainModule
+Imports MyTSp.MainModule
 Imports MyTSpLibObj.Utils.ModuleUtils
 Imports MyLibUtils.MyMsgBox.ModuleUtilsMsgBox
 Imports DevExpress.Utils.Drawing

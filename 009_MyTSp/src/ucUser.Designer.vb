@@ -20,7 +20,7 @@
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.LayoutControl1 = New DevExpress.XtraLayout.LayoutControl()
-        Me.txt_u_phone = New MyTSpLibObj.ucPhoneNumber()
+        Me.txt_u_phone = New MyTSpLibP.ucPhoneNumber()
         Me.txt_u_password_confirm = New DevExpress.XtraEditors.ButtonEdit()
         Me.txt_u_password = New DevExpress.XtraEditors.ButtonEdit()
         Me.txtID = New DevExpress.XtraEditors.TextEdit()
@@ -442,7 +442,7 @@
     Friend WithEvents txt_u_password As DevExpress.XtraEditors.ButtonEdit
     Friend WithEvents LayoutControlItem_Password As DevExpress.XtraLayout.LayoutControlItem
     Friend WithEvents LayoutControlItem_Confirm As DevExpress.XtraLayout.LayoutControlItem
-    Friend WithEvents txt_u_phone As MyTSpLibObj.ucPhoneNumber
+    Friend WithEvents txt_u_phone As MyTSpLibP.ucPhoneNumber
     Friend WithEvents LayoutControlItem10 As DevExpress.XtraLayout.LayoutControlItem
     Friend WithEvents EmptySpaceItem2 As DevExpress.XtraLayout.EmptySpaceItem
 
