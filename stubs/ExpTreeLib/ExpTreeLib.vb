@@ -50,33 +50,9 @@ End Class
 Public Class ExpTree
     Inherits UserControl
 
-    ''' <summary>The start folders, numbered as the shell's folder ids (Environment.SpecialFolder uses the same numbers).</summary>
+    ''' <summary>The start folder the callers set, numbered as the shell's folder ids (Environment.SpecialFolder uses the same numbers).</summary>
     Public Enum StartDir
         Desktop = 0
-        Programs = 2
-        Controls = 3
-        Printers = 4
-        Personal = 5
-        Favorites = 6
-        Startup = 7
-        Recent = 8
-        SendTo = 9
-        StartMenu = 11
-        MyDocuments = 12
-        DesktopDirectory = 16
-        MyComputer = 17
-        My_Network_Places = 18
-        ApplicatationData = 26
-        Internet_Cache = 32
-        Cookies = 33
-        History = 34
-        Windows = 36
-        System = 37
-        Program_Files = 38
-        MyPictures = 39
-        Profile = 40
-        Systemx86 = 41
-        AdminTools = 48
     End Enum
 
     Public Event ExpTreeNodeSelected(ByVal SelPath As String, ByVal Item As CShItem)
