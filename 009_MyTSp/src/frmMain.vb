@@ -24,6 +24,7 @@ Public Class frmMain
     Friend ReadOnly DockPanel_ChannelsDates As New DockPanel()
     Friend WithEvents UcScheduleChannelsDates1 As New ucScheduleChannelsDates()
     Private mLoggedOut As Boolean
+    Private mLogID As Long ' the session's row pair in sys_UsersLog (frmUsersLogLogInOut lists them)
 
     Public Sub New()
         IsMdiContainer = True
@@ -53,13 +54,20 @@ Public Class frmMain
         MainMenuStrip = MenuMain
 
         mUser = oUser
+        mLogID = oUser.UserLogInOutSave(oUser.u_ID, oUser.ULogginName, 1, 0)
         oUser.InitiateMsgs()
     End Sub
 
-    ''' <summary>Opens a screen as an MDI child of the main form; a screen that fails shows the error box.</summary>
+    ''' <summary>Opens a screen as an MDI child of the main form, a fixed dialog (closed by its DialogResult) as a
+    ''' modal dialog; a screen that fails shows the error box.</summary>
     Public Function OpenScreen(ByVal t As Type, ParamArray args() As Object) As Form
         Try
             Dim f As Form = CType(Activator.CreateInstance(t, args), Form)
+            If f.FormBorderStyle = FormBorderStyle.FixedDialog Then
+                f.ShowDialog(Me)
+                f.Dispose()
+                Return f
+            End If
             f.MdiParent = Me
             f.Show()
             Return f
@@ -103,6 +111,7 @@ Public Class frmMain
         Catch ex As SqlClient.SqlException
             Return ' no database: nothing to log out of
         End Try
+        oUser.UserLogInOutSave(oUser.u_ID, oUser.ULogginName, 2, mLogID)
         oUser.LoggOut(action)
     End Sub
 

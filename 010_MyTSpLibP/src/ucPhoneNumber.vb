@@ -31,6 +31,7 @@ Public Class ucPhoneNumber
         Dim cultures() As CultureInfo
 
         Dim CountryList As New ArrayList()
+        Dim cultureInUse As String = My.Application.Culture.Name
         cultures = CultureInfo.GetCultures(CultureTypes.SpecificCultures)
         For Each culture As CultureInfo In cultures
             ' Each installed culture is made current in turn so that RegionInfo.CurrentRegion
@@ -46,6 +47,8 @@ Public Class ucPhoneNumber
             End If
             My.Application.Culture.ClearCachedData()
         Next
+        ' The program's own culture comes back once the list is built.
+        My.Application.ChangeCulture(cultureInUse)
 
         ' At most 30 rows show; shorter lists show every item.
         cmbCountries.Properties.DropDownRows = Math.Min(30, cmbCountries.Properties.Items.Count)

@@ -155,6 +155,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
         ''' <summary>With columns set, the grid shows the visible ones in VisibleIndex order; otherwise all fields.</summary>
         Private Sub ShowColumns(sender As Object, e As EventArgs)
             Dim g = GridControl
+            If g.MainView IsNot Me Then Return ' a detail template acts on its own grid (GridControl.ShowDetail)
             g.MultiSelect = OptionsSelection.MultiSelect
             If Columns.Count = 0 Then
                 g.AutoGenerateColumns = True
@@ -180,6 +181,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
         End Sub
 
         Private Sub GridCurrentChanged(sender As Object, e As EventArgs)
+            If GridControl.MainView IsNot Me Then Return
             Dim prev = mFocused
             mFocused = FocusedRowHandle
             If prev <> mFocused Then RaiseEvent FocusedRowChanged(Me, New DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs(prev, mFocused))

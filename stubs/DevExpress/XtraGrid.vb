@@ -53,6 +53,40 @@ Namespace DevExpress.XtraGrid
 
         Public Sub ForceInitialize()
         End Sub
+
+        Private mDetail As GridControl
+        Private mDetailNode As GridLevelNode
+        ''' <summary>
+        ''' Master-detail: when the DataSource table is the parent of a level's relation, the level's
+        ''' view shows the focused row's child rows in a second grid below this one.
+        ''' </summary>
+        Protected Overrides Sub OnDataSourceChanged(ByVal e As EventArgs)
+            MyBase.OnDataSourceChanged(e)
+            Dim t = TryCast(DataSource, DataTable)
+            mDetailNode = LevelTree.Nodes.FirstOrDefault(Function(n) TypeOf n.LevelTemplate Is DevExpress.XtraGrid.Views.Grid.GridView AndAlso
+                t IsNot Nothing AndAlso t.ChildRelations.Contains(n.RelationName))
+            If mDetail Is Nothing AndAlso mDetailNode IsNot Nothing Then
+                mDetail = New GridControl With {.Dock = DockStyle.Bottom, .Height = Math.Max(120, Height \ 2)}
+                Parent?.Controls.Add(mDetail)
+                mDetail.MainView = mDetailNode.LevelTemplate
+            End If
+            ShowDetailRows()
+        End Sub
+
+        Protected Overrides Sub OnCurrentCellChanged(ByVal e As EventArgs)
+            MyBase.OnCurrentCellChanged(e)
+            ShowDetailRows()
+        End Sub
+
+        Private Sub ShowDetailRows()
+            If mDetail Is Nothing Then Return
+            Dim drv = If(CurrentRow Is Nothing, Nothing, TryCast(CurrentRow.DataBoundItem, DataRowView))
+            If mDetailNode Is Nothing OrElse drv Is Nothing OrElse Not drv.Row.Table.ChildRelations.Contains(mDetailNode.RelationName) Then
+                mDetail.DataSource = Nothing
+            Else
+                mDetail.DataSource = drv.CreateChildView(mDetailNode.RelationName)
+            End If
+        End Sub
     End Class
 
     ''' <summary>A conditional format of a grid view (kept, not painted by the stand-in).</summary>
@@ -95,6 +129,11 @@ Namespace DevExpress.XtraGrid
 
     Public Class GridFormatRuleCollection
         Inherits List(Of GridFormatRule)
+        Default Public Overloads ReadOnly Property Item(ByVal name As String) As GridFormatRule
+            Get
+                Return Find(Function(r) r.Name = name)
+            End Get
+        End Property
     End Class
 
     ''' <summary>A footer summary of a grid column (kept, not computed by the stand-in grid).</summary>

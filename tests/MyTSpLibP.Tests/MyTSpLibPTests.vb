@@ -81,6 +81,7 @@ Public Class MyTSpLibPTests
 
     <Fact>
     Public Sub ucPhoneNumber_checks_the_number_for_the_country()
+        Dim cultureBefore As String = Threading.Thread.CurrentThread.CurrentCulture.Name
         Using f As New Form, ph As New MyTSpLibP.ucPhoneNumber
             f.Controls.Add(ph)
             f.Show()
@@ -89,6 +90,8 @@ Public Class MyTSpLibPTests
             ph.EditValue = "0721 23"
             Assert.False(ph.IsPhoneNumberValid())
         End Using
+        ' Listing the countries leaves the program's culture as it was.
+        Assert.Equal(cultureBefore, Threading.Thread.CurrentThread.CurrentCulture.Name)
     End Sub
 
     <Fact>
