@@ -136,6 +136,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 RemoveHandler mOldGrid.CellValueChanged, AddressOf GridCellValueChanged
                 RemoveHandler mOldGrid.CellFormatting, AddressOf GridCellFormatting
                 RemoveHandler mOldGrid.ColumnHeaderMouseClick, AddressOf GridHeaderClick
+                RemoveHandler mOldGrid.CellContentClick, AddressOf GridButtonClick
             End If
             mOldGrid = GridControl
             If GridControl Is Nothing Then Return
@@ -145,6 +146,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             AddHandler GridControl.CellValueChanged, AddressOf GridCellValueChanged
             AddHandler GridControl.CellFormatting, AddressOf GridCellFormatting
             AddHandler GridControl.ColumnHeaderMouseClick, AddressOf GridHeaderClick
+            AddHandler GridControl.CellContentClick, AddressOf GridButtonClick
             If GridControl.MainView IsNot Me Then GridControl.MainView = Me
         End Sub
 
@@ -168,6 +170,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 If TypeOf c.ColumnEdit Is DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit Then
                     Dim ce = DirectCast(c.ColumnEdit, DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit)
                     dc = New DataGridViewCheckBoxColumn With {.TrueValue = ce.ValueChecked, .FalseValue = ce.ValueUnchecked, .ThreeState = ce.AllowGrayed}
+                ElseIf c.ColumnEdit IsNot Nothing AndAlso c.ColumnEdit.GetType() Is GetType(DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit) Then
+                    dc = New DataGridViewButtonColumn
                 Else
                     dc = New DataGridViewTextBoxColumn
                 End If
@@ -203,10 +207,40 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Private Sub GridCellFormatting(sender As Object, e As DataGridViewCellFormattingEventArgs)
             If e.RowIndex < 0 OrElse e.ColumnIndex < 0 Then Return
             Dim a As New DevExpress.XtraGrid.Views.Base.RowCellCustomDrawEventArgs(e.RowIndex, ColumnAt(e.ColumnIndex), e.Value)
+            ' An image combo shows its item's description; a button column shows the first button's caption.
+            Dim ed = CellEdit(e.RowIndex, e.ColumnIndex)
+            Dim icb = TryCast(ed, DevExpress.XtraEditors.Repository.RepositoryItemImageComboBox)
+            Dim item = If(icb Is Nothing, Nothing, icb.Items.FirstOrDefault(Function(i) Convert.ToString(i.Value) = Convert.ToString(e.Value)))
+            Dim be = TryCast(ed, DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit)
+            If item IsNot Nothing Then
+                e.Value = item.Description
+                e.FormattingApplied = True
+            ElseIf TypeOf GridControl.Columns(e.ColumnIndex) Is DataGridViewButtonColumn AndAlso be IsNot Nothing AndAlso be.Buttons.Count > 0 Then
+                e.Value = be.Buttons(0).DisplayText.Trim()
+                e.FormattingApplied = True
+            End If
             RaiseEvent CustomDrawCell(Me, a)
             If Not a.Appearance.ForeColor.IsEmpty Then e.CellStyle.ForeColor = a.Appearance.ForeColor
             If Not a.Appearance.BackColor.IsEmpty Then e.CellStyle.BackColor = a.Appearance.BackColor
             If a.Appearance.Font IsNot Nothing Then e.CellStyle.Font = a.Appearance.Font
+        End Sub
+
+        ''' <summary>The cell's repository item: the column's, or the one a CustomRowCellEdit handler puts instead.</summary>
+        Private Function CellEdit(ByVal rowHandle As Integer, ByVal columnIndex As Integer) As DevExpress.XtraEditors.Repository.RepositoryItem
+            Dim c = ColumnAt(columnIndex)
+            If c Is Nothing Then Return Nothing
+            Dim a As New CustomRowCellEditEventArgs(rowHandle, c, c.ColumnEdit)
+            OnCustomRowCellEdit(a)
+            Return a.RepositoryItem
+        End Function
+
+        ''' <summary>A click on a button cell focuses its row and raises the item's ButtonClick for its first button.</summary>
+        Private Sub GridButtonClick(sender As Object, e As DataGridViewCellEventArgs)
+            If e.RowIndex < 0 OrElse e.ColumnIndex < 0 OrElse Not TypeOf GridControl.Columns(e.ColumnIndex) Is DataGridViewButtonColumn Then Return
+            Dim be = TryCast(CellEdit(e.RowIndex, e.ColumnIndex), DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit)
+            If be Is Nothing OrElse be.Buttons.Count = 0 Then Return
+            FocusedRowHandle = e.RowIndex
+            be.RaiseButtonClick(New DevExpress.XtraEditors.Controls.ButtonPressedEventArgs(be.Buttons(0)))
         End Sub
 
         Private Sub GridHeaderClick(sender As Object, e As DataGridViewCellMouseEventArgs)
