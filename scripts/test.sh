@@ -6,9 +6,10 @@ cd "$ROOT"
 export MONO_IOMAP=all
 dotnet build -nologo -v q MyTSp.slnx
 source scripts/standins.sh
-# One X display (Xvfb) for all GUI tests.
+# One X display (Xvfb) for all GUI tests; -noreset keeps it from resetting (and refusing clients for a
+# moment) each time the last test process lets go of it.
 n=$((100 + RANDOM % 400)); while [ -e /tmp/.X$n-lock ]; do n=$((n + 1)); done
-Xvfb :$n -screen 0 1280x1024x24 -nolisten tcp > /dev/null 2>&1 & xvfb=$!
+Xvfb :$n -screen 0 1280x1024x24 -nolisten tcp -noreset > /dev/null 2>&1 & xvfb=$!
 trap 'kill $xvfb 2>/dev/null' EXIT
 export DISPLAY=:$n; sleep 1
 fail=0; log=$(mktemp)
