@@ -422,12 +422,8 @@ Public Class clsEmails
     Public email_email As String
 End Class
 
-''' <summary>An e-mail template as posted to Email/Templates/Insert and Update.</summary>
+''' <summary>An e-mail template as posted to Email/Templates/Insert and Update; no caller sets its fields yet.</summary>
 Public Class clsEmail
-    Public ID As Integer
-    Public name As String
-    Public subject As String
-    Public body As String
 End Class
 
 Public Class clsConvertTemplatesSettings_get
