@@ -526,17 +526,39 @@ Namespace DevExpress.XtraEditors
         End Sub
     End Class
 
-    ' A ButtonEdit whose drop-down shows the Properties.PopupControl; closing it asks QueryResultValue for the new EditValue.
-    Public Class PopupContainerEdit
+    ' A ButtonEdit whose Combo button opens a drop-down under the box (the popup editors below).
+    Public Class PopupBaseEdit
         Inherits ButtonEdit
-        Public Event QueryResultValue As DevExpress.XtraEditors.Controls.QueryResultValueEventHandler
-        Private mDrop As ToolStripDropDown
+        Protected mDrop As ToolStripDropDown
 
         Public Sub New()
             MyBase.[ReadOnly] = True
             BackColor = SystemColors.Window
             AddHandler ButtonClick, Sub(s, e) If e.Button.Kind = DevExpress.XtraEditors.Controls.ButtonPredefines.Combo Then ShowPopup()
         End Sub
+        Public ReadOnly Property IsPopupOpen As Boolean
+            Get
+                Return mDrop IsNot Nothing AndAlso mDrop.Visible
+            End Get
+        End Property
+        Public Overridable Sub ShowPopup()
+        End Sub
+        ''' <summary>Shows content in a new drop-down under the box.</summary>
+        Protected Sub ShowDropDown(ByVal content As Control)
+            mDrop = New ToolStripDropDown With {.Padding = Padding.Empty}
+            mDrop.Items.Add(New ToolStripControlHost(content) With {.Margin = Padding.Empty, .AutoSize = False, .Size = content.Size})
+            mDrop.Show(Me, New Point(0, Height))
+        End Sub
+        Public Sub ClosePopup()
+            If IsPopupOpen Then mDrop.Close()
+        End Sub
+    End Class
+
+    ' A popup editor whose drop-down shows the Properties.PopupControl; closing it asks QueryResultValue for the new EditValue.
+    Public Class PopupContainerEdit
+        Inherits PopupBaseEdit
+        Public Event QueryResultValue As DevExpress.XtraEditors.Controls.QueryResultValueEventHandler
+
         Protected Overrides Function CreateProperties() As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
             Return New DevExpress.XtraEditors.Repository.RepositoryItemPopupContainerEdit
         End Function
@@ -545,25 +567,15 @@ Namespace DevExpress.XtraEditors
                 Return DirectCast(MyBase.Properties, DevExpress.XtraEditors.Repository.RepositoryItemPopupContainerEdit)
             End Get
         End Property
-        Public ReadOnly Property IsPopupOpen As Boolean
-            Get
-                Return mDrop IsNot Nothing AndAlso mDrop.Visible
-            End Get
-        End Property
-        Public Sub ShowPopup()
+        Public Overrides Sub ShowPopup()
             If Properties.PopupControl Is Nothing OrElse IsPopupOpen Then Return
             Properties.PopupControl.Visible = True
-            mDrop = New ToolStripDropDown With {.Padding = Padding.Empty}
-            mDrop.Items.Add(New ToolStripControlHost(Properties.PopupControl) With {.Margin = Padding.Empty, .AutoSize = False, .Size = Properties.PopupControl.Size})
+            ShowDropDown(Properties.PopupControl)
             AddHandler mDrop.Closed, Sub(s, e)
                                          Dim q As New DevExpress.XtraEditors.Controls.QueryResultValueEventArgs With {.Value = EditValue}
                                          RaiseEvent QueryResultValue(Me, q)
                                          EditValue = q.Value
                                      End Sub
-            mDrop.Show(Me, New Point(0, Height))
-        End Sub
-        Public Sub ClosePopup()
-            If IsPopupOpen Then mDrop.Close()
         End Sub
     End Class
 
@@ -573,17 +585,11 @@ Namespace DevExpress.XtraEditors
 
     ' Look-up whose drop-down is a grid (Properties.View) over Properties.DataSource; EditValue is the ValueMember value, the box shows the DisplayMember text.
     Public Class GridLookUpEdit
-        Inherits ButtonEdit
+        Inherits PopupBaseEdit
         Private mValue As Object
-        Private mDrop As ToolStripDropDown
         Public Property ToolTipIconType As DevExpress.Utils.ToolTipIconType
         Public Property CascadingOwner As Control
 
-        Public Sub New()
-            MyBase.[ReadOnly] = True
-            BackColor = SystemColors.Window
-            AddHandler ButtonClick, Sub(s, e) If e.Button.Kind = DevExpress.XtraEditors.Controls.ButtonPredefines.Combo Then ShowPopup()
-        End Sub
         Protected Overrides Function CreateProperties() As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
             Return New DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
         End Function
@@ -601,9 +607,6 @@ Namespace DevExpress.XtraEditors
                 Text = If(FindRow(value)?.Item(Properties.DisplayMember)?.ToString, "")
             End Set
         End Property
-        Protected Overrides Sub OnTextChanged(e As EventArgs)
-            MyBase.OnTextChanged(e)
-        End Sub
         Private Function Rows() As IEnumerable(Of DataRowView)
             Dim list = TryCast(ListBindingHelper.GetList(Properties.DataSource), IList)
             If list Is Nothing Then Return Enumerable.Empty(Of DataRowView)()
@@ -613,12 +616,7 @@ Namespace DevExpress.XtraEditors
             If value Is Nothing OrElse value Is DBNull.Value OrElse Properties.ValueMember = "" Then Return Nothing
             Return Rows().FirstOrDefault(Function(r) r.Row.Table.Columns.Contains(Properties.ValueMember) AndAlso String.Equals(Convert.ToString(r(Properties.ValueMember)), Convert.ToString(value)))
         End Function
-        Public ReadOnly Property IsPopupOpen As Boolean
-            Get
-                Return mDrop IsNot Nothing AndAlso mDrop.Visible
-            End Get
-        End Property
-        Public Sub ShowPopup()
+        Public Overrides Sub ShowPopup()
             If Properties.DataSource Is Nothing OrElse Properties.ReadOnly OrElse IsPopupOpen Then Return
             Dim grid As New DevExpress.XtraGrid.GridControl With {.Size = New Size(Math.Max(Width, Properties.PopupFormWidth), 250)}
             grid.MainView = Properties.View
@@ -629,12 +627,7 @@ Namespace DevExpress.XtraEditors
                                                  EditValue = r(Properties.ValueMember)
                                                  mDrop.Close()
                                              End Sub
-            mDrop = New ToolStripDropDown With {.Padding = Padding.Empty}
-            mDrop.Items.Add(New ToolStripControlHost(grid) With {.Margin = Padding.Empty, .AutoSize = False, .Size = grid.Size})
-            mDrop.Show(Me, New Point(0, Height))
-        End Sub
-        Public Sub ClosePopup()
-            If IsPopupOpen Then mDrop.Close()
+            ShowDropDown(grid)
         End Sub
     End Class
 
