@@ -283,4 +283,13 @@ Namespace DevExpress.Utils
         Public Property Link As String
     End Class
 
+    ''' <summary>Mouse arguments a control's handlers may mark as handled.</summary>
+    Public Class DXMouseEventArgs
+        Inherits MouseEventArgs
+        Public Sub New(ByVal button As MouseButtons, ByVal clicks As Integer, ByVal x As Integer, ByVal y As Integer, ByVal delta As Integer)
+            MyBase.New(button, clicks, x, y, delta)
+        End Sub
+        Public Property Handled As Boolean
+    End Class
+
 End Namespace

@@ -176,6 +176,52 @@ Namespace DevExpress.XtraBars
         End Sub
     End Class
 
+    ''' <summary>A drop-down of other bar items.</summary>
+    Public Class BarSubItem
+        Inherits BarItem
+        Public ReadOnly Property LinksPersistInfo As New List(Of LinkPersistInfo)
+
+        Friend Overrides Function CreateToolStripItem() As ToolStripItem
+            Dim d As New ToolStripDropDownButton(Caption, ImageOptions.Image) With {.Name = Name, .Enabled = Enabled, .Visible = IsVisible}
+            For Each l In LinksPersistInfo
+                If l.BeginGroup Then d.DropDownItems.Add(New ToolStripSeparator)
+                d.DropDownItems.Add(l.Item.CreateToolStripItem())
+            Next
+            Shown.Add(d)
+            Return d
+        End Function
+    End Class
+
+    ''' <summary>An editor on a bar: its value (EditValue) through a text box.</summary>
+    Public Class BarEditItem
+        Inherits BarItem
+        Private mEditValue As Object
+        Public Event EditValueChanged As EventHandler
+        Public Property Edit As DevExpress.XtraEditors.Repository.RepositoryItem
+        Public Property EditWidth As Integer = 100
+
+        Public Property EditValue As Object
+            Get
+                Return mEditValue
+            End Get
+            Set(value As Object)
+                If Object.Equals(mEditValue, value) Then Return
+                mEditValue = value
+                For Each t In Shown.OfType(Of ToolStripTextBox)()
+                    t.Text = Convert.ToString(value)
+                Next
+                RaiseEvent EditValueChanged(Me, EventArgs.Empty)
+            End Set
+        End Property
+
+        Friend Overrides Function CreateToolStripItem() As ToolStripItem
+            Dim t As New ToolStripTextBox(Name) With {.Text = Convert.ToString(mEditValue), .Width = EditWidth, .Visible = IsVisible, .ToolTipText = Caption}
+            AddHandler t.Leave, Sub() EditValue = t.Text
+            Shown.Add(t)
+            Return t
+        End Function
+    End Class
+
     Public Class LinkPersistInfo
         Public ReadOnly Property Item As BarItem
         Public ReadOnly Property BeginGroup As Boolean

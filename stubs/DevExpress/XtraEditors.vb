@@ -301,6 +301,14 @@ Namespace DevExpress.XtraEditors
     Public Class ImageComboBoxEdit
         Inherits ComboBox
         Public Event EditValueChanged As EventHandler
+        ' The Delete key presses the editor's Delete button (Properties.Buttons), raising ButtonClick.
+        Public Event ButtonClick As DevExpress.XtraEditors.Controls.ButtonPressedEventHandler
+
+        Protected Overrides Sub OnKeyDown(ByVal e As KeyEventArgs)
+            MyBase.OnKeyDown(e)
+            Dim b = Properties.Buttons.Cast(Of DevExpress.XtraEditors.Controls.EditorButton).FirstOrDefault(Function(x) x.Kind = DevExpress.XtraEditors.Controls.ButtonPredefines.Delete)
+            If e.KeyCode = Keys.Delete AndAlso b IsNot Nothing Then RaiseEvent ButtonClick(Me, New DevExpress.XtraEditors.Controls.ButtonPressedEventArgs(b))
+        End Sub
         Public ReadOnly Property Properties As New DevExpress.XtraEditors.Repository.RepositoryItemImageComboBox
         Public Property [ReadOnly] As Boolean
             Get

@@ -192,7 +192,10 @@ Namespace DevExpress.XtraGrid.Views.Grid
         End Sub
 
         Private Sub GridDoubleClick(sender As Object, e As EventArgs)
-            RaiseEvent DoubleClick(Me, e)
+            ' The view's handlers read the mouse position from the arguments, as DXMouseEventArgs.
+            Dim m = TryCast(e, MouseEventArgs)
+            Dim p = If(m Is Nothing, GridControl.PointToClient(Control.MousePosition), m.Location)
+            RaiseEvent DoubleClick(Me, New DevExpress.Utils.DXMouseEventArgs(If(m Is Nothing, MouseButtons.Left, m.Button), 2, p.X, p.Y, 0))
         End Sub
 
         Private Function ColumnAt(ByVal index As Integer) As GridColumn

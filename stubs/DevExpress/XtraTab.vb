@@ -33,6 +33,10 @@ Namespace DevExpress.XtraTab
                     Appearance = TabAppearance.FlatButtons
                     ItemSize = New Size(0, 1)
                     SizeMode = TabSizeMode.Fixed
+                Else
+                    Appearance = TabAppearance.Normal
+                    ItemSize = Size.Empty
+                    SizeMode = TabSizeMode.Normal
                 End If
             End Set
         End Property
@@ -55,6 +59,39 @@ Namespace DevExpress.XtraTab
                 Alignment = CType([Enum].Parse(GetType(TabAlignment), value.ToString), TabAlignment)
             End Set
         End Property
+
+        ' Header buttons: shown in a strip over the tab control's top right corner; a click raises
+        ' CustomHeaderButtonClick.
+        Public Event CustomHeaderButtonClick As DevExpress.XtraTab.ViewInfo.CustomHeaderButtonEventHandler
+        Public ReadOnly Property CustomHeaderButtons As New List(Of DevExpress.XtraTab.Buttons.CustomHeaderButton)
+        Private mHeader As FlowLayoutPanel
+
+        Protected Overrides Sub OnParentChanged(ByVal e As EventArgs)
+            MyBase.OnParentChanged(e)
+            If CustomHeaderButtons.Count = 0 OrElse Parent Is Nothing Then Return
+            If mHeader Is Nothing Then
+                mHeader = New FlowLayoutPanel With {.AutoSize = True, .FlowDirection = FlowDirection.RightToLeft, .Anchor = AnchorStyles.Top Or AnchorStyles.Right}
+                For Each b In CustomHeaderButtons
+                    Dim btn As New Button With {.Text = b.Caption.Trim(), .AutoSize = True, .Visible = b.Visible, .Enabled = b.Enabled}
+                    Dim hb = b
+                    AddHandler btn.Click, Sub() RaiseEvent CustomHeaderButtonClick(Me, New DevExpress.XtraTab.ViewInfo.CustomHeaderButtonEventArgs(hb))
+                    mHeader.Controls.Add(btn)
+                Next
+            End If
+            Parent.Controls.Add(mHeader)
+            PlaceHeader()
+        End Sub
+
+        Protected Overrides Sub OnLayout(ByVal e As LayoutEventArgs)
+            MyBase.OnLayout(e)
+            PlaceHeader()
+        End Sub
+
+        Private Sub PlaceHeader()
+            If mHeader Is Nothing OrElse mHeader.Parent Is Nothing Then Return
+            mHeader.Location = New Point(Right - mHeader.PreferredSize.Width, If(mHeaderLocation = TabHeaderLocation.Bottom, Bottom - mHeader.PreferredSize.Height, Top))
+            mHeader.BringToFront()
+        End Sub
 
         Public Sub BeginInit() Implements System.ComponentModel.ISupportInitialize.BeginInit
         End Sub

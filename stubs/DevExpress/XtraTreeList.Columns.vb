@@ -18,6 +18,14 @@ Namespace DevExpress.XtraTreeList.Columns
         Public Property VisibleIndex As Integer = -1
         Public Property SortOrder As SortOrder
         Public ReadOnly Property OptionsColumn As New TreeListOptionsColumn
+        Public Property ColumnEdit As DevExpress.XtraEditors.Repository.RepositoryItem
+        Public Property UnboundType As DevExpress.Data.UnboundColumnType
+        Public ReadOnly Property AppearanceCell As New DevExpress.Utils.AppearanceObject
+        Public ReadOnly Property AppearanceHeader As New DevExpress.Utils.AppearanceObject
+        Public ReadOnly Property Format As New DevExpress.Utils.FormatInfo
+
+        Public Sub BestFit()
+        End Sub
     End Class
 
     Public Class TreeListColumnCollection
