@@ -1,0 +1,163 @@
+' Stand-in for the MyTSp web API: the routes of the schedule (009 frmSchedule and the screens it
+' opens, through 003 forIntegration / forEmails): spots pushed in and read per channel-day, day
+' status, the filter lists, change requests, inventory and the e-mail address book. Tables:
+' db/mytspdatabase/tables/schedule_spots.sql, schedule_requests.sql, schedule.sql.
+Imports Newtonsoft.Json.Linq
+
+Public Module RoutesSchedule
+
+    Public Sub Register()
+        ' 003 Schedule_InsetUpdate_API, Schedule_InsetUpdateTable_API: the pushed spots
+        Add("POST", "Schedule", Function(r) NumberReply(SaveSpots(r.Db, {JObject.Parse(r.Body)})))
+        Add("POST", "Schedule/PostSchedule", Function(r) NumberReply(SaveSpots(r.Db, JObject.Parse(r.Body)("schedules").Cast(Of JObject))))
+        ' 003 Schedule_View_API, Schedule_ReadDataPriceIndex_API
+        Add("POST", "Schedule/View", AddressOf ScheduleView)
+        Add("GET", "Schedule/ReadDataPriceIndex", AddressOf PriceIndex)
+        ' 003 DaysStatus_Set_API, DaysStatus_GetOne_API
+        Add("POST", "DaysStatus/GetOne", AddressOf DayStatusOne)
+        Add("POST", "DaysStatus", Function(r) NumberReply(SetDayStatus(r.Db, JObject.Parse(r.Body))))
+        ' 003 Advertisers_Get_AdvertisersGroups_API, Advertisers_Get_Advertisers_API, Campaigns_Get_API
+        Add("GET", "Advertiser/AdvertisersGroups", Function(r) FilterList(r, "cln_ID", "cln_name"))
+        Add("GET", "Advertiser/Advertisers", Function(r) FilterList(r, "ct_cl_ID", "cl_name"))
+        Add("GET", "Campaigns", Function(r) FilterList(r, "ct_pr_ID", "pr_name"))
+        ' 003 ScheduleReplace_GetOne/Update/UpdateOne/Delete_API, ScheduleRequests_GetForChannel_API
+        Add("POST", "ScheduleRequests/GetOne", AddressOf RequestGetOne)
+        Add("POST", "ScheduleRequests/Update", AddressOf RequestUpdate)
+        Add("POST", "ScheduleRequests/UpdateOne", Function(r) NumberReply(Exec(r.Db, "UPDATE tblScheduleRequests SET schr_json = @json, schr_md_date = strftime('%Y-%m-%d %H:%M:%f','now','localtime') WHERE schr_id = @id",
+                                                                                "@json", JObject.Parse(r.Body).Value(Of String)("m_schr_json"), "@id", JObject.Parse(r.Body).Value(Of Long)("m_schr_id"))))
+        Add("POST", "ScheduleRequests/Delete", AddressOf RequestDelete)
+        Add("GET", "ScheduleRequests/GetForChannel", Function(r) DataSetReply(Query(r.Db, "SELECT * FROM tblScheduleRequests WHERE schr_what = @what AND schr_date = @date AND schr_ch_id = @ch ORDER BY schr_id",
+                                                                                   "@what", r.Int("schr_what"), "@date", r.Int("schr_date"), "@ch", r.Int("schr_ch_id"))))
+        ' 003 Schedule_GetInventory_API, ScheduleInventory_DeleteSpot_API
+        Add("GET", "ScheduleInventory", AddressOf Inventory)
+        Add("GET", "ScheduleInventory/DeleteSpot", Function(r) NumberReply(Exec(r.Db, "DELETE FROM tblScheduleInventory WHERE inv_id = @id AND what = 'S'", "@id", r.Int("inv_id"))))
+        ' 003 forEmails GetEmails_API / CheckEmail_API (the same route), SaveEmail_API
+        Add("POST", "Email/CheckEmail", AddressOf CheckEmail)
+        Add("POST", "Email/SaveEmail", AddressOf SaveEmail)
+    End Sub
+
+    ''' <summary>Dates go in as the SQL stand-in stores them.</summary>
+    Private Function DbValue(ByVal t As JToken) As Object
+        If t Is Nothing OrElse t.Type = JTokenType.Null Then Return DBNull.Value
+        If t.Type = JTokenType.Date Then Return t.Value(Of Date)().ToString("yyyy-MM-dd HH:mm:ss.fff", Globalization.CultureInfo.InvariantCulture)
+        If t.Type = JTokenType.Boolean Then Return If(t.Value(Of Boolean)(), 1, 0)
+        Return CType(t, JValue).Value
+    End Function
+
+    ''' <summary>
+    ''' Writes each pushed spot (a spot already there, by cm_ID, is updated; with Check_md_date only
+    ''' when the push is not older). Returns the number of spots written. The days' status comes
+    ''' in its own push (DaysStatus).
+    ''' </summary>
+    Private Function SaveSpots(ByVal db As SqliteConnection, ByVal spots As IEnumerable(Of JObject)) As Integer
+        Dim cols = Query(db, "SELECT name FROM pragma_table_info('tblSchedule') WHERE name NOT IN ('sch_ID', 'sch_cr_date')").Rows.Cast(Of DataRow).Select(Function(x) CStr(x(0))).ToList()
+        Dim n = 0
+        For Each s In spots
+            s("cy_id") = s("cy_MyTSp_link_id")
+            s("ch_id") = s("ch_MyTSp_link_id")
+            Dim present = cols.Where(Function(c) s.Property(c, StringComparison.OrdinalIgnoreCase) IsNot Nothing).ToList()
+            Dim args As New List(Of Object)
+            For Each c In present
+                args.Add("@" & c)
+                args.Add(DbValue(s.GetValue(c, StringComparison.OrdinalIgnoreCase)))
+            Next
+            Dim check = If(s.Value(Of Boolean?)("Check_md_date"), False)
+            n += Exec(db, $"INSERT INTO tblSchedule ({String.Join(", ", present)}) VALUES ({String.Join(", ", present.Select(Function(c) "@" & c))}) " &
+                      $"ON CONFLICT(cm_ID) DO UPDATE SET {String.Join(", ", present.Where(Function(c) c <> "cm_ID").Select(Function(c) $"{c} = excluded.{c}"))}" &
+                      If(check, " WHERE excluded.sch_md_date >= ifnull(tblSchedule.sch_md_date, '')", ""), args.ToArray())
+        Next
+        Return n
+    End Function
+
+    Private Function SetDayStatus(ByVal db As SqliteConnection, ByVal o As JObject) As Integer
+        Return Exec(db, "INSERT INTO tblDaysStatus (di_ch_id, di_dateticks, di_status, di_freezedateticks) VALUES (@ch, @d, @st, @fr) " &
+                    "ON CONFLICT(di_ch_id, di_dateticks) DO UPDATE SET di_status = excluded.di_status, di_freezedateticks = excluded.di_freezedateticks, di_md_date = strftime('%Y-%m-%d %H:%M:%f','now','localtime')",
+                    "@ch", o.Value(Of Integer)("di_ch_id"), "@d", o.Value(Of Long)("di_dateticks"), "@st", o.Value(Of Integer)("di_status"), "@fr", o.Value(Of Long)("di_freezedateticks"))
+    End Function
+
+    Private Function DayStatusOne(ByVal r As ApiRequest) As String
+        Dim o = JObject.Parse(r.Body)
+        Return DataSetReply(Query(r.Db, "SELECT di_ch_id, di_dateticks, di_status, di_freezedateticks FROM tblDaysStatus WHERE di_ch_id = @ch AND di_dateticks = @d",
+                                  "@ch", o.Value(Of Integer)("mChID"), "@d", o.Value(Of Long)("mDate")))
+    End Function
+
+    ''' <summary>The spots of a channel-day for a company (0: all), narrowed by advertiser group, advertiser and campaign; InMP marks a spot of a media plan.</summary>
+    Private Function ScheduleView(ByVal r As ApiRequest) As String
+        Dim o = JObject.Parse(r.Body)
+        Dim t = Query(r.Db, "SELECT * FROM tblSchedule WHERE (@cy = 0 OR cy_id = @cy) AND ch_id = @ch AND cm_date = @d " &
+                      "AND (ifnull(@cln, '') = '' OR cln_ID = @cln) AND (ifnull(@cl, '') = '' OR ct_cl_ID = @cl) AND (ifnull(@pr, '') = '' OR ct_pr_ID = @pr) " &
+                      "ORDER BY DPbrhour, DPtimeslot, DPbreak, cm_tdord, sch_ID",
+                      "@cy", o.Value(Of Integer)("cy_id"), "@ch", o.Value(Of Integer)("ch_id"), "@d", o.Value(Of Long)("cm_date"),
+                      "@cln", o.Value(Of String)("cln_ID"), "@cl", o.Value(Of String)("ct_cl_ID"), "@pr", o.Value(Of String)("ct_pr_ID"))
+        t.Columns.Add("InMP", GetType(Boolean))
+        For Each row As DataRow In t.Rows
+            row("InMP") = CLng(row("mp_id")) > 0
+        Next
+        Return DataSetReply(t)
+    End Function
+
+    ''' <summary>Price per 30 seconds in each timeband of the channel-day.</summary>
+    Private Function PriceIndex(ByVal r As ApiRequest) As String
+        Return DataSetReply(Query(r.Db, "SELECT Timeband, COUNT(*) AS Nr, SUM(MPsplg) AS Sec, ROUND(SUM(Price) * 30.0 / SUM(MPsplg), 2) AS PriceIndex FROM tblSchedule " &
+                                  "WHERE (@cy = 0 OR cy_id = @cy) AND ch_id = @ch AND cm_date = @d AND MPsplg > 0 GROUP BY Timeband ORDER BY Timeband",
+                                  "@cy", r.Int("cy_id"), "@ch", r.Int("ch_id"), "@d", r.Int("cm_date")))
+    End Function
+
+    ''' <summary>The distinct ID/title pairs of a channel-day's spots, narrowed by the outer filters given.</summary>
+    Private Function FilterList(ByVal r As ApiRequest, ByVal idCol As String, ByVal titleCol As String) As String
+        Return DataSetReply(Query(r.Db, $"SELECT DISTINCT {idCol} AS ID, {titleCol} AS title FROM tblSchedule WHERE (@cy = 0 OR cy_id = @cy) AND ch_id = @ch AND cm_date = @d AND {idCol} <> '' " &
+                                  "AND (@cln = '' OR cln_ID = @cln) AND (@cl = '' OR ct_cl_ID = @cl) ORDER BY title",
+                                  "@cy", r.Int("cy_id"), "@ch", r.Int("ch_ID"), "@d", r.Int("cm_date"), "@cln", r.Value("cln_ID"), "@cl", r.Value("ct_cl_ID")))
+    End Function
+
+    ''' <summary>The stored request (its marker-encoded JSON) as a JSON string; empty when there is none.</summary>
+    Private Function RequestGetOne(ByVal r As ApiRequest) As String
+        Dim o = JObject.Parse(r.Body)
+        Dim t = Query(r.Db, "SELECT schr_json FROM tblScheduleRequests WHERE schr_cy_id = @cy AND schr_date = @d AND schr_ch_id = @ch AND schr_what = @what",
+                      "@cy", o.Value(Of Integer)("m_schr_cy_id"), "@d", o.Value(Of Long)("m_schr_date"), "@ch", o.Value(Of Integer)("m_schr_ch_id"), "@what", o.Value(Of Integer)("m_schr_what"))
+        If t.Rows.Count = 0 Then Return ""
+        Return JsonConvert.SerializeObject(CStr(t.Rows(0)(0)))
+    End Function
+
+    ''' <summary>Stores the company's request of the channel-day; returns its schr_id.</summary>
+    Private Function RequestUpdate(ByVal r As ApiRequest) As String
+        Dim o = JObject.Parse(r.Body)
+        Dim args = New Object() {"@cy", o.Value(Of Integer)("m_schr_cy_id"), "@u", o.Value(Of Integer)("m_schr_u_id"), "@d", o.Value(Of Long)("m_schr_date"),
+                                 "@ch", o.Value(Of Integer)("m_schr_ch_id"), "@what", o.Value(Of Integer)("m_schr_what"), "@json", o.Value(Of String)("m_schr_json")}
+        Exec(r.Db, "INSERT INTO tblScheduleRequests (schr_cy_id, schr_u_id, schr_date, schr_ch_id, schr_what, schr_json) VALUES (@cy, @u, @d, @ch, @what, @json) " &
+             "ON CONFLICT(schr_cy_id, schr_date, schr_ch_id, schr_what) DO UPDATE SET schr_json = excluded.schr_json, schr_u_id = excluded.schr_u_id, schr_md_date = strftime('%Y-%m-%d %H:%M:%f','now','localtime')", args)
+        Dim t = Query(r.Db, "SELECT schr_id FROM tblScheduleRequests WHERE schr_cy_id = @cy AND schr_date = @d AND schr_ch_id = @ch AND schr_what = @what", args)
+        Return NumberReply(CLng(t.Rows(0)(0)))
+    End Function
+
+    Private Function RequestDelete(ByVal r As ApiRequest) As String
+        Dim o = JObject.Parse(r.Body)
+        Return NumberReply(Exec(r.Db, "DELETE FROM tblScheduleRequests WHERE schr_cy_id = @cy AND schr_date = @d AND schr_ch_id = @ch AND schr_what = @what",
+                                "@cy", o.Value(Of Integer)("m_schr_cy_id"), "@d", o.Value(Of Long)("m_schr_date"), "@ch", o.Value(Of Integer)("m_schr_ch_id"), "@what", o.Value(Of Integer)("m_schr_what")))
+    End Function
+
+    ''' <summary>The sold-out programmes (ID P&lt;inv_id&gt;) and their spots (ID S&lt;inv_id&gt;, ParentID the programme's ID) of a channel over the days.</summary>
+    Private Function Inventory(ByVal r As ApiRequest) As String
+        Return DataSetReply(Query(r.Db, "SELECT what || inv_id AS ID, * FROM tblScheduleInventory WHERE so_ch_id = @ch AND so_date BETWEEN @d1 AND @d2 ORDER BY so_dpp_hmin, inv_id",
+                                  "@ch", r.Int("ChID"), "@d1", r.Int("DateStart"), "@d2", r.Int("DateEnd")))
+    End Function
+
+    ''' <summary>With an address: how many times the user holds it for the media group (a bare number); without: the user's addresses for it.</summary>
+    Private Function CheckEmail(ByVal r As ApiRequest) As String
+        Dim o = JObject.Parse(r.Body)
+        Dim email = If(o.Value(Of String)("email_email"), "")
+        If email = "" Then
+            Return DataSetReply(Query(r.Db, "SELECT email_id, email_email FROM tblEmails WHERE email_u_id = @u AND email_m_id = @m ORDER BY email_email",
+                                      "@u", o.Value(Of Integer)("email_u_id"), "@m", o.Value(Of Integer)("email_m_id")))
+        End If
+        Return NumberReply(CLng(Query(r.Db, "SELECT COUNT(*) FROM tblEmails WHERE email_u_id = @u AND email_m_id = @m AND email_email = @e",
+                                      "@u", o.Value(Of Integer)("email_u_id"), "@m", o.Value(Of Integer)("email_m_id"), "@e", email).Rows(0)(0)))
+    End Function
+
+    Private Function SaveEmail(ByVal r As ApiRequest) As String
+        Dim o = JObject.Parse(r.Body)
+        Exec(r.Db, "INSERT INTO tblEmails (email_u_id, email_m_id, email_email) VALUES (@u, @m, @e)",
+             "@u", o.Value(Of Integer)("email_u_id"), "@m", o.Value(Of Integer)("email_m_id"), "@e", o.Value(Of String)("email_email"))
+        Return NumberReply(CLng(Query(r.Db, "SELECT last_insert_rowid()").Rows(0)(0)))
+    End Function
+End Module
