@@ -13,10 +13,11 @@ start_once() { # name port command...
   nohup "$@" > "$DATA/$name.log" 2>&1 &
   wait_port "$port"
 }
-for p in stubs/SqlServer stubs/WebApi stubs/Smtp; do
+for p in stubs/SqlServer stubs/WebApi stubs/Smtp stubs/Vies; do
   [ -d "$ROOT/$p" ] && dotnet build -nologo -v q "$ROOT/$p" > "$DATA/build-$(basename $p).log" 2>&1 || true
 done
 [ -d "$ROOT/stubs/SqlServer" ] && start_once sqlserver 14330 dotnet "$ROOT/stubs/SqlServer/bin/Debug/SqlServer.dll" 14330 "$DATA" "$ROOT/db"
 [ -d "$ROOT/stubs/WebApi" ] && start_once webapi 18080 dotnet "$ROOT/stubs/WebApi/bin/Debug/WebApi.dll" 18080 "$DATA" "$ROOT/db"
 [ -d "$ROOT/stubs/Smtp" ] && start_once smtp 2525 dotnet "$ROOT/stubs/Smtp/bin/Debug/Smtp.dll" 2525 "$DATA/mail"
+[ -d "$ROOT/stubs/Vies" ] && start_once vies 18090 dotnet "$ROOT/stubs/Vies/bin/Debug/Vies.dll" 18090 "$ROOT/stubs/Vies/companies.txt"
 true

@@ -123,4 +123,21 @@ Public Class ucFolderBrowser
     Private Sub SimpleButton3_Click(sender As Object, e As EventArgs) Handles SimpleButton3.Click
         Dim newItem As CShItem = ExpTree1.SelectedItem
     End Sub
+
+    Private Sub ExpTree1_ExpTreeNodeSelected(SelPath As String, Item As CShItem) Handles ExpTree1.ExpTreeNodeSelected
+        ' The path box follows the folder chosen in the tree.
+        txtFolder.Text = SelPath
+    End Sub
+
+    Private Sub cmdOK_Click(sender As Object, e As EventArgs) Handles cmdOK.Click
+        ' Hands the selected folder to the host, then closes the dialog that holds the control.
+        Dim newItem As CShItem = ExpTree1.SelectedItem
+        If newItem Is Nothing Then Exit Sub
+        RaiseEvent ExpTreeNodeSelected(newItem.Path, newItem)
+        If ParentForm IsNot Nothing Then ParentForm.DialogResult = DialogResult.OK
+    End Sub
+
+    Private Sub cmdCancel_Click(sender As Object, e As EventArgs) Handles cmdCancel.Click
+        If ParentForm IsNot Nothing Then ParentForm.DialogResult = DialogResult.Cancel
+    End Sub
 End Class

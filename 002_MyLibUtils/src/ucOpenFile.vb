@@ -101,8 +101,6 @@ Public Class ucOpenFile
     ''' Click in editfile
     ''' </summary>
     Private Sub txtFile_ButtonClick(sender As Object, e As ButtonPressedEventArgs) Handles txtFile.ButtonClick
-        OpenFileDialog1.Filter = "Excel Files|*.xls;*.xlsx|Text Files|*.txt"
-
         ' Clears the designer default "OpenFileDialog1" and any earlier path, so the dialog never
         ' opens with a name preselected.
         OpenFileDialog1.FileName = ""

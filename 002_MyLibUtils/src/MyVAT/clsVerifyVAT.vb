@@ -291,9 +291,11 @@ Public Class clsVerifyVAT
         End If
         Dim sResult As String = ""
         'let url string be
+        ' The page address comes from the host's appSettings key VIESPage when it holds one.
+        Dim sPage As String = If(Configuration.ConfigurationManager.AppSettings("VIESPage"), "http://ec.europa.eu/taxation_customs/vies/viesquer.do")
         Dim sURL As String = _
-            String.Format("http://ec.europa.eu/taxation_customs/vies/viesquer.do?ms={0}&iso={0}&vat={1}", _
-                          pCUIstring, pCUInumeric)
+            String.Format("{2}?ms={0}&iso={0}&vat={1}", _
+                          pCUIstring, pCUInumeric, sPage)
 
         Try
             Using objClient As New WebClient()
