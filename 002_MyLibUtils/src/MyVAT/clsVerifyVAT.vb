@@ -292,7 +292,7 @@ Public Class clsVerifyVAT
         Dim sResult As String = ""
         'let url string be
         ' The page address comes from the host's appSettings key VIESPage when it holds one.
-        Dim sPage As String = If(Configuration.ConfigurationManager.AppSettings("VIESPage"), "http://ec.europa.eu/taxation_customs/vies/viesquer.do")
+        Dim sPage As String = If(Global.System.Configuration.ConfigurationManager.AppSettings("VIESPage"), "http://ec.europa.eu/taxation_customs/vies/viesquer.do")
         Dim sURL As String = _
             String.Format("{2}?ms={0}&iso={0}&vat={1}", _
                           pCUIstring, pCUInumeric, sPage)
