@@ -88,7 +88,7 @@ Public Class ExpTree
         Set(ByVal value As StartDir)
             mStart = value
             Dim p = Environment.GetFolderPath(CType(value, Environment.SpecialFolder))
-            If p = "" Then p = Environment.GetFolderPath(Environment.SpecialFolder.UserProfile)
+            If Not IO.Directory.Exists(p) Then p = Environment.GetFolderPath(Environment.SpecialFolder.UserProfile)
             RootItem = CShItem.GetCShItem(p)
         End Set
     End Property
