@@ -235,7 +235,7 @@ Public Property fcolExtraWidth() As Integer
                 End If
             Else
                 If PopupFormWidth - GridColumn_Status.Width - mScrollbarWidth > 0 Then
-                    GridColumn_Name.Width = PopupFormWidth - GridColumn_Extra.Width - mScrollbarWidth
+                    GridColumn_Name.Width = PopupFormWidth - GridColumn_Status.Width - mScrollbarWidth
                 End If
             End If
         End Set
@@ -277,7 +277,7 @@ Public Property fcolExtraVisible() As Boolean
                 End If
             Else
                 If PopupFormWidth - GridColumn_Status.Width - mScrollbarWidth > 0 Then
-                    GridColumn_Name.Width = PopupFormWidth - GridColumn_Extra.Width - mScrollbarWidth
+                    GridColumn_Name.Width = PopupFormWidth - GridColumn_Status.Width - mScrollbarWidth
                 End If
             End If
         End Set
@@ -323,7 +323,7 @@ Public Property PopupFormWidth() As Integer
                 End If
             Else
                 If mPopupFormWidth - GridColumn_Status.Width - mScrollbarWidth > 0 Then
-                    GridColumn_Name.Width = mPopupFormWidth - GridColumn_Extra.Width - mScrollbarWidth
+                    GridColumn_Name.Width = mPopupFormWidth - GridColumn_Status.Width - mScrollbarWidth
                 End If
             End If
         End Set
@@ -363,7 +363,7 @@ Public Property ShowAllEnabled() As Boolean
             End If
         Else
             If PopupFormWidth - GridColumn_Status.Width - mScrollbarWidth > 0 Then
-                GridColumn_Name.Width = PopupFormWidth - GridColumn_Extra.Width - mScrollbarWidth
+                GridColumn_Name.Width = PopupFormWidth - GridColumn_Status.Width - mScrollbarWidth
             End If
         End If
     End Sub
