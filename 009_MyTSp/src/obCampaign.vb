@@ -18,7 +18,7 @@ Public Class obCampaign
     Dim mDataSaved As Boolean
 
     Private mConn As New SqlConnection
-    Public cmp_id As New GenProperty("cmp_id", "", False)
+    Public cmp_id As New GenProperty("cmp_id", 0, False)
     Public cmp_cy_id As New GenProperty("cmp_cy_id", 0, True)
     Public cmp_name As New GenProperty("cmp_name", "", True)
     Public cmp_cui As New GenProperty("cmp_cui", "", True)

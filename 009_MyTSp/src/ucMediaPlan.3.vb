@@ -130,7 +130,7 @@ Partial Public Class ucMediaPlan
                     Dim _totalCnt As Integer = DBConnectorMsSQL.forMediaPlan.MediaPlan_UpdateInfo_API(oUser.mAPIroot, mpi_id).Result
 
                     RefreshData()
-                    MyLibUtils.MyMsgBox.MyMsgBox($"{oRes} records has been deleted!")
+                    MyLibUtils.MyMsgBox.MyMsgBox($"{oRes.Result} records has been deleted!")
                 Else
                     MyLibUtils.MyMsgBox.MyMsgBox("Error delete!", MsgBoxStyle.Critical)
                 End If

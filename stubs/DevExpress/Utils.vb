@@ -283,4 +283,13 @@ Namespace DevExpress.Utils
         Public Property Link As String
     End Class
 
+    ''' <summary>A mouse event of a DevExpress control (a grid view's DoubleClick carries one).</summary>
+    Public Class DXMouseEventArgs
+        Inherits MouseEventArgs
+        Public Sub New(ByVal buttons As MouseButtons, ByVal clicks As Integer, ByVal x As Integer, ByVal y As Integer, ByVal delta As Integer)
+            MyBase.New(buttons, clicks, x, y, delta)
+        End Sub
+        Public Property Handled As Boolean
+    End Class
+
 End Namespace

@@ -42,6 +42,13 @@ Namespace DevExpress.XtraBars
         OnlyInRuntime
     End Enum
 
+    Public Enum BarMdiMenuMergeStyle
+        Always
+        WhenChildActivated
+        OnlyWhenChildMaximized
+        Never
+    End Enum
+
     Public Class ItemClickEventArgs
         Inherits EventArgs
         Public ReadOnly Property Item As BarItem
@@ -73,6 +80,7 @@ Namespace DevExpress.XtraBars
         Public Property Id As Integer
         Public Property Tag As Object
         Public Property Hint As String = ""
+        Public Property SuperTip As DevExpress.Utils.SuperToolTip
         Public Property PaintStyle As BarItemPaintStyle
         Public Property Alignment As BarItemLinkAlignment
         Public ReadOnly Property ImageOptions As New BarItemImageOptions
@@ -132,8 +140,28 @@ Namespace DevExpress.XtraBars
         End Function
     End Class
 
+    Public Enum BarButtonStyle
+        [Default]
+        Check
+        DropDown
+        CheckDropDown
+    End Enum
+
+    ''' <summary>A button; with a DropDownControl, a click shows that popup under the button.</summary>
     Public Class BarButtonItem
         Inherits BarItem
+        Public Property ActAsDropDown As Boolean
+        Public Property ButtonStyle As BarButtonStyle
+        Public Property DropDownControl As PopupControlContainer
+
+        Protected Overrides Sub OnClick()
+            If DropDownControl Is Nothing Then
+                MyBase.OnClick()
+                Return
+            End If
+            Dim t = Shown.FirstOrDefault(Function(x) x.Owner IsNot Nothing AndAlso x.Owner.Visible)
+            If t IsNot Nothing Then DropDownControl.ShowPopup(t.Owner, New Point(t.Bounds.Left, t.Bounds.Bottom))
+        End Sub
     End Class
 
     ''' <summary>A caption shown in a bar (no click job).</summary>
@@ -235,6 +263,9 @@ Namespace DevExpress.XtraBars
         Public Property AllowMoveBarOnToolbar As Boolean = True
         Public Property AllowQuickCustomization As Boolean = True
         Public Property Images As Object
+        Public ReadOnly Property RepositoryItems As New List(Of DevExpress.XtraEditors.Repository.RepositoryItem)
+        Public Property HideBarsWhenMerging As Boolean = True
+        Public Property MdiMenuMergeStyle As BarMdiMenuMergeStyle
 
         Public Sub BeginInit() Implements System.ComponentModel.ISupportInitialize.BeginInit
         End Sub

@@ -84,6 +84,7 @@ Namespace DevExpress.XtraEditors.Controls
     Public Class EditorButtonImageOptions
         Inherits DevExpress.Utils.ImageOptions
         Public Property EnableTransparency As Boolean = True
+        Public Property Alignment As ContentAlignment
     End Class
 
     ''' <summary>A button of a ButtonEdit; a change of Caption/Enabled/Visible redraws the owner's buttons.</summary>

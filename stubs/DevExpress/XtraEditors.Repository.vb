@@ -184,6 +184,7 @@ Namespace DevExpress.XtraEditors.Repository
     Public Class RepositoryItemCheckEdit
         Inherits RepositoryItem
         Public ReadOnly Property CheckBoxOptions As New CheckBoxOptionsObject
+        Public Property ExportMode As ExportMode
         Public Property DisplayValueChecked As String = ""
         Public Property DisplayValueGrayed As String = ""
         Public Property DisplayValueUnchecked As String = ""

@@ -302,6 +302,7 @@ Namespace DevExpress.XtraEditors
         Inherits ComboBox
         Public Event EditValueChanged As EventHandler
         Public ReadOnly Property Properties As New DevExpress.XtraEditors.Repository.RepositoryItemImageComboBox
+        Public Property StyleController As Object
         Public Property [ReadOnly] As Boolean
             Get
                 Return Properties.ReadOnly
@@ -388,6 +389,7 @@ Namespace DevExpress.XtraEditors
     Public Class DateEdit
         Inherits DateTimePicker
         Public Event EditValueChanged As EventHandler
+        Public Property MenuManager As Object
         Public Property ToolTip As String = ""
         Public Property ToolTipController As DevExpress.Utils.ToolTipController
         ' Raised by PerformClick for one of Properties.Buttons (the picker draws only its own drop-down button).
@@ -445,6 +447,7 @@ Namespace DevExpress.XtraEditors
         Public Event EditValueChanged As EventHandler
         Public ReadOnly Property Properties As New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
         Public Property ToolTip As String = ""
+        Public Property MenuManager As Object
         Public Property SuperTip As DevExpress.Utils.SuperToolTip
 
         Public Sub New()
@@ -762,23 +765,58 @@ Namespace DevExpress.XtraEditors
         Public Property SuperTip As DevExpress.Utils.SuperToolTip
         Public Property MenuManager As Object
 
+        ''' <summary>Raised by a click on one of Properties.Buttons other than the spin (Combo) button, shown at the right.</summary>
+        Public Event ButtonClick As DevExpress.XtraEditors.Controls.ButtonPressedEventHandler
+        Private mNull As Boolean
+
         Public Sub New()
             Minimum = Decimal.MinValue
             Maximum = Decimal.MaxValue
             DecimalPlaces = 0
             Properties.OwnerEdit = Me
+            AddHandler Properties.Buttons.CollectionChanged, AddressOf ShowButtons
         End Sub
 
+        Private Sub ShowButtons(sender As Object, e As EventArgs)
+            For Each b In Controls.OfType(Of Button)().ToList()
+                Controls.Remove(b)
+            Next
+            For Each eb In Properties.Buttons.Where(Function(x) x.Kind <> DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)
+                Dim b As New Button With {.Text = eb.DisplayText, .Dock = DockStyle.Right, .Visible = eb.Visible, .Width = 20, .Tag = eb, .Cursor = Cursors.Default}
+                AddHandler b.Click, Sub(s, a) RaiseEvent ButtonClick(Me, New DevExpress.XtraEditors.Controls.ButtonPressedEventArgs(DirectCast(DirectCast(s, Button).Tag, DevExpress.XtraEditors.Controls.EditorButton)))
+                Controls.Add(b)
+            Next
+        End Sub
+
+        ''' <summary>Nothing when cleared (Properties.AllowNullInput True); else the Decimal value.</summary>
         Public Property EditValue As Object
             Get
-                Return Value
+                Return If(mNull, Nothing, CObj(Value))
             End Get
             Set(v As Object)
-                Value = If(v Is Nothing OrElse v Is DBNull.Value, 0D, Math.Max(Minimum, Math.Min(Maximum, CDec(v))))
+                If (v Is Nothing OrElse v Is DBNull.Value) AndAlso Properties.AllowNullInput = DevExpress.Utils.DefaultBoolean.True Then
+                    If mNull Then Return
+                    mNull = True
+                    UpdateEditText()
+                    RaiseEvent EditValueChanged(Me, EventArgs.Empty)
+                    Return
+                End If
+                Dim n = If(v Is Nothing OrElse v Is DBNull.Value, 0D, Math.Max(Minimum, Math.Min(Maximum, CDec(v))))
+                If mNull AndAlso n = Value Then
+                    mNull = False
+                    UpdateEditText()
+                    RaiseEvent EditValueChanged(Me, EventArgs.Empty)
+                End If
+                Value = n
             End Set
         End Property
 
+        Protected Overrides Sub UpdateEditText()
+            If mNull Then Text = "" Else MyBase.UpdateEditText()
+        End Sub
+
         Protected Overrides Sub OnValueChanged(e As EventArgs)
+            mNull = False
             MyBase.OnValueChanged(e)
             RaiseEvent EditValueChanged(Me, EventArgs.Empty)
         End Sub

@@ -17,7 +17,24 @@ Namespace DevExpress.XtraGrid.Columns
         Public Property AllowFilter As Boolean = True
         Public Property AllowAutoFilter As Boolean = True
         Public Property ImmediateUpdateAutoFilter As Boolean = True
+        Public Property FilterPopupMode As FilterPopupMode
     End Class
+
+    Public Enum FilterPopupMode
+        [Default]
+        List
+        CheckedList
+        DateSmart
+        DateAlt
+        [Date]
+        Excel
+    End Enum
+
+    Public Enum FixedStyle
+        None
+        Left
+        Right
+    End Enum
 
     ''' <summary>Field, caption, visibility and place of one grid column.</summary>
     Public Class GridColumn
@@ -39,11 +56,15 @@ Namespace DevExpress.XtraGrid.Columns
         Public Property Tag As Object
         Public ReadOnly Property OptionsColumn As New OptionsColumn
         Public ReadOnly Property OptionsFilter As New OptionsColumnFilter
+        Public Property Fixed As FixedStyle
         Public ReadOnly Property AppearanceCell As New DevExpress.Utils.AppearanceObject
         Public ReadOnly Property AppearanceHeader As New DevExpress.Utils.AppearanceObject
         Public Property AbsoluteIndex As Integer
         Public Property SortOrder As DevExpress.Data.ColumnSortOrder
         Public Property ToolTip As String = ""
+        ''' <summary>Set for a column whose values the view asks of CustomUnboundColumnData (the data source has no such field).</summary>
+        Public Property UnboundDataType As Type
+        Public Property UnboundExpression As String = ""
         Public Overrides Function ToString() As String
             Return If(Caption <> "", Caption, FieldName)
         End Function

@@ -46,6 +46,49 @@ Namespace DevExpress.XtraGrid.Views.Base
 
     Public Delegate Sub RowCellCustomDrawEventHandler(ByVal sender As Object, ByVal e As RowCellCustomDrawEventArgs)
 
+    ''' <summary>The text a cell shows; a handler may put another.</summary>
+    Public Class CustomColumnDisplayTextEventArgs
+        Inherits EventArgs
+        Public Sub New(ByVal rowHandle As Integer, ByVal column As DevExpress.XtraGrid.Columns.GridColumn, ByVal value As Object, ByVal displayText As String)
+            Me.RowHandle = rowHandle
+            Me.Column = column
+            Me.Value = value
+            Me.DisplayText = displayText
+        End Sub
+        Public ReadOnly Property RowHandle As Integer
+        Public ReadOnly Property Column As DevExpress.XtraGrid.Columns.GridColumn
+        Public ReadOnly Property Value As Object
+        Public Property DisplayText As String
+    End Class
+
+    Public Delegate Sub CustomColumnDisplayTextEventHandler(ByVal sender As Object, ByVal e As CustomColumnDisplayTextEventArgs)
+
+    ''' <summary>An unbound column's value of one row: the handler sets Value when IsGetData.</summary>
+    Public Class CustomColumnDataEventArgs
+        Inherits EventArgs
+        Public Sub New(ByVal column As DevExpress.XtraGrid.Columns.GridColumn, ByVal listSourceRowIndex As Integer, ByVal row As Object)
+            Me.Column = column
+            Me.ListSourceRowIndex = listSourceRowIndex
+            Me.Row = row
+        End Sub
+        Public ReadOnly Property Column As DevExpress.XtraGrid.Columns.GridColumn
+        Public ReadOnly Property ListSourceRowIndex As Integer
+        Public ReadOnly Property Row As Object
+        Public ReadOnly Property IsGetData As Boolean = True
+        Public ReadOnly Property IsSetData As Boolean
+        Public Property Value As Object
+    End Class
+
+    Public Delegate Sub CustomColumnDataEventHandler(ByVal sender As Object, ByVal e As CustomColumnDataEventArgs)
+
+    Public Enum ShowButtonModeEnum
+        [Default]
+        ShowAlways
+        ShowForFocusedRow
+        ShowForFocusedCell
+        ShowOnlyInEditor
+    End Enum
+
     Public Class BaseView
         Inherits System.ComponentModel.Component
         Implements System.ComponentModel.ISupportInitialize

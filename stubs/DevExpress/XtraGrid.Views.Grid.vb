@@ -18,6 +18,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public Property ShowGroupedColumns As Boolean
         Public Property ShowHorizontalLines As DevExpress.Utils.DefaultBoolean = DevExpress.Utils.DefaultBoolean.Default
         Public Property ShowVerticalLines As DevExpress.Utils.DefaultBoolean = DevExpress.Utils.DefaultBoolean.Default
+        Public Property ShowButtonMode As DevExpress.XtraGrid.Views.Base.ShowButtonModeEnum
     End Class
 
     Public Enum DrawFocusRectStyle
@@ -74,6 +75,27 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public Property RepositoryItem As DevExpress.XtraEditors.Repository.RepositoryItem
     End Class
 
+    Public Class GridOptionsFind
+        Public Property AlwaysVisible As Boolean
+    End Class
+
+    Public Class IndicatorObjectInfoArgs
+        Public Property DisplayText As String
+    End Class
+
+    ''' <summary>A row's indicator (the row header) about to be drawn: the handler may set Info.DisplayText.</summary>
+    Public Class RowIndicatorCustomDrawEventArgs
+        Inherits EventArgs
+        Public Sub New(ByVal rowHandle As Integer)
+            Me.RowHandle = rowHandle
+        End Sub
+        Public ReadOnly Property RowHandle As Integer
+        Public ReadOnly Property Info As New IndicatorObjectInfoArgs
+        Public Property Handled As Boolean
+    End Class
+
+    Public Delegate Sub RowIndicatorCustomDrawEventHandler(ByVal sender As Object, ByVal e As RowIndicatorCustomDrawEventArgs)
+
     Public Enum GridMenuType
         User
         Summary
@@ -107,6 +129,12 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public Event DoubleClick As EventHandler
         ''' <summary>Raised per cell before it is shown: the handler may swap the cell's repository item.</summary>
         Public Event CustomRowCellEdit As CustomRowCellEditEventHandler
+        Public Event CustomColumnDisplayText As DevExpress.XtraGrid.Views.Base.CustomColumnDisplayTextEventHandler
+        Public Event CustomUnboundColumnData As DevExpress.XtraGrid.Views.Base.CustomColumnDataEventHandler
+        Public Event CustomDrawRowIndicator As RowIndicatorCustomDrawEventHandler
+        Public ReadOnly Property OptionsFind As New GridOptionsFind
+        ''' <summary>Above 0 the grid shows row headers this wide, with the text CustomDrawRowIndicator gives.</summary>
+        Public Property IndicatorWidth As Integer = -1
         Protected Sub OnCustomRowCellEdit(ByVal e As CustomRowCellEditEventArgs)
             RaiseEvent CustomRowCellEdit(Me, e)
         End Sub
@@ -137,6 +165,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 RemoveHandler mOldGrid.CellFormatting, AddressOf GridCellFormatting
                 RemoveHandler mOldGrid.ColumnHeaderMouseClick, AddressOf GridHeaderClick
                 RemoveHandler mOldGrid.CellContentClick, AddressOf GridButtonClick
+                RemoveHandler mOldGrid.DataBindingComplete, AddressOf GridBindingComplete
+                RemoveHandler mOldGrid.RowPostPaint, AddressOf GridRowPostPaint
             End If
             mOldGrid = GridControl
             If GridControl Is Nothing Then Return
@@ -147,11 +177,40 @@ Namespace DevExpress.XtraGrid.Views.Grid
             AddHandler GridControl.CellFormatting, AddressOf GridCellFormatting
             AddHandler GridControl.ColumnHeaderMouseClick, AddressOf GridHeaderClick
             AddHandler GridControl.CellContentClick, AddressOf GridButtonClick
+            AddHandler GridControl.DataBindingComplete, AddressOf GridBindingComplete
+            AddHandler GridControl.RowPostPaint, AddressOf GridRowPostPaint
             If GridControl.MainView IsNot Me Then GridControl.MainView = Me
         End Sub
 
         Public Overrides Sub EndInit()
-            If GridControl IsNot Nothing Then GridControl.MultiSelect = OptionsSelection.MultiSelect
+            If GridControl Is Nothing Then Return
+            GridControl.MultiSelect = OptionsSelection.MultiSelect
+            If IndicatorWidth > 0 Then
+                GridControl.RowHeadersVisible = True
+                GridControl.RowHeadersWidth = IndicatorWidth
+            End If
+        End Sub
+
+        Private Sub GridRowPostPaint(sender As Object, e As DataGridViewRowPostPaintEventArgs)
+            If Not GridControl.RowHeadersVisible Then Return
+            Dim a As New RowIndicatorCustomDrawEventArgs(e.RowIndex)
+            RaiseEvent CustomDrawRowIndicator(Me, a)
+            If String.IsNullOrEmpty(a.Info.DisplayText) Then Return
+            Dim r As New Rectangle(e.RowBounds.Left, e.RowBounds.Top, GridControl.RowHeadersWidth, e.RowBounds.Height)
+            TextRenderer.DrawText(e.Graphics, a.Info.DisplayText, GridControl.Font, r, SystemColors.ControlText, TextFormatFlags.VerticalCenter Or TextFormatFlags.HorizontalCenter)
+        End Sub
+
+        ''' <summary>A cell whose CustomRowCellEdit item is a button edit, in a column that is not one, becomes a button cell.</summary>
+        Private Sub GridBindingComplete(sender As Object, e As DataGridViewBindingCompleteEventArgs)
+            If GridControl.MainView IsNot Me Then Return
+            For Each dc As DataGridViewColumn In GridControl.Columns
+                If TypeOf dc Is DataGridViewButtonColumn OrElse ColumnAt(dc.Index) Is Nothing Then Continue For
+                For Each row As DataGridViewRow In GridControl.Rows
+                    If TypeOf CellEdit(row.Index, dc.Index) Is DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit AndAlso Not TypeOf row.Cells(dc.Index) Is DataGridViewButtonCell Then
+                        row.Cells(dc.Index) = New DataGridViewButtonCell()
+                    End If
+                Next
+            Next
         End Sub
 
         ''' <summary>With columns set, the grid shows the visible ones in VisibleIndex order; otherwise all fields.</summary>
@@ -192,7 +251,9 @@ Namespace DevExpress.XtraGrid.Views.Grid
         End Sub
 
         Private Sub GridDoubleClick(sender As Object, e As EventArgs)
-            RaiseEvent DoubleClick(Me, e)
+            Dim m = TryCast(e, MouseEventArgs)
+            Dim pt = If(m Is Nothing, GridControl.PointToClient(Control.MousePosition), m.Location)
+            RaiseEvent DoubleClick(Me, New DevExpress.Utils.DXMouseEventArgs(If(m Is Nothing, MouseButtons.Left, m.Button), 2, pt.X, pt.Y, 0))
         End Sub
 
         Private Function ColumnAt(ByVal index As Integer) As GridColumn
@@ -212,12 +273,24 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Dim icb = TryCast(ed, DevExpress.XtraEditors.Repository.RepositoryItemImageComboBox)
             Dim item = If(icb Is Nothing, Nothing, icb.Items.FirstOrDefault(Function(i) Convert.ToString(i.Value) = Convert.ToString(e.Value)))
             Dim be = TryCast(ed, DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit)
+            Dim col = ColumnAt(e.ColumnIndex)
+            Dim drv = TryCast(GridControl.Rows(e.RowIndex).DataBoundItem, DataRowView)
+            If col IsNot Nothing AndAlso col.UnboundDataType IsNot Nothing AndAlso drv IsNot Nothing AndAlso Not drv.Row.Table.Columns.Contains(col.FieldName) Then
+                Dim u As New DevExpress.XtraGrid.Views.Base.CustomColumnDataEventArgs(col, drv.Row.Table.Rows.IndexOf(drv.Row), drv)
+                RaiseEvent CustomUnboundColumnData(Me, u)
+                e.Value = u.Value
+                e.FormattingApplied = True
+            End If
             If item IsNot Nothing Then
                 e.Value = item.Description
                 e.FormattingApplied = True
-            ElseIf TypeOf GridControl.Columns(e.ColumnIndex) Is DataGridViewButtonColumn AndAlso be IsNot Nothing AndAlso be.Buttons.Count > 0 Then
+            ElseIf TypeOf GridControl(e.ColumnIndex, e.RowIndex) Is DataGridViewButtonCell AndAlso be IsNot Nothing AndAlso be.Buttons.Count > 0 Then
                 e.Value = be.Buttons(0).DisplayText.Trim()
                 e.FormattingApplied = True
+            ElseIf col IsNot Nothing Then
+                Dim d As New DevExpress.XtraGrid.Views.Base.CustomColumnDisplayTextEventArgs(e.RowIndex, col, e.Value, Convert.ToString(e.Value))
+                RaiseEvent CustomColumnDisplayText(Me, d)
+                If d.DisplayText <> Convert.ToString(e.Value) Then e.Value = d.DisplayText : e.FormattingApplied = True
             End If
             RaiseEvent CustomDrawCell(Me, a)
             If Not a.Appearance.ForeColor.IsEmpty Then e.CellStyle.ForeColor = a.Appearance.ForeColor
@@ -236,7 +309,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
         ''' <summary>A click on a button cell focuses its row and raises the item's ButtonClick for its first button.</summary>
         Private Sub GridButtonClick(sender As Object, e As DataGridViewCellEventArgs)
-            If e.RowIndex < 0 OrElse e.ColumnIndex < 0 OrElse Not TypeOf GridControl.Columns(e.ColumnIndex) Is DataGridViewButtonColumn Then Return
+            If e.RowIndex < 0 OrElse e.ColumnIndex < 0 OrElse Not TypeOf GridControl(e.ColumnIndex, e.RowIndex) Is DataGridViewButtonCell Then Return
             Dim be = TryCast(CellEdit(e.RowIndex, e.ColumnIndex), DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit)
             If be Is Nothing OrElse be.Buttons.Count = 0 Then Return
             FocusedRowHandle = e.RowIndex
@@ -313,6 +386,30 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
         ' Print preview is not to be had here: the grid stays as it is.
         Public Sub ShowPrintPreview()
+        End Sub
+
+        ''' <summary>The column chooser: a check list of the view's columns; the checked ones are shown.</summary>
+        Public Sub ShowCustomization()
+            If GridControl Is Nothing Then Return
+            Using f As New Form With {.Text = "Customization", .Size = New Size(260, 400), .StartPosition = FormStartPosition.CenterParent, .FormBorderStyle = FormBorderStyle.SizableToolWindow}
+                Dim list As New CheckedListBox With {.Dock = DockStyle.Fill, .CheckOnClick = True}
+                For Each c In Columns
+                    list.Items.Add(c, c.Visible AndAlso c.VisibleIndex >= 0)
+                Next
+                f.Controls.Add(list)
+                f.ShowDialog(GridControl.FindForm())
+                Dim n = Columns.Where(Function(x) x.Visible AndAlso x.VisibleIndex >= 0).Count()
+                For i As Integer = 0 To list.Items.Count - 1
+                    Dim c = DirectCast(list.Items(i), GridColumn)
+                    Dim shown = c.Visible AndAlso c.VisibleIndex >= 0
+                    If list.GetItemChecked(i) = shown Then Continue For
+                    c.Visible = list.GetItemChecked(i)
+                    c.VisibleIndex = If(c.Visible, n, -1)
+                    If c.Visible Then n += 1
+                Next
+                ShowColumns(Me, EventArgs.Empty)
+                GridBindingComplete(Me, Nothing)
+            End Using
         End Sub
 
         Public Sub BestFitColumns()

@@ -25,6 +25,7 @@ Namespace DevExpress.XtraGrid
         Public ReadOnly Property LevelTree As New GridLevelNode
         Public ReadOnly Property EmbeddedNavigator As New EmbeddedNavigator
         Public Property UseEmbeddedNavigator As Boolean
+        Public Property MenuManager As Object
         Public Property ExternalRepository As DevExpress.XtraEditors.Repository.PersistentRepository
         Public ReadOnly Property LookAndFeel As New DevExpress.LookAndFeel.UserLookAndFeel
 

@@ -43,6 +43,9 @@ CREATE TABLE tblCampaigns (
     cmp_cr_date datetime NULL,
     cmp_md_date datetime NULL
 );
+-- An agency holds an advertiser's or a campaign's name once.
+CREATE UNIQUE INDEX IX_tblAdvertisers_cy_name ON tblAdvertisers (adv_cy_id, adv_name);
+CREATE UNIQUE INDEX IX_tblCampaigns_cy_name ON tblCampaigns (cmp_cy_id, cmp_name);
 -- Templates that convert a media-plan grid into a list; ctgl_Public ones are offered to every user.
 CREATE TABLE ConvertTemplatesSettings (
     ctgl_ID int IDENTITY(1,1) PRIMARY KEY,

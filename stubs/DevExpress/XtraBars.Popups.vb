@@ -1,0 +1,87 @@
+' Stand-in for the DevExpress.XtraBars sub-menus, editor items and popup containers (not to be had
+' here): a sub item is a drop-down button of its links' items; an edit item is a caption and a text
+' box whose EditValue is posted (EditValueChanged) on Enter or on leaving the box; a popup container
+' shows its controls in a drop-down under the button whose DropDownControl it is.
+Namespace DevExpress.XtraBars
+
+    Public Class BarSubItem
+        Inherits BarItem
+        Public ReadOnly Property LinksPersistInfo As New List(Of LinkPersistInfo)
+
+        Friend Overrides Function CreateToolStripItem() As ToolStripItem
+            Dim b As New ToolStripDropDownButton(Caption, ImageOptions.Image) With {.Name = Name, .Enabled = Enabled, .Visible = IsVisible,
+                .DisplayStyle = If(ImageOptions.Image Is Nothing, ToolStripItemDisplayStyle.Text, ToolStripItemDisplayStyle.ImageAndText)}
+            For Each l In LinksPersistInfo
+                If l.BeginGroup Then b.DropDownItems.Add(New ToolStripSeparator)
+                b.DropDownItems.Add(l.Item.CreateToolStripItem())
+            Next
+            Shown.Add(b)
+            Return b
+        End Function
+    End Class
+
+    Public Class BarEditItem
+        Inherits BarItem
+        Private mValue As Object
+        Private ReadOnly mBoxes As New List(Of TextBox)
+        Public Event EditValueChanged As EventHandler
+        Public Property Edit As DevExpress.XtraEditors.Repository.RepositoryItem
+        Public Property EditWidth As Integer = 120
+
+        Public Property EditValue As Object
+            Get
+                Return mValue
+            End Get
+            Set(value As Object)
+                If Equals(value, mValue) Then Return
+                mValue = value
+                mBoxes.ForEach(Sub(t) t.Text = Convert.ToString(value))
+                RaiseEvent EditValueChanged(Me, EventArgs.Empty)
+            End Set
+        End Property
+
+        Friend Overrides Function CreateToolStripItem() As ToolStripItem
+            Dim box As New TextBox With {.Width = EditWidth, .Text = Convert.ToString(mValue)}
+            Dim post = Sub() If box.Text <> Convert.ToString(mValue) Then EditValue = box.Text
+            AddHandler box.KeyDown, Sub(s, e) If e.KeyCode = Keys.Enter Then post()
+            AddHandler box.Leave, Sub() post()
+            mBoxes.Add(box)
+            Dim p As New FlowLayoutPanel With {.AutoSize = True, .WrapContents = False, .BackColor = Color.Transparent}
+            p.Controls.Add(New Label With {.Text = Caption, .AutoSize = True, .Anchor = AnchorStyles.Left})
+            p.Controls.Add(box)
+            Dim h As New ToolStripControlHost(p) With {.Name = Name, .Enabled = Enabled, .Visible = IsVisible}
+            Shown.Add(h)
+            Return h
+        End Function
+    End Class
+
+    Public Class PopupControlContainer
+        Inherits DevExpress.XtraEditors.PanelControl
+        Private mDrop As ToolStripDropDown
+        Public Event BeforePopup As System.ComponentModel.CancelEventHandler
+        Public Property Manager As BarManager
+
+        Public Sub New()
+        End Sub
+        Public Sub New(ByVal container As System.ComponentModel.IContainer)
+            container.Add(Me)
+        End Sub
+
+        ''' <summary>Shows the container under a point of owner, after BeforePopup (which may cancel it).</summary>
+        Public Sub ShowPopup(ByVal owner As Control, ByVal pt As Point)
+            Dim e As New System.ComponentModel.CancelEventArgs
+            RaiseEvent BeforePopup(Me, e)
+            If e.Cancel Then Return
+            Parent?.Controls.Remove(Me)
+            Visible = True
+            mDrop = New ToolStripDropDown With {.Padding = Padding.Empty}
+            mDrop.Items.Add(New ToolStripControlHost(Me) With {.Margin = Padding.Empty, .AutoSize = False, .Size = Size})
+            mDrop.Show(owner, pt)
+        End Sub
+
+        Public Sub HidePopup()
+            If mDrop IsNot Nothing AndAlso mDrop.Visible Then mDrop.Close()
+        End Sub
+    End Class
+
+End Namespace
