@@ -28,7 +28,7 @@ Public Class obCompany
     Public cy_md_date As GenProperty = New GenProperty("cy_md_date", Now, False)
     Public cy_status As GenProperty = New GenProperty("cy_status", 0, True)
     Public cy_defa As GenProperty = New GenProperty("cy_defa", False, True)
-    Public cy_shallow As GenProperty = New GenProperty("cy_defa", 0, True)
+    Public cy_shallow As GenProperty = New GenProperty("cy_shallow", 0, True)
     Public Event SetbForceExit(ByVal value As Boolean)
     Public Event SetbDataSaved(ByVal value As Boolean)
 
@@ -188,7 +188,7 @@ Public Class obCompany
 
                 Dim parNew_ID As SqlClient.SqlParameter = cmd1.Parameters.Add("@New_ID", SqlDbType.Int)
                 parNew_ID.Direction = ParameterDirection.Output
-                parNew_ID.Value = ""
+                parNew_ID.Value = 0
 
                 cmd1.CommandType = CommandType.StoredProcedure
                 cmd1.Connection = mConn

@@ -302,6 +302,7 @@ Namespace DevExpress.XtraEditors
         Inherits ComboBox
         Public Event EditValueChanged As EventHandler
         Public ReadOnly Property Properties As New DevExpress.XtraEditors.Repository.RepositoryItemImageComboBox
+        Public Property StyleController As Object
         Public Property [ReadOnly] As Boolean
             Get
                 Return Properties.ReadOnly
@@ -619,6 +620,7 @@ Namespace DevExpress.XtraEditors
         Public Overrides Sub ShowPopup()
             If Properties.DataSource Is Nothing OrElse Properties.ReadOnly OrElse IsPopupOpen Then Return
             Dim grid As New DevExpress.XtraGrid.GridControl With {.Size = New Size(Math.Max(Width, Properties.PopupFormWidth), 250)}
+            grid.BindingContext = New BindingContext() ' the drop-down is no child of the form, whose context the grid would bind in
             grid.MainView = Properties.View
             grid.DataSource = Properties.DataSource
             AddHandler grid.CellDoubleClick, Sub(s, e)

@@ -102,7 +102,9 @@ Namespace DevExpress.XtraLayout
                     lbl.Bounds = New Rectangle(it.Location.X + 2, it.Location.Y + 2, textW, it.Size.Height - 4)
                     lbl.Visible = shown
                 End If
-                it.Control.Bounds = New Rectangle(it.Location.X + 2 + textW, it.Location.Y + 2, Math.Max(it.Size.Width - textW - 4, 10), Math.Max(it.Size.Height - 4, 10))
+                ' An item never reaches past the control's right edge (a docked layout control may be narrower than designed).
+                Dim w = Math.Min(it.Size.Width - textW - 4, ClientSize.Width - it.Location.X - textW - 4)
+                it.Control.Bounds = New Rectangle(it.Location.X + 2 + textW, it.Location.Y + 2, Math.Max(w, 10), Math.Max(it.Size.Height - 4, 10))
                 it.Control.Visible = shown
             Next
         End Sub

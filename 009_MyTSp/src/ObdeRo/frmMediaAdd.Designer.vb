@@ -28,7 +28,7 @@ Partial Class frmMediaAdd
         Me.AutoScaleDimensions = New System.Drawing.SizeF(9.0!, 19.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(654, 418)
-        Me.IconOptions.Image = My.Resources.Resources.satellite_16x16
+        Me.IconOptions.Image = Global.MyTSp.My.Resources.Resources.satellite_16x16
         Me.MaximizeBox = False
         Me.MinimizeBox = False
         Me.Name = "frmMediaAdd"

@@ -71,7 +71,7 @@ Partial Class frmMediaSelect
         Me.Controls.Add(Me.cmdCancel)
         Me.Controls.Add(Me.cmdOK)
         Me.Controls.Add(Me.UcSelectMediaGroup)
-        Me.IconOptions.Image = My.Resources.Resources.satellite_16x16
+        Me.IconOptions.Image = Global.MyTSp.My.Resources.Resources.satellite_16x16
         Me.MaximizeBox = False
         Me.MinimizeBox = False
         Me.Name = "frmMediaSelect"
