@@ -636,7 +636,7 @@ Partial Public Class CUser : Inherits Component
                         ' example, a birthday on the 14th still shows on Monday the 16th. The
                         ' month must also match, so a weekend birthday at the end of a month is
                         ' not carried into the next month.
-                        Dim dGeneratedBirthdate As New DateTime(Today.Year, mdbu_birthdate.Month, mdbu_birthdate.Day)
+                        Dim dGeneratedBirthdate As Date = DateSerial(Today.Year, mdbu_birthdate.Month, mdbu_birthdate.Day)
 
                         If dGeneratedBirthdate.AddDays(1) = Today Or
                             dGeneratedBirthdate.AddDays(2) = Today Then
@@ -648,6 +648,7 @@ Partial Public Class CUser : Inherits Component
             End If
         End If
 
+        bRez = bMsgBirthDate
         If bMsgBirthDate Then
             ShowLaMultiAni()
         End If
@@ -701,7 +702,7 @@ Partial Public Class CUser : Inherits Component
                                 bMsgBirthDate = True
                             Else
                                 If Today.DayOfWeek = DayOfWeek.Monday Then
-                                    Dim dGeneratedBirthdate As New DateTime(Today.Year, dSomeoneBirthdate.Month, dSomeoneBirthdate.Day)
+                                    Dim dGeneratedBirthdate As Date = DateSerial(Today.Year, dSomeoneBirthdate.Month, dSomeoneBirthdate.Day)
 
                                     If dGeneratedBirthdate.AddDays(1) = Today Or
                                         dGeneratedBirthdate.AddDays(2) = Today Then
@@ -721,7 +722,7 @@ Partial Public Class CUser : Inherits Component
                         z.mName = dr.Item("dbu_nume")
                         z.mFullName = dr.Item("dbu_functie")
                         ' Stores this year's date of the birthday, not the birth year.
-                        z.mBirthdate = New DateTime(Today.Year, dSomeoneBirthdate.Month, dSomeoneBirthdate.Day)
+                        z.mBirthdate = DateSerial(Today.Year, dSomeoneBirthdate.Month, dSomeoneBirthdate.Day)
 
 
                         ListaLaMulti.Add(z)

@@ -94,7 +94,7 @@ Partial Public Class CUser
                 myCmd.CommandTimeout = ConnectionTimeout
                 myParam = myCmd.Parameters.Add("@itfs_ID", SqlDbType.UniqueIdentifier)
                 myParam.Direction = ParameterDirection.Input
-                myParam.Value = New Guid()
+                myParam.Value = Guid.NewGuid()
                 myParam = myCmd.Parameters.Add("@itfs_itf_name", SqlDbType.VarChar)
                 myParam.Direction = ParameterDirection.Input
                 myParam.Value = "MyTSapi"
@@ -178,7 +178,7 @@ Partial Public Class CUser
     End Sub
     Public Function RunappNewsletterSubscription_Add(apiRoot As String, mApp As String, mEmail As String, mCompany As String) As clsResponse
         Dim response As clsResponse = CallAPI_appNewsletter(apiRoot, String.Format("s={0}&e={1}&c={2}&a={3}", mApp, mEmail, mCompany, "add"))
-        RaiseEvent OnAppNewsletter("check", response.Result, response.Response)
+        RaiseEvent OnAppNewsletter("add", response.Result, response.Response)
         Return response
     End Function
     Public Function RunNowappNewsletterSubscription_Add(mApp As String, mEmail As String) As clsResponse

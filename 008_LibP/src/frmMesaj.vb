@@ -173,6 +173,8 @@ Public Class frmMesaj
         ' The added comma ends the last name, so "ana, bob" becomes "ana, bob," and yields "ana"
         ' and "bob".
         txt = txt & ","
+        artoUsLoggin = {""}
+        artoUsUID = {""}
 
         Dim crPos As Integer = 0, startPos = 0, nPos
         Dim uName As String

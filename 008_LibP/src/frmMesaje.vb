@@ -95,8 +95,6 @@ Public Class frmMesaje
                 End If
                 Lv.EndUpdate()
 
-                iPq = 0
-
                 If iPq > 0 Then
                     For iP = 0 To msgIDs.Length - 2
                         Dim lSql As String = "update sys_Messages set msg_read = 1 where msg_ID = @id"

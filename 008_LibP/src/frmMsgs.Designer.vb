@@ -40,6 +40,7 @@ Partial Class frmMsgs
         'NotifyIcon1
         '
         Me.NotifyIcon1.Icon = CType(resources.GetObject("NotifyIcon1.Icon"), System.Drawing.Icon)
+        Me.NotifyIcon1.ContextMenuStrip = Me.ContextMenuStrip1
         Me.NotifyIcon1.Text = "MyTS Messages"
         Me.NotifyIcon1.Visible = True
         '

@@ -67,7 +67,8 @@ Public Class frmPassword
         End If
 
         If txtPass1.CheckValid Then
-            If txtPass1.isValid Then
+            ' A valid new password is confirmed in frmConfirmPass (again once it was changed).
+            If txtPass1.isValid AndAlso txtPass1.isConfirmed(Not txtPass1.isConfirmed) Then
                 ValidateEnties = True
             Else
                 ValidateEnties = False

@@ -34,8 +34,16 @@ Public Class frmUserInfo
 
 #End Region
 
+    ''' <summary>Shows the session user's row as CUser.GetUserData read it (read only).</summary>
     Private Sub frmUserInfo_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
-
+        txtNume.Text = coUser.dbu_nume
+        txtFullName.Text = coUser.dbu_functie
+        cmbUserType.EditValue = CInt(coUser.dbu_isuser)
+        cmbStatus.EditValue = CInt(coUser.dbu_status)
+        chkRole.Checked = coUser.dbu_isrole = 1
+        chkChange.Checked = coUser.dbu_change
+        chkUseSkins.Checked = coUser.UUseSkins
+        If coUser.has_birthdate Then txtBirthdate.EditValue = coUser.dbu_birthdate
     End Sub
 
 End Class

@@ -194,7 +194,7 @@ Public Class txtPassword
     ''' <summary>
     ''' This stores the text on entry so that Validated can tell whether it was edited.
     ''' </summary>
-    Private Sub txtPassword_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtPassword_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Enter
         oldValue = sender.Text
 
     End Sub
@@ -203,7 +203,7 @@ Public Class txtPassword
     ''' A changed text clears misConfirmed, so a new password must be confirmed again before
     ''' isConfirmed reports True.
     ''' </summary>
-    Private Sub txtPassword_Validated(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtPassword_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Validated
         If oldValue <> sender.Text Then
             misChanged = True
             misConfirmed = False

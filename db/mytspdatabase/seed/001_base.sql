@@ -6,9 +6,9 @@ INSERT INTO sys_UserStatus (stat_id, stat_title) VALUES (1, 'Active'), (0, 'Pend
 INSERT INTO sys_Users (u_login, u_password, u_first_name, u_last_name, u_role, u_status, u_cy_id)
     VALUES ('admin', 'C169C59E48E6ECB049428BA49055D1218D46BA3F6FD6CFD4D8C78E1C8C277435605CBC1DD859F927EE7277090DC8F66D5F0B12F7D3F8ED2DC7E6D513021FBC70', 'System', 'Administrator', 1, 1, 1);
 INSERT INTO sys_PasswordPolicy (pp_minlength, pp_lower, pp_upper, pp_digit, pp_changedays, pp_nrhist, pp_sirNot, pp_locktimes)
-    VALUES (8, 1, 1, 1, 0, 3, '''', 5);
+    VALUES (8, 1, 1, 1, 90, 3, '''', 5);
 INSERT INTO sys_dbVersion (dbinf_ver, dbinf_L, dbinf_S, dbinf_K) VALUES ('1.0', 'MyTSp', '', '');
-INSERT INTO sys_Setings (set_K, set_useOnlineUpdate, set_updDirAdmin, set_AD, set_ADpath) VALUES ('', 0, '', 0, '');
+INSERT INTO sys_Setings (set_K, set_useOnlineUpdate, set_updDirAdmin, set_AD, set_ADpath) VALUES ('', 0, '', '', '');
 INSERT INTO sys_dbInterf (itf_name, itf_on) VALUES ('MyTSp', 1), ('MyTSapi', 1);
 INSERT INTO sys_dbInterfSettings (itfs_itf_name, itfs_camp, itfs_camptype, itfs_campvalue, itfs_campencrypt) VALUES
     ('MyTSp', 'apiRoot', 0, 'http://127.0.0.1:18080', 0),

@@ -3,7 +3,8 @@ CREATE TABLE sys_Setings (
     set_K varchar(255) DEFAULT '',
     set_useOnlineUpdate bit DEFAULT 0,
     set_updDirAdmin varchar(255) DEFAULT '',
-    set_AD bit DEFAULT 0,
+    set_updDirClient varchar(255) DEFAULT '',
+    set_AD varchar(255) DEFAULT '',
     set_ADpath varchar(255) DEFAULT ''
 );
 CREATE TABLE sys_dbInterf (itf_name varchar(50) PRIMARY KEY, itf_on bit);
@@ -18,8 +19,8 @@ CREATE TABLE sys_dbInterfSettings (
 CREATE TABLE sys_LayoutSettings (aria varchar(100), setare varchar(100), [user] varchar(50), valoare ntext, PRIMARY KEY (aria, setare, [user]));
 CREATE TABLE sys_Locks (lk_table varchar(255) PRIMARY KEY, lk_type varchar(20), lk_loggin varchar(128), lk_cookie varchar(255), lk_when datetime DEFAULT (getdate()));
 CREATE TABLE sys_Messages (
-    msg_ID int IDENTITY(1,1) PRIMARY KEY,
-    msg_toUser varchar(128), msg_toCookie varchar(255), msg_toUID varchar(39),
+    msg_ID uniqueidentifier COLLATE NOCASE PRIMARY KEY DEFAULT (newid()),
+    msg_toUser varchar(128) COLLATE NOCASE, msg_toCookie varchar(255), msg_toUID varchar(39),
     msg_fromUser varchar(128), msg_fromCookie varchar(255), msg_fromUID varchar(39),
     msg_mesaj nvarchar(max), msg_text ntext, msg_type varchar(20),
     msg_urgent int DEFAULT 0, msg_read int DEFAULT 0,

@@ -1,0 +1,2 @@
+-- 008 CUser.GetUserData: the whole user row.
+SELECT * FROM sys_dbUsers WHERE dbu_ID = @UID;
