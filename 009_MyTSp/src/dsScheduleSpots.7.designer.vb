@@ -7,7 +7,6 @@ Partial Public Class dsScheduleSpots
     '''<summary>
     '''Row event argument class
     '''</summary>
-    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
     Partial Public Class prcSchedule_View_MediaPlans_SpotsRowChangeEvent
         Inherits Global.System.EventArgs
         
