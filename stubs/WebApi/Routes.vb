@@ -15,6 +15,8 @@ Public Module Routes
         Add("GET", "Email/Templates/{id}", Function(r) EmailTemplates(r, r.Value("id")))
         ' 003 forMediaPlan: 009 frmMediaPlans, ucMediaPlan, ucMediaPlanViewGrid
         MediaPlanRoutes.Register()
+        ' 009 frmScheduleMediaPlans, frmScheduleStatistics and the spots 003 posts
+        RoutesScheduleMediaPlans.Register()
         ' 003 forObData.ReadData_API: keep last
         Add("GET", "{what}/{id}", AddressOf ReadOne)
     End Sub
