@@ -29,7 +29,7 @@ Partial Class frmMain
         End Using
     End Sub
 
-    ''' <summary>Shows an editor control (ucChannels, ucMedia) in an MDI child that closes with the editor's OnClose.</summary>
+    ''' <summary>Shows an editor control (ucChannels, ucMedia, ucUser) in an MDI child that closes with the editor's OnClose.</summary>
     Friend Function OpenEditor(ByVal caption As String, ByVal editor As Control) As Form
         Dim f As New DevExpress.XtraEditors.XtraForm() With {.Text = caption, .MdiParent = Me, .Size = New Size(760, 420)}
         editor.Dock = DockStyle.Fill
@@ -37,6 +37,7 @@ Partial Class frmMain
         Dim onClose = Sub(bAddNew As Boolean, mNewId As Integer, bCancel As Boolean) f.Close()
         If TypeOf editor Is ucChannels Then AddHandler CType(editor, ucChannels).OnClose, onClose
         If TypeOf editor Is ucMedia Then AddHandler CType(editor, ucMedia).OnClose, onClose
+        If TypeOf editor Is ucUser Then AddHandler CType(editor, ucUser).OnClose, onClose
         f.Show()
         Return f
     End Function

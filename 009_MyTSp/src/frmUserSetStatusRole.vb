@@ -143,6 +143,7 @@ Public Class frmUserSetStatusRole
 
             cmd.ExecuteNonQuery()
             cn.Close()
+            Me.DialogResult = DialogResult.OK
 
         Catch ex As Exception
 
@@ -155,8 +156,6 @@ Public Class frmUserSetStatusRole
             cn.Dispose()
 
         End Try
-
-        Me.DialogResult = DialogResult.OK
     End Sub
 
     Private Sub cmdCancel_Click(sender As Object, e As EventArgs) Handles cmdCancel.Click

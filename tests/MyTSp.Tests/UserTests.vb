@@ -1,0 +1,62 @@
+Imports MyTSp
+Imports Xunit
+
+''' <summary>
+''' The main form's Accounts menu: a user added through the user editor (ucUser) logs in; the status /
+''' role dialog reports a failed save as not done.
+''' </summary>
+Partial Public Class StartTests
+
+    <Fact>
+    Public Sub A_user_added_in_the_user_editor_logs_in()
+        RunAlone(NameOf(UserAddedLogsIn))
+    End Sub
+
+    <Fact>
+    Public Sub The_status_role_dialog_does_not_return_OK_when_its_update_fails()
+        RunAlone(NameOf(SetStatusRoleFails))
+    End Sub
+
+    Public Sub UserAddedLogsIn()
+        LogInNewUser(1)
+        Dim login As String = String.Format("added{0}@company.example", Date.Now.Ticks)
+        Dim messages As New List(Of String)
+        Using main As New frmMain()
+            main.Show()
+            Dim mnu = main.MainMenuStrip.Items.OfType(Of ToolStripMenuItem).Single(Function(m) m.Text = "&Accounts")
+            mnu.DropDownItems.Cast(Of ToolStripItem).Single(Function(i) i.Text = "&New user").PerformClick()
+            Dim f As Form = main.MdiChildren.Single()
+            SetText(f, "txt_u_login", login)
+            SetText(f, "txt_u_password", "Added#Pass2024")
+            SetText(f, "txt_u_password_confirm", "Added#Pass2024")
+            Find(f, "cmb_u_Status").EditValue = 1 ' active: the role becomes 4 (user)
+            Find(f, "cmb_u_cy_id").EditValue = 1
+            Find(f, "txt_u_phone").EditValue = "0721 234 567"
+            Answering(Of frmMain)(Sub() Click(f, "cmdSave"), messages, Nothing)
+            Assert.True(f.IsDisposed)
+        End Using
+        Assert.Empty(messages)
+        Dim u As MyTSpLibP.CUser = MainModule.NewSession(Cs)
+        Dim hash As New Simple3Des.Hash(Simple3Des.Hash.Provider.SHA512) ' LoggInUser takes the password as frmLogin hands it on
+        hash.Calculate(New Simple3Des.Data("Added#Pass2024"))
+        Dim ok As Boolean
+        Answering(Of frmMain)(Sub() ok = u.LoggInUser(login, hash.Value.Hex), messages, Nothing)
+        Assert.Empty(messages)
+        Assert.True(ok)
+        Assert.Equal(4, u.u_role_id)
+    End Sub
+
+    Public Sub SetStatusRoleFails()
+        Dim u = LogInNewUser(1)
+        u.mConnectString = "Data Source=127.0.0.1,1;Initial Catalog=mytspdatabase;User ID=sa;Password=sa;Connect Timeout=2" ' no server there
+        Dim messages As New List(Of String)
+        Using f As New frmUserSetStatusRole(u.u_ID, 1, 1)
+            Answering(Of frmMain)(Sub()
+                                      f.Show()
+                                      Click(f, "cmdSave")
+                                  End Sub, messages, Nothing)
+            Assert.NotEqual(DialogResult.OK, f.DialogResult)
+        End Using
+        Assert.NotEmpty(messages) ' the error box
+    End Sub
+End Class
