@@ -65,8 +65,12 @@ Public Class JobsTests
         Dim selected = CType(GetType(ucOpenFile).GetField("FileHasBeenSelectedEvent", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(picker), [Delegate])
         selected.DynamicInvoke()
         Application.DoEvents()
-        Dim button = setup.Controls.Find("cmdColHeaderInFirstRow", True).Single()
-        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(button, {EventArgs.Empty})
+        Click(setup, "cmdColHeaderInFirstRow")
+    End Sub
+
+    ''' <summary>Clicks a button of the control as a user does.</summary>
+    Private Shared Sub Click(ByVal parent As Control, ByVal name As String)
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(parent.Controls.Find(name, True).Single(), {EventArgs.Empty})
     End Sub
 
     Private Shared Function NewSetup(ByVal host As Form) As ucOpenFileSetup
@@ -94,7 +98,7 @@ Public Class JobsTests
             Assert.Empty(AnswerBoxes(Sub() ok = setup.ValidateColumns()))
             Assert.True(ok)
         End Using
-        File.Delete(file)
+        IO.File.Delete(file)
     End Sub
 
     <Fact>
@@ -112,7 +116,36 @@ Public Class JobsTests
             Assert.False(ok)
             Assert.Contains(boxes, Function(b) b.Contains("You must choose field for <Date>!"))
         End Using
-        File.Delete(file)
+        IO.File.Delete(file)
+    End Sub
+
+    <Fact>
+    Public Sub ucFolderBrowser_shows_the_tree_choice_and_hands_it_over_on_Select()
+        Dim root = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
+        Dim plans = Path.Combine(root, "Plans")
+        Directory.CreateDirectory(plans)
+        Using host As New Form
+            Dim uc As New ucFolderBrowser With {.Dock = DockStyle.Fill}
+            host.Controls.Add(uc)
+            host.Show()
+            Dim chosen As String = Nothing
+            AddHandler uc.ExpTreeNodeSelected, Sub(p, item) chosen = p
+            ' The user types a folder and presses Enter: it becomes the tree's root.
+            Dim txtFolder = uc.Controls.Find("txtFolder", True).Single()
+            txtFolder.Text = root
+            GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(txtFolder, {New KeyEventArgs(Keys.Return)})
+            Dim tree = uc.Controls.Find("ExpTree1", True).Single().Controls.OfType(Of TreeView).Single()
+            tree.Nodes(0).Expand()
+            tree.SelectedNode = tree.Nodes(0).Nodes(0)
+            Assert.Equal(plans, txtFolder.Text)
+            Assert.Null(chosen)
+            Click(uc, "cmdOK")
+            Assert.Equal(plans, chosen)
+            Assert.Equal(DialogResult.OK, host.DialogResult)
+            Click(uc, "cmdCancel")
+            Assert.Equal(DialogResult.Cancel, host.DialogResult)
+        End Using
+        Directory.Delete(root, True)
     End Sub
 
     <Fact>

@@ -30,4 +30,13 @@ Public Class MyTSpLibObjTests
         Assert.Equal(-1, CInt(t.Rows(0)("imgIndex")))
     End Sub
 
+    <Fact>
+    Public Sub ucSelect01_gives_the_Name_column_the_popup_width_the_shown_columns_leave()
+        Dim uc As New ucSelect01
+        Dim nameColumn = CType(GetType(ucSelect01).GetProperty("GridColumn_Name", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(uc), DevExpress.XtraGrid.Columns.GridColumn)
+        ' The Extra column (75) is hidden: Status 35 and a 33 px scroll bar share the popup with Name.
+        uc.PopupFormWidth = 400
+        Assert.Equal(332, nameColumn.Width)
+    End Sub
+
 End Class
