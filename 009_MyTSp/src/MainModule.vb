@@ -17,6 +17,9 @@ Public Module MainModule
         Application.SetCompatibleTextRenderingDefault(False)
         NewSession(My.Settings.Default.mytspdatabaseConnectionString)
         If Not oUser.LoggIn("", My.Settings.Default.mytspdatabaseConnectionString, False) Then Return
+        If New ObdeRo.clsSoftwareVersion(Configuration.ConfigurationManager.AppSettings("SoftwareUpdateRoot")).CheckSoftwareVersion(IO.Path.GetFileName(Application.ExecutablePath)) Then
+            MyLibUtils.MyMsgBox.ModuleUtilsMsgBox.MyMsgBox("A newer version of MyTSp is published.", MsgBoxStyle.Information)
+        End If
         fMainForm = New frmMain()
         Application.Run(fMainForm)
     End Sub
@@ -30,7 +33,7 @@ Public Module MainModule
         Thread.CurrentThread.CurrentCulture = oUser.CultureInfoToUse
         Thread.CurrentThread.CurrentUICulture = oUser.CultureInfoToUse
         oUser.mConnectString = connectionString
-        ObdeRoConnectionString = connectionString
+        ObdeRoConnectionString = If(Configuration.ConfigurationManager.ConnectionStrings("ConnectionStrings_mytspdatabase")?.ConnectionString, connectionString)
         MyTSpAPIroot = ApiRoot_Get(oUser.mConnectString)
         oUser.mAPIroot = MyTSpAPIroot
         Return oUser

@@ -17,6 +17,8 @@ Public Module Routes
         MediaPlanRoutes.Register()
         ' 009 frmScheduleMediaPlans, frmScheduleStatistics and the spots 003 posts
         RoutesScheduleMediaPlans.Register()
+        ' 009 ObdeRo/clsSoftwareVersion (the update site)
+        RoutesUsers.Register()
         ' 003 forObData.ReadData_API: keep last
         Add("GET", "{what}/{id}", AddressOf ReadOne)
     End Sub

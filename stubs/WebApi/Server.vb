@@ -3,7 +3,7 @@
 ' work on the SQLite database DATADIR/mytspdatabase.db that the SQL Server stand-in makes from db/.
 '   dotnet WebApi.dll PORT DATADIR DBDIR [TOKEN_LIFETIME_SECONDS]
 ' Protocol, as the client reads it: GET /Token?username=..&password=.. answers a JSON string literal
-' (any credentials are accepted); every other call carries "Authorization: Bearer <token>", a
+' (any credentials are accepted); every other call (but the Anonymous paths) carries "Authorization: Bearer <token>", a
 ' missing, unknown or expired token answers 401. DataSet replies are Newtonsoft DataSet JSON sent as
 ' a JSON string literal; a reply with no rows is "empty" + the JSON of one placeholder row that
 ' carries the schema. Writes answer a bare number. The routes are listed in Routes.vb.
@@ -41,6 +41,8 @@ Public Module Server
     Private TokenLifetime As TimeSpan = TimeSpan.FromHours(1)
     Private ReadOnly Tokens As New ConcurrentDictionary(Of String, DateTime)
     Private ReadOnly RouteTable As New List(Of Route)
+    ''' <summary>Paths answered without a token (pages of other sites the stand-in also serves).</summary>
+    Public ReadOnly Anonymous As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase)
 
     Public Function Main(args As String()) As Integer
         If args.Length < 2 Then Console.Error.WriteLine("usage: WebApi PORT DATADIR [DBDIR] [TOKEN_LIFETIME_SECONDS]") : Return 2
@@ -95,7 +97,7 @@ Public Module Server
             End If
             If urlPath.Equals("Token", StringComparison.OrdinalIgnoreCase) Then
                 body = JsonConvert.SerializeObject(NewToken())
-            ElseIf Not TokenValid(ctx.Request.Headers("Authorization")) Then
+            ElseIf Not Anonymous.Contains(urlPath) AndAlso Not TokenValid(ctx.Request.Headers("Authorization")) Then
                 status = 401 : body = "Unauthorized"
             Else
                 Dim r = Match(ctx.Request.HttpMethod, urlPath.Split("/"c), req.Values)

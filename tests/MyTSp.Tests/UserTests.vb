@@ -3,7 +3,8 @@ Imports Xunit
 
 ''' <summary>
 ''' The main form's Accounts menu: a user added through the user editor (ucUser) logs in; the status /
-''' role dialog reports a failed save as not done.
+''' role dialog reports a failed save as not done; the version check at start (ObdeRo.clsSoftwareVersion) against
+''' the update site's page and the second catalog.
 ''' </summary>
 Partial Public Class StartTests
 
@@ -15,6 +16,11 @@ Partial Public Class StartTests
     <Fact>
     Public Sub The_status_role_dialog_does_not_return_OK_when_its_update_fails()
         RunAlone(NameOf(SetStatusRoleFails))
+    End Sub
+
+    <Fact>
+    Public Sub The_version_check_reports_a_newer_published_version()
+        RunAlone(NameOf(NewerVersionPublished))
     End Sub
 
     Public Sub UserAddedLogsIn()
@@ -59,4 +65,29 @@ Partial Public Class StartTests
         End Using
         Assert.NotEmpty(messages) ' the error box
     End Sub
+
+    Public Sub NewerVersionPublished()
+        MainModule.NewSession(Cs)
+        Dim updates As String = Cs.Replace("mytspdatabase", "softwareupdates")
+        Assert.Equal(updates, MainModule.ObdeRoConnectionString) ' the program's setting
+        Dim id As Object = Nothing
+        Try
+            Exec2(updates, "INSERT INTO SoftwareVersion (version_app, version_db) VALUES ('0.0.1.0', '1')")
+            id = Exec2(updates, "SELECT max(sv_id) FROM SoftwareVersion")
+            Dim check As New ObdeRo.clsSoftwareVersion(Configuration.ConfigurationManager.AppSettings("SoftwareUpdateRoot"))
+            Assert.True(check.CheckSoftwareVersion("MyTSp.exe"))
+        Finally
+            If id IsNot Nothing Then Exec2(updates, "DELETE FROM SoftwareVersion WHERE sv_id = @p0", id)
+        End Try
+    End Sub
+
+    Private Shared Function Exec2(ByVal cs As String, ByVal sql As String, ParamArray values() As Object) As Object
+        Using cn As New SqlClient.SqlConnection(cs), cmd As New SqlClient.SqlCommand(sql, cn)
+            For i As Integer = 0 To values.Length - 1
+                cmd.Parameters.AddWithValue("@p" & i, values(i))
+            Next
+            cn.Open()
+            Return cmd.ExecuteScalar()
+        End Using
+    End Function
 End Class

@@ -40,9 +40,9 @@ Public Class clsSoftwareVersion
         Dim t As String
 
         t = "app"
-        ' Only the exact, case-sensitive name "ObdeRo.exe" asks for the "app" version; every
+        ' Only the exact, case-sensitive name "MyTSp.exe" asks for the "app" version; every
         ' other file name is checked as the updater.
-        If mApp = "ObdeRo.exe" Then
+        If mApp = "MyTSp.exe" Then
             t = "app"
         Else
             t = "upd"
