@@ -283,11 +283,11 @@ Namespace DevExpress.Utils
         Public Property Link As String
     End Class
 
-    ''' <summary>Mouse arguments a control's handlers may mark as handled.</summary>
+    ''' <summary>A mouse event of a DevExpress control (a grid view's DoubleClick carries one).</summary>
     Public Class DXMouseEventArgs
         Inherits MouseEventArgs
-        Public Sub New(ByVal button As MouseButtons, ByVal clicks As Integer, ByVal x As Integer, ByVal y As Integer, ByVal delta As Integer)
-            MyBase.New(button, clicks, x, y, delta)
+        Public Sub New(ByVal buttons As MouseButtons, ByVal clicks As Integer, ByVal x As Integer, ByVal y As Integer, ByVal delta As Integer)
+            MyBase.New(buttons, clicks, x, y, delta)
         End Sub
         Public Property Handled As Boolean
     End Class

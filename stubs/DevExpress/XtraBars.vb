@@ -42,6 +42,13 @@ Namespace DevExpress.XtraBars
         OnlyInRuntime
     End Enum
 
+    Public Enum BarMdiMenuMergeStyle
+        Always
+        WhenChildActivated
+        OnlyWhenChildMaximized
+        Never
+    End Enum
+
     Public Class ItemClickEventArgs
         Inherits EventArgs
         Public ReadOnly Property Item As BarItem
@@ -73,6 +80,7 @@ Namespace DevExpress.XtraBars
         Public Property Id As Integer
         Public Property Tag As Object
         Public Property Hint As String = ""
+        Public Property SuperTip As DevExpress.Utils.SuperToolTip
         Public Property PaintStyle As BarItemPaintStyle
         Public Property Alignment As BarItemLinkAlignment
         Public ReadOnly Property ImageOptions As New BarItemImageOptions
@@ -132,8 +140,28 @@ Namespace DevExpress.XtraBars
         End Function
     End Class
 
+    Public Enum BarButtonStyle
+        [Default]
+        Check
+        DropDown
+        CheckDropDown
+    End Enum
+
+    ''' <summary>A button; with a DropDownControl, a click shows that popup under the button.</summary>
     Public Class BarButtonItem
         Inherits BarItem
+        Public Property ActAsDropDown As Boolean
+        Public Property ButtonStyle As BarButtonStyle
+        Public Property DropDownControl As PopupControlContainer
+
+        Protected Overrides Sub OnClick()
+            If DropDownControl Is Nothing Then
+                MyBase.OnClick()
+                Return
+            End If
+            Dim t = Shown.FirstOrDefault(Function(x) x.Owner IsNot Nothing AndAlso x.Owner.Visible)
+            If t IsNot Nothing Then DropDownControl.ShowPopup(t.Owner, New Point(t.Bounds.Left, t.Bounds.Bottom))
+        End Sub
     End Class
 
     ''' <summary>A caption shown in a bar (no click job).</summary>
@@ -174,52 +202,6 @@ Namespace DevExpress.XtraBars
             Checked = Not Checked
             MyBase.OnClick()
         End Sub
-    End Class
-
-    ''' <summary>A drop-down of other bar items.</summary>
-    Public Class BarSubItem
-        Inherits BarItem
-        Public ReadOnly Property LinksPersistInfo As New List(Of LinkPersistInfo)
-
-        Friend Overrides Function CreateToolStripItem() As ToolStripItem
-            Dim d As New ToolStripDropDownButton(Caption, ImageOptions.Image) With {.Name = Name, .Enabled = Enabled, .Visible = IsVisible}
-            For Each l In LinksPersistInfo
-                If l.BeginGroup Then d.DropDownItems.Add(New ToolStripSeparator)
-                d.DropDownItems.Add(l.Item.CreateToolStripItem())
-            Next
-            Shown.Add(d)
-            Return d
-        End Function
-    End Class
-
-    ''' <summary>An editor on a bar: its value (EditValue) through a text box.</summary>
-    Public Class BarEditItem
-        Inherits BarItem
-        Private mEditValue As Object
-        Public Event EditValueChanged As EventHandler
-        Public Property Edit As DevExpress.XtraEditors.Repository.RepositoryItem
-        Public Property EditWidth As Integer = 100
-
-        Public Property EditValue As Object
-            Get
-                Return mEditValue
-            End Get
-            Set(value As Object)
-                If Object.Equals(mEditValue, value) Then Return
-                mEditValue = value
-                For Each t In Shown.OfType(Of ToolStripTextBox)()
-                    t.Text = Convert.ToString(value)
-                Next
-                RaiseEvent EditValueChanged(Me, EventArgs.Empty)
-            End Set
-        End Property
-
-        Friend Overrides Function CreateToolStripItem() As ToolStripItem
-            Dim t As New ToolStripTextBox(Name) With {.Text = Convert.ToString(mEditValue), .Width = EditWidth, .Visible = IsVisible, .ToolTipText = Caption}
-            AddHandler t.Leave, Sub() EditValue = t.Text
-            Shown.Add(t)
-            Return t
-        End Function
     End Class
 
     Public Class LinkPersistInfo
@@ -281,6 +263,9 @@ Namespace DevExpress.XtraBars
         Public Property AllowMoveBarOnToolbar As Boolean = True
         Public Property AllowQuickCustomization As Boolean = True
         Public Property Images As Object
+        Public ReadOnly Property RepositoryItems As New List(Of DevExpress.XtraEditors.Repository.RepositoryItem)
+        Public Property HideBarsWhenMerging As Boolean = True
+        Public Property MdiMenuMergeStyle As BarMdiMenuMergeStyle
 
         Public Sub BeginInit() Implements System.ComponentModel.ISupportInitialize.BeginInit
         End Sub

@@ -1,20 +1,17 @@
-' Stand-in for the MyTSp web API: the routes of the schedule (009 frmSchedule and the screens it
-' opens, through 003 forIntegration / forEmails): spots pushed in and read per channel-day, day
-' status, the filter lists, change requests, inventory and the e-mail address book. Tables:
-' db/mytspdatabase/tables/schedule_spots.sql, schedule_requests.sql, schedule.sql.
+' Stand-in for the MyTSp web API: the routes of the schedule screen (009 frmSchedule and the screens
+' it opens, through 003 forIntegration / forEmails): the spots of a channel-day (pushed in through
+' Routes.ScheduleMediaPlans.vb), the days' status push, the filter lists, change requests,
+' inventory and the e-mail address book. Tables: db/mytspdatabase/tables/schedule_spots.sql,
+' schedule_requests.sql, schedule.sql.
 Imports Newtonsoft.Json.Linq
 
 Public Module RoutesSchedule
 
     Public Sub Register()
-        ' 003 Schedule_InsetUpdate_API, Schedule_InsetUpdateTable_API: the pushed spots
-        Add("POST", "Schedule", Function(r) NumberReply(SaveSpots(r.Db, {JObject.Parse(r.Body)})))
-        Add("POST", "Schedule/PostSchedule", Function(r) NumberReply(SaveSpots(r.Db, JObject.Parse(r.Body)("schedules").Cast(Of JObject))))
         ' 003 Schedule_View_API, Schedule_ReadDataPriceIndex_API
         Add("POST", "Schedule/View", AddressOf ScheduleView)
         Add("GET", "Schedule/ReadDataPriceIndex", AddressOf PriceIndex)
-        ' 003 DaysStatus_Set_API, DaysStatus_GetOne_API
-        Add("POST", "DaysStatus/GetOne", AddressOf DayStatusOne)
+        ' 003 DaysStatus_Set_API: the pushed days' status (DaysStatus/GetOne: Routes.ScheduleMediaPlans.vb)
         Add("POST", "DaysStatus", Function(r) NumberReply(SetDayStatus(r.Db, JObject.Parse(r.Body))))
         ' 003 Advertisers_Get_AdvertisersGroups_API, Advertisers_Get_Advertisers_API, Campaigns_Get_API
         Add("GET", "Advertiser/AdvertisersGroups", Function(r) FilterList(r, "cln_ID", "cln_name"))
@@ -36,49 +33,10 @@ Public Module RoutesSchedule
         Add("POST", "Email/SaveEmail", AddressOf SaveEmail)
     End Sub
 
-    ''' <summary>Dates go in as the SQL stand-in stores them.</summary>
-    Private Function DbValue(ByVal t As JToken) As Object
-        If t Is Nothing OrElse t.Type = JTokenType.Null Then Return DBNull.Value
-        If t.Type = JTokenType.Date Then Return t.Value(Of Date)().ToString("yyyy-MM-dd HH:mm:ss.fff", Globalization.CultureInfo.InvariantCulture)
-        If t.Type = JTokenType.Boolean Then Return If(t.Value(Of Boolean)(), 1, 0)
-        Return CType(t, JValue).Value
-    End Function
-
-    ''' <summary>
-    ''' Writes each pushed spot (a spot already there, by cm_ID, is updated; with Check_md_date only
-    ''' when the push is not older). Returns the number of spots written. The days' status comes
-    ''' in its own push (DaysStatus).
-    ''' </summary>
-    Private Function SaveSpots(ByVal db As SqliteConnection, ByVal spots As IEnumerable(Of JObject)) As Integer
-        Dim cols = Query(db, "SELECT name FROM pragma_table_info('tblSchedule') WHERE name NOT IN ('sch_ID', 'sch_cr_date')").Rows.Cast(Of DataRow).Select(Function(x) CStr(x(0))).ToList()
-        Dim n = 0
-        For Each s In spots
-            s("cy_id") = s("cy_MyTSp_link_id")
-            s("ch_id") = s("ch_MyTSp_link_id")
-            Dim present = cols.Where(Function(c) s.Property(c, StringComparison.OrdinalIgnoreCase) IsNot Nothing).ToList()
-            Dim args As New List(Of Object)
-            For Each c In present
-                args.Add("@" & c)
-                args.Add(DbValue(s.GetValue(c, StringComparison.OrdinalIgnoreCase)))
-            Next
-            Dim check = If(s.Value(Of Boolean?)("Check_md_date"), False)
-            n += Exec(db, $"INSERT INTO tblSchedule ({String.Join(", ", present)}) VALUES ({String.Join(", ", present.Select(Function(c) "@" & c))}) " &
-                      $"ON CONFLICT(cm_ID) DO UPDATE SET {String.Join(", ", present.Where(Function(c) c <> "cm_ID").Select(Function(c) $"{c} = excluded.{c}"))}" &
-                      If(check, " WHERE excluded.sch_md_date >= ifnull(tblSchedule.sch_md_date, '')", ""), args.ToArray())
-        Next
-        Return n
-    End Function
-
     Private Function SetDayStatus(ByVal db As SqliteConnection, ByVal o As JObject) As Integer
         Return Exec(db, "INSERT INTO tblDaysStatus (di_ch_id, di_dateticks, di_status, di_freezedateticks) VALUES (@ch, @d, @st, @fr) " &
                     "ON CONFLICT(di_ch_id, di_dateticks) DO UPDATE SET di_status = excluded.di_status, di_freezedateticks = excluded.di_freezedateticks, di_md_date = strftime('%Y-%m-%d %H:%M:%f','now','localtime')",
                     "@ch", o.Value(Of Integer)("di_ch_id"), "@d", o.Value(Of Long)("di_dateticks"), "@st", o.Value(Of Integer)("di_status"), "@fr", o.Value(Of Long)("di_freezedateticks"))
-    End Function
-
-    Private Function DayStatusOne(ByVal r As ApiRequest) As String
-        Dim o = JObject.Parse(r.Body)
-        Return DataSetReply(Query(r.Db, "SELECT di_ch_id, di_dateticks, di_status, di_freezedateticks FROM tblDaysStatus WHERE di_ch_id = @ch AND di_dateticks = @d",
-                                  "@ch", o.Value(Of Integer)("mChID"), "@d", o.Value(Of Long)("mDate")))
     End Function
 
     ''' <summary>The spots of a channel-day for a company (0: all), narrowed by advertiser group, advertiser and campaign; InMP marks a spot of a media plan.</summary>
@@ -91,7 +49,7 @@ Public Module RoutesSchedule
                       "@cln", o.Value(Of String)("cln_ID"), "@cl", o.Value(Of String)("ct_cl_ID"), "@pr", o.Value(Of String)("ct_pr_ID"))
         t.Columns.Add("InMP", GetType(Boolean))
         For Each row As DataRow In t.Rows
-            row("InMP") = CLng(row("mp_id")) > 0
+            row("InMP") = Convert.ToString(row("InOut")) = "IN"
         Next
         Return DataSetReply(t)
     End Function

@@ -13,6 +13,12 @@ Public Module Routes
         ' 003 forEmails: GetEmailsTemplates_API, GetEmailTemplate_API
         Add("GET", "Email/Templates", Function(r) EmailTemplates(r, Nothing))
         Add("GET", "Email/Templates/{id}", Function(r) EmailTemplates(r, r.Value("id")))
+        ' 003 forMediaPlan: 009 frmMediaPlans, ucMediaPlan, ucMediaPlanViewGrid
+        MediaPlanRoutes.Register()
+        ' 009 frmScheduleMediaPlans, frmScheduleStatistics and the spots 003 posts
+        RoutesScheduleMediaPlans.Register()
+        ' 009 ObdeRo/clsSoftwareVersion (the update site)
+        RoutesUsers.Register()
         ' 009 frmSchedule and the screens it opens (Routes.Schedule.vb)
         RoutesSchedule.Register()
         ' 003 forObData.ReadData_API: keep last
