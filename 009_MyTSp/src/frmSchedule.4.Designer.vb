@@ -353,7 +353,9 @@ Partial Class frmSchedule
         Me.SplitContainerControlMain.Dock = DockStyle.Fill
         Me.SplitContainerControlMain.Horizontal = False
         Me.SplitContainerControlMain.Name = "SplitContainerControlMain"
-        Me.SplitContainerControlMain.SplitterPosition = 78
+        Me.SplitContainerControlMain.FixedPanel = DevExpress.XtraEditors.SplitFixedPanel.Panel1
+        Me.SplitContainerControlMain.Size = New Size(1280, 760)
+        Me.SplitContainerControlMain.SplitterPosition = 104
         Me.SplitContainerControlMain.Panel1.Controls.AddRange(New Control() {Me.GroupControl_Legend, Me.PanelControl_lblChDate, Me.SimpleButton1, Me.cmdCommercialsList, Me.cmdShow, Me.cmbCampaigns, Me.LabelControl3, Me.cmbAdvertiser, Me.LabelControl2, Me.cmbAdvertiserGroup, Me.LabelControl4, Me.PanelControl_Agency})
         Me.SplitContainerControlMain.Panel2.Controls.Add(Me.PanelControlData)
         Me.PanelControl_Agency.Location = New Point(4, 4)
@@ -374,49 +376,49 @@ Partial Class frmSchedule
         Me.UcSelectCompany.ShowAllEnabled = True
         Me.LabelControl4.Location = New Point(4, 44)
         Me.LabelControl4.Text = "Advertiser group"
-        Me.cmbAdvertiserGroup.Location = New Point(100, 40)
-        Me.cmbAdvertiserGroup.Size = New Size(200, 24)
+        Me.cmbAdvertiserGroup.Location = New Point(95, 40)
+        Me.cmbAdvertiserGroup.Size = New Size(150, 24)
         Me.cmbAdvertiserGroup.Name = "cmbAdvertiserGroup"
-        Me.LabelControl2.Location = New Point(310, 44)
+        Me.LabelControl2.Location = New Point(252, 44)
         Me.LabelControl2.Text = "Advertiser"
-        Me.cmbAdvertiser.Location = New Point(375, 40)
-        Me.cmbAdvertiser.Size = New Size(200, 24)
+        Me.cmbAdvertiser.Location = New Point(310, 40)
+        Me.cmbAdvertiser.Size = New Size(150, 24)
         Me.cmbAdvertiser.Name = "cmbAdvertiser"
-        Me.LabelControl3.Location = New Point(585, 44)
+        Me.LabelControl3.Location = New Point(467, 44)
         Me.LabelControl3.Text = "Campaign"
-        Me.cmbCampaigns.Location = New Point(650, 40)
-        Me.cmbCampaigns.Size = New Size(200, 24)
+        Me.cmbCampaigns.Location = New Point(527, 40)
+        Me.cmbCampaigns.Size = New Size(150, 24)
         Me.cmbCampaigns.Name = "cmbCampaigns"
         For Each cmb In {Me.cmbAdvertiserGroup, Me.cmbAdvertiser, Me.cmbCampaigns}
             cmb.Properties.Buttons.Add(New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Delete))
         Next
-        Me.cmdShow.Location = New Point(860, 39)
+        Me.cmdShow.Location = New Point(4, 72)
         Me.cmdShow.Size = New Size(70, 26)
         Me.cmdShow.Text = "Show"
         Me.cmdShow.Name = "cmdShow"
-        Me.cmdCommercialsList.Location = New Point(935, 39)
-        Me.cmdCommercialsList.Size = New Size(110, 26)
+        Me.cmdCommercialsList.Location = New Point(80, 72)
+        Me.cmdCommercialsList.Size = New Size(100, 26)
         Me.cmdCommercialsList.Text = "Commercials"
         Me.cmdCommercialsList.Name = "cmdCommercialsList"
-        Me.SimpleButton1.Location = New Point(1050, 39)
-        Me.SimpleButton1.Size = New Size(80, 26)
+        Me.SimpleButton1.Location = New Point(185, 72)
+        Me.SimpleButton1.Size = New Size(70, 26)
         Me.SimpleButton1.Text = "Refresh"
         Me.SimpleButton1.Name = "SimpleButton1"
         Me.PanelControl_lblChDate.Location = New Point(340, 4)
-        Me.PanelControl_lblChDate.Size = New Size(600, 30)
+        Me.PanelControl_lblChDate.Size = New Size(560, 30)
         Me.PanelControl_lblChDate.Controls.AddRange(New Control() {Me.PanelControlTimerBar, Me.lblOpenTill, Me.lblChDate})
         Me.lblChDate.Location = New Point(4, 7)
         Me.lblChDate.AutoSize = True
         Me.lblChDate.Name = "lblChDate"
-        Me.lblOpenTill.Location = New Point(300, 7)
+        Me.lblOpenTill.Location = New Point(260, 7)
         Me.lblOpenTill.AutoSize = True
         Me.lblOpenTill.Name = "lblOpenTill"
-        Me.PanelControlTimerBar.Location = New Point(450, 3)
+        Me.PanelControlTimerBar.Location = New Point(410, 3)
         Me.PanelControlTimerBar.Size = New Size(145, 24)
         Me.PanelControlTimerBar.Controls.Add(Me.UcTimerProgressBar1)
         Me.UcTimerProgressBar1.Dock = DockStyle.Fill
-        Me.GroupControl_Legend.Location = New Point(950, 0)
-        Me.GroupControl_Legend.Size = New Size(330, 36)
+        Me.GroupControl_Legend.Location = New Point(260, 66)
+        Me.GroupControl_Legend.Size = New Size(420, 36)
         Me.GroupControl_Legend.Text = "Legend"
         Me.GroupControl_Legend.Controls.AddRange(New Control() {Me.LabelControl8, Me.LabelControl7, Me.LabelControl6, Me.LabelControl5})
         Me.LabelControl5.Location = New Point(6, 16) : Me.LabelControl5.Text = "In: in the media plan"
@@ -442,11 +444,15 @@ Partial Class frmSchedule
         Me.SplitContainerControlSchedule.Dock = DockStyle.Fill
         Me.SplitContainerControlSchedule.Horizontal = False
         Me.SplitContainerControlSchedule.CollapsePanel = DevExpress.XtraEditors.SplitCollapsePanel.Panel2
+        Me.SplitContainerControlSchedule.FixedPanel = DevExpress.XtraEditors.SplitFixedPanel.None
+        Me.SplitContainerControlSchedule.Size = New Size(1270, 640)
         Me.SplitContainerControlSchedule.SplitterPosition = 380
         Me.SplitContainerControlSchedule.Panel1.Controls.Add(Me.SplitContainerControlCommercials)
         Me.SplitContainerControlSchedule.Panel2.Controls.Add(Me.XtraTabControl_ReplacementsSoldOut)
         Me.SplitContainerControlCommercials.Dock = DockStyle.Fill
         Me.SplitContainerControlCommercials.CollapsePanel = DevExpress.XtraEditors.SplitCollapsePanel.Panel2
+        Me.SplitContainerControlCommercials.FixedPanel = DevExpress.XtraEditors.SplitFixedPanel.None
+        Me.SplitContainerControlCommercials.Size = New Size(1270, 380)
         Me.SplitContainerControlCommercials.SplitterPosition = 800
         Me.SplitContainerControlCommercials.Panel1.Controls.Add(Me.PanelControl_Schedule)
         Me.SplitContainerControlCommercials.Panel2.Controls.Add(Me.GroupControl2)
@@ -670,6 +676,8 @@ Partial Class frmSchedule
         Me.cmbTimebands_Advertiser.Size = New Size(160, 24)
         Me.cmbTimebands_Advertiser.Properties.TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.DisableTextEditor
         Me.SplitContainerControl2.Dock = DockStyle.Fill
+        Me.SplitContainerControl2.FixedPanel = DevExpress.XtraEditors.SplitFixedPanel.None
+        Me.SplitContainerControl2.Size = New Size(1270, 600)
         Me.SplitContainerControl2.SplitterPosition = 560
         Me.SplitContainerControl2.Panel1.Controls.Add(Me.GridControl_StatisticsByAdvertiser)
         Me.SplitContainerControl2.Panel2.Controls.Add(Me.ChartControl_StatisticsByAdvertiser)
@@ -694,6 +702,8 @@ Partial Class frmSchedule
         Me.cmbTimebands_Campaign.Size = New Size(160, 24)
         Me.cmbTimebands_Campaign.Properties.TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.DisableTextEditor
         Me.SplitContainerControl3.Dock = DockStyle.Fill
+        Me.SplitContainerControl3.FixedPanel = DevExpress.XtraEditors.SplitFixedPanel.None
+        Me.SplitContainerControl3.Size = New Size(1270, 600)
         Me.SplitContainerControl3.SplitterPosition = 560
         Me.SplitContainerControl3.Panel1.Controls.Add(Me.GridControl_StatisticsByCampaign)
         Me.SplitContainerControl3.Panel2.Controls.Add(Me.ChartControl_StatisticsByCampaign)

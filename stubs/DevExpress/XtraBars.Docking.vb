@@ -79,8 +79,36 @@ Namespace DevExpress.XtraBars.Docking
             Set(value As DockVisibility)
                 mVisibility = value
                 Visible = value <> DockVisibility.Hidden
+                If value = DockVisibility.AutoHide Then
+                    If mAutoHide Is Nothing Then
+                        mAutoHide = New Timer With {.Interval = 300}
+                        AddHandler mAutoHide.Tick, AddressOf AutoHideTick
+                    End If
+                    If mFullWidth = 0 Then mFullWidth = Width
+                    mAutoHide.Start()
+                    Width = AutoHideWidth
+                Else
+                    mAutoHide?.Stop()
+                    If mFullWidth > 0 Then Width = mFullWidth
+                    mFullWidth = 0
+                End If
             End Set
         End Property
+
+        ' AutoHide: the panel keeps a narrow strip at its edge and opens while the mouse is over it.
+        Private Const AutoHideWidth As Integer = 16
+        Private mAutoHide As Timer
+        Private mFullWidth As Integer
+
+        Private Sub AutoHideTick(sender As Object, e As EventArgs)
+            If Not IsHandleCreated OrElse Parent Is Nothing Then Return
+            Dim over = RectangleToScreen(ClientRectangle).Contains(Control.MousePosition)
+            Dim w = If(over, mFullWidth, AutoHideWidth)
+            If Width <> w Then
+                Width = w
+                If over Then BringToFront()
+            End If
+        End Sub
     End Class
 
     Public Class ControlContainer

@@ -28,7 +28,9 @@ Partial Public Class StartTests
     ''' <summary>Two channels and two days of spots and their days' status posted through 003; returns the first channel's id.</summary>
     Private Shared Function PostTwoChannelsTwoDays(ByVal u As MyTSpLibP.CUser, ByVal day As Date, ByRef chName As String) As Integer
         chName = String.Format("SCH{0}", Date.Now.Ticks)
-        Exec("INSERT INTO tblChannels (ch_name, ch_status) VALUES (@p0, 0), (@p1, 0)", chName, chName & "b")
+        Exec("INSERT INTO tblMedia (m_name) VALUES (@p0)", chName)
+        Dim media As Integer = CInt(Exec("SELECT m_id FROM tblMedia WHERE m_name = @p0", chName))
+        Exec("INSERT INTO tblChannels (ch_name, ch_status, ch_m_id) VALUES (@p0, 0, @p2), (@p1, 0, @p2)", chName, chName & "b", media)
         Dim ch1 As Integer = CInt(Exec("SELECT ch_ID FROM tblChannels WHERE ch_name = @p0", chName))
         Dim ch2 As Integer = CInt(Exec("SELECT ch_ID FROM tblChannels WHERE ch_name = @p0", chName & "b"))
         Dim t As New DataTable()
@@ -180,6 +182,11 @@ Partial Public Class StartTests
             Assert.Contains("INLOCUIRI:", mailText)
             Assert.Contains("- Spot A20 20", mailText)
             Assert.Contains(messages, Function(m) m.Contains("Email sent"))
+            ' The same request handed to Outlook (the stand-in saves the mail it is given).
+            Dim outlook = Path.Combine(Path.GetTempPath(), "outlook" & Date.Now.Ticks)
+            Environment.SetEnvironmentVariable("MYTSP_OUTLOOK_DIR", outlook)
+            BarItem(f, "barSendchangerequestwithOutlook").PerformClick()
+            Assert.Contains("Spot A20", File.ReadAllText(Directory.GetFiles(outlook).Single()))
         End Using
         ' The screen sends in the background: the mail stand-in gets it a moment later.
         Dim until = Date.Now.AddSeconds(20)
