@@ -73,6 +73,16 @@ Namespace DevExpress.XtraEditors
         Public Property AllowHtmlString As Boolean
         Public Property ToolTip As String = ""
         Public Property AutoSizeMode As LabelAutoSizeMode
+
+        ' With AllowHtmlString the text's tags (<b>, <br> ...) are not shown, only what they mark.
+        Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
+            If Not AllowHtmlString OrElse Not Text.Contains("<") Then
+                MyBase.OnPaint(e)
+                Return
+            End If
+            Dim plain = System.Text.RegularExpressions.Regex.Replace(System.Text.RegularExpressions.Regex.Replace(Text, "<br\s*/?>", vbCrLf, System.Text.RegularExpressions.RegexOptions.IgnoreCase), "<[^>]+>", "")
+            TextRenderer.DrawText(e.Graphics, plain, Font, ClientRectangle, ForeColor, TextFormatFlags.Left Or TextFormatFlags.WordBreak)
+        End Sub
     End Class
 
     Public Class PanelControl

@@ -33,10 +33,11 @@ Namespace DevExpress.XtraTab
                     Appearance = TabAppearance.FlatButtons
                     ItemSize = New Size(0, 1)
                     SizeMode = TabSizeMode.Fixed
-                Else
+                ElseIf SizeMode = TabSizeMode.Fixed AndAlso ItemSize.Height = 1 Then
+                    ' shown again after being hidden
                     Appearance = TabAppearance.Normal
-                    ItemSize = Size.Empty
                     SizeMode = TabSizeMode.Normal
+                    ItemSize = New Size(0, 20)
                 End If
             End Set
         End Property

@@ -182,6 +182,7 @@ Partial Public Class StartTests
             Assert.Contains("INLOCUIRI:", mailText)
             Assert.Contains("- Spot A20 20", mailText)
             Assert.Contains(messages, Function(m) m.Contains("Email sent"))
+            Assert.Equal(1, CInt(Exec("SELECT count(*) FROM tblEmails WHERE email_email = @p0", address)))
             ' The same request handed to Outlook (the stand-in saves the mail it is given).
             Dim outlook = Path.Combine(Path.GetTempPath(), "outlook" & Date.Now.Ticks)
             Environment.SetEnvironmentVariable("MYTSP_OUTLOOK_DIR", outlook)
