@@ -6,6 +6,7 @@ cd "$ROOT"
 export MONO_IOMAP=all
 dotnet build -nologo -v q MyTSp.slnx
 source scripts/standins.sh
+source scripts/slapd.sh   # the directory of the LibP example's Active Directory logins
 # One X display (Xvfb) for all GUI tests; -noreset keeps it from resetting (and refusing clients for a
 # moment) each time the last test process lets go of it.
 n=$((100 + RANDOM % 400)); while [ -e /tmp/.X$n-lock ]; do n=$((n + 1)); done

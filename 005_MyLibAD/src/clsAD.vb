@@ -12,21 +12,33 @@ Public Class clsAD
     Private Const UserFilter As String = "(&(objectClass=person){0})"
 
     ''' <summary>
-    ''' True when ldapPath accepts the user and password and finds the user there. bSilent keeps
-    ''' the directory's error to itself; otherwise it is shown.
+    ''' True when ldapPath accepts the user and password and finds the user there. Active Directory
+    ''' takes the login name itself; other LDAP servers take the DN of the user's entry, which is
+    ''' looked up first. bSilent keeps the directory's error to itself; otherwise it is shown.
     ''' </summary>
     Public Function IsAuthenticated(ByVal user As String, ByVal pass As String, ByVal ldapPath As String, ByVal bSilent As Boolean) As Boolean
         If String.IsNullOrEmpty(user) OrElse String.IsNullOrEmpty(pass) Then Return False
         Try
-            Using entry As New DirectoryEntry(ldapPath, user, pass, AuthenticationTypes.Secure)
-                Using search As New DirectorySearcher(entry, String.Format(UserFilter, LoginFilter(user)))
-                    Return search.FindOne() IsNot Nothing
-                End Using
-            End Using
+            If FindUser(New DirectoryEntry(ldapPath, user, pass, AuthenticationTypes.Secure), user) IsNot Nothing Then Return True
+        Catch ex As Exception
+        End Try
+        Try
+            Dim found As SearchResult = FindUser(New DirectoryEntry(ldapPath), user)
+            If found Is Nothing Then Return False
+            Dim dn As String = found.Path.Substring(found.Path.LastIndexOf("/"c) + 1)
+            Return FindUser(New DirectoryEntry(ldapPath, dn, pass, AuthenticationTypes.None), user) IsNot Nothing
         Catch ex As Exception
             If Not bSilent Then MsgBox("Active Directory: " & ex.Message, MsgBoxStyle.Exclamation)
             Return False
         End Try
+    End Function
+
+    Private Shared Function FindUser(ByVal entry As DirectoryEntry, ByVal user As String) As SearchResult
+        Using entry
+            Using search As New DirectorySearcher(entry, String.Format(UserFilter, LoginFilter(user)))
+                Return search.FindOne()
+            End Using
+        End Using
     End Function
 
     ''' <summary>

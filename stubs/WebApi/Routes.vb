@@ -3,6 +3,7 @@
 Public Module Routes
 
     Public Sub Register()
+        RoutesLibP.Register() ' 008 LibP: newsletter and version report (Routes.LibP.vb)
         ' 010 clsPasswordPolicy (through 003 Get_PasswordPolicy_API / ..._InsertDefaultValues_API)
         Add("GET", "PasswordPolicy/InsetDefaultValues", Function(r) NumberReply(PasswordPolicyInsertDefaults(r)))
         Add("GET", "PasswordPolicy", AddressOf PasswordPolicy)

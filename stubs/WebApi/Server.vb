@@ -6,7 +6,8 @@
 ' (any credentials are accepted); every other call carries "Authorization: Bearer <token>", a
 ' missing, unknown or expired token answers 401. DataSet replies are Newtonsoft DataSet JSON sent as
 ' a JSON string literal; a reply with no rows is "empty" + the JSON of one placeholder row that
-' carries the schema. Writes answer a bare number. The routes are listed in Routes.vb.
+' carries the schema. Writes answer a bare number. The routes are listed in Routes.vb (LibP's .aspx
+' services, without a token, in Routes.LibP.vb).
 Imports System.Collections.Concurrent
 Imports System.Globalization
 Imports System.Net
@@ -95,7 +96,8 @@ Public Module Server
             End If
             If urlPath.Equals("Token", StringComparison.OrdinalIgnoreCase) Then
                 body = JsonConvert.SerializeObject(NewToken())
-            ElseIf Not TokenValid(ctx.Request.Headers("Authorization")) Then
+            ElseIf Not urlPath.EndsWith(".aspx", StringComparison.OrdinalIgnoreCase) AndAlso Not TokenValid(ctx.Request.Headers("Authorization")) Then
+                ' (the .aspx services of Routes.LibP.vb take no token)
                 status = 401 : body = "Unauthorized"
             Else
                 Dim r = Match(ctx.Request.HttpMethod, urlPath.Split("/"c), req.Values)

@@ -53,4 +53,20 @@ Public Class LibINITests
         Assert.Equal("", y.Sections(0).UpdClientPath)
     End Sub
 
+    <Fact>
+    Public Sub User_access_request_settings_write_their_section_and_read_it_back()
+        Dim p = IO.Path.Combine(IO.Path.GetTempPath(), "uarf-" & Guid.NewGuid().ToString("N") & ".ini")
+        Dim w As New Global.LibINI.LibINIuarf(p)
+        w.RequestorPosition = "Sales manager"
+        w.LS_Nume = "Ana Pop"
+        w.SA_Position = "System administrator"
+        Dim r As New Global.LibINI.LibINIuarf(p)
+        Assert.Equal(0, r.ReadINIfile())
+        Assert.Equal("Sales manager", r.RequestorPosition)
+        Assert.Equal("Ana Pop", r.LS_Nume)
+        Assert.Equal("System administrator", r.SA_Position)
+        Assert.Equal("", r.SO_Nume)
+        Assert.Contains("[User Access Request Form]", IO.File.ReadAllText(p))
+    End Sub
+
 End Class
