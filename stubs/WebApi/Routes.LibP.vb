@@ -10,6 +10,8 @@ Public Module RoutesLibP
     Public Sub Register()
         Add("GET", "api/appNewsletter.aspx", AddressOf AppNewsletter)
         Add("POST", "api/updatesoftwareversion.aspx", AddressOf UpdateSoftwareVersion)
+        Anonymous.Add("api/appNewsletter.aspx")
+        Anonymous.Add("api/updatesoftwareversion.aspx")
     End Sub
 
     Private Function AppNewsletter(r As ApiRequest) As String
