@@ -240,6 +240,7 @@ Partial Public Class CUser
             Dim myResponse As WebResponse = myRequest.GetResponse()
             Dim readerS As New StreamReader(myResponse.GetResponseStream())
             Dim responseText = readerS.ReadToEnd
+            myResponse.Close() ' frees the connection: unclosed, the third call waits forever for one
             response = JsonConvert.DeserializeObject(Of clsResponse)(responseText)
             Return response
         Catch ex As WebException

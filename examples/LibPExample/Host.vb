@@ -103,12 +103,12 @@ Public Module Host
     ''' <summary>The newsletter service of the web API (appNewsletter.aspx): "check", "add" or "delete".</summary>
     Public Function Newsletter(ByVal u As CUser, ByVal action As String, Optional ByVal email As String = "") As CUser.clsResponse
         If u.MyTS_apiRoot = "" Then u.MyTS_apiRoot = u.MyTS_apiRoot_Get()
+        Dim url As String = u.MyTS_apiRoot & "/api/appNewsletter.aspx"
+        Dim company As String = u.appNewsletter_Company() & "|" & u.dbu_ID
         Select Case action
-            Case "add" : Return u.RunNowappNewsletterSubscription_Add(AppName, email)
-            Case "delete"
-                Dim company = u.appNewsletter_Company() & "|" & u.dbu_ID
-                Return u.RunappNewsletterSubscription_Delete(u.MyTS_apiRoot & "/api/appNewsletter.aspx", AppName, company)
-            Case Else : Return u.RunNowappNewsletterSubscription_Check(AppName)
+            Case "add" : Return u.RunappNewsletterSubscription_Add(url, AppName, email, company)
+            Case "delete" : Return u.RunappNewsletterSubscription_Delete(url, AppName, company)
+            Case Else : Return u.RunappNewsletterSubscription_Check(url, AppName, company)
         End Select
     End Function
 

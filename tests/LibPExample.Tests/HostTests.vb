@@ -154,6 +154,31 @@ Public Class HostTests
         RunAlone(NameOf(LicenceStatus))
     End Sub
 
+    <Fact>
+    Public Sub A_role_member_has_the_role_s_rights_where_his_own_say_inherit()
+        RunAlone(NameOf(RightsOfARoleMember))
+    End Sub
+
+    <Fact>
+    Public Sub The_default_channel_picked_is_stored()
+        RunAlone(NameOf(DefaultChannel))
+    End Sub
+
+    <Fact>
+    Public Sub A_user_is_greeted_on_the_birthday()
+        RunAlone(NameOf(Birthday))
+    End Sub
+
+    <Fact>
+    Public Sub A_newsletter_subscription_is_added_found_and_removed()
+        RunAlone(NameOf(Newsletter))
+    End Sub
+
+    <Fact>
+    Public Sub The_version_report_reaches_the_web_service_and_the_user_row()
+        RunAlone(NameOf(VersionReport))
+    End Sub
+
     Public Sub WrongThenRightPassword()
         Dim messages As New List(Of String)
         Dim u As CUser = Host.NewSession()
@@ -247,5 +272,75 @@ Public Class HostTests
         Assert.StartsWith("No valid licence", Host.Licence(dan))
         Assert.Equal("MyTSp", dan.Lname)
         Assert.False(dan.isL)
+    End Sub
+
+    Public Sub RightsOfARoleMember()
+        Dim dan As CUser = LogIn("dan", "Dan#2024")
+        Dim tvOne As String = CStr(Exec("SELECT ch_ID FROM tblChannels WHERE ch_name = 'TV One'"))
+        Dim tvTwo As String = CStr(Exec("SELECT ch_ID FROM tblChannels WHERE ch_name = 'TV Two'"))
+        Assert.True(dan.GetAreaAcc(1, CUser.nLvlINSERT, ""))
+        Assert.False(dan.GetAreaAcc(1, CUser.nLvlUPDATE, ""))
+        ' Schedule (2) is per channel: his own digits say inherit on main channels, so the role's rights count
+        Assert.False(dan.GetAreaAcc(2, CUser.nLvlSELECT, ""))
+        Assert.True(dan.GetAreaAcc(2, CUser.nLvlDELETE, tvOne))
+        Assert.True(dan.GetAreaAcc(2, CUser.nLvlSELECT, tvTwo))
+        Assert.False(dan.GetAreaAcc(2, CUser.nLvlINSERT, tvTwo))
+        ' Reports (3): his 0 is not overridden by the role's 1
+        Assert.False(dan.GetAreaAcc(3, CUser.nLvlSELECT, ""))
+        Assert.Contains("select on channels " & tvOne & ", " & tvTwo, Host.Rights(dan))
+    End Sub
+
+    Public Sub DefaultChannel()
+        Dim dan As CUser = LogIn("dan", "Dan#2024")
+        dan.ClearDefaChannel()
+        Dim tvTwo As Integer = CInt(Exec("SELECT ch_ID FROM tblChannels WHERE ch_name = 'TV Two'"))
+        Dim pick = Sub(f As Form)
+                       CType(Member(f, "LookUpEdit1"), DevExpress.XtraEditors.LookUpEdit).EditValue = tvTwo
+                       Click(f, "cmdOk")
+                   End Sub
+        Assert.Equal(tvTwo.ToString(), Drive(Function() Host.DefaultChannel(dan), New List(Of String), ("frmSetUserDefaChannel", pick)))
+        Assert.Equal(tvTwo.ToString(), CStr(Exec("SELECT dbu_defach FROM sys_dbUsers WHERE dbu_ID = 'usr-dan'")))
+    End Sub
+
+    Public Sub Birthday()
+        Dim uName As String = "bd" & Date.Now.Ticks
+        Exec("INSERT INTO sys_dbUsers (dbu_ID, dbu_nume, dbu_functie, dbu_passw, dbu_acc, dbu_acc2, dbu_info1) VALUES (@p0, @p0, 'Birthday test', @p1, '3280', '3280', @p2)",
+             uName, Hash("Old#Pass2024"), New Date(1992, Today.Month, Today.Day).Ticks.ToString())
+        Dim u As CUser = LogIn(uName, "Old#Pass2024")
+        Dim greeted As Boolean = False
+        Assert.True(Drive(Function() u.CheckBirthdate(), New List(Of String), ("frmLaMultiAni", Sub(f)
+                                                                                                   greeted = True
+                                                                                                   f.Close()
+                                                                                               End Sub)))
+        Assert.True(greeted)
+    End Sub
+
+    Public Sub Newsletter()
+        Dim dan As CUser = LogIn("dan", "Dan#2024")
+        Dim events As New List(Of String)
+        AddHandler dan.OnAppNewsletter, Sub(a, r, t) events.Add(a & " " & r)
+        Host.Newsletter(dan, "delete")
+        Assert.Equal(0, Host.Newsletter(dan, "check").Result)
+        Assert.Equal(1, Host.Newsletter(dan, "add", "dan@company.example").Result)
+        Dim found As CUser.clsResponse = Host.Newsletter(dan, "check")
+        Assert.Equal(1, found.Result)
+        Assert.Equal("dan@company.example", found.Response)
+        Assert.Equal(1, Host.Newsletter(dan, "delete").Result)
+        Assert.Equal(0, Host.Newsletter(dan, "check").Result)
+        Assert.Contains("add 1", events)
+    End Sub
+
+    Public Sub VersionReport()
+        Dim dan As CUser = LogIn("dan", "Dan#2024")
+        Dim before As Integer = CInt(Exec("SELECT count(*) FROM sys_SoftwareVersions WHERE sv_user = 'dan'"))
+        Host.ReportVersion(dan)
+        Assert.StartsWith("Client: " & Application.ProductVersion & " | ", CStr(Exec("SELECT dbu_info2 FROM sys_dbUsers WHERE dbu_ID = 'usr-dan'")))
+        Dim n As Integer = before
+        For i As Integer = 1 To 50
+            n = CInt(Exec("SELECT count(*) FROM sys_SoftwareVersions WHERE sv_user = 'dan'"))
+            If n > before Then Exit For
+            Threading.Thread.Sleep(200)
+        Next
+        Assert.Equal(before + 1, n)
     End Sub
 End Class
