@@ -42,6 +42,8 @@ Public Class frmUserInfo
         cmbStatus.EditValue = CInt(coUser.dbu_status)
         chkRole.Checked = coUser.dbu_isrole = 1
         chkChange.Checked = coUser.dbu_change
+        chkAuthApp.Checked = (coUser.Authentication And 1) <> 0
+        chkAuthAD.Checked = (coUser.Authentication And 2) <> 0
         chkUseSkins.Checked = coUser.UUseSkins
         If coUser.has_birthdate Then txtBirthdate.EditValue = coUser.dbu_birthdate
     End Sub

@@ -113,7 +113,7 @@ Public Module Host
     End Function
 
     ''' <summary>Reports the program's and the database's versions (updatesoftwareversion.aspx) and keeps the client's in the user row.</summary>
-    Public Sub ReportVersion(ByVal u As CUser)
+    Public Function ReportVersion(ByVal u As CUser) As String
         If u.MyTS_apiRoot = "" Then u.MyTS_apiRoot = u.MyTS_apiRoot_Get()
         Dim dbVersion As String
         Using cmd As New SqlClient.SqlCommand("SELECT dbinf_ver FROM sys_dbVersion", u.Conn)
@@ -121,5 +121,6 @@ Public Module Host
         End Using
         u.SaveAppVersion(Application.ProductVersion, "Client")
         u.UpdateVersionOnline(u.GetLserial(), Application.ProductVersion, dbVersion, u.ULogginName)
-    End Sub
+        Return String.Format("Reported: program {0}, database {1}.", Application.ProductVersion, dbVersion)
+    End Function
 End Module

@@ -37,7 +37,7 @@ Public Class frmHost
             Item("Newsletter: check", Sub() ShowResponse(Host.Newsletter(oUser, "check"))),
             Item("Newsletter: subscribe...", Sub() ShowResponse(Host.Newsletter(oUser, "add", InputBox("E-mail:", "Newsletter", oUser.SalesAccountEmail)))),
             Item("Newsletter: unsubscribe", Sub() ShowResponse(Host.Newsletter(oUser, "delete"))),
-            Item("Report version", Sub() Host.ReportVersion(oUser)),
+            Item("Report version", Sub() Show(Host.ReportVersion(oUser))),
             New ToolStripSeparator(),
             Item("E&xit", Sub() Close())})
         menu.Items.Add(jobs)

@@ -59,6 +59,13 @@ Partial Public Class CUser
     End Property
 
 
+    ''' <summary>dbu_auth as GetUserData read it: 1 database password, 2 directory, 3 either (frmUserInfo shows it).</summary>
+    Friend ReadOnly Property Authentication As Integer
+        Get
+            Return mAtuhentication
+        End Get
+    End Property
+
     Public Property ADinitialpath As String
         Get
             Return mADinitialpath
