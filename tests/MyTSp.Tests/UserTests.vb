@@ -54,7 +54,7 @@ Partial Public Class StartTests
 
     Public Sub SetStatusRoleFails()
         Dim u = LogInNewUser(1)
-        u.mConnectString = "Data Source=127.0.0.1,1;Initial Catalog=mytspdatabase;User ID=sa;Password=sa;Connect Timeout=2" ' no server there
+        u.mConnectString = Cs.Replace("mytspdatabase", "nousers") ' a catalog without sys_Users: the UPDATE fails
         Dim messages As New List(Of String)
         Using f As New frmUserSetStatusRole(u.u_ID, 1, 1)
             Answering(Of frmMain)(Sub()
