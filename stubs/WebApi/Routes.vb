@@ -19,6 +19,8 @@ Public Module Routes
         RoutesScheduleMediaPlans.Register()
         ' 009 ObdeRo/clsSoftwareVersion (the update site)
         RoutesUsers.Register()
+        ' 009 frmSchedule and the screens it opens (Routes.Schedule.vb)
+        RoutesSchedule.Register()
         ' 003 forObData.ReadData_API: keep last
         Add("GET", "{what}/{id}", AddressOf ReadOne)
     End Sub
