@@ -25,7 +25,7 @@ Public Module FunctiiGen
         Else
             Dim v() As String = s.Split("."c)
             h = v(0).PadLeft(2, "0"c)
-            m = v(1).PadLeft(2, "0"c)
+            m = v(1).PadRight(2, "0"c)
         End If
         Return String.Format("{0}:{1}", h, m)
     End Function

@@ -131,8 +131,9 @@ Namespace DevExpress.XtraBars
 
         ''' <summary>The tool strip item that shows this item on a bar.</summary>
         Friend Overridable Function CreateToolStripItem() As ToolStripItem
+            ' The caption is shown with the image in every paint style: the images here are blank placeholders.
             Dim b As New ToolStripButton(mCaption, ImageOptions.Image) With {.Name = Name, .Enabled = mEnabled, .Visible = IsVisible, .ToolTipText = Hint,
-                .DisplayStyle = If(PaintStyle = BarItemPaintStyle.Standard AndAlso ImageOptions.Image IsNot Nothing, ToolStripItemDisplayStyle.Image, ToolStripItemDisplayStyle.ImageAndText),
+                .DisplayStyle = ToolStripItemDisplayStyle.ImageAndText,
                 .Alignment = If(Alignment = BarItemLinkAlignment.Right, ToolStripItemAlignment.Right, ToolStripItemAlignment.Left)}
             AddHandler b.Click, Sub() OnClick()
             Shown.Add(b)

@@ -241,6 +241,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 dc.Tag = c
                 g.Columns.Add(dc)
             Next
+            GridBindingComplete(Me, Nothing)
         End Sub
 
         Private Sub GridCurrentChanged(sender As Object, e As EventArgs)
@@ -408,7 +409,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
                     If c.Visible Then n += 1
                 Next
                 ShowColumns(Me, EventArgs.Empty)
-                GridBindingComplete(Me, Nothing)
             End Using
         End Sub
 

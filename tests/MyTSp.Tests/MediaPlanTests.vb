@@ -58,6 +58,11 @@ Partial Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub The_view_grid_shows_a_row_per_slot_and_a_column_pair_per_day()
+        RunAlone(NameOf(MediaPlanViewGrid))
+    End Sub
+
+    <Fact>
     Public Sub The_plan_header_saved_in_the_editor_reads_back()
         RunAlone(NameOf(MediaPlanHeaderSave))
     End Sub
@@ -111,6 +116,18 @@ Partial Public Class StartTests
         End Using
         Assert.Equal(1, CInt(Exec("SELECT mpc_status FROM MediaPlans_channels WHERE mpc_id = @p0", plan(1))))
         Assert.Equal("broadcast ready", CStr(Exec("SELECT mpa_action FROM MediaPlans_actions WHERE mpa_mpc_id = @p0", plan(1))))
+    End Sub
+
+    Public Sub MediaPlanViewGrid()
+        Dim u = LogInNewUser()
+        Dim plan = NewPlan(u, NewListItem("tblAdvertisers", "ADV"), NewListItem("tblCampaigns", "CMP"), NewListItem("tblChannels", "CH"), "A1", "B2")
+        Using f As New frmMediaPlanViewGrid(CInt(plan(1)))
+            f.Show()
+            Dim t As DataTable = Find(f, "GridControl_MPV").DataSource
+            Dim r As DataRow = t.Rows.Cast(Of DataRow).Single()
+            Assert.Equal("20:00-20:30", CStr(r("timeslot")))
+            Assert.Equal("B2", CStr(r(Date.Today.AddDays(1).ToString("dd.MM.yyyy") & "_sp")))
+        End Using
     End Sub
 
     Public Sub MediaPlanHeaderSave()
