@@ -58,6 +58,11 @@ Partial Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub Deleting_the_only_channel_entry_deletes_the_plan()
+        RunAlone(NameOf(MediaPlansDelete))
+    End Sub
+
+    <Fact>
     Public Sub The_view_grid_shows_a_row_per_slot_and_a_column_pair_per_day()
         RunAlone(NameOf(MediaPlanViewGrid))
     End Sub
@@ -116,6 +121,27 @@ Partial Public Class StartTests
         End Using
         Assert.Equal(1, CInt(Exec("SELECT mpc_status FROM MediaPlans_channels WHERE mpc_id = @p0", plan(1))))
         Assert.Equal("broadcast ready", CStr(Exec("SELECT mpa_action FROM MediaPlans_actions WHERE mpa_mpc_id = @p0", plan(1))))
+    End Sub
+
+    Public Sub MediaPlansDelete()
+        Dim u = LogInNewUser()
+        Dim adv As Integer = NewListItem("tblAdvertisers", "ADV")
+        Dim plan = NewPlan(u, adv, NewListItem("tblCampaigns", "CMP"), NewListItem("tblChannels", "CH"), "A1", "B2")
+        Dim messages As New List(Of String)
+        Using f As New frmMediaPlans()
+            f.Show()
+            Find(f, "UcSelectAdvertisers").EditValue = adv
+            Click(f, "cmdShow")
+            Dim barDelete = CType(f.GetType().GetField("_barDelete", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), DevExpress.XtraBars.BarItem)
+            Drive(Function()
+                      barDelete.PerformClick()
+                      Return True
+                  End Function, messages)
+            Assert.Empty(CType(Find(f, "GridControl_mediaplans").DataSource, DataTable).Rows)
+        End Using
+        Assert.Contains(messages, Function(m) m.Contains("Media Plan has been deleted."))
+        Assert.Equal(0, CInt(Exec("SELECT COUNT(*) FROM tbl_mediaplan_items WHERE mpi_id = @p0", plan(0))))
+        Assert.Equal(0, CInt(Exec("SELECT COUNT(*) FROM MediaPlans WHERE mpi_id = @p0", plan(0))))
     End Sub
 
     Public Sub MediaPlanViewGrid()
