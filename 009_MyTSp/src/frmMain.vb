@@ -55,6 +55,9 @@ Public Class frmMain
 
         mUser = oUser
         mLogID = oUser.UserLogInOutSave(oUser.u_ID, oUser.ULogginName, 1, 0)
+        ' The session's calls (the message poll, locks, settings written) run on its connection,
+        ' which the login leaves closed: the host opens it.
+        If oUser.Conn.State <> ConnectionState.Open Then oUser.Conn.Open()
         oUser.InitiateMsgs()
     End Sub
 

@@ -2112,7 +2112,7 @@ Public Class CUser
             Return rez
         End Function
 
-        Friend API As String = "http://support.vendor.example/api/updatesoftwareversion.aspx"
+        Friend API As String = If(ConfigurationManager.AppSettings("UpdateVersionOnlineURL"), "http://support.vendor.example/api/updatesoftwareversion.aspx")
         Friend mSerial As String
         Friend mVer_app As String
         Friend mVer_db As String

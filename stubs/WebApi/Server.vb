@@ -41,6 +41,8 @@ Public Module Server
     Private TokenLifetime As TimeSpan = TimeSpan.FromHours(1)
     Private ReadOnly Tokens As New ConcurrentDictionary(Of String, DateTime)
     Private ReadOnly RouteTable As New List(Of Route)
+    ''' <summary>Paths answered without a token (routes that stand in for other services).</summary>
+    Public ReadOnly OpenPaths As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase)
 
     Public Function Main(args As String()) As Integer
         If args.Length < 2 Then Console.Error.WriteLine("usage: WebApi PORT DATADIR [DBDIR] [TOKEN_LIFETIME_SECONDS]") : Return 2
@@ -95,7 +97,7 @@ Public Module Server
             End If
             If urlPath.Equals("Token", StringComparison.OrdinalIgnoreCase) Then
                 body = JsonConvert.SerializeObject(NewToken())
-            ElseIf Not TokenValid(ctx.Request.Headers("Authorization")) Then
+            ElseIf Not TokenValid(ctx.Request.Headers("Authorization")) AndAlso Not OpenPaths.Contains(urlPath) Then
                 status = 401 : body = "Unauthorized"
             Else
                 Dim r = Match(ctx.Request.HttpMethod, urlPath.Split("/"c), req.Values)
