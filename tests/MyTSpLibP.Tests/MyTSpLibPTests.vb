@@ -6,7 +6,7 @@ Imports Xunit
 ''' 010's user session and 004's controls as the program uses them, against the SQL, web API and
 ''' SMTP stand-ins (scripts/standins.sh). Boxes the code shows are answered by AnswerBoxes.
 ''' </summary>
-Public Class MyTSpLibPTests
+Partial Public Class MyTSpLibPTests
     ' The administrator the database is seeded with (db/README.md).
     Private Const AdminLogin As String = "admin"
     Private Const AdminPassword As String = "Admin#2024"
