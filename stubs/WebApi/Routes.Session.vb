@@ -7,7 +7,7 @@ Public Module RoutesSession
     Public Sub Register()
         ' 010 CUser.UpdateVersionOnline: a JSON body, posted without a token.
         Add("POST", "api/updatesoftwareversion.aspx", AddressOf UpdateSoftwareVersion)
-        OpenPaths.Add("api/updatesoftwareversion.aspx")
+        Anonymous.Add("api/updatesoftwareversion.aspx")
     End Sub
 
     ''' <summary>Stores the reported licence serial, application and database versions; answers the rows stored.</summary>
