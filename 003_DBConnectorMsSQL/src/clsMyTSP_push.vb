@@ -623,6 +623,7 @@ Public Class clsMyTSP_push
 
                         ch = 0
                         Total = DSdpindexstatus.Tables(0).Rows.Count
+                        Dim daysStatusSet As New Dictionary(Of Long, Int64()) ' day ticks -> status, freeze ticks sent
 
                         ' This needs DSdpindexstatus to hold a table. A failed day-index query
                         ' leaves Nothing here, and the resulting exception ends the run in the
@@ -659,6 +660,7 @@ Public Class clsMyTSP_push
                             ' One API call per day-index row. A positive result counts as success
                             ' for the log line.
                             resApi = Convert.ToInt64(forIntegration.DaysStatus_Set_API(apiRoot, _ch_MyTSp_link_id, _dpi_date.Ticks, _status, _freezedDateTime).Result)
+                            daysStatusSet(_dpi_date.Date.Ticks) = {_status, _freezedDateTime}
                             If resApi > 0 Then
                                 If mTimestamp <> "" Then
                                     mMsgLogInfo = String.Format("Schedule_SetDaysStatus for {1} {0} ({2})({3})", _dpi_date.ToString("dd.MM.yyyy"), _ChID.chName, _ChID.chID, _ch_MyTSp_link_id)
@@ -828,13 +830,14 @@ Public Class clsMyTSP_push
                                         RaiseEvent OnUpdate_PushToMyTSp(Me, String.Format("push inventory {0} to MyTSp ({1})...", _ChID.chName, Total), (ch * 100 / Total))
                                     End If
                                     rowOK = True
-                                    ' The inventory rule uses _status and _freezedDateTime as the
-                                    ' last pass of the day-status loop left them. One day's values
-                                    ' therefore decide for every inventory row of the channel.
-                                    ' Rows go out only when that status is 2 and its freeze time
-                                    ' still lies ahead. If the day-status table had no rows, the
-                                    ' values carry over from the previous channel, or stay 0 on
-                                    ' the first one, and then nothing is pushed.
+                                    ' The inventory rule uses the status and freeze time the
+                                    ' day-status loop sent for the row's own day. Rows go out only
+                                    ' when that status is 2 and its freeze time still lies ahead; a
+                                    ' day the loop did not send is not pushed.
+                                    Dim dayStatus As Int64() = Nothing
+                                    If Not daysStatusSet.TryGetValue(CDate(dr9("dpp_date")).Date.Ticks, dayStatus) Then dayStatus = {0, 0}
+                                    _status = dayStatus(0)
+                                    _freezedDateTime = dayStatus(1)
                                     If _status <> 2 Then
                                         rowOK = False
                                     ElseIf _freezedDateTime <> 0 Then
@@ -1808,6 +1811,11 @@ Public Class clsMyTSP_push
             Dim mFileNamePrefix As String = String.Format("{0}_{1}", mProcedure, mTimestamp)
             ' With no path given, the default folders are created first, and that failure is
             ' ignored too.
+            ' The setting MyTSautosLogPath names the folder on a machine without C:\MyTSautos.
+            If IsDBNullOrNothingOrEmpty(mLogPath) AndAlso Not String.IsNullOrEmpty(Configuration.ConfigurationManager.AppSettings("MyTSautosLogPath")) Then
+                mLogPath = Configuration.ConfigurationManager.AppSettings("MyTSautosLogPath")
+                Directory.CreateDirectory(mLogPath)
+            End If
             If IsDBNullOrNothingOrEmpty(mLogPath) Then
                 Try
                     mLogPath = "C:\MyTSautos"

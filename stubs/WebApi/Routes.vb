@@ -19,6 +19,8 @@ Public Module Routes
         RoutesScheduleMediaPlans.Register()
         ' 009 ObdeRo/clsSoftwareVersion (the update site)
         RoutesUsers.Register()
+        ' 003 clsMyTSP_push and the station-side schedule functions of forIntegration
+        RoutesPush.Register()
         ' 010 CUser.UpdateVersionOnline (the vendor's version report)
         RoutesSession.Register()
         ' 003 forObData.ReadData_API: keep last

@@ -1,0 +1,84 @@
+Imports System.Data.SqlClient
+Imports DBConnectorMsSQL
+Imports Xunit
+
+''' <summary>
+''' 003's clsMyTSP_push as a station runs it (examples/DBConnector.Example): station rows of db/'s
+''' tblWebTS_* tables pushed to the web API stand-in and read back through forIntegration.
+''' </summary>
+Public Class PushTests
+    Private Const ApiRoot As String = "http://127.0.0.1:18080"
+    Private Const Cs As String = "Data Source=127.0.0.1,14330;Initial Catalog=mytspdatabase;User ID=sa;Password=sa"
+    Private Const Day As Long = 864000000000L
+
+    Private Shared Function Exec(ByVal sql As String, ParamArray values() As Object) As Object
+        Using cn As New SqlConnection(Cs), cmd As New SqlCommand(sql, cn)
+            For i = 0 To values.Length - 1
+                cmd.Parameters.AddWithValue("@p" & i, values(i))
+            Next
+            cn.Open()
+            Return cmd.ExecuteScalar()
+        End Using
+    End Function
+
+    ''' <summary>A new station channel linked to itself in MyTSp, with two spots, a premium and a program a day.</summary>
+    Private Shared Function StationChannel(ByVal name As String, ByVal firstDay As Date, ByVal statuses As Integer()) As LibEnms.obChIdName
+        Dim id = CStr(Exec("INSERT INTO tblChannels (ch_name, ch_status) VALUES (@p0, 0); SELECT CAST(last_insert_rowid() AS TEXT)", name))
+        Exec("UPDATE tblChannels SET ch_MyTSp_link_id = ch_ID WHERE ch_name = @p0", name)
+        For i = 0 To statuses.Length - 1
+            Dim d = firstDay.AddDays(i).Ticks
+            For k = 1 To 2
+                Exec("INSERT INTO tblWebTS_Spots (cm_ID, cm_ch_ID, cm_date, cm_hmin, cm_hmax, dpb_hour, dpb_date, cm_asrunh, cm_asrunhe, cy_MyTSp_link_id, ClientAlias, MPspname, MPsplg, cm_md_date) " &
+                     "VALUES (@p0, @p1, @p2, @p3, @p3 + 1500, @p3, @p2, @p3, @p3 + 500, 1, '11|Client', 'Spot', 20, datetime('now'))", $"{name}-{i}-{k}", id, d, (18 + k) * 90000)
+            Next
+            Exec("INSERT INTO tblWebTS_DayIndex (dpi_ch_ID, dpi_date, dpi_webTSstatus, dpi_webTSfreezedDateTime) VALUES (@p0, @p1, @p2, @p3)", id, d, statuses(i), Now.AddDays(500))
+            Exec("INSERT INTO tblWebTS_DealPremium (dv_ID, de_ch_ID, de_cy_ID, cy_MyTSp_link_id, dv_date, dv_v1, dv_value1) VALUES (@p0, @p1, '1', 1, @p2, 10, @p3)", $"DV{name}-{i}", id, d, 50 + i)
+            Exec("INSERT INTO tblWebTS_Programs (dpp_ID, dpp_ch_ID, dpp_date, cy_ID, cy_MyTSp_link_id, dpp_prog, dpp_hmin, dpp_hmax, dpb_timelimit, cm_splg) VALUES (@p0, @p1, @p2, '1', 1, 'News', 1800000, 1890000, 720, 60)", $"P{name}-{i}", id, d)
+        Next
+        Return New LibEnms.obChIdName(id, name) With {.ch_MyTSp_link_id = CInt(id)}
+    End Function
+
+    Private Shared Function Rows(ByVal res As forIntegration.clsActionResult) As DataRow()
+        Assert.False(res.hasError, res.ErrorMessage)
+        Return CType(res.Result, DataSet).Tables(0).Rows.Cast(Of DataRow).Where(Function(r) r.RowState <> DataRowState.Deleted).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub Station_days_pushed_for_two_channels_are_read_back_and_a_day_is_deleted()
+        Dim tag = Guid.NewGuid().ToString("N").Substring(0, 8)
+        Dim first = Today.AddDays(300 + New Random().Next(1000))
+        ' Channel B's last day is view only: its inventory goes out for the two open days alone.
+        Dim a = StationChannel("PushA" & tag, first, {2, 2, 2})
+        Dim b = StationChannel("PushB" & tag, first, {2, 2, 1})
+        Dim push As New clsMyTSP_push()
+        Dim progress As New List(Of String), errors As New List(Of String), ended As Integer = 99
+        AddHandler push.OnUpdate_PushToMyTSp, Sub(s, m, p) progress.Add(m)
+        AddHandler push.OnError, Sub(s, subj, m) errors.Add(m)
+        AddHandler push.OnEnd_PushToMyTSp, Sub(s, r) ended = r
+        Dim uid = push.MyTSp_UniqueID(Cs, "test", "", "")
+        Assert.Equal(7, uid)
+
+        push.RunPushToMyTSp(Cs, ApiRoot, uid, True, True, False, first.Ticks, first.AddDays(2).Ticks, New ArrayList({a, b}), True, -1, 0, True, "1", "test", "", "")
+        Assert.Empty(errors)
+        Assert.Equal(0, ended)
+        Assert.Contains(progress, Function(m) m.StartsWith("push " & a.chName))
+
+        Dim spots = Rows(forIntegration.Schedule_Get_API(ApiRoot, first.Ticks, first.AddDays(2).Ticks, $"{uid}|{a.chID}"))
+        Assert.Equal(6, spots.Length)
+        Assert.All(spots, Sub(r) Assert.StartsWith($"{uid}|PushA{tag}-", CStr(r("cm_ID"))))
+        Assert.Equal("19:00-19:01", CStr(spots(0)("MPtimeslot")))
+        Dim days = Rows(forIntegration.DaysStatus_Get_API(ApiRoot, New ArrayList({a.ch_MyTSp_link_id, b.ch_MyTSp_link_id}), first.Ticks, first.AddDays(2).Ticks))
+        Assert.Equal(6, days.Length)
+        Assert.Equal(1, days.Count(Function(r) CInt(r("di_status")) = 1))
+        Dim premiums = Rows(forIntegration.Schedule_GetDealPremium_API(ApiRoot, $"{uid}|{a.chID}", ""))
+        Assert.Equal({50D, 51D, 52D}, premiums.Select(Function(r) CDec(r("dv_value1"))).OrderBy(Function(v) v).ToArray())
+        Assert.Equal(3, Rows(forIntegration.Schedule_GetInventory_API(ApiRoot, first.Ticks, first.AddDays(2).Ticks, $"{uid}|{a.chID}")).Length)
+        Dim inventoryB = Rows(forIntegration.Schedule_GetInventory_API(ApiRoot, first.Ticks, first.AddDays(2).Ticks, $"{uid}|{b.chID}"))
+        Assert.Equal({first.Ticks, first.AddDays(1).Ticks}, inventoryB.Select(Function(r) CLng(r("so_dateticks"))).OrderBy(Function(v) v).ToArray())
+
+        ' One channel-day deleted: its spots and its status go.
+        Assert.True(push.RunPushToMyTSpDeleteChDate(Cs, ApiRoot, a.chID, a.chName, first.Ticks, "1", "test", "", "") > 0)
+        Assert.Equal(4, Rows(forIntegration.Schedule_Get_API(ApiRoot, first.Ticks, first.AddDays(2).Ticks, $"{uid}|{a.chID}")).Length)
+        Assert.Equal(2, Rows(forIntegration.DaysStatus_Get_API(ApiRoot, New ArrayList({a.ch_MyTSp_link_id}), first.Ticks, first.AddDays(2).Ticks)).Length)
+    End Sub
+End Class
