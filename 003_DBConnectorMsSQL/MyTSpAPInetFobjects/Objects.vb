@@ -422,8 +422,13 @@ Public Class clsEmails
     Public email_email As String
 End Class
 
-''' <summary>An e-mail template as posted to Email/Templates/Insert and Update; no caller sets its fields yet.</summary>
+''' <summary>An e-mail template as posted to Email/Templates/Insert and Update: the columns the template reads give back.</summary>
 Public Class clsEmail
+    Public emt_id As Integer
+    Public emt_name As String
+    Public emt_subject As String
+    Public emt_variabiles As String
+    Public emt_body As String
 End Class
 
 Public Class clsConvertTemplatesSettings_get

@@ -36,6 +36,13 @@ Public Module RoutesPush
         Add("POST", "ScheduleInventory", Function(r) Body(r, Function(o) NumberReply(SaveInventory(r, o))))
         Add("GET", "ScheduleInventory/MarkAsDel", Function(r) NumberReply(Exec(r.Db, "UPDATE tblScheduleInventory SET so_deleted = 1, so_md_date = datetime('now', 'localtime') WHERE so_ID = @id", "@id", r.Int("ID"))))
         Add("DELETE", "ScheduleInventory/ScheduleInventory_DeleteOld", Function(r) NumberReply(Exec(r.Db, "DELETE FROM tblScheduleInventory WHERE so_deleted = 1 OR so_dateticks < @today", "@today", Date.Today.Ticks)))
+        ' 003 forEmails: EmailTemplate_Insert_API (answers the new id), EmailTemplate_Update_API, DeleteEmailTemplate_API
+        Add("POST", "Email/Templates/Insert", Function(r) Body(r, Function(o) NumberReply(CLng(Query(r.Db, "INSERT INTO sys_EmailTemplates (emt_id, emt_name, emt_subject, emt_variabiles, emt_body) " &
+                                                                                                "SELECT IFNULL(MAX(emt_id), 0) + 1, @n, @s, @v, @b FROM sys_EmailTemplates; SELECT MAX(emt_id) FROM sys_EmailTemplates",
+                                                                                                "@n", CStr(o("emt_name")), "@s", CStr(o("emt_subject")), "@v", If(CStr(o("emt_variabiles")), ""), "@b", CStr(o("emt_body"))).Rows(0)(0)))))
+        Add("POST", "Email/Templates/Update", Function(r) Body(r, Function(o) NumberReply(Exec(r.Db, "UPDATE sys_EmailTemplates SET emt_name = @n, emt_subject = @s, emt_variabiles = @v, emt_body = @b WHERE emt_id = @id",
+                                                                                                "@id", CInt(o("emt_id")), "@n", CStr(o("emt_name")), "@s", CStr(o("emt_subject")), "@v", If(CStr(o("emt_variabiles")), ""), "@b", CStr(o("emt_body"))))))
+        Add("GET", "Email/Templates/Delete/{id}", Function(r) NumberReply(Exec(r.Db, "DELETE FROM sys_EmailTemplates WHERE emt_id = @id", "@id", r.Int("id"))))
     End Sub
 
     Private Function Body(r As ApiRequest, f As Func(Of JObject, String)) As String

@@ -81,4 +81,26 @@ Public Class PushTests
         Assert.Equal(4, Rows(forIntegration.Schedule_Get_API(ApiRoot, first.Ticks, first.AddDays(2).Ticks, $"{uid}|{a.chID}")).Length)
         Assert.Equal(2, Rows(forIntegration.DaysStatus_Get_API(ApiRoot, New ArrayList({a.ch_MyTSp_link_id}), first.Ticks, first.AddDays(2).Ticks)).Length)
     End Sub
+
+    <Fact>
+    Public Sub An_email_template_is_inserted_read_with_its_markers_updated_and_deleted()
+        Dim t As New MyTSpAPInetFobjects.clsEmail With {.emt_name = "Test " & Guid.NewGuid().ToString("N"), .emt_subject = "Plan {{nr}}",
+                                                        .emt_variabiles = "{{nr}}", .emt_body = "<p class=""x"">Plan {{nr}}</p>"}
+        Dim ins = forEmails.EmailTemplate_Insert_API(ApiRoot, t)
+        Assert.False(ins.hasError, ins.ErrorMessage)
+        Dim id = CInt(ins.Result)
+        Try
+            Dim row = Rows(forEmails.GetEmailTemplate_API(ApiRoot, id)).Single()
+            Assert.Equal("Plan {{nr}}", CStr(row("emt_subject")))
+            Assert.Equal(t.emt_body, CStr(row("emt_body")))
+
+            t.emt_id = id
+            t.emt_subject = "Plan {{nr}} changed"
+            Assert.Equal("1", CStr(forEmails.EmailTemplate_Update_API(ApiRoot, t).Result))
+            Assert.Equal("Plan {{nr}} changed", CStr(Rows(forEmails.GetEmailTemplate_API(ApiRoot, id)).Single()("emt_subject")))
+        Finally
+            Assert.Equal("1", CStr(forEmails.DeleteEmailTemplate_API(ApiRoot, id).Result))
+        End Try
+        Assert.Empty(Rows(forEmails.GetEmailTemplate_API(ApiRoot, id)))
+    End Sub
 End Class
