@@ -30,12 +30,11 @@ Public Module RoutesPush
         Add("POST", "DealPremium/DeleteMany", Function(r) NumberReply(JArray.Parse(r.Body).Sum(Function(id) Exec(r.Db, "DELETE FROM tblDealPremium WHERE premium_ID = @id", "@id", CLng(id)))))
         Add("DELETE", "DealPremium/{id}", Function(r) NumberReply(Exec(r.Db, "DELETE FROM tblDealPremium WHERE premium_ID = @id", "@id", r.Int("id"))))
         ' Schedule_GetInventory_API, ScheduleInventory_InsetUpdate(Table)_API, _MarkAsDel_API, _DeleteOld_API
-        Add("GET", "ScheduleInventory", Function(r) DataSetReply(Query(r.Db, "SELECT * FROM tblScheduleInventory WHERE ch_ID = @ch AND so_dateticks >= @s AND so_dateticks < @e AND so_deleted = 0 ORDER BY so_dateticks, dpp_hmin",
-                                                                       "@ch", r.Value("ChID"), "@s", r.Int("DateStart"), "@e", r.Int("DateEnd") + TicksPerDay)))
+        Add("GET", "ScheduleInventory", AddressOf InventoryGet)
         Add("POST", "ScheduleInventory/PostInventory", Function(r) Body(r, Function(o) NumberReply(o("inventory").Sum(Function(p) SaveInventory(r, CType(p, JObject))))))
         Add("POST", "ScheduleInventory", Function(r) Body(r, Function(o) NumberReply(SaveInventory(r, o))))
-        Add("GET", "ScheduleInventory/MarkAsDel", Function(r) NumberReply(Exec(r.Db, "UPDATE tblScheduleInventory SET so_deleted = 1, so_md_date = datetime('now', 'localtime') WHERE so_ID = @id", "@id", r.Int("ID"))))
-        Add("DELETE", "ScheduleInventory/ScheduleInventory_DeleteOld", Function(r) NumberReply(Exec(r.Db, "DELETE FROM tblScheduleInventory WHERE so_deleted = 1 OR so_dateticks < @today", "@today", Date.Today.Ticks)))
+        Add("GET", "ScheduleInventory/MarkAsDel", Function(r) NumberReply(Exec(r.Db, "UPDATE tblScheduleInventory SET so_status = -1 WHERE what = 'P' AND so_id = @id", "@id", r.Int("ID"))))
+        Add("DELETE", "ScheduleInventory/ScheduleInventory_DeleteOld", Function(r) NumberReply(Exec(r.Db, "DELETE FROM tblScheduleInventory WHERE what = 'P' AND (so_status = -1 OR so_date < @today)", "@today", Date.Today.Ticks)))
         ' 003 forEmails: EmailTemplate_Insert_API (answers the new id), EmailTemplate_Update_API, DeleteEmailTemplate_API
         Add("POST", "Email/Templates/Insert", Function(r) Body(r, Function(o) NumberReply(CLng(Query(r.Db, "INSERT INTO sys_EmailTemplates (emt_id, emt_name, emt_subject, emt_variabiles, emt_body) " &
                                                                                                 "SELECT IFNULL(MAX(emt_id), 0) + 1, @n, @s, @v, @b FROM sys_EmailTemplates; SELECT MAX(emt_id) FROM sys_EmailTemplates",
@@ -77,18 +76,34 @@ Public Module RoutesPush
                     "@v1", CDec(p("dv_v1")), "@value1", CDec(p("dv_value1")), "@dvmd", DbText(CDate(p("dv_md_date"))), "@md", DbText(md))
     End Function
 
-    ''' <summary>Inserts the program's inventory or updates the one with its dpp_ID (a row marked deleted comes back). Returns the rows written.</summary>
+    ''' <summary>
+    ''' The inventory of a channel between two days: ChID a MyTSp channel (the schedule screen), or a
+    ''' station's channel as "UniqueID|id" (the push), the MyTSp channel whose ch_link_id it is, whose
+    ''' programs still standing are given.
+    ''' </summary>
+    Private Function InventoryGet(r As ApiRequest) As String
+        Dim ch As Long
+        Dim sql = "SELECT what || inv_id AS ID, * FROM tblScheduleInventory WHERE so_date BETWEEN @d1 AND @d2 AND "
+        If Long.TryParse(r.Value("ChID"), ch) Then
+            sql &= "so_ch_id = @ch"
+        Else
+            sql &= "what = 'P' AND so_status >= 0 AND so_ch_id IN (SELECT ch_ID FROM tblChannels WHERE ch_link_id = @ch)"
+        End If
+        Return DataSetReply(Query(r.Db, sql & " ORDER BY so_dpp_hmin, inv_id", "@ch", If(ch <> 0, CObj(ch), r.Value("ChID")), "@d1", r.Int("DateStart"), "@d2", r.Int("DateEnd")))
+    End Function
+
+    ''' <summary>Inserts a program's inventory or updates the one with its dpp_ID (a row marked deleted comes back). Returns the rows written.</summary>
     Private Function SaveInventory(r As ApiRequest, p As JObject) As Integer
-        Dim day = CDate(p("dpp_date"))
-        Dim names = {"cy_MyTSp_link_id", "cy_ID", "ch_MyTSp_link_id", "ch_ID", "dpp_prog", "dpphmin", "dpp_hmin", "dpphmax", "dpp_hmax", "ch_name",
-                     "dpp_ispremium", "dpp_ispremiumvalue", "dpb_timelimit", "cm_splg", "delta", "TimebandS", "TimebandE", "Timeband"}
-        Dim values As New List(Of Object) From {"@so_dpp_ID", CStr(p("dpp_ID")), "@dpp_date", DbText(day), "@so_dateticks", day.Date.Ticks}
-        For Each n In names
-            values.Add("@" & n) : values.Add(CType(p(n), JValue)?.Value)
-        Next
-        Dim cols = {"so_dpp_ID", "dpp_date", "so_dateticks"}.Concat(names).ToList()
-        Return Exec(r.Db, $"INSERT INTO tblScheduleInventory ({String.Join(", ", cols)}, so_deleted, so_md_date) VALUES ({String.Join(", ", cols.Select(Function(c) "@" & c))}, 0, datetime('now', 'localtime')) " &
-                    $"ON CONFLICT (so_dpp_ID) DO UPDATE SET {String.Join(", ", cols.Skip(1).Select(Function(c) $"{c} = excluded.{c}"))}, so_deleted = 0, so_md_date = excluded.so_md_date", values.ToArray())
+        Dim n = Exec(r.Db, "INSERT INTO tblScheduleInventory (what, so_ch_id, so_date, so_cy_id, so_dpp_ID, so_dpp_prog, so_dpphmin, so_dpphmax, so_dpp_hmin, so_delta, so_Timeband, so_status, dpp_ispremium, cm_splg) " &
+                     "VALUES ('P', @ch, @date, @cy, @dpp, @prog, @hmin, @hmax, @hminf, @delta, @tb, 0, @prem, @splg) ON CONFLICT (so_dpp_ID) WHERE what = 'P' DO UPDATE SET " &
+                     "so_ch_id = excluded.so_ch_id, so_date = excluded.so_date, so_cy_id = excluded.so_cy_id, so_dpp_prog = excluded.so_dpp_prog, so_dpphmin = excluded.so_dpphmin, " &
+                     "so_dpphmax = excluded.so_dpphmax, so_dpp_hmin = excluded.so_dpp_hmin, so_delta = excluded.so_delta, so_Timeband = excluded.so_Timeband, so_status = 0, " &
+                     "dpp_ispremium = excluded.dpp_ispremium, cm_splg = excluded.cm_splg",
+                     "@ch", CInt(p("ch_MyTSp_link_id")), "@date", CDate(p("dpp_date")).Date.Ticks, "@cy", CInt(p("cy_MyTSp_link_id")), "@dpp", CStr(p("dpp_ID")),
+                     "@prog", If(CStr(p("dpp_prog")), ""), "@hmin", If(CStr(p("dpphmin")), ""), "@hmax", If(CStr(p("dpphmax")), ""), "@hminf", CLng(p("dpp_hmin")),
+                     "@delta", CInt(p("delta")), "@tb", If(CStr(p("Timeband")), ""), "@prem", CInt(p("dpp_ispremium")), "@splg", CInt(p("cm_splg")))
+        Exec(r.Db, "UPDATE tblScheduleInventory SET so_id = inv_id WHERE what = 'P' AND so_dpp_ID = @dpp", "@dpp", CStr(p("dpp_ID")))
+        Return n
     End Function
 
     Private Function DbText(d As Date) As String

@@ -24,7 +24,7 @@ Public Class PushTests
     ''' <summary>A new station channel linked to itself in MyTSp, with two spots, a premium and a program a day.</summary>
     Private Shared Function StationChannel(ByVal name As String, ByVal firstDay As Date, ByVal statuses As Integer()) As LibEnms.obChIdName
         Dim id = CStr(Exec("INSERT INTO tblChannels (ch_name, ch_status) VALUES (@p0, 0); SELECT CAST(last_insert_rowid() AS TEXT)", name))
-        Exec("UPDATE tblChannels SET ch_MyTSp_link_id = ch_ID WHERE ch_name = @p0", name)
+        Exec("UPDATE tblChannels SET ch_MyTSp_link_id = ch_ID, ch_link_id = '7|' || ch_ID WHERE ch_name = @p0", name)
         For i = 0 To statuses.Length - 1
             Dim d = firstDay.AddDays(i).Ticks
             For k = 1 To 2
@@ -74,7 +74,7 @@ Public Class PushTests
         Assert.Equal({50D, 51D, 52D}, premiums.Select(Function(r) CDec(r("dv_value1"))).OrderBy(Function(v) v).ToArray())
         Assert.Equal(3, Rows(forIntegration.Schedule_GetInventory_API(ApiRoot, first.Ticks, first.AddDays(2).Ticks, $"{uid}|{a.chID}")).Length)
         Dim inventoryB = Rows(forIntegration.Schedule_GetInventory_API(ApiRoot, first.Ticks, first.AddDays(2).Ticks, $"{uid}|{b.chID}"))
-        Assert.Equal({first.Ticks, first.AddDays(1).Ticks}, inventoryB.Select(Function(r) CLng(r("so_dateticks"))).OrderBy(Function(v) v).ToArray())
+        Assert.Equal({first.Ticks, first.AddDays(1).Ticks}, inventoryB.Select(Function(r) CLng(r("so_date"))).OrderBy(Function(v) v).ToArray())
 
         ' One channel-day deleted: its spots and its status go.
         Assert.True(push.RunPushToMyTSpDeleteChDate(Cs, ApiRoot, a.chID, a.chName, first.Ticks, "1", "test", "", "") > 0)
