@@ -1,17 +1,14 @@
-' Stand-in for the two services of the web API root that 008_LibP calls without a token:
+' Stand-in for the newsletter service of the web API root that 008_LibP calls without a token:
 '   GET  api/appNewsletter.aspx?s=APP&c=COMPANY|USER_ID[&e=EMAIL]&a=check|add|delete
 '        the newsletter subscription of a user of an application; answers {"Result":n,"Response":"..."}
 '        (check: 1 and the e-mail when subscribed, else 0; add: 1; delete: 1, or 0 when there was none).
-'   POST api/updatesoftwareversion.aspx  a JSON body {LicenceSerial, UserName, Ver_app, Ver_db, update_online}:
-'        the versions a program reports; answers OK.
-' Tables: db/mytspdatabase/tables/webapi_libp.sql.
+' Table: db/mytspdatabase/tables/webapi_libp.sql. LibP's version report (api/updatesoftwareversion.aspx)
+' is the one of 010, in Routes.Session.vb.
 Public Module RoutesLibP
 
     Public Sub Register()
         Add("GET", "api/appNewsletter.aspx", AddressOf AppNewsletter)
-        Add("POST", "api/updatesoftwareversion.aspx", AddressOf UpdateSoftwareVersion)
         Anonymous.Add("api/appNewsletter.aspx")
-        Anonymous.Add("api/updatesoftwareversion.aspx")
     End Sub
 
     Private Function AppNewsletter(r As ApiRequest) As String
@@ -34,14 +31,6 @@ Public Module RoutesLibP
                 Throw New ArgumentException("a must be check, add or delete")
         End Select
         Return JsonConvert.SerializeObject(New With {.Result = res, .Response = text})
-    End Function
-
-    Private Function UpdateSoftwareVersion(r As ApiRequest) As String
-        Dim v = JsonConvert.DeserializeObject(Of Dictionary(Of String, String))(r.Body)
-        Dim f = Function(k As String) If(v.ContainsKey(k), v(k), "")
-        Exec(r.Db, "INSERT INTO sys_SoftwareVersions (sv_serial, sv_user, sv_ver_app, sv_ver_db, sv_update_online) VALUES (@s, @u, @a, @d, @o)",
-             "@s", f("LicenceSerial"), "@u", f("UserName"), "@a", f("Ver_app"), "@d", f("Ver_db"), "@o", f("update_online"))
-        Return "OK"
     End Function
 
 End Module

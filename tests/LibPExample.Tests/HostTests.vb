@@ -332,12 +332,12 @@ Public Class HostTests
 
     Public Sub VersionReport()
         Dim dan As CUser = LogIn("dan", "Dan#2024")
-        Dim before As Integer = CInt(Exec("SELECT count(*) FROM sys_SoftwareVersions WHERE sv_user = 'dan'"))
+        Dim before As Integer = CInt(Exec("SELECT count(*) FROM sys_SoftwareVersionsOnline"))
         Host.ReportVersion(dan)
         Assert.StartsWith("Client: " & Application.ProductVersion & " | ", CStr(Exec("SELECT dbu_info2 FROM sys_dbUsers WHERE dbu_ID = 'usr-dan'")))
         Dim n As Integer = before
         For i As Integer = 1 To 50
-            n = CInt(Exec("SELECT count(*) FROM sys_SoftwareVersions WHERE sv_user = 'dan'"))
+            n = CInt(Exec("SELECT count(*) FROM sys_SoftwareVersionsOnline"))
             If n > before Then Exit For
             Threading.Thread.Sleep(200)
         Next
