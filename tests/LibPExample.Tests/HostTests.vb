@@ -288,6 +288,11 @@ Public Class HostTests
         ' Reports (3): his 0 is not overridden by the role's 1
         Assert.False(dan.GetAreaAcc(3, CUser.nLvlSELECT, ""))
         Assert.Contains("select on channels " & tvOne & ", " & tvTwo, Host.Rights(dan))
+        ' the per-channel table ##C_<user> of all his channels: select on both, insert on TV One alone
+        Assert.True(dan.FillActualChannelsRights(2, CUser.nLvlSELECT))
+        Assert.False(dan.FillActualChannelsRights(2, CUser.nLvlINSERT))
+        Assert.False(dan.AccessAllChanels)
+        Assert.Equal(1, CInt(Exec("SELECT count(*) FROM ""##C_usr-dan"" WHERE uch_acc = 1")))
     End Sub
 
     Public Sub DefaultChannel()
