@@ -1,7 +1,7 @@
 ' Stand-in for the DevExpress.XtraBars sub-menus, editor items and popup containers (not to be had
 ' here): a sub item is a drop-down button of its links' items; an edit item is a caption and a text
 ' box whose EditValue is posted (EditValueChanged) on Enter or on leaving the box; a popup container
-' shows its controls in a drop-down under the button whose DropDownControl it is.
+' shows its controls in a window under the button whose DropDownControl it is.
 Namespace DevExpress.XtraBars
 
     Public Class BarSubItem
@@ -57,7 +57,7 @@ Namespace DevExpress.XtraBars
 
     Public Class PopupControlContainer
         Inherits DevExpress.XtraEditors.PanelControl
-        Private mDrop As ToolStripDropDown
+        Private mHost As Form
         Public Event BeforePopup As System.ComponentModel.CancelEventHandler
         Public Property Manager As BarManager
 
@@ -67,20 +67,33 @@ Namespace DevExpress.XtraBars
             container.Add(Me)
         End Sub
 
-        ''' <summary>Shows the container under a point of owner, after BeforePopup (which may cancel it).</summary>
+        ''' <summary>Shows the container in a borderless window under a point of owner, after BeforePopup (which may cancel it); it stays until HidePopup.</summary>
         Public Sub ShowPopup(ByVal owner As Control, ByVal pt As Point)
             Dim e As New System.ComponentModel.CancelEventArgs
             RaiseEvent BeforePopup(Me, e)
             If e.Cancel Then Return
-            Parent?.Controls.Remove(Me)
+            If mHost Is Nothing Then
+                mHost = New Form With {.FormBorderStyle = FormBorderStyle.None, .ShowInTaskbar = False, .StartPosition = FormStartPosition.Manual, .ClientSize = Size}
+                Parent?.Controls.Remove(Me)
+                Dock = DockStyle.Fill
+                mHost.Controls.Add(Me)
+            End If
             Visible = True
-            mDrop = New ToolStripDropDown With {.Padding = Padding.Empty}
-            mDrop.Items.Add(New ToolStripControlHost(Me) With {.Margin = Padding.Empty, .AutoSize = False, .Size = Size})
-            mDrop.Show(owner, pt)
+            mHost.Location = owner.PointToScreen(pt)
+            If Not mHost.Visible Then mHost.Show(owner.FindForm())
         End Sub
 
         Public Sub HidePopup()
-            If mDrop IsNot Nothing AndAlso mDrop.Visible Then mDrop.Close()
+            If mHost IsNot Nothing Then mHost.Hide()
+        End Sub
+
+        Protected Overrides Sub Dispose(disposing As Boolean)
+            If disposing AndAlso mHost IsNot Nothing Then
+                mHost.Controls.Remove(Me)
+                mHost.Dispose()
+                mHost = Nothing
+            End If
+            MyBase.Dispose(disposing)
         End Sub
     End Class
 
