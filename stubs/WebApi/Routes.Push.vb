@@ -1,0 +1,112 @@
+' Stand-in for the MyTSp web API (see Server.vb): the routes 003's clsMyTSP_push and the station-side
+' schedule functions of forIntegration call (spots read and deleted, channel-days and their status,
+' deal premiums, program inventory), on tblSchedule, tblDaysStatus, tblDealPremium and
+' tblScheduleInventory. Days are DateTime ticks; a range's end day is included.
+Imports Newtonsoft.Json.Linq
+
+Public Module RoutesPush
+    Private Const TicksPerDay As Long = 864000000000L
+
+    Public Sub Register()
+        ' Schedule_Get_API, Schedule_Delete_API, Schedule_DeleteChDate_API
+        Add("GET", "Schedule", Function(r) DataSetReply(Query(r.Db, "SELECT * FROM tblSchedule WHERE cm_ch_ID = @ch AND cm_date >= @s AND cm_date < @e ORDER BY cm_date, sch_ID",
+                                                              "@ch", r.Value("ChID"), "@s", r.Int("DateStart"), "@e", r.Int("DateEnd") + TicksPerDay)))
+        Add("DELETE", "Schedule/{id}", Function(r) NumberReply(Exec(r.Db, "DELETE FROM tblSchedule WHERE sch_ID = @id", "@id", r.Int("id"))))
+        Add("POST", "Schedule/DeleteChDate", Function(r) Body(r, Function(o) NumberReply(Exec(r.Db, "DELETE FROM tblSchedule WHERE cm_ch_ID = @ch AND cm_date >= @d AND cm_date < @d + @day",
+                                                                                               "@ch", CStr(o("cm_ch_ID")), "@d", CLng(o("cm_date")), "@day", TicksPerDay))))
+        ' DaysStatus_Set_API, DaysStatus_Get_API, DaysStatus_DeleteChDate_API
+        Add("POST", "DaysStatus", Function(r) Body(r, Function(o) NumberReply(Exec(r.Db, "INSERT INTO tblDaysStatus (di_ch_id, di_dateticks, di_status, di_freezedateticks, di_md_date) " &
+                                                                                    "VALUES (@ch, @d, @st, @fr, datetime('now', 'localtime')) ON CONFLICT (di_ch_id, di_dateticks) DO UPDATE SET " &
+                                                                                    "di_status = excluded.di_status, di_freezedateticks = excluded.di_freezedateticks, di_md_date = excluded.di_md_date",
+                                                                                    "@ch", CInt(o("di_ch_id")), "@d", CLng(o("di_dateticks")), "@st", CInt(o("di_status")), "@fr", CLng(o("di_freezedateticks"))))))
+        Add("POST", "DaysStatus/Get", AddressOf DaysStatusGet)
+        Add("POST", "DaysStatus/DeleteChDate", Function(r) Body(r, Function(o) NumberReply(Exec(r.Db, "DELETE FROM tblDaysStatus WHERE di_ch_id = @ch AND di_dateticks = @d",
+                                                                                                 "@ch", CInt(o("di_ch_id")), "@d", CLng(o("di_dateticks"))))))
+        ' Schedule_GetDealPremium_API, ScheduleDealPremium_InsetUpdate(Table)_API, _Delete_API, _DeleteMany_API
+        Add("GET", "DealPremium", Function(r) DataSetReply(Query(r.Db, "SELECT * FROM tblDealPremium WHERE de_ch_ID = @ch AND (@cy = '' OR de_cy_ID = @cy) ORDER BY premium_ID",
+                                                                 "@ch", r.Value("ChID"), "@cy", r.Value("CyID"))))
+        Add("POST", "DealPremium/PostDealPremium", Function(r) Body(r, Function(o) NumberReply(o("dealPremiums").Sum(Function(p) SavePremium(r, CType(p, JObject))))))
+        Add("POST", "DealPremium", Function(r) Body(r, Function(o) NumberReply(SavePremium(r, o))))
+        Add("POST", "DealPremium/DeleteMany", Function(r) NumberReply(JArray.Parse(r.Body).Sum(Function(id) Exec(r.Db, "DELETE FROM tblDealPremium WHERE premium_ID = @id", "@id", CLng(id)))))
+        Add("DELETE", "DealPremium/{id}", Function(r) NumberReply(Exec(r.Db, "DELETE FROM tblDealPremium WHERE premium_ID = @id", "@id", r.Int("id"))))
+        ' Schedule_GetInventory_API, ScheduleInventory_InsetUpdate(Table)_API, _MarkAsDel_API, _DeleteOld_API
+        Add("GET", "ScheduleInventory", AddressOf InventoryGet)
+        Add("POST", "ScheduleInventory/PostInventory", Function(r) Body(r, Function(o) NumberReply(o("inventory").Sum(Function(p) SaveInventory(r, CType(p, JObject))))))
+        Add("POST", "ScheduleInventory", Function(r) Body(r, Function(o) NumberReply(SaveInventory(r, o))))
+        Add("GET", "ScheduleInventory/MarkAsDel", Function(r) NumberReply(Exec(r.Db, "UPDATE tblScheduleInventory SET so_status = -1 WHERE what = 'P' AND so_id = @id", "@id", r.Int("ID"))))
+        Add("DELETE", "ScheduleInventory/ScheduleInventory_DeleteOld", Function(r) NumberReply(Exec(r.Db, "DELETE FROM tblScheduleInventory WHERE what = 'P' AND (so_status = -1 OR so_date < @today)", "@today", Date.Today.Ticks)))
+        ' 003 forEmails: EmailTemplate_Insert_API (answers the new id), EmailTemplate_Update_API, DeleteEmailTemplate_API
+        Add("POST", "Email/Templates/Insert", Function(r) Body(r, Function(o) NumberReply(CLng(Query(r.Db, "INSERT INTO sys_EmailTemplates (emt_id, emt_name, emt_subject, emt_variabiles, emt_body) " &
+                                                                                                "SELECT IFNULL(MAX(emt_id), 0) + 1, @n, @s, @v, @b FROM sys_EmailTemplates; SELECT MAX(emt_id) FROM sys_EmailTemplates",
+                                                                                                "@n", CStr(o("emt_name")), "@s", CStr(o("emt_subject")), "@v", If(CStr(o("emt_variabiles")), ""), "@b", CStr(o("emt_body"))).Rows(0)(0)))))
+        Add("POST", "Email/Templates/Update", Function(r) Body(r, Function(o) NumberReply(Exec(r.Db, "UPDATE sys_EmailTemplates SET emt_name = @n, emt_subject = @s, emt_variabiles = @v, emt_body = @b WHERE emt_id = @id",
+                                                                                                "@id", CInt(o("emt_id")), "@n", CStr(o("emt_name")), "@s", CStr(o("emt_subject")), "@v", If(CStr(o("emt_variabiles")), ""), "@b", CStr(o("emt_body"))))))
+        Add("GET", "Email/Templates/Delete/{id}", Function(r) NumberReply(Exec(r.Db, "DELETE FROM sys_EmailTemplates WHERE emt_id = @id", "@id", r.Int("id"))))
+    End Sub
+
+    Private Function Body(r As ApiRequest, f As Func(Of JObject, String)) As String
+        Return f(JObject.Parse(r.Body))
+    End Function
+
+    ''' <summary>Channel-days of the channels asked for between two days, with their status.</summary>
+    Private Function DaysStatusGet(r As ApiRequest) As String
+        Dim o = JObject.Parse(r.Body)
+        Dim ids = String.Join(",", o("ar_ch_IDs").Select(Function(i) CLng(i).ToString()))
+        Return DataSetReply(Query(r.Db, $"SELECT d.di_ch_id, c.ch_name, d.di_dateticks, d.di_status, d.di_freezedateticks, d.di_md_date FROM tblDaysStatus d " &
+                                  $"LEFT JOIN tblChannels c ON c.ch_ID = d.di_ch_id WHERE d.di_ch_id IN ({ids}) AND d.di_dateticks BETWEEN @s AND @e ORDER BY d.di_dateticks, d.di_ch_id",
+                                  "@s", CLng(o("di_dateticks_start")), "@e", CLng(o("di_dateticks_end"))))
+    End Function
+
+    ''' <summary>
+    ''' Inserts the premium or updates the one with its dv_ID; with Check_md_date a stored premium whose
+    ''' premium_md_date is later than the one posted stays. Returns the rows written.
+    ''' </summary>
+    Private Function SavePremium(r As ApiRequest, p As JObject) As Integer
+        Dim dvID = CStr(p("dv_ID"))
+        Dim md = CDate(p("premium_md_date"))
+        If p.Value(Of Boolean?)("Check_md_date").GetValueOrDefault() Then
+            Dim stored = Query(r.Db, "SELECT premium_md_date FROM tblDealPremium WHERE dv_ID = @id", "@id", dvID)
+            If stored.Rows.Count > 0 AndAlso Not IsDBNull(stored.Rows(0)(0)) AndAlso CDate(stored.Rows(0)(0)) > md Then Return 0
+        End If
+        Return Exec(r.Db, "INSERT INTO tblDealPremium (dv_ID, dv_de_ID, de_ch_ID, de_cy_ID, cy_MyTSp_link_id, dv_v1, dv_value1, dv_md_date, premium_md_date) " &
+                    "VALUES (@id, @de, @ch, @cy, @link, @v1, @value1, @dvmd, @md) ON CONFLICT (dv_ID) DO UPDATE SET dv_de_ID = excluded.dv_de_ID, de_ch_ID = excluded.de_ch_ID, " &
+                    "de_cy_ID = excluded.de_cy_ID, cy_MyTSp_link_id = excluded.cy_MyTSp_link_id, dv_v1 = excluded.dv_v1, dv_value1 = excluded.dv_value1, " &
+                    "dv_md_date = excluded.dv_md_date, premium_md_date = excluded.premium_md_date",
+                    "@id", dvID, "@de", CStr(p("dv_de_ID")), "@ch", CStr(p("de_ch_ID")), "@cy", CStr(p("de_cy_ID")), "@link", CInt(p("cy_MyTSp_link_id")),
+                    "@v1", CDec(p("dv_v1")), "@value1", CDec(p("dv_value1")), "@dvmd", DbText(CDate(p("dv_md_date"))), "@md", DbText(md))
+    End Function
+
+    ''' <summary>
+    ''' The inventory of a channel between two days: ChID a MyTSp channel (the schedule screen), or a
+    ''' station's channel as "UniqueID|id" (the push), the MyTSp channel whose ch_link_id it is, whose
+    ''' programs still standing are given.
+    ''' </summary>
+    Private Function InventoryGet(r As ApiRequest) As String
+        Dim ch As Long
+        Dim sql = "SELECT what || inv_id AS ID, * FROM tblScheduleInventory WHERE so_date BETWEEN @d1 AND @d2 AND "
+        If Long.TryParse(r.Value("ChID"), ch) Then
+            sql &= "so_ch_id = @ch"
+        Else
+            sql &= "what = 'P' AND so_status >= 0 AND so_ch_id IN (SELECT ch_ID FROM tblChannels WHERE ch_link_id = @ch)"
+        End If
+        Return DataSetReply(Query(r.Db, sql & " ORDER BY so_dpp_hmin, inv_id", "@ch", If(ch <> 0, CObj(ch), r.Value("ChID")), "@d1", r.Int("DateStart"), "@d2", r.Int("DateEnd")))
+    End Function
+
+    ''' <summary>Inserts a program's inventory or updates the one with its dpp_ID (a row marked deleted comes back). Returns the rows written.</summary>
+    Private Function SaveInventory(r As ApiRequest, p As JObject) As Integer
+        Dim n = Exec(r.Db, "INSERT INTO tblScheduleInventory (what, so_ch_id, so_date, so_cy_id, so_dpp_ID, so_dpp_prog, so_dpphmin, so_dpphmax, so_dpp_hmin, so_delta, so_Timeband, so_status, dpp_ispremium, cm_splg) " &
+                     "VALUES ('P', @ch, @date, @cy, @dpp, @prog, @hmin, @hmax, @hminf, @delta, @tb, 0, @prem, @splg) ON CONFLICT (so_dpp_ID) WHERE what = 'P' DO UPDATE SET " &
+                     "so_ch_id = excluded.so_ch_id, so_date = excluded.so_date, so_cy_id = excluded.so_cy_id, so_dpp_prog = excluded.so_dpp_prog, so_dpphmin = excluded.so_dpphmin, " &
+                     "so_dpphmax = excluded.so_dpphmax, so_dpp_hmin = excluded.so_dpp_hmin, so_delta = excluded.so_delta, so_Timeband = excluded.so_Timeband, so_status = 0, " &
+                     "dpp_ispremium = excluded.dpp_ispremium, cm_splg = excluded.cm_splg",
+                     "@ch", CInt(p("ch_MyTSp_link_id")), "@date", CDate(p("dpp_date")).Date.Ticks, "@cy", CInt(p("cy_MyTSp_link_id")), "@dpp", CStr(p("dpp_ID")),
+                     "@prog", If(CStr(p("dpp_prog")), ""), "@hmin", If(CStr(p("dpphmin")), ""), "@hmax", If(CStr(p("dpphmax")), ""), "@hminf", CLng(p("dpp_hmin")),
+                     "@delta", CInt(p("delta")), "@tb", If(CStr(p("Timeband")), ""), "@prem", CInt(p("dpp_ispremium")), "@splg", CInt(p("cm_splg")))
+        Exec(r.Db, "UPDATE tblScheduleInventory SET so_id = inv_id WHERE what = 'P' AND so_dpp_ID = @dpp", "@dpp", CStr(p("dpp_ID")))
+        Return n
+    End Function
+
+    Private Function DbText(d As Date) As String
+        Return d.ToString("yyyy-MM-dd HH:mm:ss.fff", Globalization.CultureInfo.InvariantCulture)
+    End Function
+End Module
