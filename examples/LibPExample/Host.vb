@@ -103,17 +103,17 @@ Public Module Host
     ''' <summary>The newsletter service of the web API (appNewsletter.aspx): "check", "add" or "delete".</summary>
     Public Function Newsletter(ByVal u As CUser, ByVal action As String, Optional ByVal email As String = "") As CUser.clsResponse
         If u.MyTS_apiRoot = "" Then u.MyTS_apiRoot = u.MyTS_apiRoot_Get()
+        Dim url As String = u.MyTS_apiRoot & "/api/appNewsletter.aspx"
+        Dim company As String = u.appNewsletter_Company() & "|" & u.dbu_ID
         Select Case action
-            Case "add" : Return u.RunNowappNewsletterSubscription_Add(AppName, email)
-            Case "delete"
-                Dim company = u.appNewsletter_Company() & "|" & u.dbu_ID
-                Return u.RunappNewsletterSubscription_Delete(u.MyTS_apiRoot & "/api/appNewsletter.aspx", AppName, company)
-            Case Else : Return u.RunNowappNewsletterSubscription_Check(AppName)
+            Case "add" : Return u.RunappNewsletterSubscription_Add(url, AppName, email, company)
+            Case "delete" : Return u.RunappNewsletterSubscription_Delete(url, AppName, company)
+            Case Else : Return u.RunappNewsletterSubscription_Check(url, AppName, company)
         End Select
     End Function
 
     ''' <summary>Reports the program's and the database's versions (updatesoftwareversion.aspx) and keeps the client's in the user row.</summary>
-    Public Sub ReportVersion(ByVal u As CUser)
+    Public Function ReportVersion(ByVal u As CUser) As String
         If u.MyTS_apiRoot = "" Then u.MyTS_apiRoot = u.MyTS_apiRoot_Get()
         Dim dbVersion As String
         Using cmd As New SqlClient.SqlCommand("SELECT dbinf_ver FROM sys_dbVersion", u.Conn)
@@ -121,5 +121,6 @@ Public Module Host
         End Using
         u.SaveAppVersion(Application.ProductVersion, "Client")
         u.UpdateVersionOnline(u.GetLserial(), Application.ProductVersion, dbVersion, u.ULogginName)
-    End Sub
+        Return String.Format("Reported: program {0}, database {1}.", Application.ProductVersion, dbVersion)
+    End Function
 End Module
