@@ -1,8 +1,8 @@
 ' Stand-in for the MyTSp web API: the routes of the schedule screen (009 frmSchedule and the screens
 ' it opens, through 003 forIntegration / forEmails): the spots of a channel-day (pushed in through
-' Routes.ScheduleMediaPlans.vb), the days' status push, the filter lists, change requests,
-' inventory and the e-mail address book. Tables: db/mytspdatabase/tables/schedule_spots.sql,
-' schedule_requests.sql, schedule.sql.
+' Routes.ScheduleMediaPlans.vb, the days' status and inventory through Routes.Push.vb), the filter
+' lists, change requests, an inventory spot's removal and the e-mail address book. Tables:
+' db/mytspdatabase/tables/schedule_spots.sql, schedule_requests.sql, schedule.sql.
 Imports Newtonsoft.Json.Linq
 
 Public Module RoutesSchedule
@@ -11,8 +11,6 @@ Public Module RoutesSchedule
         ' 003 Schedule_View_API, Schedule_ReadDataPriceIndex_API
         Add("POST", "Schedule/View", AddressOf ScheduleView)
         Add("GET", "Schedule/ReadDataPriceIndex", AddressOf PriceIndex)
-        ' 003 DaysStatus_Set_API: the pushed days' status (DaysStatus/GetOne: Routes.ScheduleMediaPlans.vb)
-        Add("POST", "DaysStatus", Function(r) NumberReply(SetDayStatus(r.Db, JObject.Parse(r.Body))))
         ' 003 Advertisers_Get_AdvertisersGroups_API, Advertisers_Get_Advertisers_API, Campaigns_Get_API
         Add("GET", "Advertiser/AdvertisersGroups", Function(r) FilterList(r, "cln_ID", "cln_name"))
         Add("GET", "Advertiser/Advertisers", Function(r) FilterList(r, "ct_cl_ID", "cl_name"))
@@ -25,19 +23,12 @@ Public Module RoutesSchedule
         Add("POST", "ScheduleRequests/Delete", AddressOf RequestDelete)
         Add("GET", "ScheduleRequests/GetForChannel", Function(r) DataSetReply(Query(r.Db, "SELECT * FROM tblScheduleRequests WHERE schr_what = @what AND schr_date = @date AND schr_ch_id = @ch ORDER BY schr_id",
                                                                                    "@what", r.Int("schr_what"), "@date", r.Int("schr_date"), "@ch", r.Int("schr_ch_id"))))
-        ' 003 Schedule_GetInventory_API, ScheduleInventory_DeleteSpot_API
-        Add("GET", "ScheduleInventory", AddressOf Inventory)
+        ' 003 ScheduleInventory_DeleteSpot_API (the inventory read, ScheduleInventory, is in Routes.Push.vb)
         Add("GET", "ScheduleInventory/DeleteSpot", Function(r) NumberReply(Exec(r.Db, "DELETE FROM tblScheduleInventory WHERE inv_id = @id AND what = 'S'", "@id", r.Int("inv_id"))))
         ' 003 forEmails GetEmails_API / CheckEmail_API (the same route), SaveEmail_API
         Add("POST", "Email/CheckEmail", AddressOf CheckEmail)
         Add("POST", "Email/SaveEmail", AddressOf SaveEmail)
     End Sub
-
-    Private Function SetDayStatus(ByVal db As SqliteConnection, ByVal o As JObject) As Integer
-        Return Exec(db, "INSERT INTO tblDaysStatus (di_ch_id, di_dateticks, di_status, di_freezedateticks) VALUES (@ch, @d, @st, @fr) " &
-                    "ON CONFLICT(di_ch_id, di_dateticks) DO UPDATE SET di_status = excluded.di_status, di_freezedateticks = excluded.di_freezedateticks, di_md_date = strftime('%Y-%m-%d %H:%M:%f','now','localtime')",
-                    "@ch", o.Value(Of Integer)("di_ch_id"), "@d", o.Value(Of Long)("di_dateticks"), "@st", o.Value(Of Integer)("di_status"), "@fr", o.Value(Of Long)("di_freezedateticks"))
-    End Function
 
     ''' <summary>The spots of a channel-day for a company (0: all), narrowed by advertiser group, advertiser and campaign; InMP marks a spot of a media plan.</summary>
     Private Function ScheduleView(ByVal r As ApiRequest) As String
@@ -92,12 +83,6 @@ Public Module RoutesSchedule
         Dim o = JObject.Parse(r.Body)
         Return NumberReply(Exec(r.Db, "DELETE FROM tblScheduleRequests WHERE schr_cy_id = @cy AND schr_date = @d AND schr_ch_id = @ch AND schr_what = @what",
                                 "@cy", o.Value(Of Integer)("m_schr_cy_id"), "@d", o.Value(Of Long)("m_schr_date"), "@ch", o.Value(Of Integer)("m_schr_ch_id"), "@what", o.Value(Of Integer)("m_schr_what")))
-    End Function
-
-    ''' <summary>The sold-out programmes (ID P&lt;inv_id&gt;) and their spots (ID S&lt;inv_id&gt;, ParentID the programme's ID) of a channel over the days.</summary>
-    Private Function Inventory(ByVal r As ApiRequest) As String
-        Return DataSetReply(Query(r.Db, "SELECT what || inv_id AS ID, * FROM tblScheduleInventory WHERE so_ch_id = @ch AND so_date BETWEEN @d1 AND @d2 ORDER BY so_dpp_hmin, inv_id",
-                                  "@ch", r.Int("ChID"), "@d1", r.Int("DateStart"), "@d2", r.Int("DateEnd")))
     End Function
 
     ''' <summary>With an address: how many times the user holds it for the media group (a bare number); without: the user's addresses for it.</summary>
