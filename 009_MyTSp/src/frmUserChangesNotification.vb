@@ -137,9 +137,10 @@ Public Class frmUserChangesNotification
 
     Private Sub barSendTest_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles barSendTest.ItemClick
 
-        ' mBodyToSend stays empty until View has merged the template.
+        ' mBodyToSend stays empty until View has merged the template; nothing is sent before.
         If IsDBNullOrNothingOrEmpty(mBodyToSend) Then
             MyMsgBox("Missing Body", MsgBoxStyle.Critical)
+            Return
         End If
         If MyMsgBox("Sent TEST email?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = vbNo Then
             Return
@@ -162,6 +163,7 @@ Public Class frmUserChangesNotification
     Private Sub barSend_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles barSend.ItemClick
         If IsDBNullOrNothingOrEmpty(mBodyToSend) Then
             MyMsgBox("Missing Body", MsgBoxStyle.Critical)
+            Return
         End If
         If Not IsDatasetUsableAndTableIndexWithRecords(mDS, 0) Then
             MyMsgBox("No recipients!", MsgBoxStyle.Critical)
@@ -312,7 +314,7 @@ Public Class frmUserChangesNotification
                                 ' integer, otherwise the release date check is skipped.
                                 Dim intDB As Integer = Convert.ToInt32(mParse)
 
-                                If mStep + 1 <= mAllLines.Length Then
+                                If mStep + 1 <= mAllLines.Length - 1 Then
                                     mNextLine = mAllLines(mStep + 1)
                                     If LineType(mNextLine) = 3 Then 'date = changes
                                         mStep = mStep + 1

@@ -154,6 +154,7 @@ Namespace DevExpress.XtraBars
         Public Property ActAsDropDown As Boolean
         Public Property ButtonStyle As BarButtonStyle
         Public Property DropDownControl As PopupControlContainer
+        Public ReadOnly Property ItemAppearance As New BarItemAppearances
 
         Protected Overrides Sub OnClick()
             If DropDownControl Is Nothing Then

@@ -47,6 +47,7 @@ Namespace DevExpress.XtraRichEdit
         End Sub
 
         Public ReadOnly Property Options As New RichEditControlOptions
+        Public Property MenuManager As Object
         Public ReadOnly Property Document As New Document
 
         ''' <summary>The document as HTML; setting it loads a new document (DocumentLoaded, or

@@ -10,9 +10,10 @@ Partial Public Class StartTests
 
     ''' <summary>
     ''' Runs work; a modal T that opens meanwhile gets answer (run outside the timer's tick), any other
-    ''' modal form (the program's message boxes) is closed and its texts kept in messages.
+    ''' modal form (the program's message boxes) is closed, or with yes answered Yes where it asks, and its
+    ''' texts kept in messages.
     ''' </summary>
-    Private Shared Sub Answering(Of T As Form)(ByVal work As Action, ByVal messages As List(Of String), ByVal answer As Action(Of T))
+    Private Shared Sub Answering(Of T As Form)(ByVal work As Action, ByVal messages As List(Of String), ByVal answer As Action(Of T), Optional ByVal yes As Boolean = False)
         Dim done As New HashSet(Of Form)
         Using tm As New Timer With {.Interval = 300}
             AddHandler tm.Tick, Sub()
@@ -23,7 +24,8 @@ Partial Public Class StartTests
                                             f.BeginInvoke(Sub() answer(CType(f, T)))
                                         Else
                                             messages.Add(String.Join(" ", AllTexts(f)))
-                                            f.Close()
+                                            Dim yesButton = f.Controls.Find("btnL", True).Concat(f.Controls.Find("btnR", True)).OfType(Of Button).FirstOrDefault(Function(x) x.Text.Replace("&", "") = "Yes")
+                                            If yes AndAlso yesButton IsNot Nothing Then yesButton.PerformClick() Else f.Close()
                                         End If
                                     Next
                                 End Sub

@@ -23,6 +23,11 @@ Partial Public Class StartTests
         RunAlone(NameOf(NewerVersionPublished))
     End Sub
 
+    <Fact>
+    Public Sub The_changes_notification_reaches_two_active_users_with_the_version_filled_in()
+        RunAlone(NameOf(ChangesNotificationMailed))
+    End Sub
+
     Public Sub UserAddedLogsIn()
         LogInNewUser(1)
         Dim login As String = String.Format("added{0}@company.example", Date.Now.Ticks)
@@ -90,4 +95,29 @@ Partial Public Class StartTests
             Return cmd.ExecuteScalar()
         End Using
     End Function
+
+    Public Sub ChangesNotificationMailed()
+        LogInNewUser(1)
+        Dim a1 As String = String.Format("notified{0}a@company.example", Date.Now.Ticks)
+        Dim a2 As String = a1.Replace("a@", "b@")
+        Exec("INSERT INTO sys_Users (u_login, u_password, u_role, u_status, u_cy_id) VALUES (@p0, 'x', 4, 1, 1), (@p1, 'x', 4, 1, 1)", a1, a2)
+        Dim messages As New List(Of String)
+        Using f As New frmUserChangesNotification()
+            Dim send = CType(f.GetType().GetProperty("barSend", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), DevExpress.XtraBars.BarItem)
+            Answering(Of frmMain)(Sub()
+                                      f.Show()
+                                      Click(f, "cmdView")
+                                      send.PerformClick() ' to all, as BCC
+                                  End Sub, messages, Nothing, yes:=True)
+        End Using
+        Assert.Contains(messages, Function(m) m.Contains("Scheduled to be sent"))
+        Dim mails As New List(Of String)
+        For i As Integer = 1 To 40 ' the program sends in the background
+            mails = MailsTo(a1).Intersect(MailsTo(a2)).ToList()
+            If mails.Count > 0 Then Exit For
+            Threading.Thread.Sleep(250)
+        Next
+        Assert.Contains("Subject: MyTSp version 0.0.0.0", mails.Single())
+        Assert.Contains("ver. 0.0.0.0", mails.Single()) ' the newest entry of History.txt
+    End Sub
 End Class

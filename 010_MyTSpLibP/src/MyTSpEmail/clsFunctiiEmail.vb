@@ -24,7 +24,7 @@ Namespace Global.MyTSpEmail
 
     ''' <summary>
     ''' Sends the program's mails through an SMTP server (System.Net.Mail). Addresses in a list are
-    ''' separated by ";" or ","; bodies are HTML. SSL is used when the caller asks for it unless
+    ''' separated by ";" or "," (an entry that is no address is left out); bodies are HTML. SSL is used when the caller asks for it unless
     ''' the appSettings key EnableSsl says "false" (the local mail stand-in has no TLS).
     ''' </summary>
     Public Class clsFunctiiEmail
@@ -122,7 +122,10 @@ Namespace Global.MyTSpEmail
         Private Shared Sub AddAddresses(ByVal list As MailAddressCollection, ByVal addresses As String)
             If String.IsNullOrWhiteSpace(addresses) Then Return
             For Each a As String In addresses.Split(New Char() {";"c, ","c}, StringSplitOptions.RemoveEmptyEntries)
-                If a.Trim <> "" Then list.Add(a.Trim)
+                Try
+                    If a.Trim <> "" Then list.Add(a.Trim)
+                Catch ex As FormatException ' no mail address (a login such as "admin"): left out, the others still get it
+                End Try
             Next
         End Sub
     End Class
