@@ -61,7 +61,7 @@ Public Class frmScheduleStatistics
 
         mDS = ReadData()
 
-        If IsDatasetUsableAndTableIndex(mDS, 0) Then
+        If MyFunctions.IsDatasetUsableAndTableIndex(mDS, 0) Then
 
             Me.PivotGridControl_summary.DataSource = mDS.Tables(0)
             ' With one channel every row has the same channel name, so that field is moved to the
@@ -224,7 +224,7 @@ Public Class frmScheduleStatistics
 
         Dim myDs As DataSet = ModuleUtils.LayoutRead(oUser, Me.Name, oUser.u_ID)
 
-        If IsDatasetUsableAndTableIndexWithRecords(myDs, 0) Then
+        If MyFunctions.IsDatasetUsableAndTableIndexWithRecords(myDs, 0) Then
             ' The same DefaultView is re-filtered for each setting. A setting that is missing
             ' leaves its check item as it was.
             myDs.Tables(0).DefaultView.RowFilter = "setare = 'barShowColumGrandTotals'"

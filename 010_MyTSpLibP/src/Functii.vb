@@ -22,6 +22,9 @@ Public Module Functii
     Public Function IsDatasetUsableAndTableIndexWithRecords(ByVal Value As DataSet, ByVal TableIndex As Integer) As Boolean
         Return MyFunctions.IsDatasetUsableAndTableIndexWithRecords(Value, TableIndex)
     End Function
+    Public Function IsDatasetUsableAndTableNameWithRecords(ByVal Value As DataSet, ByVal TableName As String) As Boolean
+        Return MyFunctions.IsDatasetUsable(Value) AndAlso Value.Tables.Contains(TableName) AndAlso Value.Tables(TableName).Rows.Count > 0
+    End Function
 
     ''' <summary>
     ''' "HH:mm" or "HH:mm:ss" (hours may pass 24 on a broadcast day) to frames at 25 per second:

@@ -24,6 +24,7 @@ Namespace DevExpress.XtraBars
         Inherits BarItem
         Private mValue As Object
         Private ReadOnly mBoxes As New List(Of TextBox)
+        Private ReadOnly mCombos As New List(Of Action)
         Public Event EditValueChanged As EventHandler
         Public Property Edit As DevExpress.XtraEditors.Repository.RepositoryItem
         Public Property EditWidth As Integer = 120
@@ -36,16 +37,39 @@ Namespace DevExpress.XtraBars
                 If Equals(value, mValue) Then Return
                 mValue = value
                 mBoxes.ForEach(Sub(t) t.Text = Convert.ToString(value))
+                mCombos.ForEach(Sub(a) a())
                 RaiseEvent EditValueChanged(Me, EventArgs.Empty)
             End Set
         End Property
 
         Friend Overrides Function CreateToolStripItem() As ToolStripItem
+            Dim ri = TryCast(Edit, DevExpress.XtraEditors.Repository.RepositoryItemImageComboBox)
+            If ri IsNot Nothing Then Return CreateComboItem(ri)
             Dim box As New TextBox With {.Width = EditWidth, .Text = Convert.ToString(mValue)}
             Dim post = Sub() If box.Text <> Convert.ToString(mValue) Then EditValue = box.Text
             AddHandler box.KeyDown, Sub(s, e) If e.KeyCode = Keys.Enter Then post()
             AddHandler box.Leave, Sub() post()
             mBoxes.Add(box)
+            Return Host(box)
+        End Function
+
+        ''' <summary>An image-combo edit: a list of its items' descriptions; picking one posts its Value.</summary>
+        Private Function CreateComboItem(ByVal ri As DevExpress.XtraEditors.Repository.RepositoryItemImageComboBox) As ToolStripItem
+            Dim c As New ComboBox With {.DropDownStyle = ComboBoxStyle.DropDownList, .Width = EditWidth}
+            Dim showValue As Action = Sub() c.SelectedIndex = ri.Items.ToList().FindIndex(Function(i) Equals(i.Value, mValue) OrElse Convert.ToString(i.Value) = Convert.ToString(mValue))
+            Dim fill As Action = Sub()
+                                     c.Items.Clear()
+                                     c.Items.AddRange(ri.Items.ToArray())
+                                     showValue()
+                                 End Sub
+            fill()
+            AddHandler ri.Items.Changed, Sub() fill()
+            AddHandler c.SelectionChangeCommitted, Sub() EditValue = CType(c.SelectedItem, DevExpress.XtraEditors.Controls.ImageComboBoxItem).Value
+            mCombos.Add(showValue)
+            Return Host(c)
+        End Function
+
+        Private Function Host(ByVal box As Control) As ToolStripItem
             Dim p As New FlowLayoutPanel With {.AutoSize = True, .WrapContents = False, .BackColor = Color.Transparent}
             p.Controls.Add(New Label With {.Text = Caption, .AutoSize = True, .Anchor = AnchorStyles.Left})
             p.Controls.Add(box)

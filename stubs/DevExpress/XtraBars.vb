@@ -205,6 +205,14 @@ Namespace DevExpress.XtraBars
         End Sub
     End Class
 
+    Public Enum BarLinkUserDefines
+        None = 0
+        Caption = 1
+        Glyph = 2
+        PaintStyle = 4
+        Width = 8
+    End Enum
+
     Public Class LinkPersistInfo
         Public ReadOnly Property Item As BarItem
         Public ReadOnly Property BeginGroup As Boolean
@@ -215,6 +223,12 @@ Namespace DevExpress.XtraBars
             Me.Item = item
             Me.BeginGroup = beginGroup
         End Sub
+        ''' <summary>The designer's form for a link with its own settings (here: its width).</summary>
+        Public Sub New(ByVal userDefine As BarLinkUserDefines, ByVal item As BarItem, ByVal keyTip As String, ByVal beginGroup As Boolean, ByVal visible As Boolean, ByVal mostRecentlyUsed As Boolean, ByVal width As Integer)
+            Me.New(item, beginGroup)
+            Dim edit = TryCast(item, BarEditItem)
+            If edit IsNot Nothing AndAlso (userDefine And BarLinkUserDefines.Width) <> 0 Then edit.EditWidth = width
+        End Sub
     End Class
 
     Public Class BarOptions
@@ -223,6 +237,7 @@ Namespace DevExpress.XtraBars
         Public Property DrawDragBorder As Boolean = True
         Public Property MultiLine As Boolean
         Public Property UseWholeRow As Boolean
+        Public Property DrawBorder As Boolean = True
     End Class
 
     Public Class Bar
@@ -265,6 +280,7 @@ Namespace DevExpress.XtraBars
         Public Property AllowQuickCustomization As Boolean = True
         Public Property Images As Object
         Public ReadOnly Property RepositoryItems As New List(Of DevExpress.XtraEditors.Repository.RepositoryItem)
+        Public Property DockManager As DevExpress.XtraBars.Docking.DockManager
         Public Property HideBarsWhenMerging As Boolean = True
         Public Property MdiMenuMergeStyle As BarMdiMenuMergeStyle
 

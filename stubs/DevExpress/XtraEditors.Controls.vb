@@ -358,4 +358,35 @@ Namespace DevExpress.XtraEditors.Controls
     End Class
     Public Delegate Sub QueryResultValueEventHandler(ByVal sender As Object, ByVal e As QueryResultValueEventArgs)
 
+    ''' <summary>One choice of a RadioGroup: its value and the text shown for it.</summary>
+    Public Class RadioGroupItem
+        Public Property Value As Object
+        Public Property Description As String = ""
+        Public Property Tag As Object
+        Public Property Enabled As Boolean = True
+        Public Sub New()
+        End Sub
+        Public Sub New(ByVal value As Object, ByVal description As String)
+            Me.Value = value
+            Me.Description = description
+        End Sub
+    End Class
+
+    Public Class RadioGroupItemCollection
+        Inherits NotifyingCollection(Of RadioGroupItem)
+    End Class
+
+    ''' <summary>A check list item whose check changed (raised after the change).</summary>
+    Public Class ItemCheckEventArgs
+        Inherits EventArgs
+        Public Sub New(ByVal index As Integer, ByVal state As CheckState)
+            Me.Index = index
+            Me.State = state
+        End Sub
+        Public ReadOnly Property Index As Integer
+        Public ReadOnly Property State As CheckState
+    End Class
+
+    Public Delegate Sub ItemCheckEventHandler(ByVal sender As Object, ByVal e As ItemCheckEventArgs)
+
 End Namespace

@@ -311,4 +311,12 @@ Namespace DevExpress.XtraEditors.Repository
         DisplayText
     End Enum
 
+    ''' <summary>A RadioGroup's choices; a change of the list rebuilds the group's buttons.</summary>
+    Public Class RepositoryItemRadioGroup
+        Inherits RepositoryItem
+        Public ReadOnly Property Items As New RadioGroupItemCollection
+        Public Property Columns As Integer
+    End Class
+
+
 End Namespace

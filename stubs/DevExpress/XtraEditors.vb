@@ -831,4 +831,146 @@ Namespace DevExpress.XtraEditors
         End Sub
     End Class
 
+    ''' <summary>
+    ''' One radio button per Properties.Items entry; EditValue is the chosen item's Value. Choosing
+    ''' an item raises SelectedIndexChanged, then EditValueChanged.
+    ''' </summary>
+    Public Class RadioGroup
+        Inherits FlowLayoutPanel
+        Private mIndex As Integer = -1
+        Private mValue As Object
+        Public Event EditValueChanged As EventHandler
+        Public Event SelectedIndexChanged As EventHandler
+        Public ReadOnly Property Properties As New DevExpress.XtraEditors.Repository.RepositoryItemRadioGroup
+        Public Property MenuManager As Object
+        Public Property StyleController As Object
+
+        Public Sub New()
+            Properties.OwnerEdit = Me
+            AddHandler Properties.Items.Changed, Sub() BuildButtons()
+        End Sub
+
+        Private Sub BuildButtons()
+            Controls.Clear()
+            For i As Integer = 0 To Properties.Items.Count - 1
+                Dim n = i
+                Dim b As New RadioButton With {.AutoSize = True, .Text = Properties.Items(i).Description, .Tag = Properties.Items(i)}
+                AddHandler b.CheckedChanged, Sub() If b.Checked AndAlso mIndex <> n Then SelectedIndex = n
+                Controls.Add(b)
+            Next
+            ' The items' arrival (the designer) picks the button of EditValue without raising events.
+            mIndex = IndexOf(mValue)
+            For i As Integer = 0 To Controls.Count - 1
+                CType(Controls(i), RadioButton).Checked = (i = mIndex)
+            Next
+        End Sub
+
+        Private Function IndexOf(ByVal value As Object) As Integer
+            For i As Integer = 0 To Properties.Items.Count - 1
+                Dim v = Properties.Items(i).Value
+                If Object.Equals(v, value) OrElse (value IsNot Nothing AndAlso v IsNot Nothing AndAlso v.ToString() = value.ToString()) Then Return i
+            Next
+            Return -1
+        End Function
+
+        Public Property SelectedIndex As Integer
+            Get
+                Return mIndex
+            End Get
+            Set(value As Integer)
+                If value = mIndex Then Return
+                mIndex = value
+                If value >= 0 AndAlso value < Properties.Items.Count Then mValue = Properties.Items(value).Value
+                For i As Integer = 0 To Controls.Count - 1
+                    CType(Controls(i), RadioButton).Checked = (i = value)
+                Next
+                RaiseEvent SelectedIndexChanged(Me, EventArgs.Empty)
+                RaiseEvent EditValueChanged(Me, EventArgs.Empty)
+            End Set
+        End Property
+
+        Public Property EditValue As Object
+            Get
+                Return mValue
+            End Get
+            Set(value As Object)
+                Dim i = IndexOf(value)
+                If i < 0 Then
+                    mValue = value
+                    SelectedIndex = -1
+                Else
+                    SelectedIndex = i
+                End If
+            End Set
+        End Property
+
+        ''' <summary>Texts follow the items' Description, which the code may change after the buttons exist.</summary>
+        Protected Overrides Sub OnLayout(ByVal levent As LayoutEventArgs)
+            For Each b As RadioButton In Controls
+                b.Text = CType(b.Tag, DevExpress.XtraEditors.Controls.RadioGroupItem).Description
+            Next
+            MyBase.OnLayout(levent)
+        End Sub
+    End Class
+
+    ''' <summary>
+    ''' A check list. ItemCheck is raised once the check has changed, so CheckedItems already holds
+    ''' the new state.
+    ''' </summary>
+    Public Class BaseCheckedListBoxControl
+        Inherits CheckedListBox
+        Implements System.ComponentModel.ISupportInitialize
+        Private mPending As Integer = -1
+        Private mPendingState As CheckState
+        Public Shadows Event ItemCheck As DevExpress.XtraEditors.Controls.ItemCheckEventHandler
+
+        ''' <summary>The checked items, in list order.</summary>
+        Public Class CheckedItemCollection
+            Inherits System.Collections.ObjectModel.ReadOnlyCollection(Of Object)
+            Friend Sub New(ByVal items As IList(Of Object))
+                MyBase.New(items)
+            End Sub
+        End Class
+
+        Public Shadows ReadOnly Property CheckedItems As CheckedItemCollection
+            Get
+                Dim l As New List(Of Object)
+                For i As Integer = 0 To Items.Count - 1
+                    If If(i = mPending, mPendingState, GetItemCheckState(i)) = CheckState.Checked Then l.Add(Items(i))
+                Next
+                Return New CheckedItemCollection(l)
+            End Get
+        End Property
+
+        Public Property SortOrder As SortOrder
+            Get
+                Return If(Sorted, SortOrder.Ascending, SortOrder.None)
+            End Get
+            Set(value As SortOrder)
+                Sorted = value <> SortOrder.None
+            End Set
+        End Property
+
+        Protected Overrides Sub OnItemCheck(ByVal ice As System.Windows.Forms.ItemCheckEventArgs)
+            MyBase.OnItemCheck(ice)
+            mPending = ice.Index
+            mPendingState = ice.NewValue
+            Try
+                RaiseEvent ItemCheck(Me, New DevExpress.XtraEditors.Controls.ItemCheckEventArgs(ice.Index, ice.NewValue))
+            Finally
+                mPending = -1
+            End Try
+        End Sub
+
+        Public Sub BeginInit() Implements System.ComponentModel.ISupportInitialize.BeginInit
+        End Sub
+        Public Sub EndInit() Implements System.ComponentModel.ISupportInitialize.EndInit
+        End Sub
+    End Class
+
+    Public Class CheckedListBoxControl
+        Inherits BaseCheckedListBoxControl
+    End Class
+
+
 End Namespace

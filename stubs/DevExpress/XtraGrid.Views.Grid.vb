@@ -127,6 +127,11 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
         Public Event FocusedRowChanged As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventHandler
         Public Event DoubleClick As EventHandler
+        ''' <summary>Not raised here: this grid shows no detail rows (GetDetailView gives Nothing).</summary>
+        Public Event MasterRowExpanded As CustomMasterRowEventHandler
+        Public Function GetDetailView(ByVal rowHandle As Integer, ByVal relationIndex As Integer) As GridView
+            Return Nothing
+        End Function
         ''' <summary>Raised per cell before it is shown: the handler may swap the cell's repository item.</summary>
         Public Event CustomRowCellEdit As CustomRowCellEditEventHandler
         Public Event CustomColumnDisplayText As DevExpress.XtraGrid.Views.Base.CustomColumnDisplayTextEventHandler
@@ -146,6 +151,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public ReadOnly Property OptionsMenu As New GridOptionsMenu
         Public ReadOnly Property OptionsSelection As New GridOptionsSelection
         Public Property DetailHeight As Integer = 350
+        Public Property GroupCount As Integer
         Private mFocused As Integer = -1
         Private mOldGrid As DevExpress.XtraGrid.GridControl
 
@@ -487,5 +493,19 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public Sub EndDataUpdate()
         End Sub
     End Class
+
+    ''' <summary>A master row expanded to show its detail (RelationIndex: the relation's level).</summary>
+    Public Class CustomMasterRowEventArgs
+        Inherits EventArgs
+        Public Sub New(ByVal rowHandle As Integer, ByVal relationIndex As Integer)
+            Me.RowHandle = rowHandle
+            Me.RelationIndex = relationIndex
+        End Sub
+        Public ReadOnly Property RowHandle As Integer
+        Public ReadOnly Property RelationIndex As Integer
+    End Class
+
+    Public Delegate Sub CustomMasterRowEventHandler(ByVal sender As Object, ByVal e As CustomMasterRowEventArgs)
+
 
 End Namespace
