@@ -13,6 +13,8 @@ Partial Public Class frmScheduleMediaPlans
     ''' </summary>
     Private Sub Populate(ByVal mID As String)
         Dim ds As DataSet = ReadData()
+        ' As on the statistics screen, the list shows once data was read.
+        PanelControlData.Visible = ds IsNot Nothing
         If ds Is Nothing Then ds = New DataSet
         For Each mName As String In {"mediaplans", "byDay", "spots"}
             If Not ds.Tables.Contains(mName) Then ds.Tables.Add(mName).Columns.Add("cm_ct_ID", GetType(String))

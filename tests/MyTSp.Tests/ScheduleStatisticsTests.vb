@@ -53,7 +53,7 @@ Partial Public Class StartTests
     End Sub
 
     <Fact>
-    Public Sub Statistics_over_two_channel_days_total_the_spots_per_channel_and_drill_down_to_them()
+    Public Sub Statistics_over_two_channel_days_total_the_spots_per_channel_drill_down_and_keep_the_layout()
         RunAlone(NameOf(StatisticsPerChannel))
     End Sub
 
@@ -124,6 +124,12 @@ Partial Public Class StartTests
                     Invoke(pivot, {New DataGridViewCellEventArgs(cell.ColumnIndex, cell.RowIndex)})
             End Using
             Assert.Equal(3, rows)
+            ' The layout (row totals shown) saved by this user comes back in the next screen.
+            Member(f, "barLayoutSave").PerformClick()
+        End Using
+        Using g As New frmScheduleStatistics()
+            g.Show()
+            Assert.True(Member(g, "barShowRowTotals").Checked)
         End Using
     End Sub
 End Class
