@@ -1712,7 +1712,7 @@ Partial Class frmScheduleMediaPlans
             Or DevExpress.XtraPivotGrid.PivotGridAllowedAreas.FilterArea), DevExpress.XtraPivotGrid.PivotGridAllowedAreas)
         Me.PivotGridField11.AreaIndex = 0
         Me.PivotGridField11.Caption = "Media"
-        Me.PivotGridField11.FieldName = "n_mname"
+        Me.PivotGridField11.FieldName = "m_name"
         Me.PivotGridField11.Name = "PivotGridField11"
         Me.PivotGridField11.Width = 200
         '

@@ -357,10 +357,19 @@ Namespace DevExpress.XtraPivotGrid
                 Return mDataSource
             End Get
             Set(value As Object)
+                Dim oldTable = TryCast(mDataSource, DataTable)
+                If oldTable IsNot Nothing Then RemoveHandler oldTable.DefaultView.ListChanged, AddressOf SourceViewChanged
                 mDataSource = value
+                Dim table = TryCast(value, DataTable)
+                If table IsNot Nothing Then AddHandler table.DefaultView.ListChanged, AddressOf SourceViewChanged
                 RefreshData()
             End Set
         End Property
+
+        ''' <summary>A table source is shown through its DefaultView: a new RowFilter (a reset) shows again.</summary>
+        Private Sub SourceViewChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ListChangedEventArgs)
+            If e.ListChangedType = System.ComponentModel.ListChangedType.Reset Then RefreshData()
+        End Sub
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
             mInit = True
@@ -418,7 +427,7 @@ Namespace DevExpress.XtraPivotGrid
         Private Function BuildWorkTable() As DataTable
             Dim t As DataTable
             If TypeOf mDataSource Is DataTable Then
-                t = CType(mDataSource, DataTable).Copy()
+                t = CType(mDataSource, DataTable).DefaultView.ToTable()
             ElseIf TypeOf mDataSource Is DataView Then
                 t = CType(mDataSource, DataView).ToTable()
             ElseIf TypeOf mDataSource Is BindingSource AndAlso TypeOf CType(mDataSource, BindingSource).List Is DataView Then

@@ -61,18 +61,27 @@ Partial Public Class StartTests
         LogInNewUser()
         Dim ct As String = "CT" & Date.Now.Ticks
         Dim day As New Date(2030, 7, 1)
-        PostSpots({"cy_MyTSp_link_id", 1, "cm_ct_ID", ct, "mpMonthYear", "2030-07", "MPdate", day, "InOut", "IN", "cm_grp", 1.5D, "cm_asrunh", 1000},
-                  {"cy_MyTSp_link_id", 1, "cm_ct_ID", ct, "mpMonthYear", "2030-07", "MPdate", day, "InOut", "OUT", "cm_grp", 2D},
-                  {"cy_MyTSp_link_id", 1, "cm_ct_ID", ct, "mpMonthYear", "2030-07", "MPdate", day.AddDays(1), "InOut", "IN", "cm_grp", 1D},
+        Dim adv As String = "Adv" & ct
+        PostSpots({"cy_MyTSp_link_id", 1, "cm_ct_ID", ct, "cl_name", adv, "mpMonthYear", "2030-07", "MPdate", day, "InOut", "IN", "cm_grp", 1.5D, "cm_asrunh", 1000},
+                  {"cy_MyTSp_link_id", 1, "cm_ct_ID", ct, "cl_name", adv, "mpMonthYear", "2030-07", "MPdate", day, "InOut", "OUT", "cm_grp", 2D},
+                  {"cy_MyTSp_link_id", 1, "cm_ct_ID", ct, "cl_name", adv, "mpMonthYear", "2030-07", "MPdate", day.AddDays(1), "InOut", "IN", "cm_grp", 1D},
+                  {"cy_MyTSp_link_id", 1, "cm_ct_ID", ct & "b", "cl_name", adv & "b", "mpMonthYear", "2030-07", "MPdate", day, "InOut", "IN"},
                   {"cy_MyTSp_link_id", 2, "cm_ct_ID", ct & "other", "mpMonthYear", "2030-07", "MPdate", day, "InOut", "IN"})
         Using f As New frmScheduleMediaPlans()
             f.Show()
             Member(f, "barcmbMonth").EditValue = "2030-07"
             Dim plans As DataTable = Find(f, "GridControl_mediaplans").DataSource
-            Dim plan As DataRow = plans.Select(String.Format("cm_ct_ID LIKE '%{0}%'", ct)).Single()
+            Assert.Empty(plans.Select(String.Format("cm_ct_ID LIKE '%{0}other'", ct)))
+            Dim plan As DataRow = plans.Select(String.Format("cm_ct_ID LIKE '%{0}'", ct)).Single()
             Assert.Equal("3 2 1 1 4.5", String.Join(" ", plan("Cnt"), plan("In"), plan("Out"), plan("Aired"), CDec(plan("GRP"))))
             Assert.Equal(2, plan.GetChildRows("byDay").Length)
             Assert.Equal(3, plan.GetChildRows("Spots").Length)
+
+            ' Checking the plan's advertiser in the filter list leaves its plan and spots only.
+            Dim advertisers = Find(f, "lst_Advertisers")
+            advertisers.SetItemChecked(advertisers.Items.IndexOf(adv), True)
+            Assert.Equal(1, plans.DefaultView.Count)
+            Assert.Equal(3, Member(f, "DsScheduleSpots").prcSchedule_View_MediaPlans_Spots.DefaultView.Count)
         End Using
     End Sub
 
