@@ -119,7 +119,7 @@ Partial Public Class ucMediaPlanImport
 
     Private Sub XtraTabControl1_CustomHeaderButtonClick(
     ByVal sender As Object,
-    ByVal e As DevExpress.XtraTab.ViewInfo.CustomHeaderButtonEventArgs)
+    ByVal e As DevExpress.XtraTab.ViewInfo.CustomHeaderButtonEventArgs) Handles XtraTabControl_Template.CustomHeaderButtonClick
         ' Tag holds the action the button performs next. True stores "true", meaning skip the
         ' template step, and then flips the caption and Tag.
         If e.Button.Tag Then

@@ -24,7 +24,7 @@ Partial Public Class ucMediaPlanImportFromExcel
     ''' An edit of a spot's broadcast_id is pushed to every plan row with the same spid. The message
     ''' shows even when the count is 0.
     ''' </summary>
-    Private Sub GridViewSp_CellValueChanged(sender As Object, e As DevExpress.XtraGrid.Views.Base.CellValueChangedEventArgs)
+    Private Sub GridViewSp_CellValueChanged(sender As Object, e As DevExpress.XtraGrid.Views.Base.CellValueChangedEventArgs) Handles GridViewSp.CellValueChanged
         Dim dr As DataRow = GridViewSp.GetDataRow(e.RowHandle)
         If dr Is Nothing Then Return
         If e.Column.FieldName = "broadcast_id" Then
@@ -41,7 +41,7 @@ Partial Public Class ucMediaPlanImportFromExcel
     ''' <summary>
     ''' The track bar value is a percentage. For example 150 sets the sheet zoom and shows "150%".
     ''' </summary>
-    Private Sub ZoomTrackBarControl1_EditValueChanged_1(sender As Object, e As EventArgs)
+    Private Sub ZoomTrackBarControl1_EditValueChanged_1(sender As Object, e As EventArgs) Handles ZoomTrackBarControl1.EditValueChanged
         SpreadsheetControl1.ActiveViewZoom = CType(ZoomTrackBarControl1, TrackBarControl).Value
         lblZoom1.Text = String.Format("{0:n0}%", CType(ZoomTrackBarControl1, TrackBarControl).Value)
     End Sub
@@ -50,7 +50,7 @@ Partial Public Class ucMediaPlanImportFromExcel
     ''' Turns the HTML message into plain text for the clipboard. Only line breaks and bold tags are
     ''' converted; any other markup is copied as is. An empty template makes SetText throw.
     ''' </summary>
-    Private Sub GroupControl_Attention_CustomButtonClick(sender As Object, e As DevExpress.XtraBars.Docking2010.BaseButtonEventArgs)
+    Private Sub GroupControl_Attention_CustomButtonClick(sender As Object, e As DevExpress.XtraBars.Docking2010.BaseButtonEventArgs) Handles GroupControl_Attention.CustomButtonClick
         Dim sMsg As String = htmlGetDataMessage.HtmlTemplate.Template
         sMsg = sMsg.Replace("<br/>", vbCrLf)
         sMsg = sMsg.Replace("<b>", "")
@@ -58,7 +58,7 @@ Partial Public Class ucMediaPlanImportFromExcel
         My.Computer.Clipboard.SetText(sMsg)
     End Sub
 
-    Private Sub cmdBestFitColumnsSpots_Click(sender As Object, e As EventArgs)
+    Private Sub cmdBestFitColumnsSpots_Click(sender As Object, e As EventArgs) Handles cmdBestFitColumnsSpots.Click
         Me.GridViewSp.BestFitColumns()
     End Sub
     ''' <summary>
@@ -633,7 +633,7 @@ Partial Public Class ucMediaPlanImportFromExcel
         End If
     End Sub
 
-    Private Sub GroupControlHeader_Click(sender As Object, e As EventArgs)
+    Private Sub GroupControlHeader_Click(sender As Object, e As EventArgs) Handles GroupControlHeader.Click
         GroupControlHeader_Expanded = Not GroupControlHeader_Expanded
     End Sub
 
@@ -641,17 +641,17 @@ Partial Public Class ucMediaPlanImportFromExcel
     ''' Heights are recorded only while the header is expanded, which keeps the collapsed height out
     ''' of the stored size.
     ''' </summary>
-    Private Sub GroupControlHeader_SizeChanged(sender As Object, e As EventArgs)
+    Private Sub GroupControlHeader_SizeChanged(sender As Object, e As EventArgs) Handles GroupControlHeader.SizeChanged
         If GroupControlHeader_Expanded Then
             mGroupControlHeaderExpandSize = Me.GroupControlHeader.Height
         End If
     End Sub
 
-    Private Sub GroupControlHeader_MouseEnter(sender As Object, e As EventArgs)
+    Private Sub GroupControlHeader_MouseEnter(sender As Object, e As EventArgs) Handles GroupControlHeader.MouseEnter
         ' The whole caption turns bold on hover and returns to a partly bold caption on leave.
         Me.GroupControlHeader.Text = "<b>Media Plan Header (click to expand/collapse)</b>"
     End Sub
-    Private Sub GroupControlHeader_MouseLeave(sender As Object, e As EventArgs)
+    Private Sub GroupControlHeader_MouseLeave(sender As Object, e As EventArgs) Handles GroupControlHeader.MouseLeave
         Me.GroupControlHeader.Text = "<b>Media Plan Header</b> (click to expand/collapse)"
     End Sub
 

@@ -14,7 +14,6 @@ Imports DevExpress.XtraSpreadsheet.Commands
 Imports DevExpress.XtraSpreadsheet.Model
 Imports DevExpress.XtraSplashScreen
 Imports DevExpress.XtraTreeList.Data
-Imports MyLibUtils
 Imports MyLibUtils.MyMsgBox
 Imports MyTSpAPInetFobjects.MediaPlanExportToExcelFileModule
 Imports MyTSpAPInetFobjects.MediaPlanImport
@@ -178,7 +177,7 @@ Partial Public Class ucMediaPlanImportFromExcel
         End Try
     End Sub
 
-    Private Sub XtraTabControl_Results_CustomHeaderButtonClick(sender As Object, e As DevExpress.XtraTab.ViewInfo.CustomHeaderButtonEventArgs)
+    Private Sub XtraTabControl_Results_CustomHeaderButtonClick(sender As Object, e As DevExpress.XtraTab.ViewInfo.CustomHeaderButtonEventArgs) Handles XtraTabControl_Results.CustomHeaderButtonClick
         Try
 
             ' Only the header button tagged "json" reacts. A missing tag becomes "" and matches

@@ -185,7 +185,6 @@ Partial Public Class ucMediaPlanImportFromExcel
     Private mDefa_TemplateNr As Integer
     Private mDefa_Template As Integer
 
-    Private mpc_id As Long
 
     ''' <summary>
     ''' This field is Nothing until a list is assigned, so entries cannot be added to it before

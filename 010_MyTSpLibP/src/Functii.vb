@@ -16,6 +16,10 @@ Public Module Functii
     Public Function IsDBNullOrNothingOrEmpty(ByVal Value As Object) As Boolean
         Return MyFunctions.IsDBNullOrNothingOrEmpty(Value)
     End Function
+    ''' <summary>Also True for the text "null" (any case).</summary>
+    Public Function IsDBNullOrNothingOrEmptyOrNull(ByVal Value As Object) As Boolean
+        Return MyFunctions.IsDBNullOrNothingOrEmpty(Value) OrElse Value.ToString.Trim.ToLower = "null"
+    End Function
     Public Function IsDatasetUsableAndTableIndex(ByVal Value As DataSet, ByVal TableIndex As Integer) As Boolean
         Return MyFunctions.IsDatasetUsableAndTableIndex(Value, TableIndex)
     End Function

@@ -194,6 +194,7 @@ Namespace DevExpress.XtraBars
         Public Property DrawDragBorder As Boolean = True
         Public Property MultiLine As Boolean
         Public Property UseWholeRow As Boolean
+        Public Property DrawBorder As Boolean = True
     End Class
 
     Public Class Bar

@@ -193,6 +193,9 @@ Namespace DevExpress.XtraEditors.Repository
         Public Property ValueChecked As Object = True
         Public Property ValueUnchecked As Object = False
         Public Property ValueGrayed As Object
+        Public Property RadioGroupIndex As Integer = -1
+        Public Property ExportMode As ExportMode
+        Public ReadOnly Property AppearanceDisabled As New DevExpress.Utils.AppearanceObject
         Public ReadOnly Property ImageOptions As New CheckEditImageOptions
         Public Property Caption As String
             Get
@@ -207,6 +210,7 @@ Namespace DevExpress.XtraEditors.Repository
 
     Public Class RepositoryItemMemoEdit
         Inherits RepositoryItemTextEdit
+        Public Property AllowHtmlDraw As DevExpress.Utils.DefaultBoolean
         Private mScrollBars As ScrollBars = ScrollBars.Vertical
         Public Property ScrollBars As ScrollBars
             Get
@@ -222,6 +226,7 @@ Namespace DevExpress.XtraEditors.Repository
 
     Public Class RepositoryItemPictureEdit
         Inherits RepositoryItem
+        Public Property SizeMode As DevExpress.XtraEditors.Controls.PictureSizeMode
     End Class
 
     ''' <summary>Holds repository items shared by grids.</summary>
@@ -242,6 +247,7 @@ Namespace DevExpress.XtraEditors.Repository
         Public Property DisplayMember As String = ""
         Public Property ValueMember As String = ""
         Public Property PopupFormWidth As Integer
+        Public Property PopupFormMinSize As Size
         Public Property View As DevExpress.XtraGrid.Views.Grid.GridView = New DevExpress.XtraGrid.Views.Grid.GridView()
         Public Property PopupView As DevExpress.XtraGrid.Views.Grid.GridView
             Get

@@ -472,11 +472,19 @@ Namespace DevExpress.XtraEditors
 
         Protected Overrides Sub OnCheckStateChanged(e As EventArgs)
             MyBase.OnCheckStateChanged(e)
+            ' Check edits of one RadioGroupIndex (>= 0) under one parent act as radio buttons.
+            If Checked AndAlso Properties.RadioGroupIndex >= 0 AndAlso Parent IsNot Nothing Then
+                For Each c In Parent.Controls.OfType(Of CheckEdit)()
+                    If c IsNot Me AndAlso c.Properties.RadioGroupIndex = Properties.RadioGroupIndex Then c.Checked = False
+                Next
+            End If
             RaiseEvent EditValueChanged(Me, EventArgs.Empty)
         End Sub
 
         Protected Overrides Sub OnClick(e As EventArgs)
-            If Not Properties.ReadOnly Then MyBase.OnClick(e)
+            If Properties.ReadOnly Then Return
+            If Checked AndAlso Properties.RadioGroupIndex >= 0 Then Return
+            MyBase.OnClick(e)
         End Sub
     End Class
 

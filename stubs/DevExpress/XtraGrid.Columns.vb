@@ -44,6 +44,9 @@ Namespace DevExpress.XtraGrid.Columns
         Public Property AbsoluteIndex As Integer
         Public Property SortOrder As DevExpress.Data.ColumnSortOrder
         Public Property ToolTip As String = ""
+        Public Property FieldNameSortGroup As String = ""
+        Public Property UnboundDataType As Type
+        Public Property UnboundExpression As String = ""
         Public Overrides Function ToString() As String
             Return If(Caption <> "", Caption, FieldName)
         End Function

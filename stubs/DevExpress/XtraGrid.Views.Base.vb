@@ -1,6 +1,14 @@
 ' Stand-in for DevExpress.XtraGrid.Views.Base (not to be had here): view base classes, event args.
 Namespace DevExpress.XtraGrid.Views.Base
 
+    Public Enum ShowButtonModeEnum
+        [Default]
+        ShowAlways
+        ShowForFocusedRow
+        ShowForFocusedCell
+        ShowOnlyInEditor
+    End Enum
+
     Public Class FocusedRowChangedEventArgs
         Inherits EventArgs
         Public ReadOnly Property PrevFocusedRowHandle As Integer

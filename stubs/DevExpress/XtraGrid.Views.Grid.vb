@@ -18,7 +18,18 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public Property ShowGroupedColumns As Boolean
         Public Property ShowHorizontalLines As DevExpress.Utils.DefaultBoolean = DevExpress.Utils.DefaultBoolean.Default
         Public Property ShowVerticalLines As DevExpress.Utils.DefaultBoolean = DevExpress.Utils.DefaultBoolean.Default
+        Public Property AutoCalcPreviewLineCount As Boolean
+        Public Property ShowPreview As Boolean
+        Public Property RowAutoHeight As Boolean
+        Public Property NewItemRowPosition As NewItemRowPosition
+        Public Property ShowButtonMode As DevExpress.XtraGrid.Views.Base.ShowButtonModeEnum
     End Class
+
+    Public Enum NewItemRowPosition
+        None
+        Top
+        Bottom
+    End Enum
 
     Public Enum DrawFocusRectStyle
         None
@@ -33,6 +44,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public Property AllowFilter As Boolean = True
         Public Property AllowGroup As Boolean = True
         Public Property AllowSort As Boolean = True
+        Public Property AllowRowSizing As Boolean
     End Class
 
     Public Class GridOptionsDetail

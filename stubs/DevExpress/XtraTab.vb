@@ -60,6 +60,26 @@ Namespace DevExpress.XtraTab
         End Sub
         Public Sub EndInit() Implements System.ComponentModel.ISupportInitialize.EndInit
         End Sub
+
+        ' Header buttons: offered in the tab strip's context menu; a click raises CustomHeaderButtonClick.
+        Public Event CustomHeaderButtonClick As DevExpress.XtraTab.ViewInfo.CustomHeaderButtonEventHandler
+        Private mHeaderButtons As DevExpress.XtraTab.Buttons.CustomHeaderButtonCollection
+        Public ReadOnly Property CustomHeaderButtons As DevExpress.XtraTab.Buttons.CustomHeaderButtonCollection
+            Get
+                If mHeaderButtons Is Nothing Then
+                    mHeaderButtons = New DevExpress.XtraTab.Buttons.CustomHeaderButtonCollection
+                    AddHandler mHeaderButtons.Changed, Sub()
+                                                           Dim m As New ContextMenuStrip
+                                                           For Each b In mHeaderButtons
+                                                               Dim hb = b
+                                                               m.Items.Add(If(String.IsNullOrWhiteSpace(b.Caption), b.ToolTip, b.Caption.Trim), Nothing, Sub() RaiseEvent CustomHeaderButtonClick(Me, New DevExpress.XtraTab.ViewInfo.CustomHeaderButtonEventArgs(hb, SelectedTabPage)))
+                                                           Next
+                                                           ContextMenuStrip = m
+                                                       End Sub
+                End If
+                Return mHeaderButtons
+            End Get
+        End Property
     End Class
 
 End Namespace
