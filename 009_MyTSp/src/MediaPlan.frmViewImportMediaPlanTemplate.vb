@@ -160,7 +160,11 @@ Public Class frmViewImportMediaPlanTemplate
                     SaveTemplateFile(mTarget, "media_plan_grid_template.xlsx")
                     ' The path is quoted so explorer reads it as one argument even with spaces or
                     ' commas, and opens with the saved file selected.
-                    Process.Start("explorer.exe", "/select,""" & mTarget & """")
+                    Try
+                        Process.Start("explorer.exe", "/select,""" & mTarget & """")
+                    Catch ex As System.ComponentModel.Win32Exception
+                        ' No Explorer (not Windows): the file is saved, there is only no folder to show.
+                    End Try
                 End If
             End If
             If CType(e.Button, DevExpress.XtraEditors.ButtonsPanelControl.GroupBoxButton).Tag = 1 Then
@@ -168,7 +172,11 @@ Public Class frmViewImportMediaPlanTemplate
                 If SaveFileDialogTemplate.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
                     Dim mTarget As String = SaveFileDialogTemplate.FileName
                     SaveTemplateFile(mTarget, "media_plan_grid_example.xlsx")
-                    Process.Start("explorer.exe", "/select,""" & mTarget & """")
+                    Try
+                        Process.Start("explorer.exe", "/select,""" & mTarget & """")
+                    Catch ex As System.ComponentModel.Win32Exception
+                        ' No Explorer (not Windows): the file is saved, there is only no folder to show.
+                    End Try
                 End If
             End If
 
@@ -181,7 +189,11 @@ Public Class frmViewImportMediaPlanTemplate
                 If SaveFileDialogTemplate.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
                     Dim mTarget As String = SaveFileDialogTemplate.FileName
                     SaveTemplateFile(mTarget, "media_plan_import_template.xlsx")
-                    Process.Start("explorer.exe", "/select,""" & mTarget & """")
+                    Try
+                        Process.Start("explorer.exe", "/select,""" & mTarget & """")
+                    Catch ex As System.ComponentModel.Win32Exception
+                        ' No Explorer (not Windows): the file is saved, there is only no folder to show.
+                    End Try
                 End If
             End If
             If CType(e.Button, DevExpress.XtraEditors.ButtonsPanelControl.GroupBoxButton).Tag = 1 Then
@@ -189,7 +201,11 @@ Public Class frmViewImportMediaPlanTemplate
                 If SaveFileDialogTemplate.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
                     Dim mTarget As String = SaveFileDialogTemplate.FileName
                     SaveTemplateFile(mTarget, "media_plan_import_template_example.xlsx")
-                    Process.Start("explorer.exe", "/select,""" & mTarget & """")
+                    Try
+                        Process.Start("explorer.exe", "/select,""" & mTarget & """")
+                    Catch ex As System.ComponentModel.Win32Exception
+                        ' No Explorer (not Windows): the file is saved, there is only no folder to show.
+                    End Try
                 End If
             End If
 

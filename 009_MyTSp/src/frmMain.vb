@@ -11,7 +11,8 @@ Public Class frmMain
     Private Shared ReadOnly Screens As String(,) = {
         {"frmSchedule", "&Schedule"}, {"frmScheduleMediaPlans", "Schedule &media plans"},
         {"frmScheduleStatistics", "Schedule s&tatistics"}, {"frmMediaPlans", "Media &plans"},
-        {"frmMediaPlanImport", "Media plan &import"}, {"frmConvertTemplates_Grid", "&Convert templates"},
+        {"frmMediaPlanImport", "Media plan &import"}, {"frmMediaPlanImportFromExcel", "Media plan import from &Excel"},
+        {"frmConvertTemplates_Grid", "&Convert templates"},
         {"frmChannelsImport", "C&hannels import"}, {"frmUsersProfile", "&Users"},
         {"frmUsersLogLogInOut", "Users &log in/out"}, {"frmUserChangesNotification", "Change &notification"},
         {"frmAbout", "&About"}}
@@ -45,6 +46,8 @@ Public Class frmMain
             Dim t As Type = GetType(frmMain).Assembly.GetType("MyTSp." & Screens(i, 0))
             If t IsNot Nothing Then mnuScreens.DropDownItems.Add(Screens(i, 1), Nothing, Sub() OpenScreen(t))
         Next
+        mnuScreens.DropDownItems.Add("Import template: &grid", Nothing, Sub() OpenScreen(GetType(frmViewImportMediaPlanTemplate), FunctiiConvertMediaPlan.MpImportTemplate.Template1))
+        mnuScreens.DropDownItems.Add("Import template: &list", Nothing, Sub() OpenScreen(GetType(frmViewImportMediaPlanTemplate), FunctiiConvertMediaPlan.MpImportTemplate.Template4))
         Dim mnuWindow As New ToolStripMenuItem("&Window")
         MenuMain.MdiWindowListItem = mnuWindow
         MenuMain.Items.AddRange(New ToolStripItem() {mnuFile, mnuScreens, mnuWindow})

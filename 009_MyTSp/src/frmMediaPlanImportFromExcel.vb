@@ -24,7 +24,7 @@ Public Class frmMediaPlanImportFromExcel
     End Sub
 
     Private Sub frmMediaPlanImportFromExcel_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        UcMediaPlanImportFromExcel1 = New ucMediaPlanImportFromExcel(mpi_id, mpc_id) With {.Dock = DockStyle.Fill}
+        UcMediaPlanImportFromExcel1 = New ucMediaPlanImportFromExcel(mpi_id, mpc_id) With {.Dock = DockStyle.Fill, .Name = "UcMediaPlanImportFromExcel1"}
         Me.Controls.Add(UcMediaPlanImportFromExcel1)
     End Sub
 

@@ -37,6 +37,7 @@ Partial Public Class ucMediaPlanImportFromExcel
         UcSelectCompany.EditValue = oUser.u_cy_id
         UcSelectChannel.Populate("0")
         PopulateForCompany()
+        If mpc_id > 0 Then ShowPlanParties()
         ' Add/Replace is asked only when items go into a channel of a plan that is already there.
         WizardPage_UpdateOptions.PageVisible = mpc_id > 0
         GroupControlHeader.Enabled = mpi_id = 0
@@ -44,6 +45,22 @@ Partial Public Class ucMediaPlanImportFromExcel
             chkTemplate4.Checked = True
         End If
         ShowTemplateChoice()
+    End Sub
+
+    ''' <summary>More items for a plan's channel: the selectors show the plan's company, advertiser, campaign and channel.</summary>
+    Private Sub ShowPlanParties()
+        Using cn As New SqlClient.SqlConnection(oUser.mConnectString), cmd As New SqlClient.SqlCommand("SELECT mpi_cy_id, mpi_adv_id, mpi_cmp_id, mpc_ch_id FROM tbl_mediaplan INNER JOIN tbl_mediaplan_channels ON mpc_mpi_id = mpi_id WHERE mpc_id = @mpc_id", cn)
+            cmd.Parameters.AddWithValue("@mpc_id", mpc_id)
+            cn.Open()
+            Using rd = cmd.ExecuteReader()
+                If Not rd.Read() Then Return
+                UcSelectCompany.EditValue = CInt(rd(0))
+                PopulateForCompany()
+                UcSelectAdvertiser.EditValue = CInt(rd(1))
+                UcSelectCampaign.EditValue = CInt(rd(2))
+                UcSelectChannel.EditValue = CInt(rd(3))
+            End Using
+        End Using
     End Sub
 
     Private Sub PopulateForCompany()

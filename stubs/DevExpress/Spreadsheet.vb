@@ -161,7 +161,8 @@ Namespace DevExpress.Spreadsheet
         End Sub
         Public Property Horizontal As SpreadsheetHorizontalAlignment
             Get
-                Return mRange.Sheet.Data(mRange.TopRowIndex, mRange.LeftColumnIndex, False).Horizontal
+                Dim d = mRange.Sheet.Data(mRange.TopRowIndex, mRange.LeftColumnIndex, False)
+                Return If(d Is Nothing, SpreadsheetHorizontalAlignment.General, d.Horizontal)
             End Get
             Set(value As SpreadsheetHorizontalAlignment)
                 mRange.ForEachCell(Sub(d) d.Horizontal = value)
@@ -539,7 +540,7 @@ Namespace DevExpress.Spreadsheet
                     Dim s = c.StringCellValue
                     Return If(String.IsNullOrEmpty(s), Nothing, s)
                 Case CellType.Numeric
-                    If DateUtil.IsCellDateFormatted(c) Then Return c.DateCellValue
+                    If DateUtil.IsCellDateFormatted(c) Then Return DateTime.FromOADate(c.NumericCellValue)
                     Return c.NumericCellValue
                 Case CellType.Boolean
                     Return c.BooleanCellValue

@@ -177,6 +177,11 @@ Namespace DevExpress.XtraEditors
     ''' <summary>Shows an HTML template as text.</summary>
     Public Class HtmlContentControl
         Inherits TextBox
+        Implements System.ComponentModel.ISupportInitialize
+        Public Sub BeginInit() Implements System.ComponentModel.ISupportInitialize.BeginInit
+        End Sub
+        Public Sub EndInit() Implements System.ComponentModel.ISupportInitialize.EndInit
+        End Sub
         Public Sub New()
             Multiline = True
             [ReadOnly] = True

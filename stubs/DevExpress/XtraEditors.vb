@@ -472,13 +472,17 @@ Namespace DevExpress.XtraEditors
 
         Protected Overrides Sub OnCheckStateChanged(e As EventArgs)
             MyBase.OnCheckStateChanged(e)
-            ' Check edits of one RadioGroupIndex (>= 0) under one parent act as radio buttons.
+            RaiseEvent EditValueChanged(Me, EventArgs.Empty)
+        End Sub
+
+        ' Check edits of one RadioGroupIndex (>= 0) under one parent act as radio buttons.
+        Protected Overrides Sub OnCheckedChanged(e As EventArgs)
             If Checked AndAlso Properties.RadioGroupIndex >= 0 AndAlso Parent IsNot Nothing Then
                 For Each c In Parent.Controls.OfType(Of CheckEdit)()
                     If c IsNot Me AndAlso c.Properties.RadioGroupIndex = Properties.RadioGroupIndex Then c.Checked = False
                 Next
             End If
-            RaiseEvent EditValueChanged(Me, EventArgs.Empty)
+            MyBase.OnCheckedChanged(e)
         End Sub
 
         Protected Overrides Sub OnClick(e As EventArgs)

@@ -182,39 +182,42 @@ Namespace DevExpress.XtraVerticalGrid
                     mGrid.Columns.Add(New DataGridViewTextBoxColumn With {.Width = 28, .ReadOnly = True, .SortMode = DataGridViewColumnSortMode.NotSortable})
                 Next
                 For Each r In mShown
+                    ' The row's cells: caption, one per record (a drop-down for combo rows), one per editor button.
+                    Dim cells As New List(Of DataGridViewCell) From {New DataGridViewTextBoxCell With {.Value = r.Properties.Caption}}
+                    Dim er = TryCast(r, EditorRow)
+                    Dim ic = If(er Is Nothing, Nothing, TryCast(er.Properties.RowEdit, RepositoryItemImageComboBox))
+                    Dim cb = If(er Is Nothing, Nothing, TryCast(er.Properties.RowEdit, RepositoryItemComboBox))
+                    For i As Integer = 1 To nRec
+                        If ic IsNot Nothing OrElse cb IsNot Nothing Then
+                            Dim c As New DataGridViewComboBoxCell With {.FlatStyle = FlatStyle.Flat}
+                            If ic IsNot Nothing Then
+                                For Each it In ic.Items
+                                    c.Items.Add(it.Description)
+                                Next
+                            Else
+                                For Each it In cb.Items
+                                    c.Items.Add(it.ToString)
+                                Next
+                            End If
+                            cells.Add(c)
+                        Else
+                            cells.Add(New DataGridViewTextBoxCell)
+                        End If
+                    Next
+                    Dim be = If(er Is Nothing OrElse ic IsNot Nothing OrElse cb IsNot Nothing, Nothing, TryCast(er.Properties.RowEdit, RepositoryItemButtonEdit))
+                    For b As Integer = 0 To mButtonCols - 1
+                        If be IsNot Nothing AndAlso b < be.Buttons.Count Then
+                            cells.Add(New DataGridViewButtonCell With {.Value = ButtonText(be.Buttons(b)), .Tag = be.Buttons(b)})
+                        Else
+                            cells.Add(New DataGridViewTextBoxCell)
+                        End If
+                    Next
                     Dim gr As New DataGridViewRow
-                    gr.CreateCells(mGrid)
-                    gr.Cells(0).Value = r.Properties.Caption
-                    If TypeOf r Is CategoryRow Then
+                    gr.Cells.AddRange(cells.ToArray)
+                    If er Is Nothing Then
                         gr.DefaultCellStyle.Font = New Font(mGrid.Font, FontStyle.Bold)
                         gr.DefaultCellStyle.BackColor = SystemColors.Control
                         gr.ReadOnly = True
-                    Else
-                        Dim er = CType(r, EditorRow)
-                        Dim ic = TryCast(er.Properties.RowEdit, RepositoryItemImageComboBox)
-                        Dim cb = TryCast(er.Properties.RowEdit, RepositoryItemComboBox)
-                        For i As Integer = 1 To nRec
-                            If ic IsNot Nothing OrElse cb IsNot Nothing Then
-                                Dim c As New DataGridViewComboBoxCell With {.FlatStyle = FlatStyle.Flat}
-                                If ic IsNot Nothing Then
-                                    For Each it In ic.Items
-                                        c.Items.Add(it.Description)
-                                    Next
-                                Else
-                                    For Each it In cb.Items
-                                        c.Items.Add(it.ToString)
-                                    Next
-                                End If
-                                gr.Cells(i) = c
-                            End If
-                        Next
-                        Dim be = TryCast(er.Properties.RowEdit, RepositoryItemButtonEdit)
-                        If be IsNot Nothing AndAlso ic Is Nothing AndAlso cb Is Nothing Then
-                            For b As Integer = 0 To be.Buttons.Count - 1
-                                Dim eb = be.Buttons(b)
-                                gr.Cells(1 + nRec + b) = New DataGridViewButtonCell With {.Value = ButtonText(eb), .Tag = eb}
-                            Next
-                        End If
                     End If
                     gr.Tag = r
                     gr.Visible = r.Visible

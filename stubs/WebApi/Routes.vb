@@ -13,6 +13,7 @@ Public Module Routes
         ' 003 forEmails: GetEmailsTemplates_API, GetEmailTemplate_API
         Add("GET", "Email/Templates", Function(r) EmailTemplates(r, Nothing))
         Add("GET", "Email/Templates/{id}", Function(r) EmailTemplates(r, r.Value("id")))
+        RoutesMediaPlanImport.Register()
         ' 003 forObData.ReadData_API: keep last
         Add("GET", "{what}/{id}", AddressOf ReadOne)
     End Sub

@@ -427,7 +427,6 @@ Public Class ucDateEx
                 RemoveHandler mnu.Click, AddressOf ToolStripMenuItem_Click
             End If
         Next
-        MyBase.Dispose()
     End Sub
 
     Private Sub ucDateEx_Load(sender As Object, e As EventArgs) Handles Me.Load

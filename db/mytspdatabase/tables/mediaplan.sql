@@ -1,0 +1,90 @@
+-- Media plans: a plan (advertiser's campaign, company), its channels and their items (one per
+-- spot), and the log of what was done to a plan's channel (imports, replaces).
+CREATE TABLE tbl_mediaplan (
+    mpi_id bigint IDENTITY(1,1) PRIMARY KEY,
+    mpi_cy_id int NOT NULL,
+    mpi_cmp_id int NOT NULL,
+    mpi_adv_id int NOT NULL,
+    mpi_date_start datetime NULL,
+    mpi_date_end datetime NULL,
+    mpi_ym_start int NULL,
+    mpi_ym_end int NULL,
+    mpi_created_by_u_id bigint NULL,
+    mpi_created_by varchar(128) NULL,
+    mpi_cr_date datetime DEFAULT (getdate()),
+    mpi_updated_by_u_id bigint NULL,
+    mpi_udpated_by varchar(128) NULL,
+    mpi_md_date datetime NULL
+);
+CREATE TABLE tbl_mediaplan_channels (
+    mpc_id bigint IDENTITY(1,1) PRIMARY KEY,
+    mpc_mpi_id bigint NOT NULL,
+    mpc_ch_id int NOT NULL,
+    mpc_notes varchar(max) NULL,
+    mpc_status int NOT NULL DEFAULT 0,
+    mpc_created_by_u_id bigint NULL,
+    mpc_created_by varchar(128) NULL,
+    mpc_cr_date datetime DEFAULT (getdate()),
+    mpc_udpated_by varchar(128) NULL,
+    mpc_md_date datetime NULL,
+    received_at datetime NULL,
+    received_by varchar(128) NULL,
+    broadcastready_at datetime NULL,
+    broadcastready_by varchar(128) NULL
+);
+-- mp_starttime / mp_endtime are hours.minutes (6.30 is 06:30); mp_deleted marks an imported item
+-- a replace took away (items not imported yet are deleted outright).
+CREATE TABLE tbl_mediaplan_items (
+    id bigint IDENTITY(1,1) PRIMARY KEY,
+    mpi_id bigint NOT NULL,
+    mpc_id bigint NOT NULL,
+    ch_id int NULL,
+    mp_source_id varchar(100) NULL,
+    mp_link_to_past varchar(50) NULL,
+    mp_year int NULL,
+    mp_month int NULL,
+    mp_date datetime NOT NULL,
+    mp_starttime decimal(6,2) NULL,
+    mp_endtime decimal(6,2) NULL,
+    mp_program nvarchar(200) NULL,
+    mp_spotname nvarchar(200) NULL,
+    mp_spotduration int NULL,
+    mp_spotcode nvarchar(50) NULL,
+    mp_broadcast_id varchar(100) NULL,
+    mp_notes nvarchar(1000) NULL,
+    mp_buying_rtg decimal(18,4) NULL,
+    mp_buying_grp decimal(18,4) NULL,
+    mp_rtg decimal(18,4) NULL,
+    mp_trp decimal(18,4) NULL,
+    mp_pib varchar(10) NULL,
+    mp_tail int NULL,
+    mp_tail_notes nvarchar(200) NULL,
+    mp_choose_break int NULL,
+    mp_solospot int NULL,
+    mp_splitscreen int NULL,
+    mp_graphicinsertion int NULL,
+    mp_nonpremiumprog int NULL,
+    mp_marker varchar(10) NULL,
+    mp_imported int NOT NULL DEFAULT 0,
+    mp_imported_date datetime NULL,
+    mp_import_link varchar(100) NULL,
+    mp_import_link_ct varchar(100) NULL,
+    mp_deleted bit NOT NULL DEFAULT 0,
+    created_by_u_id bigint NULL,
+    created_by varchar(128) NULL,
+    created_at datetime DEFAULT (getdate()),
+    updated_by varchar(128) NULL,
+    updated_at datetime NULL
+);
+CREATE INDEX ix_mediaplan_items_mpc ON tbl_mediaplan_items (mpc_id, mp_date);
+CREATE TABLE MediaPlans_actions (
+    mpa_id bigint IDENTITY(1,1) PRIMARY KEY,
+    mpa_mpi_id bigint NULL,
+    mpa_mpc_id bigint NOT NULL,
+    mpa_cr_date datetime DEFAULT (getdate()),
+    mpa_created_by_u_id bigint NULL,
+    mpa_created_by varchar(128) NULL,
+    mpa_action nvarchar(200) NULL,
+    mpa_file nvarchar(500) NULL,
+    mpa_notes nvarchar(1000) NULL
+);

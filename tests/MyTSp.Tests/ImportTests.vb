@@ -1,0 +1,166 @@
+Imports System.IO
+Imports DevExpress.Spreadsheet
+Imports MyTSp
+Imports Xunit
+
+''' <summary>
+''' The Excel import wizard (frmMediaPlanImportFromExcel) on the stand-ins: the program's embedded
+''' templates filled with rows, read by the wizard and imported through the web API into a plan
+''' whose items read back; a malformed cell stops the wizard at its review.
+''' </summary>
+Partial Public Class StartTests
+
+    <Fact>
+    Public Sub The_grid_template_filled_imports_one_item_per_spot_code()
+        RunAlone(NameOf(ImportGridTemplate))
+    End Sub
+
+    <Fact>
+    Public Sub The_grid_example_imports_into_a_new_plan()
+        RunAlone(NameOf(ImportGridExample))
+    End Sub
+
+    <Fact>
+    Public Sub The_list_template_filled_imports_its_rows()
+        RunAlone(NameOf(ImportListTemplate))
+    End Sub
+
+    <Fact>
+    Public Sub The_list_example_imports_and_more_items_add_to_the_plan()
+        RunAlone(NameOf(ImportListExampleThenMore))
+    End Sub
+
+    <Fact>
+    Public Sub A_malformed_time_or_date_cell_stops_the_wizard_with_its_message()
+        RunAlone(NameOf(ImportMalformedCells))
+    End Sub
+
+    ''' <summary>An advertiser, campaign and channel of company 1, named uniquely.</summary>
+    Private Shared Function NewPlanParties() As Integer()
+        Dim n As String = Date.Now.Ticks.ToString
+        Exec("INSERT INTO tblAdvertisers (adv_cy_id, adv_name, adv_status) VALUES (1, @p0, 0)", "Adv" & n)
+        Exec("INSERT INTO tblCampaigns (cmp_cy_id, cmp_name, cmp_status) VALUES (1, @p0, 0)", "Cmp" & n)
+        Exec("INSERT INTO tblChannels (ch_name, ch_status) VALUES (@p0, 0)", "Ch" & n)
+        Return {CInt(Exec("SELECT adv_id FROM tblAdvertisers WHERE adv_name = @p0", "Adv" & n)),
+                CInt(Exec("SELECT cmp_id FROM tblCampaigns WHERE cmp_name = @p0", "Cmp" & n)),
+                CInt(Exec("SELECT ch_ID FROM tblChannels WHERE ch_name = @p0", "Ch" & n))}
+    End Function
+
+    ''' <summary>The program's embedded template, with rows written below its header (row 2 on), saved to a temp file.</summary>
+    Private Shared Function Template(ByVal name As String, ParamArray rows()() As Object) As String
+        Dim wb As New Workbook
+        wb.LoadDocument(GetType(frmMain).Assembly.GetManifestResourceStream("MyTSp." & name))
+        Dim ws = wb.Worksheets.ActiveWorksheet
+        For r As Integer = 0 To rows.Length - 1
+            For c As Integer = 0 To rows(r).Length - 1
+                If rows(r)(c) IsNot Nothing Then ws.Cells(r + 1, c).Value = CellValue.FromObject(rows(r)(c))
+            Next
+        Next
+        Dim file As String = Path.Combine(Path.GetTempPath(), String.Format("{0}_{1}.xlsx", IO.Path.GetFileNameWithoutExtension(name), Date.Now.Ticks))
+        wb.SaveDocument(file)
+        Return file
+    End Function
+
+    ''' <summary>
+    ''' Runs the wizard on the file: layout check box, plan parties (a new plan), Next (read),
+    ''' Next..Finish. Returns the wizard's messages; ids gives the plan and channel written.
+    ''' </summary>
+    Private Shared Function RunWizard(ByVal file As String, ByVal layout As String, ByVal parties As Integer(), ByRef ids As Long(), Optional ByVal mpi As Long = 0, Optional ByVal mpc As Long = 0, Optional ByVal finish As Boolean = True) As List(Of String)
+        Dim messages As New List(Of String)
+        Dim got As Long() = Nothing
+        Using f As New frmMediaPlanImportFromExcel(mpi, mpc)
+            Drive(Function()
+                      f.Show()
+                      Dim uc = CType(Find(f, "UcMediaPlanImportFromExcel1"), ucMediaPlanImportFromExcel)
+                      Find(uc, layout).Checked = True
+                      If mpi = 0 Then
+                          Find(uc, "UcSelectAdvertiser").EditValue = parties(0)
+                          Find(uc, "UcSelectCampaign").EditValue = parties(1)
+                          Find(uc, "UcSelectChannel").EditValue = parties(2)
+                      End If
+                      Find(uc, "txtFile").Text = file
+                      Dim wiz = CType(Find(uc, "WizardControl1"), DevExpress.XtraWizard.WizardControl)
+                      wiz.PerformNext()
+                      messages.Add(CType(Find(uc, "htmlGetDataMessage"), Control).Text)
+                      If finish Then
+                          While Not TypeOf wiz.SelectedPage Is DevExpress.XtraWizard.CompletionWizardPage
+                              Dim before = wiz.SelectedPage
+                              wiz.PerformNext()
+                              If wiz.SelectedPage Is before Then Exit While
+                          End While
+                          wiz.PerformFinish()
+                      End If
+                      got = uc.ImportedIds
+                      Return True
+                  End Function, messages)
+        End Using
+        ids = got
+        Return messages
+    End Function
+
+    Private Shared Function Items(ByVal mpc As Long, ByVal what As String) As String
+        Return CStr(Exec("SELECT group_concat(" & what & ", ',') FROM (SELECT * FROM tbl_mediaplan_items WHERE mpc_id = @p0 AND mp_deleted = 0 ORDER BY mp_date, mp_starttime, id)", mpc))
+    End Function
+
+    Public Sub ImportGridTemplate()
+        LogInNewUser()
+        Dim p = NewPlanParties()
+        Dim file = Template("media_plan_grid_template.xlsx",
+                            {TimeSpan.FromHours(6), TimeSpan.FromHours(6.5), "News", 1.5, Nothing, Nothing, Nothing, "", "A+B", Nothing, "3*C"},
+                            {"21:00", "21:30", "Movie", Nothing, Nothing, Nothing, Nothing, "", Nothing, "B"})
+        Dim ids As Long() = Nothing
+        RunWizard(file, "chkTemplate1", p, ids)
+        ' Day columns start at the template's first date (06.01.2025): A+B on day 1, B on day 2, 3*C on day 3.
+        Assert.Equal("2025-01-06 A,2025-01-06 B,2025-01-07 B,2025-01-08 C,2025-01-08 C,2025-01-08 C",
+                     Items(ids(1), "substr(mp_date, 1, 10) || ' ' || mp_spotcode"))
+        Assert.Equal("6,6,21,6,6,6", Items(ids(1), "CAST(mp_starttime AS INTEGER)"))
+        Assert.Equal(CLng(p(1)), CLng(Exec("SELECT mpi_cmp_id FROM tbl_mediaplan WHERE mpi_id = @p0", ids(0))))
+    End Sub
+
+    Public Sub ImportGridExample()
+        LogInNewUser()
+        Dim p = NewPlanParties()
+        Dim file = Template("media_plan_grid_example.xlsx")
+        Dim ids As Long() = Nothing
+        RunWizard(file, "chkTemplate1", p, ids)
+        Assert.Equal(15, CInt(Exec("SELECT count(*) FROM tbl_mediaplan_items WHERE mpc_id = @p0", ids(1))))
+        Assert.Equal("2025-01-06", CStr(Exec("SELECT substr(mpi_date_start, 1, 10) FROM tbl_mediaplan WHERE mpi_id = @p0", ids(0))))
+    End Sub
+
+    Public Sub ImportListTemplate()
+        LogInNewUser()
+        Dim p = NewPlanParties()
+        Dim file = Template("media_plan_import_template.xlsx",
+                            {New Date(2025, 3, 1), TimeSpan.FromHours(7), TimeSpan.FromHours(7.5), "Show", "Spot X", 30.0, "X"},
+                            {New Date(2025, 3, 2), TimeSpan.FromHours(19.25), TimeSpan.FromHours(19.5), "Film", "Spot Y", 15.0, "Y"})
+        Dim ids As Long() = Nothing
+        RunWizard(file, "chkTemplate4", p, ids)
+        Assert.Equal("2025-03-01 7 X 30,2025-03-02 19.15 Y 15", Items(ids(1), "substr(mp_date, 1, 10) || ' ' || mp_starttime || ' ' || mp_spotcode || ' ' || mp_spotduration"))
+    End Sub
+
+    Public Sub ImportListExampleThenMore()
+        LogInNewUser()
+        Dim p = NewPlanParties()
+        Dim file = Template("media_plan_import_template_example.xlsx")
+        Dim ids As Long() = Nothing
+        RunWizard(file, "chkTemplate4", p, ids)
+        Assert.Equal(3, CInt(Exec("SELECT count(*) FROM tbl_mediaplan_items WHERE mpc_id = @p0", ids(1))))
+        Dim more = Template("media_plan_import_template.xlsx", {New Date(2025, 1, 9), TimeSpan.FromHours(8), TimeSpan.FromHours(8.5), "Talk", "Spring Sale C", 10.0, "C"})
+        Dim ids2 As Long() = Nothing
+        RunWizard(more, "chkTemplate4", p, ids2, ids(0), ids(1))
+        Assert.Equal(ids(1), ids2(1))
+        Assert.Equal("A,B,A,C", Items(ids(1), "mp_spotcode"))
+    End Sub
+
+    Public Sub ImportMalformedCells()
+        LogInNewUser()
+        Dim p = NewPlanParties()
+        Dim ids As Long() = Nothing
+        Dim grid = Template("media_plan_grid_template.xlsx", {"6:7x", "07:00", "News", Nothing, Nothing, Nothing, Nothing, "", "A"})
+        Dim m = RunWizard(grid, "chkTemplate1", p, ids, finish:=False)
+        Assert.Contains("'starttime' - wrong format (IsText)", m(0))
+        Dim list = Template("media_plan_import_template.xlsx", {"31/02/2025", TimeSpan.FromHours(7), TimeSpan.FromHours(7.5), "Show", "Spot X", 30.0, "X"})
+        m = RunWizard(list, "chkTemplate4", p, ids, finish:=False)
+        Assert.Contains("'date1st' - wrong", m(0))
+    End Sub
+End Class
