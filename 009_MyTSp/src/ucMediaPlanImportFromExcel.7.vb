@@ -49,7 +49,7 @@ Partial Public Class ucMediaPlanImportFromExcel
 
     ''' <summary>More items for a plan's channel: the selectors show the plan's company, advertiser, campaign and channel.</summary>
     Private Sub ShowPlanParties()
-        Using cn As New SqlClient.SqlConnection(oUser.mConnectString), cmd As New SqlClient.SqlCommand("SELECT mpi_cy_id, mpi_adv_id, mpi_cmp_id, mpc_ch_id FROM tbl_mediaplan INNER JOIN tbl_mediaplan_channels ON mpc_mpi_id = mpi_id WHERE mpc_id = @mpc_id", cn)
+        Using cn As New SqlClient.SqlConnection(oUser.mConnectString), cmd As New SqlClient.SqlCommand("SELECT mpi_cy_id, mpi_adv_id, mpi_cmp_id, mpc_ch_id FROM MediaPlans INNER JOIN MediaPlans_channels ON mpc_mpi_id = mpi_id WHERE mpc_id = @mpc_id", cn)
             cmd.Parameters.AddWithValue("@mpc_id", mpc_id)
             cn.Open()
             Using rd = cmd.ExecuteReader()

@@ -184,6 +184,7 @@ Namespace DevExpress.XtraEditors.Repository
     Public Class RepositoryItemCheckEdit
         Inherits RepositoryItem
         Public ReadOnly Property CheckBoxOptions As New CheckBoxOptionsObject
+        Public Property ExportMode As ExportMode
         Public Property DisplayValueChecked As String = ""
         Public Property DisplayValueGrayed As String = ""
         Public Property DisplayValueUnchecked As String = ""
@@ -194,7 +195,6 @@ Namespace DevExpress.XtraEditors.Repository
         Public Property ValueUnchecked As Object = False
         Public Property ValueGrayed As Object
         Public Property RadioGroupIndex As Integer = -1
-        Public Property ExportMode As ExportMode
         Public ReadOnly Property AppearanceDisabled As New DevExpress.Utils.AppearanceObject
         Public ReadOnly Property ImageOptions As New CheckEditImageOptions
         Public Property Caption As String

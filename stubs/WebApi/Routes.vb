@@ -13,7 +13,14 @@ Public Module Routes
         ' 003 forEmails: GetEmailsTemplates_API, GetEmailTemplate_API
         Add("GET", "Email/Templates", Function(r) EmailTemplates(r, Nothing))
         Add("GET", "Email/Templates/{id}", Function(r) EmailTemplates(r, r.Value("id")))
+        ' 003 forMediaPlan: 009 frmMediaPlans, ucMediaPlan, ucMediaPlanViewGrid
+        MediaPlanRoutes.Register()
+        ' 003 forMediaPlan: 009 ucMediaPlanImportFromExcel, ucMediaPlanImport
         RoutesMediaPlanImport.Register()
+        ' 009 frmScheduleMediaPlans, frmScheduleStatistics and the spots 003 posts
+        RoutesScheduleMediaPlans.Register()
+        ' 009 ObdeRo/clsSoftwareVersion (the update site)
+        RoutesUsers.Register()
         ' 003 forObData.ReadData_API: keep last
         Add("GET", "{what}/{id}", AddressOf ReadOne)
     End Sub

@@ -114,7 +114,7 @@ Partial Public Class StartTests
         Assert.Equal("2025-01-06 A,2025-01-06 B,2025-01-07 B,2025-01-08 C,2025-01-08 C,2025-01-08 C",
                      Items(ids(1), "substr(mp_date, 1, 10) || ' ' || mp_spotcode"))
         Assert.Equal("6,6,21,6,6,6", Items(ids(1), "CAST(mp_starttime AS INTEGER)"))
-        Assert.Equal(CLng(p(1)), CLng(Exec("SELECT mpi_cmp_id FROM tbl_mediaplan WHERE mpi_id = @p0", ids(0))))
+        Assert.Equal(CLng(p(1)), CLng(Exec("SELECT mpi_cmp_id FROM MediaPlans WHERE mpi_id = @p0", ids(0))))
     End Sub
 
     Public Sub ImportGridExample()
@@ -124,7 +124,7 @@ Partial Public Class StartTests
         Dim ids As Long() = Nothing
         RunWizard(file, "chkTemplate1", p, ids)
         Assert.Equal(15, CInt(Exec("SELECT count(*) FROM tbl_mediaplan_items WHERE mpc_id = @p0", ids(1))))
-        Assert.Equal("2025-01-06", CStr(Exec("SELECT substr(mpi_date_start, 1, 10) FROM tbl_mediaplan WHERE mpi_id = @p0", ids(0))))
+        Assert.Equal("2025-01-06", CStr(Exec("SELECT substr(mpi_date_start, 1, 10) FROM MediaPlans WHERE mpi_id = @p0", ids(0))))
     End Sub
 
     Public Sub ImportListTemplate()
@@ -135,7 +135,7 @@ Partial Public Class StartTests
                             {New Date(2025, 3, 2), TimeSpan.FromHours(19.25), TimeSpan.FromHours(19.5), "Film", "Spot Y", 15.0, "Y"})
         Dim ids As Long() = Nothing
         RunWizard(file, "chkTemplate4", p, ids)
-        Assert.Equal("2025-03-01 7 X 30,2025-03-02 19.15 Y 15", Items(ids(1), "substr(mp_date, 1, 10) || ' ' || mp_starttime || ' ' || mp_spotcode || ' ' || mp_spotduration"))
+        Assert.Equal("2025-03-01 7.00 X 30,2025-03-02 19.15 Y 15", Items(ids(1), "substr(mp_date, 1, 10) || ' ' || printf('%.2f', mp_starttime) || ' ' || mp_spotcode || ' ' || mp_spotduration"))
     End Sub
 
     Public Sub ImportListExampleThenMore()
