@@ -719,12 +719,15 @@ Namespace DevExpress.XtraEditors
             End Set
         End Property
 
+        ''' <summary>The size of the fixed panel: Panel2's when FixedPanel is Panel2, else Panel1's.</summary>
         Public Property SplitterPosition As Integer
             Get
+                If FixedPanel = SplitFixedPanel.Panel2 Then Return If(Horizontal, Width, Height) - SplitterDistance - SplitterWidth
                 Return SplitterDistance
             End Get
             Set(value As Integer)
                 Try
+                    If FixedPanel = SplitFixedPanel.Panel2 Then value = If(Horizontal, Width, Height) - value - SplitterWidth
                     SplitterDistance = value
                 Catch ex As Exception When TypeOf ex Is ArgumentException OrElse TypeOf ex Is InvalidOperationException
                     ' the control is not laid out yet: the WinForms default position stays

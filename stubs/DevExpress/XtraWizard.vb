@@ -104,11 +104,11 @@ Namespace DevExpress.XtraWizard
 
         Private ReadOnly mHeader As New Label With {.Dock = DockStyle.Top, .Height = 44, .Font = New Font(SystemFonts.DefaultFont.FontFamily, 11, FontStyle.Bold), .Padding = New Padding(8, 4, 8, 4)}
         Private ReadOnly mBody As New Panel With {.Dock = DockStyle.Fill}
-        Private ReadOnly mButtons As New FlowLayoutPanel With {.Dock = DockStyle.Bottom, .Height = 40, .FlowDirection = FlowDirection.RightToLeft, .Padding = New Padding(4)}
-        Private ReadOnly mCancel As New Button With {.Text = "Cancel", .Name = "wizCancel"}
-        Private ReadOnly mFinish As New Button With {.Text = "Finish", .Name = "wizFinish"}
-        Private ReadOnly mNext As New Button With {.Text = "Next >", .Name = "wizNext"}
-        Private ReadOnly mBack As New Button With {.Text = "< Back", .Name = "wizBack"}
+        Private ReadOnly mButtons As New FlowLayoutPanel With {.Dock = DockStyle.Bottom, .AutoSize = True, .FlowDirection = FlowDirection.RightToLeft, .Padding = New Padding(4)}
+        Private ReadOnly mCancel As New Button With {.Text = "Cancel", .Name = "wizCancel", .AutoSize = True, .MinimumSize = New Size(80, 26)}
+        Private ReadOnly mFinish As New Button With {.Text = "Finish", .Name = "wizFinish", .AutoSize = True, .MinimumSize = New Size(80, 26)}
+        Private ReadOnly mNext As New Button With {.Text = "Next >", .Name = "wizNext", .AutoSize = True, .MinimumSize = New Size(80, 26)}
+        Private ReadOnly mBack As New Button With {.Text = "< Back", .Name = "wizBack", .AutoSize = True, .MinimumSize = New Size(80, 26)}
         Private mSelected As BaseWizardPage
 
         Public Event NextClick As WizardCommandButtonClickEventHandler
