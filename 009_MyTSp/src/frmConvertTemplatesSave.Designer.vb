@@ -22,7 +22,7 @@ Partial Class frmConvertTemplatesSave
         PanelControl1 = New DevExpress.XtraEditors.PanelControl()
         cmdCancel = New DevExpress.XtraEditors.SimpleButton()
         cmdSave = New DevExpress.XtraEditors.SimpleButton()
-        UcConvertTemplates_Edit1 = New ucConvertTemplatesEdit()
+        UcConvertTemplates_Edit1 = New ucConvertTemplates_Edit()
         CType(PanelControl1, ComponentModel.ISupportInitialize).BeginInit()
         PanelControl1.SuspendLayout()
         SuspendLayout()
@@ -89,7 +89,7 @@ Partial Class frmConvertTemplatesSave
         ResumeLayout(False)
     End Sub
 
-    Friend WithEvents UcConvertTemplates_Edit1 As ucConvertTemplatesEdit
+    Friend WithEvents UcConvertTemplates_Edit1 As ucConvertTemplates_Edit
     Friend WithEvents PanelControl1 As DevExpress.XtraEditors.PanelControl
     Friend WithEvents cmdCancel As DevExpress.XtraEditors.SimpleButton
     Friend WithEvents cmdSave As DevExpress.XtraEditors.SimpleButton

@@ -1,6 +1,6 @@
 Imports DevExpress.XtraLayout
 
-Public Class ucConvertTemplatesEdit
+Public Class ucConvertTemplates_Edit
 
 
     Private mReadOnly As Boolean

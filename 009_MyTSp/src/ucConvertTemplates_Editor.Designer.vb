@@ -73,7 +73,7 @@ Partial Class ucConvertTemplates_Editor
         Me.cmdCancel = New DevExpress.XtraEditors.SimpleButton()
         Me.cmdSave = New DevExpress.XtraEditors.SimpleButton()
         Me.PanelControl2 = New DevExpress.XtraEditors.PanelControl()
-        Me.UcConvertTemplates_Edit1 = New MyTSp.ucConvertTemplatesEdit()
+        Me.UcConvertTemplates_Edit1 = New MyTSp.ucConvertTemplates_Edit()
         Me.VGridControl1 = New DevExpress.XtraVerticalGrid.VGridControl()
         Me.riGet = New DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit()
         Me.riProgDuration = New DevExpress.XtraEditors.Repository.RepositoryItemImageComboBox()
@@ -833,7 +833,7 @@ Partial Class ucConvertTemplates_Editor
     Friend WithEvents barColorCells As DevExpress.XtraBars.BarButtonItem
     Friend WithEvents barFillInExample As DevExpress.XtraBars.BarButtonItem
     Friend WithEvents barSaveExcel As DevExpress.XtraBars.BarButtonItem
-    Friend WithEvents UcConvertTemplates_Edit1 As MyTSp.ucConvertTemplatesEdit
+    Friend WithEvents UcConvertTemplates_Edit1 As MyTSp.ucConvertTemplates_Edit
     Friend WithEvents VGridControl1 As DevExpress.XtraVerticalGrid.VGridControl
     Friend WithEvents riGet As DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
     Friend WithEvents riProgDuration As DevExpress.XtraEditors.Repository.RepositoryItemImageComboBox

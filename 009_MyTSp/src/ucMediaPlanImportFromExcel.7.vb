@@ -180,7 +180,7 @@ Partial Public Class ucMediaPlanImportFromExcel
         If Not CType(sender, DevExpress.XtraEditors.CheckEdit).Checked Then Return
         m_ctgl_type = ctgl_type
         ShowTemplateChoice()
-        If IsStandardTemplate Then ApplyStandardSettings()
+        If IsStandardTemplate Then ApplyStandardSettings() Else PopulateTemplates()
     End Sub
 
     ''' <summary>The column mapping is offered for the grid and list layouts of other files.</summary>
@@ -359,6 +359,93 @@ Partial Public Class ucMediaPlanImportFromExcel
         mDTsettings = FunctiiConvertMediaPlan.Init_mDTsettings_ConvertToList()
         VGridControl1.DataSource = mDTsettings
         txtMediaPlanRange.Text = ""
+    End Sub
+
+#End Region
+
+#Region "Templates"
+
+    ''' <summary>The user's and the public templates of the file's layout (grid or list) in the template list.</summary>
+    Private Sub PopulateTemplates(Optional ByVal selectID As Object = Nothing)
+        Using cn As New SqlClient.SqlConnection(oUser.mConnectString), cmd As New SqlClient.SqlCommand("prcConvertTemplatesSettings_ForSelectForUser_Grid", cn)
+            cmd.CommandType = CommandType.StoredProcedure
+            cmd.Parameters.AddWithValue("@Status", 0)
+            cmd.Parameters.AddWithValue("@u_id", oUser.u_ID)
+            mDStemplates = New DataSet
+            Using da As New SqlClient.SqlDataAdapter(cmd)
+                da.Fill(mDStemplates)
+            End Using
+        End Using
+        Dim v = mDStemplates.Tables(0).DefaultView
+        v.RowFilter = String.Format("fExtra = {0}", ctgl_type)
+        cmbTemplates.Properties.DataSource = v
+        If selectID Is Nothing Then
+            Dim defa = v.Cast(Of DataRowView).FirstOrDefault(Function(r) CBool(Functii.IsNull(r("fDefa"), False)))
+            If defa IsNot Nothing Then selectID = defa("fID")
+        End If
+        cmbTemplates.EditValue = selectID
+    End Sub
+
+    ''' <summary>Applies the chosen template's column mapping.</summary>
+    Private Sub LoadTemplate()
+        If Functii.IsDBNullOrNothingOrEmpty(cmbTemplates.EditValue) Then Return
+        Dim ob As New obConvertTemplates_Settings(oUser)
+        ob.ctgl_ID.aValue = CInt(cmbTemplates.EditValue)
+        If ob.ReadData() = 0 Then Return
+        Dim dt = ob.ctgl_settings_table()
+        If dt Is Nothing Then Return
+        mDTsettings = dt
+        VGridControl1.DataSource = mDTsettings
+        txtMediaPlanRange.Text = Functii.IsNull(mDTsettings.Rows(0)("Range"), "").ToString
+    End Sub
+
+    Private Sub cmbTemplates_EditValueChanged(sender As Object, e As EventArgs) Handles cmbTemplates.EditValueChanged
+        If Not IsStandardTemplate Then LoadTemplate()
+    End Sub
+
+    Private Sub cmdGetTemplate_Click(sender As Object, e As EventArgs) Handles cmdGetTemplate.Click
+        LoadTemplate()
+    End Sub
+
+    ''' <summary>redo: reload the list; image: show the template's picture; delete: no template.</summary>
+    Private Sub cmbTemplates_ButtonClick(sender As Object, e As ButtonPressedEventArgs) Handles cmbTemplates.ButtonClick
+        Select Case Functii.IsNull(e.Button.Tag, "").ToString
+            Case "redo"
+                PopulateTemplates(cmbTemplates.EditValue)
+            Case "delete"
+                cmbTemplates.EditValue = Nothing
+            Case "image"
+                If Functii.IsDBNullOrNothingOrEmpty(cmbTemplates.EditValue) Then Return
+                Dim ob As New obConvertTemplates_Settings(oUser)
+                ob.ctgl_ID.aValue = CInt(cmbTemplates.EditValue)
+                If ob.ReadData() = 0 OrElse Not TypeOf ob.ctgl_image.aValue Is Byte() Then Return
+                Using ms As New IO.MemoryStream(CType(ob.ctgl_image.aValue, Byte())), f As New MyTSpLibObj.frmViewBitmap(New Bitmap(ms))
+                    f.ShowDialog(Me)
+                End Using
+        End Select
+    End Sub
+
+    ''' <summary>set_defa / clear_defa: the chosen template becomes (or stops being) the default of its layout.</summary>
+    Private Sub GroupControlTemplate_CustomButtonClick(sender As Object, e As DevExpress.XtraBars.Docking2010.BaseButtonEventArgs) Handles GroupControlTemplate.CustomButtonClick
+        If Functii.IsDBNullOrNothingOrEmpty(cmbTemplates.EditValue) Then Return
+        Dim tag = Functii.IsNull(e.Button.Properties.Tag, "").ToString
+        If tag <> "set_defa" AndAlso tag <> "clear_defa" Then Return
+        DBConnectorMsSQL.forConvertTemplatesSettings.ConvertTemplatesSettings_UpdateFiled_API(oUser.mAPIroot, CInt(cmbTemplates.EditValue), "ctgl_ID", "ctgl_Defa", If(tag = "set_defa", 1, 0))
+        PopulateTemplates(cmbTemplates.EditValue)
+    End Sub
+
+    ''' <summary>Saves the current column mapping as a template (a new one or over one of the user's), with a picture of the sheet.</summary>
+    Private Sub cmdSaveTemplate_Click(sender As Object, e As EventArgs) Handles cmdSaveTemplate.Click
+        Dim ob As New obConvertTemplates_Settings(oUser)
+        ob.EmptyRec()
+        ob.ctgl_type.aValue = ctgl_type
+        ob.ctgl_settings.aValue = ob.ctgl_settings_get(mDTsettings)
+        Dim img As New Bitmap(Math.Max(1, SpreadsheetControl0.Width), Math.Max(1, SpreadsheetControl0.Height))
+        SpreadsheetControl0.DrawToBitmap(img, New Rectangle(0, 0, img.Width, img.Height))
+        Dim sel = If(Functii.IsDBNullOrNothingOrEmpty(cmbTemplates.EditValue), "", cmbTemplates.EditValue.ToString)
+        Using f As New frmConvertTemplates_Save(ob, sel, img)
+            If f.ShowDialog(Me) = DialogResult.OK Then PopulateTemplates(ob.ctgl_ID.aValue)
+        End Using
     End Sub
 
 #End Region

@@ -17,6 +17,7 @@ Namespace DevExpress.XtraEditors
         Public Event SelectedIndexChanged As EventHandler
         Public ReadOnly Property Properties As New RepositoryItemRadioGroup
         Public Property MenuManager As Object
+        Public Property StyleController As Object
 
         Public Sub New()
             AddHandler Properties.Items.Changed, Sub() ShowItems()
@@ -73,6 +74,50 @@ Namespace DevExpress.XtraEditors
                 End If
             End Set
         End Property
+    End Class
+
+    Public Class RepositoryItemToggleSwitch
+        Inherits DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+        Public Property OnText As String = "On"
+        Public Property OffText As String = "Off"
+    End Class
+
+    ''' <summary>An on/off switch: a check box showing OnText or OffText; EditValue is its Boolean.</summary>
+    Public Class ToggleSwitch
+        Inherits CheckBox
+        Implements System.ComponentModel.ISupportInitialize
+        Public Event EditValueChanged As EventHandler
+        Public ReadOnly Property Properties As New RepositoryItemToggleSwitch
+        Public Property StyleController As Object
+        Public Property MenuManager As Object
+        Public Property IsOn As Boolean
+            Get
+                Return Checked
+            End Get
+            Set(value As Boolean)
+                Checked = value
+            End Set
+        End Property
+        Public Property EditValue As Object
+            Get
+                Return Checked
+            End Get
+            Set(value As Object)
+                Checked = value IsNot Nothing AndAlso value IsNot DBNull.Value AndAlso CBool(value)
+            End Set
+        End Property
+        Protected Overrides Sub OnCheckedChanged(e As EventArgs)
+            Text = If(Checked, Properties.OnText, Properties.OffText)
+            MyBase.OnCheckedChanged(e)
+            RaiseEvent EditValueChanged(Me, EventArgs.Empty)
+        End Sub
+        Protected Overrides Sub OnClick(e As EventArgs)
+            If Not Properties.ReadOnly Then MyBase.OnClick(e)
+        End Sub
+        Public Sub BeginInit() Implements System.ComponentModel.ISupportInitialize.BeginInit
+        End Sub
+        Public Sub EndInit() Implements System.ComponentModel.ISupportInitialize.EndInit
+        End Sub
     End Class
 
     Public Class RepositoryItemTrackBar

@@ -227,6 +227,7 @@ Namespace DevExpress.XtraEditors.Repository
     Public Class RepositoryItemPictureEdit
         Inherits RepositoryItem
         Public Property SizeMode As DevExpress.XtraEditors.Controls.PictureSizeMode
+        Public Property ShowCameraMenuItem As DevExpress.XtraEditors.Controls.CameraMenuItemVisibility
     End Class
 
     ''' <summary>Holds repository items shared by grids.</summary>

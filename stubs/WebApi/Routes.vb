@@ -17,6 +17,8 @@ Public Module Routes
         MediaPlanRoutes.Register()
         ' 003 forMediaPlan: 009 ucMediaPlanImportFromExcel, ucMediaPlanImport
         RoutesMediaPlanImport.Register()
+        ' 003 forConvertTemplatesSettings: the import wizard's and the converter's templates
+        RoutesConvertTemplates.Register()
         ' 009 frmScheduleMediaPlans, frmScheduleStatistics and the spots 003 posts
         RoutesScheduleMediaPlans.Register()
         ' 009 ObdeRo/clsSoftwareVersion (the update site)
