@@ -1,7 +1,7 @@
 ''' <summary>
 ''' A conversion / import template (ConvertTemplatesSettings): its fields as GenProperty, read and
 ''' saved through the web API (003 forConvertTemplatesSettings). ctgl_settings holds the column
-''' mapping table (mDTsettings) as JSON: ctgl_settings_get writes it, ctgl_settings_table reads it.
+''' mapping table (mDTsettings) as Field=Value pairs: ctgl_settings_get writes it, ctgl_settings_table reads it.
 ''' </summary>
 Public Class obConvertTemplates_Settings
     Public oUser As MyTSpLibP.CUser
@@ -76,19 +76,29 @@ Public Class obConvertTemplates_Settings
         SetMarker()
     End Sub
 
-    ''' <summary>The mapping table as the template keeps it (JSON of its rows).</summary>
+    ''' <summary>
+    ''' The mapping table as the template keeps it: "Field=Value" pairs of its row joined by "|"
+    ''' (no quotes, which the web API's replies do not carry inside a text field), empty fields left out.
+    ''' </summary>
     Public Function ctgl_settings_get(ByVal dt As DataTable) As String
-        Return Newtonsoft.Json.JsonConvert.SerializeObject(dt)
+        If dt Is Nothing OrElse dt.Rows.Count = 0 Then Return ""
+        Dim parts As New List(Of String)
+        For Each c As DataColumn In dt.Columns
+            Dim v = dt.Rows(0)(c)
+            If v IsNot DBNull.Value AndAlso v IsNot Nothing AndAlso v.ToString <> "" Then parts.Add(c.ColumnName & "=" & Convert.ToString(v, Globalization.CultureInfo.InvariantCulture))
+        Next
+        Return String.Join("|", parts)
     End Function
 
     ''' <summary>The template's mapping: a fresh settings table with the saved values (Nothing without settings).</summary>
     Public Function ctgl_settings_table() As DataTable
         If Functii.IsDBNullOrNothingOrEmpty(ctgl_settings.aValue) Then Return Nothing
-        Dim saved = Newtonsoft.Json.JsonConvert.DeserializeObject(Of DataTable)(CStr(ctgl_settings.aValue))
         Dim dt = FunctiiConvertMediaPlan.Init_mDTsettings_ConvertToList()
-        If saved Is Nothing OrElse saved.Rows.Count = 0 Then Return dt
-        For Each c As DataColumn In saved.Columns
-            If dt.Columns.Contains(c.ColumnName) AndAlso saved.Rows(0)(c) IsNot DBNull.Value Then dt.Rows(0)(c.ColumnName) = saved.Rows(0)(c)
+        For Each part In CStr(ctgl_settings.aValue).Split("|"c)
+            Dim eq = part.IndexOf("="c)
+            If eq <= 0 Then Continue For
+            Dim name = part.Substring(0, eq)
+            If dt.Columns.Contains(name) Then dt.Rows(0)(name) = Convert.ChangeType(part.Substring(eq + 1), dt.Columns(name).DataType, Globalization.CultureInfo.InvariantCulture)
         Next
         Return dt
     End Function

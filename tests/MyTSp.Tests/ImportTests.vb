@@ -164,3 +164,69 @@ Partial Public Class StartTests
         Assert.Contains("'date1st' - wrong", m(0))
     End Sub
 End Class
+
+Partial Public Class StartTests
+
+    <Fact>
+    Public Sub A_saved_template_is_found_by_name_and_maps_another_file()
+        RunAlone(NameOf(ImportWithSavedTemplate))
+    End Sub
+
+    ''' <summary>
+    ''' A list mapping saved as a template (the columns in another order than the standard list),
+    ''' found by CheckName, chosen in the wizard's template list for a file of that layout.
+    ''' </summary>
+    Public Sub ImportWithSavedTemplate()
+        Dim u = LogInNewUser()
+        Dim p = NewPlanParties()
+        Dim map = FunctiiConvertMediaPlan.Init_mDTsettings_ConvertToList()
+        For Each kv In {("Range", CObj("2;1;3;5")), ("Spot", CObj(1)), ("Length", CObj(2)), ("Date1st", CObj(3)), ("StartTime", CObj(4)), ("EndTime", CObj(5))}
+            map.Rows(0)(kv.Item1) = kv.Item2
+        Next
+        Dim name = "Tpl" & Date.Now.Ticks
+        Dim ob As New obConvertTemplates_Settings(u)
+        ob.EmptyRec()
+        ob.ctgl_name.aValue = name
+        ob.ctgl_type.aValue = 1
+        ob.ctgl_settings.aValue = ob.ctgl_settings_get(map)
+        ob.ctgl_created_u_id.aValue = u.u_ID
+        Assert.True(ob.SaveData(True))
+        Dim found = ConvertTemplatesSettings_CheckName(u, name, "")
+        Assert.Equal(CInt(ob.ctgl_ID.aValue), CInt(found.Tables(0).Rows.Cast(Of DataRow).Single()("ctgl_id")))
+
+        Dim wb As New Workbook
+        Dim ws = wb.Worksheets.ActiveWorksheet
+        Dim rows = {New Object() {"Spot", "Secs", "Day", "From", "To"},
+                    New Object() {"Brand Q", 20.0, New Date(2025, 5, 5), TimeSpan.FromHours(9), TimeSpan.FromHours(9.5)},
+                    New Object() {"Brand R", 10.0, New Date(2025, 5, 6), TimeSpan.FromHours(18), TimeSpan.FromHours(18.5)}}
+        For r As Integer = 0 To rows.Length - 1
+            For c As Integer = 0 To rows(r).Length - 1
+                ws.Cells(r, c).Value = CellValue.FromObject(rows(r)(c))
+            Next
+        Next
+        Dim file = Path.Combine(Path.GetTempPath(), String.Format("tpl_{0}.xlsx", Date.Now.Ticks))
+        wb.SaveDocument(file)
+
+        Dim messages As New List(Of String)
+        Dim ids As Long() = Nothing
+        Using f As New frmMediaPlanImportFromExcel()
+            Drive(Function()
+                      f.Show()
+                      Dim uc = CType(Find(f, "UcMediaPlanImportFromExcel1"), ucMediaPlanImportFromExcel)
+                      Find(uc, "chkTemplateL").Checked = True
+                      Find(uc, "UcSelectAdvertiser").EditValue = p(0)
+                      Find(uc, "UcSelectCampaign").EditValue = p(1)
+                      Find(uc, "UcSelectChannel").EditValue = p(2)
+                      Find(uc, "txtFile").Text = file
+                      Find(uc, "cmbTemplates").EditValue = CInt(ob.ctgl_ID.aValue)
+                      Dim wiz = CType(Find(uc, "WizardControl1"), DevExpress.XtraWizard.WizardControl)
+                      wiz.PerformNext()
+                      wiz.PerformNext()
+                      wiz.PerformFinish()
+                      ids = uc.ImportedIds
+                      Return True
+                  End Function, messages)
+        End Using
+        Assert.Equal("2025-05-05 Brand Q 20,2025-05-06 Brand R 10", Items(ids(1), "substr(mp_date, 1, 10) || ' ' || mp_spotname || ' ' || mp_spotduration"))
+    End Sub
+End Class
