@@ -8,4 +8,8 @@ Public Class frmConvertTemplates_Grid
         Me.Controls.Add(ucControl)
 
     End Sub
+
+    Private Sub ucControl_OnClose(bAddNew As Boolean, mNewId As Integer, bCancel As Boolean) Handles ucControl.OnClose
+        Me.Close()
+    End Sub
 End Class

@@ -315,6 +315,10 @@ Namespace DevExpress.Spreadsheet
             mSheet = ws
             Index = i
         End Sub
+        ' Selects the column's used cells.
+        Public Sub [Select]()
+            mSheet.SetSelectedRanges({mSheet.Range.FromLTRB(Index, 0, Index, mSheet.GetUsedRange().BottomRowIndex)})
+        End Sub
         Public ReadOnly Property Fill As Fill
             Get
                 Return New Fill(Function() If(mSheet.ColumnFills.ContainsKey(Index), mSheet.ColumnFills(Index), Color.Empty),
@@ -429,7 +433,7 @@ Namespace DevExpress.Spreadsheet
             End Get
         End Property
 
-        Public Sub SetSelectedRanges(ByVal ranges As IEnumerable(Of CellRange))
+        Public Sub SetSelectedRanges(ByVal ranges As IEnumerable(Of CellRange), Optional ByVal expandToMergedCells As Boolean = False)
             mSelection = New List(Of CellRange)(ranges)
             OnChanged()
         End Sub

@@ -80,6 +80,7 @@ Namespace DevExpress.XtraBars
         Public Property Id As Integer
         Public Property Tag As Object
         Public Property Hint As String = ""
+        Public Property Description As String = ""
         Public Property SuperTip As DevExpress.Utils.SuperToolTip
         Public Property PaintStyle As BarItemPaintStyle
         Public Property Alignment As BarItemLinkAlignment

@@ -230,3 +230,29 @@ Partial Public Class StartTests
         Assert.Equal("2025-05-05 Brand Q 20,2025-05-06 Brand R 10", Items(ids(1), "substr(mp_date, 1, 10) || ' ' || mp_spotname || ' ' || mp_spotduration"))
     End Sub
 End Class
+
+Partial Public Class StartTests
+
+    <Fact>
+    Public Sub The_conversion_template_editor_saves_a_new_template_and_closes()
+        RunAlone(NameOf(TemplateEditorSaves))
+    End Sub
+
+    Public Sub TemplateEditorSaves()
+        Dim u = LogInNewUser()
+        Dim name = "Ed" & Date.Now.Ticks
+        Dim messages As New List(Of String)
+        Dim f As New frmConvertTemplates_Grid()
+        Drive(Function()
+                  f.Show()
+                  Find(f, "UcConvertTemplates_Edit1").m_txt_ctgl_name = name
+                  Dim vg = CType(Find(f, "VGridControl1"), DevExpress.XtraVerticalGrid.VGridControl)
+                  Dim row = vg.Rows.SelectMany(Function(r) r.ChildRows.Prepend(r)).First(Function(r) r.Properties.FieldName = "StartTime")
+                  vg.SetCellValue(row, 0, 3)
+                  Click(f, "cmdSave")
+                  Return True
+              End Function, messages)
+        Assert.True(f.IsDisposed OrElse Not f.Visible, String.Join(" | ", messages))
+        Assert.Contains("StartTime=3", CStr(Exec("SELECT ctgl_settings FROM ConvertTemplatesSettings WHERE ctgl_name = @p0 AND ctgl_created_u_id = @p1", name, u.u_ID)))
+    End Sub
+End Class
