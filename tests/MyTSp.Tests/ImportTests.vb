@@ -256,3 +256,35 @@ Partial Public Class StartTests
         Assert.Contains("StartTime=3", CStr(Exec("SELECT ctgl_settings FROM ConvertTemplatesSettings WHERE ctgl_name = @p0 AND ctgl_created_u_id = @p1", name, u.u_ID)))
     End Sub
 End Class
+
+Partial Public Class StartTests
+
+    <Fact>
+    Public Sub The_standard_list_wizard_imports_a_file_into_a_new_plan()
+        RunAlone(NameOf(StandardListWizard))
+    End Sub
+
+    ''' <summary>frmMediaPlanImport opened with a file (as the converter hands one on): read, header, finish.</summary>
+    Public Sub StandardListWizard()
+        LogInNewUser()
+        Dim p = NewPlanParties()
+        Dim file = Template("media_plan_import_template_example.xlsx")
+        Dim messages As New List(Of String)
+        Dim f As New frmMediaPlanImport(file)
+        Drive(Function()
+                  f.Show()
+                  Dim uc = Find(f, "ucMediaPlanImport")
+                  Dim wiz = CType(Find(uc, "WizardControl1"), DevExpress.XtraWizard.WizardControl)
+                  wiz.PerformNext()
+                  wiz.PerformNext()
+                  Find(uc, "UcSelectAdvertiser").EditValue = p(0)
+                  Find(uc, "UcSelectCampaign").EditValue = p(1)
+                  Find(uc, "UcSelectChannel").EditValue = p(2)
+                  wiz.PerformNext()
+                  wiz.PerformFinish()
+                  Return True
+              End Function, messages)
+        Dim mpc = CLng(Exec("SELECT mpc_id FROM MediaPlans_channels INNER JOIN MediaPlans ON mpi_id = mpc_mpi_id WHERE mpi_adv_id = @p0", p(0)))
+        Assert.Equal("A,B,A", Items(mpc, "mp_spotcode"))
+    End Sub
+End Class
