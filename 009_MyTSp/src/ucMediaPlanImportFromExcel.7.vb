@@ -38,6 +38,11 @@ Partial Public Class ucMediaPlanImportFromExcel
         UcSelectChannel.Populate("0")
         PopulateForCompany()
         If mpc_id > 0 Then ShowPlanParties()
+        ' The header's selectors keep the advertiser selector's width (scaled differently under Mono,
+        ' the others came out too wide or too narrow to use).
+        For Each uc In {UcSelectCompany, UcSelectCampaign, UcSelectChannel}
+            uc.Width = UcSelectAdvertiser.Width
+        Next
         ' Add/Replace is asked only when items go into a channel of a plan that is already there.
         WizardPage_UpdateOptions.PageVisible = mpc_id > 0
         GroupControlHeader.Enabled = mpi_id = 0
