@@ -252,6 +252,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 dc.Tag = c
                 g.Columns.Add(dc)
             Next
+            GridBindingComplete(Me, Nothing)
         End Sub
 
         Private Sub GridCurrentChanged(sender As Object, e As EventArgs)
@@ -419,7 +420,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
                     If c.Visible Then n += 1
                 Next
                 ShowColumns(Me, EventArgs.Empty)
-                GridBindingComplete(Me, Nothing)
             End Using
         End Sub
 
