@@ -288,3 +288,48 @@ Partial Public Class StartTests
         Assert.Equal("A,B,A", Items(mpc, "mp_spotcode"))
     End Sub
 End Class
+
+Partial Public Class StartTests
+
+    <Fact>
+    Public Sub The_wizard_saves_its_mapping_as_a_new_template()
+        RunAlone(NameOf(WizardSavesTemplate))
+    End Sub
+
+    ''' <summary>Save template in the wizard: the save dialog (frmConvertTemplates_Save) names it and saves it as new.</summary>
+    Public Sub WizardSavesTemplate()
+        Dim u = LogInNewUser()
+        Dim name = "Wz" & Date.Now.Ticks
+        Dim messages As New List(Of String)
+        ' The save dialog is filled in and saved as new; any other modal box is noted and closed.
+        Dim seen As New HashSet(Of Form)
+        Using t As New Timer With {.Interval = 300}
+            AddHandler t.Tick, Sub()
+                                   For Each d As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                       If Not d.Visible OrElse Not d.Modal OrElse seen.Contains(d) Then Continue For
+                                       seen.Add(d)
+                                       If TypeOf d Is frmConvertTemplates_Save Then
+                                           d.BeginInvoke(Sub()
+                                                             Find(d, "UcConvertTemplates_Edit1").m_txt_ctgl_name = name
+                                                             Click(d, "cmdSaveNew")
+                                                         End Sub)
+                                       Else
+                                           messages.Add(String.Join(" ", AllTexts(d)))
+                                           d.Close()
+                                       End If
+                                   Next
+                               End Sub
+            t.Start()
+            Using f As New frmMediaPlanImportFromExcel()
+                f.Show()
+                Dim uc = CType(Find(f, "UcMediaPlanImportFromExcel1"), ucMediaPlanImportFromExcel)
+                Find(uc, "chkTemplateL").Checked = True
+                Find(uc, "txtMediaPlanRange").Text = "2;1;9;6"
+                Click(f, "cmdSaveTemplate")
+            End Using
+        End Using
+        Assert.Contains(messages, Function(m) m.Contains("Template added!"))
+        Assert.Equal("id=0|Range=2;1;9;6|StartEndTimeCols=0|ProgDuration=59|DateFormat=0|DateSeparator=/|TimeFormat=0",
+                     CStr(Exec("SELECT ctgl_settings FROM ConvertTemplatesSettings WHERE ctgl_name = @p0 AND ctgl_type = 1 AND ctgl_created_u_id = @p1", name, u.u_ID)))
+    End Sub
+End Class
