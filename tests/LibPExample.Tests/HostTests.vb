@@ -288,6 +288,11 @@ Public Class HostTests
         ' Reports (3): his 0 is not overridden by the role's 1
         Assert.False(dan.GetAreaAcc(3, CUser.nLvlSELECT, ""))
         Assert.Contains("select on channels " & tvOne & ", " & tvTwo, Host.Rights(dan))
+        ' the per-channel table ##C_<user> of all his channels: select on both, insert on TV One alone
+        Assert.True(dan.FillActualChannelsRights(2, CUser.nLvlSELECT))
+        Assert.False(dan.FillActualChannelsRights(2, CUser.nLvlINSERT))
+        Assert.False(dan.AccessAllChanels)
+        Assert.Equal(1, CInt(Exec("SELECT count(*) FROM ""##C_usr-dan"" WHERE uch_acc = 1")))
     End Sub
 
     Public Sub DefaultChannel()
@@ -332,12 +337,12 @@ Public Class HostTests
 
     Public Sub VersionReport()
         Dim dan As CUser = LogIn("dan", "Dan#2024")
-        Dim before As Integer = CInt(Exec("SELECT count(*) FROM sys_SoftwareVersions WHERE sv_user = 'dan'"))
+        Dim before As Integer = CInt(Exec("SELECT count(*) FROM sys_SoftwareVersionsOnline"))
         Host.ReportVersion(dan)
         Assert.StartsWith("Client: " & Application.ProductVersion & " | ", CStr(Exec("SELECT dbu_info2 FROM sys_dbUsers WHERE dbu_ID = 'usr-dan'")))
         Dim n As Integer = before
         For i As Integer = 1 To 50
-            n = CInt(Exec("SELECT count(*) FROM sys_SoftwareVersions WHERE sv_user = 'dan'"))
+            n = CInt(Exec("SELECT count(*) FROM sys_SoftwareVersionsOnline"))
             If n > before Then Exit For
             Threading.Thread.Sleep(200)
         Next
