@@ -8,6 +8,21 @@ Namespace DevExpress.XtraBars
         Inherits BarItem
         Public ReadOnly Property LinksPersistInfo As New List(Of LinkPersistInfo)
 
+        ''' <summary>Adds an item to the drop-down (also to the ones already shown).</summary>
+        Public Sub AddItem(ByVal item As BarItem)
+            LinksPersistInfo.Add(New LinkPersistInfo(item))
+            For Each b In Shown.OfType(Of ToolStripDropDownButton)()
+                b.DropDownItems.Add(item.CreateToolStripItem())
+            Next
+        End Sub
+
+        Public Sub ClearLinks()
+            LinksPersistInfo.Clear()
+            For Each b In Shown.OfType(Of ToolStripDropDownButton)()
+                b.DropDownItems.Clear()
+            Next
+        End Sub
+
         Friend Overrides Function CreateToolStripItem() As ToolStripItem
             Dim b As New ToolStripDropDownButton(Caption, ImageOptions.Image) With {.Name = Name, .Enabled = Enabled, .Visible = IsVisible,
                 .DisplayStyle = If(ImageOptions.Image Is Nothing, ToolStripItemDisplayStyle.Text, ToolStripItemDisplayStyle.ImageAndText)}

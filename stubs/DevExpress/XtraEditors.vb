@@ -496,8 +496,20 @@ Namespace DevExpress.XtraEditors
             RaiseEvent EditValueChanged(Me, EventArgs.Empty)
         End Sub
 
+        ' Check edits of one RadioGroupIndex (>= 0) under one parent act as radio buttons.
+        Protected Overrides Sub OnCheckedChanged(e As EventArgs)
+            If Checked AndAlso Properties.RadioGroupIndex >= 0 AndAlso Parent IsNot Nothing Then
+                For Each c In Parent.Controls.OfType(Of CheckEdit)()
+                    If c IsNot Me AndAlso c.Properties.RadioGroupIndex = Properties.RadioGroupIndex Then c.Checked = False
+                Next
+            End If
+            MyBase.OnCheckedChanged(e)
+        End Sub
+
         Protected Overrides Sub OnClick(e As EventArgs)
-            If Not Properties.ReadOnly Then MyBase.OnClick(e)
+            If Properties.ReadOnly Then Return
+            If Checked AndAlso Properties.RadioGroupIndex >= 0 Then Return
+            MyBase.OnClick(e)
         End Sub
     End Class
 
@@ -725,12 +737,15 @@ Namespace DevExpress.XtraEditors
             End Set
         End Property
 
+        ''' <summary>The size of the fixed panel: Panel2's when FixedPanel is Panel2, else Panel1's.</summary>
         Public Property SplitterPosition As Integer
             Get
+                If FixedPanel = SplitFixedPanel.Panel2 Then Return If(Horizontal, Width, Height) - SplitterDistance - SplitterWidth
                 Return SplitterDistance
             End Get
             Set(value As Integer)
                 Try
+                    If FixedPanel = SplitFixedPanel.Panel2 Then value = If(Horizontal, Width, Height) - value - SplitterWidth
                     SplitterDistance = value
                 Catch ex As Exception When TypeOf ex Is ArgumentException OrElse TypeOf ex Is InvalidOperationException
                     ' the control is not laid out yet: the WinForms default position stays

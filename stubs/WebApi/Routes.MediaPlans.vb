@@ -123,7 +123,7 @@ Public Module MediaPlanRoutes
     End Function
 
     ''' <summary>One spot of a channel entry (the fields of clsMediaPlan_Insert_Item); returns its id.</summary>
-    Private Function InsertItem(r As ApiRequest) As String
+    Friend Function InsertItem(r As ApiRequest) As String
         Dim b = Body(r)
         Dim names = {"mpi_id", "mpc_id", "ch_id", "mp_source_id", "mp_link_to_past", "mp_year", "mp_month", "created_by_u_id", "created_by", "mp_date",
             "mp_starttime", "mp_endtime", "mp_program", "mp_spotname", "mp_spotduration", "mp_spotcode", "mp_broadcast_id", "mp_notes", "mp_buying_rtg",
@@ -151,7 +151,7 @@ Public Module MediaPlanRoutes
     End Function
 
     ''' <summary>Takes the spots of a channel entry that match the condition out; returns how many went (deleted or marked).</summary>
-    Private Function TakeOut(db As SqliteConnection, mpc_id As Long, condition As String, user As String, ParamArray nameValues As Object()) As Integer
+    Friend Function TakeOut(db As SqliteConnection, mpc_id As Long, condition As String, user As String, ParamArray nameValues As Object()) As Integer
         Dim args = nameValues.Concat({"@mpc", mpc_id, "@user", user, "@now", Stamp(DateTime.Now)}).ToArray()
         Dim n = Exec(db, $"DELETE FROM tbl_mediaplan_items WHERE mpc_id = @mpc AND mp_imported = 0 AND ({condition})", args)
         n += Exec(db, $"UPDATE tbl_mediaplan_items SET mp_deleted = 1, updated_by = @user, updated_at = @now WHERE mpc_id = @mpc AND mp_imported = 1 AND mp_deleted = 0 AND ({condition})", args)

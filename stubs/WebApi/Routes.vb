@@ -16,6 +16,10 @@ Public Module Routes
         Add("GET", "Email/Templates/{id}", Function(r) EmailTemplates(r, r.Value("id")))
         ' 003 forMediaPlan: 009 frmMediaPlans, ucMediaPlan, ucMediaPlanViewGrid
         MediaPlanRoutes.Register()
+        ' 003 forMediaPlan: 009 ucMediaPlanImportFromExcel, ucMediaPlanImport
+        RoutesMediaPlanImport.Register()
+        ' 003 forConvertTemplatesSettings: the import wizard's and the converter's templates
+        RoutesConvertTemplates.Register()
         ' 009 frmScheduleMediaPlans, frmScheduleStatistics and the spots 003 posts
         RoutesScheduleMediaPlans.Register()
         ' 009 ObdeRo/clsSoftwareVersion (the update site)
