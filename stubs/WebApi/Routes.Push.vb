@@ -35,6 +35,27 @@ Public Module RoutesPush
         Add("POST", "ScheduleInventory", Function(r) Body(r, Function(o) NumberReply(SaveInventory(r, o))))
         Add("GET", "ScheduleInventory/MarkAsDel", Function(r) NumberReply(Exec(r.Db, "UPDATE tblScheduleInventory SET so_status = -1 WHERE what = 'P' AND so_id = @id", "@id", r.Int("ID"))))
         Add("DELETE", "ScheduleInventory/ScheduleInventory_DeleteOld", Function(r) NumberReply(Exec(r.Db, "DELETE FROM tblScheduleInventory WHERE what = 'P' AND (so_status = -1 OR so_date < @today)", "@today", Date.Today.Ticks)))
+        ' 003 links: ACC_Link_Update_API, ACC_Link_Delete_API, *_Get_IDfromLink_API, *_Get_Links_API,
+        ' Companies_Get_NotLinked_API, Get_LinkIDs_ClAgPr_API, Get_ChannelsLink_API, Sync_Channel_API
+        Add("POST", "ACClink/Update", Function(r) Body(r, Function(o) NumberReply(Exec(r.Db, "INSERT INTO tblACCLinks (acl_table, acl_MyTSpID, acl_xxx, acl_m_id, acl_link_id, acl_link_name) " &
+                                                                                         "VALUES (@t, @my, @x, @m, @l, @n) ON CONFLICT (acl_table, acl_m_id, acl_xxx) DO UPDATE SET acl_MyTSpID = excluded.acl_MyTSpID, " &
+                                                                                         "acl_link_id = excluded.acl_link_id, acl_link_name = excluded.acl_link_name, acl_md_date = datetime('now', 'localtime')",
+                                                                                         "@t", Entity(CStr(o("mTable")))(0), "@my", CInt(o("mMyTSpID")), "@x", CInt(o("mXXX")), "@m", CInt(o("m_mediagroup_id")),
+                                                                                         "@l", CStr(o("m_link_id")), "@n", If(CStr(o("m_link_name")), "")))))
+        Add("POST", "ACClink/Delete", Function(r) Body(r, Function(o) NumberReply(Exec(r.Db, "DELETE FROM tblACCLinks WHERE acl_table = @t AND acl_m_id = @m AND acl_link_id = @l",
+                                                                                         "@t", Entity(CStr(o("mTable")))(0), "@m", CInt(o("m_mediagroup_id")), "@l", CStr(o("m_link_id"))))))
+        For Each kind In {"Company", "Advertiser", "Campaign"}
+            Dim k = kind
+            Add("GET", k & "/IDfromLink", Function(r) LinkInfo(r, k))
+            Add("GET", k & "/Links", Function(r) DataSetReply(Query(r.Db, $"SELECT l.acl_xxx AS m_id, e.{Entity(k)(3)} AS m_name, l.acl_m_id AS m_m_id, l.acl_MyTSpID, l.acl_link_id AS link_id, l.acl_link_name AS link_name " &
+                                                                    $"FROM tblACCLinks l JOIN {Entity(k)(1)} e ON e.{Entity(k)(2)} = l.acl_xxx WHERE l.acl_table = @t AND l.acl_m_id = @m ORDER BY m_name",
+                                                                    "@t", k, "@m", r.Int("m_id"))))
+        Next
+        Add("GET", "Company/NotLinked", Function(r) DataSetReply(Query(r.Db, "SELECT cy_id, cy_name FROM Companies WHERE cy_id NOT IN (SELECT acl_xxx FROM tblACCLinks WHERE acl_table = 'Company' AND acl_m_id = @m) ORDER BY cy_name",
+                                                                     "@m", r.Int("m_id"))))
+        Add("GET", "ACClink/LinkIDs", AddressOf LinkIDs)
+        Add("GET", "ChannelsLink", Function(r) NumberReply(CLng(If(Query(r.Db, "SELECT ch_ID FROM tblChannels WHERE ch_link_id = @l", "@l", r.Value("MyTSpID") & "|" & r.Value("link_id")).AsEnumerable().FirstOrDefault()?(0), 0))))
+        Add("POST", "Sync/Channel", AddressOf SyncChannel)
         ' 003 forEmails: EmailTemplate_Insert_API (answers the new id), EmailTemplate_Update_API, DeleteEmailTemplate_API
         Add("POST", "Email/Templates/Insert", Function(r) Body(r, Function(o) NumberReply(CLng(Query(r.Db, "INSERT INTO sys_EmailTemplates (emt_id, emt_name, emt_subject, emt_variabiles, emt_body) " &
                                                                                                 "SELECT IFNULL(MAX(emt_id), 0) + 1, @n, @s, @v, @b FROM sys_EmailTemplates; SELECT MAX(emt_id) FROM sys_EmailTemplates",
@@ -43,6 +64,49 @@ Public Module RoutesPush
                                                                                                 "@id", CInt(o("emt_id")), "@n", CStr(o("emt_name")), "@s", CStr(o("emt_subject")), "@v", If(CStr(o("emt_variabiles")), ""), "@b", CStr(o("emt_body"))))))
         Add("GET", "Email/Templates/Delete/{id}", Function(r) NumberReply(Exec(r.Db, "DELETE FROM sys_EmailTemplates WHERE emt_id = @id", "@id", r.Int("id"))))
     End Sub
+
+    ''' <summary>The link kind's name, table, id and name columns.</summary>
+    Private Function Entity(kind As String) As String()
+        Select Case kind.ToLowerInvariant()
+            Case "company" : Return {"Company", "Companies", "cy_id", "cy_name"}
+            Case "advertiser" : Return {"Advertiser", "tblAdvertisers", "adv_id", "adv_name"}
+            Case "campaign" : Return {"Campaign", "tblCampaigns", "cmp_id", "cmp_name"}
+        End Select
+        Throw New ArgumentException("No link kind " & kind)
+    End Function
+
+    ''' <summary>The MyTSp row a station's id is linked to (m_id 0 and a message when none), as one JSON object.</summary>
+    Private Function LinkInfo(r As ApiRequest, kind As String) As String
+        Dim e = Entity(kind)
+        Dim t = Query(r.Db, $"SELECT l.acl_xxx, l.acl_m_id, e.{e(3)}, l.acl_link_id, l.acl_link_name FROM tblACCLinks l JOIN {e(1)} e ON e.{e(2)} = l.acl_xxx " &
+                      "WHERE l.acl_table = @t AND l.acl_MyTSpID = @my AND l.acl_link_id = @l ORDER BY l.acl_ID LIMIT 1", "@t", e(0), "@my", r.Int("MyTSpID"), "@l", r.Value("link_id"))
+        Dim o As New JObject From {{"m_id", 0}, {"m_m_id", 0}, {"m_name", ""}, {"link_id", r.Value("link_id")}, {"link_name", ""}, {"message", "not linked"}}
+        If t.Rows.Count > 0 Then
+            o = New JObject From {{"m_id", CInt(t.Rows(0)(0))}, {"m_m_id", CInt(t.Rows(0)(1))}, {"m_name", CStr(t.Rows(0)(2))}, {"link_id", CStr(t.Rows(0)(3))}, {"link_name", CStr(t.Rows(0)(4))}, {"message", ""}}
+        End If
+        Return JsonConvert.SerializeObject(o.ToString(Newtonsoft.Json.Formatting.None))
+    End Function
+
+    ''' <summary>The station ids a company, advertiser and campaign of a media group are linked to, as one JSON object.</summary>
+    Private Function LinkIDs(r As ApiRequest) As String
+        Dim o As New JObject From {{"hasError", False}, {"message", ""}}
+        For Each k In {({"Company", "cy_id", "cyl"}), ({"Advertiser", "adv_id", "advl"}), ({"Campaign", "cmp_id", "cmpl"})}
+            Dim t = Query(r.Db, "SELECT acl_link_id, acl_link_name FROM tblACCLinks WHERE acl_table = @t AND acl_m_id = @m AND acl_xxx = @x", "@t", k(0), "@m", r.Int("m_id"), "@x", r.Int(k(1)))
+            o(k(2) & "_link_id") = If(t.Rows.Count > 0, CStr(t.Rows(0)(0)), "")
+            o(k(2) & "_link_name") = If(t.Rows.Count > 0, CStr(t.Rows(0)(1)), "")
+        Next
+        Return JsonConvert.SerializeObject(o.ToString(Newtonsoft.Json.Formatting.None))
+    End Function
+
+    ''' <summary>The station's channel (m_link_id) added to MyTSp's channels, or renamed; answers its MyTSp id.</summary>
+    Private Function SyncChannel(r As ApiRequest) As String
+        Dim o = JObject.Parse(r.Body)
+        Dim link = CStr(o("m_link_id"))
+        If Exec(r.Db, "UPDATE tblChannels SET ch_name = @n, ch_md_date = datetime('now', 'localtime') WHERE ch_link_id = @l", "@n", CStr(o("m_name")), "@l", link) = 0 Then
+            Exec(r.Db, "INSERT INTO tblChannels (ch_name, ch_status, ch_link_id, ch_cr_date, ch_md_date) VALUES (@n, 0, @l, datetime('now', 'localtime'), datetime('now', 'localtime'))", "@n", CStr(o("m_name")), "@l", link)
+        End If
+        Return NumberReply(CLng(Query(r.Db, "SELECT ch_ID FROM tblChannels WHERE ch_link_id = @l", "@l", link).Rows(0)(0)))
+    End Function
 
     Private Function Body(r As ApiRequest, f As Func(Of JObject, String)) As String
         Return f(JObject.Parse(r.Body))

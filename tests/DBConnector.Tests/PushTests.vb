@@ -103,4 +103,22 @@ Public Class PushTests
         End Try
         Assert.Empty(Rows(forEmails.GetEmailTemplate_API(ApiRoot, id)))
     End Sub
+
+    <Fact>
+    Public Sub A_company_link_is_set_read_and_removed()
+        Dim linkID = "7|CL" & Guid.NewGuid().ToString("N").Substring(0, 8)
+        Dim media = 1000 + New Random().Next(100000) ' a media group of this test alone
+        Assert.False(forIntegration.ACC_Link_Update_API(ApiRoot, 7, "Company", 1, media, linkID, "Station client").hasError)
+        Dim info = CType(forIntegration.Company_Get_IDfromLink_API(ApiRoot, 7, linkID).Result, clsLinkInfo)
+        Assert.Equal(1, info.m_id)
+        Assert.Equal(media, info.m_m_id)
+        Assert.Equal("Station client", info.link_name)
+        Assert.Equal(linkID, CType(forIntegration.Get_LinkIDs_ClAgPr_API(ApiRoot, media, 1, 0, 0).Result, clsLinkIDs_ClAgPr).cyl_link_id)
+        Assert.Equal({linkID}, Rows(forIntegration.Companies_Get_Links_API(ApiRoot, media)).Select(Function(r) CStr(r("link_id"))).ToArray())
+        Assert.DoesNotContain(1, Rows(forIntegration.Companies_Get_NotLinked_API(ApiRoot, media)).Select(Function(r) CInt(r("cy_id"))))
+
+        Assert.Equal("1", CStr(forIntegration.ACC_Link_Delete_API(ApiRoot, 7, "Company", media, linkID).Result))
+        Assert.Equal(0, CType(forIntegration.Company_Get_IDfromLink_API(ApiRoot, 7, linkID).Result, clsLinkInfo).m_id)
+        Assert.Contains(1, Rows(forIntegration.Companies_Get_NotLinked_API(ApiRoot, media)).Select(Function(r) CInt(r("cy_id"))))
+    End Sub
 End Class

@@ -48,3 +48,16 @@ CREATE TABLE IF NOT EXISTS tblScheduleInventory (
     inv_u_id int NOT NULL DEFAULT 0
 );
 CREATE UNIQUE INDEX IX_tblScheduleInventory_pushed ON tblScheduleInventory (so_dpp_ID) WHERE what = 'P';
+-- Links of MyTSp's companies, advertisers and campaigns (acl_table Company / Advertiser / Campaign, the
+-- row's id acl_xxx) to a station's own ids (acl_link_id, "UniqueID|id", and name), per media group.
+CREATE TABLE tblACCLinks (
+    acl_ID int IDENTITY(1,1) PRIMARY KEY,
+    acl_table varchar(20) NOT NULL,
+    acl_MyTSpID int NOT NULL,
+    acl_xxx int NOT NULL,
+    acl_m_id int NOT NULL,
+    acl_link_id varchar(60) NOT NULL,
+    acl_link_name nvarchar(200) NOT NULL DEFAULT '',
+    acl_md_date datetime DEFAULT (getdate())
+);
+CREATE UNIQUE INDEX IX_tblACCLinks ON tblACCLinks (acl_table, acl_m_id, acl_xxx);
