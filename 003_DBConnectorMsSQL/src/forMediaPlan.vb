@@ -812,7 +812,7 @@ Public Module forMediaPlan
                 mdpitem.user_email = user_email
 
                 Dim strData As String = JsonConvert.SerializeObject(mdpitem)
-                oRez = MyTSpComm.apiPOST("MediaPlan/Item/InsertFromMedia", strData)
+                oRez = MyTSpComm.apiPOST("MediaPlan/Item/UpdateFromMedia", strData)
 
                 If oRez.hasError = False Then
                     oRez.Result = IsNull(oRez.Result, 0)

@@ -56,6 +56,22 @@ Public Module RoutesPush
         Add("GET", "ACClink/LinkIDs", AddressOf LinkIDs)
         Add("GET", "ChannelsLink", Function(r) NumberReply(CLng(If(Query(r.Db, "SELECT ch_ID FROM tblChannels WHERE ch_link_id = @l", "@l", r.Value("MyTSpID") & "|" & r.Value("link_id")).AsEnumerable().FirstOrDefault()?(0), 0))))
         Add("POST", "Sync/Channel", AddressOf SyncChannel)
+        ' 003 Schedule_DeleteOldRecords_API: a station's spots (m_id its UniqueID) of the days before m_date
+        Add("POST", "Schedule/DeleteOldRecords", Function(r) Body(r, Function(o) NumberReply(Exec(r.Db, "DELETE FROM tblSchedule WHERE cm_ID LIKE @p AND cm_date < @d",
+                                                                                                    "@p", CInt(o("m_id")) & "|%", "@d", CLng(o("m_date"))))))
+        ' 003 media-plan items a station works on: MediaPlan_Item_UpdateImported_API, _InsertFromMedia_API,
+        ' _UpdateFromMedia_API, MediaPlan_Channels_UpdateStatus_received_API, Get_MPitemMarker(Many)_API
+        Add("POST", "MediaPlan/Item/UpdateImported", Function(r) Body(r, Function(o) NumberReply(Exec(r.Db, "UPDATE tbl_mediaplan_items SET mp_imported = @imp, mp_imported_date = datetime('now', 'localtime'), " &
+                                                                                                        "mp_import_link = @l, mp_import_link_ct = @ct, updated_by = @by, updated_at = datetime('now', 'localtime') WHERE id = @id",
+                                                                                                        "@imp", CInt(o("mp_imported")), "@l", CStr(o("mp_import_link")), "@ct", CStr(o("mp_import_link_ct")),
+                                                                                                        "@by", If(CStr(o("user_email")), ""), "@id", CLng(o("mp_id"))))))
+        Add("POST", "MediaPlan/Item/InsertFromMedia", Function(r) Body(r, Function(o) MediaItem(r, o, True)))
+        Add("POST", "MediaPlan/Item/UpdateFromMedia", Function(r) Body(r, Function(o) MediaItem(r, o, False)))
+        Add("GET", "MediaPlan/UpdateStatus_received", Function(r) NumberReply(Exec(r.Db, "UPDATE MediaPlans_channels SET mpc_status = 2, mpc_received_by = @by, mpc_received_at = datetime('now', 'localtime') " &
+                                                                                    "WHERE mpc_id = @mpc AND mpc_mpi_id = @mpi", "@by", r.Value("received_by"), "@mpc", r.Int("mpc_id"), "@mpi", r.Int("mpi_id"))))
+        Add("GET", "MediaPlan/ItemMarker", Function(r) CStr(If(Query(r.Db, "SELECT IFNULL(mp_marker, '') FROM tbl_mediaplan_items WHERE id = @id", "@id", r.Int("mp_ID")).AsEnumerable().FirstOrDefault()?(0), "")))
+        Add("GET", "MediaPlan/ItemMarkerMany", Function(r) DataSetReply(Query(r.Db, "SELECT id AS mp_ID, mp_marker FROM tbl_mediaplan_items WHERE instr(',' || @ids || ',', ',' || id || ',') > 0 ORDER BY id",
+                                                                              "@ids", r.Value("mp_IDs").Replace(" ", ""))))
         ' 003 forEmails: EmailTemplate_Insert_API (answers the new id), EmailTemplate_Update_API, DeleteEmailTemplate_API
         Add("POST", "Email/Templates/Insert", Function(r) Body(r, Function(o) NumberReply(CLng(Query(r.Db, "INSERT INTO sys_EmailTemplates (emt_id, emt_name, emt_subject, emt_variabiles, emt_body) " &
                                                                                                 "SELECT IFNULL(MAX(emt_id), 0) + 1, @n, @s, @v, @b FROM sys_EmailTemplates; SELECT MAX(emt_id) FROM sys_EmailTemplates",
@@ -106,6 +122,33 @@ Public Module RoutesPush
             Exec(r.Db, "INSERT INTO tblChannels (ch_name, ch_status, ch_link_id, ch_cr_date, ch_md_date) VALUES (@n, 0, @l, datetime('now', 'localtime'), datetime('now', 'localtime'))", "@n", CStr(o("m_name")), "@l", link)
         End If
         Return NumberReply(CLng(Query(r.Db, "SELECT ch_ID FROM tblChannels WHERE ch_link_id = @l", "@l", link).Rows(0)(0)))
+    End Function
+
+    ''' <summary>
+    ''' A spot the station (Media) adds to a plan (mp_imported 2), in the channel entry whose spots carry
+    ''' the same contract link (mp_import_link_ct), answering its id; or the spot mp_ID it changes,
+    ''' answering the rows changed.
+    ''' </summary>
+    Private Function MediaItem(r As ApiRequest, o As JObject, insert As Boolean) As String
+        Dim names = {"mp_import_link", "mp_import_link_ct", "mp_starttime", "mp_endtime", "mp_program", "mp_spotname", "mp_spotduration", "mp_spotcode",
+                     "mp_broadcast_id", "mp_notes", "mp_pib", "mp_tail", "mp_tail_notes", "mp_choose_break", "mp_solospot", "mp_splitscreen",
+                     "mp_graphicinsertion", "mp_nonpremiumprog", "mp_marker"}
+        Dim day = CDate(o("mp_date"))
+        Dim values As New List(Of Object) From {"@mp_date", DbText(day), "@mp_year", day.Year, "@mp_month", day.Month, "@by", If(CStr(o("user_email")), "")}
+        For Each n In names
+            values.Add("@" & n) : values.Add(CType(o(n), JValue)?.Value)
+        Next
+        Dim cols = {"mp_date", "mp_year", "mp_month"}.Concat(names).ToList()
+        If Not insert Then
+            values.AddRange({"@id", CLng(o("mp_ID"))})
+            Return NumberReply(Exec(r.Db, $"UPDATE tbl_mediaplan_items SET {String.Join(", ", cols.Select(Function(c) $"{c} = @{c}"))}, updated_by = @by, updated_at = datetime('now', 'localtime') WHERE id = @id", values.ToArray()))
+        End If
+        Dim entry = Query(r.Db, "SELECT mpi_id, mpc_id, ch_id FROM tbl_mediaplan_items WHERE mp_import_link_ct = @ct ORDER BY id LIMIT 1", "@ct", CStr(o("mp_import_link_ct")))
+        If entry.Rows.Count = 0 Then Throw New KeyNotFoundException("No plan holds contract " & CStr(o("mp_import_link_ct")))
+        values.AddRange({"@mpi_id", entry.Rows(0)(0), "@mpc_id", entry.Rows(0)(1), "@ch_id", entry.Rows(0)(2)})
+        Exec(r.Db, $"INSERT INTO tbl_mediaplan_items (mpi_id, mpc_id, ch_id, {String.Join(", ", cols)}, mp_imported, mp_imported_date, created_by, created_at) " &
+             $"VALUES (@mpi_id, @mpc_id, @ch_id, {String.Join(", ", cols.Select(Function(c) "@" & c))}, 2, datetime('now', 'localtime'), @by, datetime('now', 'localtime'))", values.ToArray())
+        Return NumberReply(CLng(Query(r.Db, "SELECT last_insert_rowid()").Rows(0)(0)))
     End Function
 
     Private Function Body(r As ApiRequest, f As Func(Of JObject, String)) As String

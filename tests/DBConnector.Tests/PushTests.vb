@@ -121,4 +121,27 @@ Public Class PushTests
         Assert.Equal(0, CType(forIntegration.Company_Get_IDfromLink_API(ApiRoot, 7, linkID).Result, clsLinkInfo).m_id)
         Assert.Contains(1, Rows(forIntegration.Companies_Get_NotLinked_API(ApiRoot, media)).Select(Function(r) CInt(r("cy_id"))))
     End Sub
+
+    <Fact>
+    Public Sub A_station_marks_a_plan_spot_imported_adds_one_and_changes_it()
+        Dim ct = "7|CT" & Guid.NewGuid().ToString("N").Substring(0, 8)
+        Dim mpi = CLng(Exec("INSERT INTO MediaPlans (mpi_cy_id, mpi_adv_id, mpi_cmp_id) VALUES (1, 1, 1); SELECT last_insert_rowid()"))
+        Dim mpc = CLng(Exec("INSERT INTO MediaPlans_channels (mpc_mpi_id, mpc_ch_id, mpc_status) VALUES (@p0, 1, 1); SELECT last_insert_rowid()", mpi))
+        Dim item = CLng(Exec("INSERT INTO tbl_mediaplan_items (mpi_id, mpc_id, ch_id, mp_date, mp_spotname) VALUES (@p0, @p1, 1, '2027-03-01 00:00:00.000', 'Spot 1'); SELECT last_insert_rowid()", mpi, mpc))
+        Dim day As New Date(2027, 3, 1)
+
+        Assert.Equal("1", CStr(forMediaPlan.MediaPlan_Item_UpdateImported_API(ApiRoot, 7, item, 1, "SP1", ct.Substring(2), False, "tv@station.example").Result))
+        Assert.Equal(ct, CStr(Exec("SELECT mp_import_link_ct FROM tbl_mediaplan_items WHERE id = @p0 AND mp_imported = 1", item)))
+        Dim added = CLng(forMediaPlan.MediaPlan_Item_InsertFromMedia_API(ApiRoot, "7|SP2", ct, day, 19.5D, 19.6D, "News", "Spot 2", 20, "A2", "", "", "", 0, "", 0, 0, 0, 0, 0, "M2", False, "tv@station.example").Result)
+        Assert.Equal(mpc, CLng(Exec("SELECT mpc_id FROM tbl_mediaplan_items WHERE id = @p0 AND mp_imported = 2", added)))
+        Assert.Equal("M2", CStr(forIntegration.Get_MPitemMarker_API(ApiRoot, added.ToString()).Result))
+
+        ' Changing the added spot changes it, and adds none.
+        forMediaPlan.MediaPlan_Item_UpdateFromMedia_API(ApiRoot, added, "7|SP2", ct, day, 20D, 20.1D, "News", "Spot 2 changed", 30, "A2", "", "", "", 0, "", 0, 0, 0, 0, 0, "M2", False, "tv@station.example")
+        Assert.Equal(2L, CLng(Exec("SELECT COUNT(*) FROM tbl_mediaplan_items WHERE mpc_id = @p0", mpc)))
+        Assert.Equal("Spot 2 changed", CStr(Exec("SELECT mp_spotname FROM tbl_mediaplan_items WHERE id = @p0", added)))
+
+        Assert.Equal("1", CStr(forMediaPlan.MediaPlan_Channels_UpdateStatus_received_API(ApiRoot, mpi, mpc, "tv@station.example").Result))
+        Assert.Equal(2, CInt(Exec("SELECT mpc_status FROM MediaPlans_channels WHERE mpc_id = @p0", mpc)))
+    End Sub
 End Class
