@@ -8,7 +8,9 @@ Public Class frmPush
     Private ReadOnly dtFrom As New DateTimePicker With {.Format = DateTimePickerFormat.Short, .Location = New Point(10, 10), .Width = 110}
     Private ReadOnly dtTo As New DateTimePicker With {.Format = DateTimePickerFormat.Short, .Location = New Point(130, 10), .Width = 110}
     Private ReadOnly lstChannels As New CheckedListBox With {.Location = New Point(10, 40), .Size = New Size(230, 110), .CheckOnClick = True}
-    Private ReadOnly numStatus As New NumericUpDown With {.Location = New Point(250, 100), .Width = 50, .Minimum = 0, .Maximum = 2, .Value = 2}
+    Private ReadOnly numStatus As New NumericUpDown With {.Location = New Point(520, 100), .Width = 50, .Minimum = 0, .Maximum = 2, .Value = 2}
+    Private ReadOnly txtInput As New TextBox With {.Location = New Point(320, 128), .Width = 190}
+    Private ReadOnly numID As New NumericUpDown With {.Location = New Point(520, 128), .Width = 70, .Maximum = 1000000000, .Value = 1}
     Private ReadOnly bar As New ProgressBar With {.Location = New Point(10, 160), .Width = 760}
     Private ReadOnly grid As New DataGridView With {.Location = New Point(10, 190), .Size = New Size(760, 250), .ReadOnly = True, .AllowUserToAddRows = False}
     Private ReadOnly txtLog As New TextBox With {.Location = New Point(10, 450), .Size = New Size(760, 100), .Multiline = True, .ScrollBars = ScrollBars.Vertical, .ReadOnly = True}
@@ -24,14 +26,22 @@ Public Class frmPush
             ("Days status", Sub() Show(forIntegration.DaysStatus_Get_API(mApiRoot, New ArrayList(Checked().Select(Function(c) c.ch_MyTSp_link_id).ToList()), dtFrom.Value.Date.Ticks, dtTo.Value.Date.Ticks))),
             ("Premiums", Sub() Show(forIntegration.Schedule_GetDealPremium_API(mApiRoot, StationID(), ""))),
             ("Inventory", Sub() Show(forIntegration.Schedule_GetInventory_API(mApiRoot, dtFrom.Value.Date.Ticks, dtTo.Value.Date.Ticks, StationID()))),
-            ("E-mail templates", Sub() Show(forEmails.GetEmailsTemplates_API(mApiRoot)))}
+            ("E-mail templates", Sub() Show(forEmails.GetEmailsTemplates_API(mApiRoot))),
+            ("Link company", Sub() Log("Linked: " & Not forIntegration.ACC_Link_Update_API(mApiRoot, UniqueID(), "Company", CInt(numID.Value), 1, forIntegration.FormatID(UniqueID(), txtInput.Text), txtInput.Text).hasError)),
+            ("Company of link", AddressOf CompanyOfLink),
+            ("Unlink company", Sub() Log("Links removed: " & CStr(forIntegration.ACC_Link_Delete_API(mApiRoot, UniqueID(), "Company", 1, forIntegration.FormatID(UniqueID(), txtInput.Text)).Result))),
+            ("Company links", Sub() Show(forIntegration.Companies_Get_Links_API(mApiRoot, 1))),
+            ("Add template", Sub() Log("New template: " & CStr(forEmails.EmailTemplate_Insert_API(mApiRoot, New MyTSpAPInetFobjects.clsEmail With {.emt_name = txtInput.Text, .emt_subject = txtInput.Text, .emt_variabiles = "", .emt_body = "<p>" & txtInput.Text & "</p>"}).Result))),
+            ("Delete template", Sub() Log("Templates deleted: " & CStr(forEmails.DeleteEmailTemplate_API(mApiRoot, CInt(numID.Value)).Result))),
+            ("Plan spot marker", Sub() Log($"Marker of spot {numID.Value}: '{forIntegration.Get_MPitemMarker_API(mApiRoot, numID.Value.ToString()).Result}'"))}
         For i = 0 To buttons.Count - 1
             Dim run = buttons(i).Item2
-            Dim b As New Button With {.Text = buttons(i).Item1, .Location = New Point(250 + (i Mod 4) * 130, 10 + (i \ 4) * 30), .Width = 125}
+            Dim b As New Button With {.Text = buttons(i).Item1, .Location = New Point(250 + (i Mod 4) * 130, 5 + (i \ 4) * 25), .Width = 125, .Height = 24}
             AddHandler b.Click, Sub() run()
             Controls.Add(b)
         Next
-        Controls.AddRange(New Control() {dtFrom, dtTo, lstChannels, New Label With {.Text = "Status (0 closed, 1 view, 2 open a week):", .Location = New Point(250, 80), .AutoSize = True}, numStatus, bar, grid, txtLog})
+        Controls.AddRange(New Control() {dtFrom, dtTo, lstChannels, New Label With {.Text = "Status (0 closed, 1 view, 2 open a week):", .Location = New Point(250, 105), .AutoSize = True}, numStatus,
+                                         New Label With {.Text = "Input / ID:", .Location = New Point(250, 131), .AutoSize = True}, txtInput, numID, bar, grid, txtLog})
 
         Using cn As New SqlConnection(cs)
             cn.Open()
@@ -49,6 +59,16 @@ Public Class frmPush
     Private Function Checked() As List(Of LibEnms.obChIdName)
         Return lstChannels.CheckedItems.Cast(Of LibEnms.obChIdName).ToList()
     End Function
+
+    Private Function UniqueID() As Integer
+        Return mPush.MyTSp_UniqueID(mCs, "Example", "", "")
+    End Function
+
+    ''' <summary>The company (numID) a station id (the input) is linked to in media group 1.</summary>
+    Private Sub CompanyOfLink()
+        Dim info = CType(forIntegration.Company_Get_IDfromLink_API(mApiRoot, UniqueID(), forIntegration.FormatID(UniqueID(), txtInput.Text)).Result, clsLinkInfo)
+        Log(If(info Is Nothing, "No answer", $"'{info.link_id}' is company {info.m_id} '{info.m_name}' {info.message}"))
+    End Sub
 
     ''' <summary>MyTSp's id of the first checked channel: the station's UniqueID and its own id.</summary>
     Private Function StationID() As String

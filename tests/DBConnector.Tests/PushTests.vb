@@ -50,6 +50,18 @@ Public Class PushTests
         ' Channel B's last day is view only: its inventory goes out for the two open days alone.
         Dim a = StationChannel("PushA" & tag, first, {2, 2, 2})
         Dim b = StationChannel("PushB" & tag, first, {2, 2, 1})
+        Try
+            PushAndReadBack(first, tag, a, b)
+        Finally
+            ' The station's test channels go, so a push of all linked channels does not take them.
+            For Each ch In {a.chID, b.chID}
+                Exec("DELETE FROM tblWebTS_Spots WHERE cm_ch_ID = @p0; DELETE FROM tblWebTS_DayIndex WHERE dpi_ch_ID = @p0; DELETE FROM tblWebTS_DealPremium WHERE de_ch_ID = @p0; " &
+                     "DELETE FROM tblWebTS_Programs WHERE dpp_ch_ID = @p0; DELETE FROM tblChannels WHERE CAST(ch_ID AS TEXT) = @p0", ch)
+            Next
+        End Try
+    End Sub
+
+    Private Sub PushAndReadBack(ByVal first As Date, ByVal tag As String, ByVal a As LibEnms.obChIdName, ByVal b As LibEnms.obChIdName)
         Dim push As New clsMyTSP_push()
         Dim progress As New List(Of String), errors As New List(Of String), ended As Integer = 99
         AddHandler push.OnUpdate_PushToMyTSp, Sub(s, m, p) progress.Add(m)
