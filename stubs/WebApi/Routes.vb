@@ -3,6 +3,7 @@
 Public Module Routes
 
     Public Sub Register()
+        RoutesLibP.Register() ' 008 LibP: newsletter and version report (Routes.LibP.vb)
         ' 010 clsPasswordPolicy (through 003 Get_PasswordPolicy_API / ..._InsertDefaultValues_API)
         Add("GET", "PasswordPolicy/InsetDefaultValues", Function(r) NumberReply(PasswordPolicyInsertDefaults(r)))
         Add("GET", "PasswordPolicy", AddressOf PasswordPolicy)
@@ -19,6 +20,8 @@ Public Module Routes
         RoutesScheduleMediaPlans.Register()
         ' 009 ObdeRo/clsSoftwareVersion (the update site)
         RoutesUsers.Register()
+        ' 009 frmSchedule and the screens it opens (Routes.Schedule.vb)
+        RoutesSchedule.Register()
         ' 003 clsMyTSP_push and the station-side schedule functions of forIntegration
         RoutesPush.Register()
         ' 010 CUser.UpdateVersionOnline (the vendor's version report)
