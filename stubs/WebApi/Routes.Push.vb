@@ -192,7 +192,7 @@ Public Module RoutesPush
         Dim ch As Long
         Dim sql = "SELECT what || inv_id AS ID, * FROM tblScheduleInventory WHERE so_date BETWEEN @d1 AND @d2 AND "
         If Long.TryParse(r.Value("ChID"), ch) Then
-            sql &= "so_ch_id = @ch"
+            sql &= "so_ch_id = @ch AND (what <> 'P' OR so_status >= 0)"
         Else
             sql &= "what = 'P' AND so_status >= 0 AND so_ch_id IN (SELECT ch_ID FROM tblChannels WHERE ch_link_id = @ch)"
         End If

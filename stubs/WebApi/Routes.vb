@@ -20,12 +20,11 @@ Public Module Routes
         RoutesScheduleMediaPlans.Register()
         ' 009 ObdeRo/clsSoftwareVersion (the update site)
         RoutesUsers.Register()
+        ' 003 clsMyTSP_push and the station-side schedule functions of forIntegration (before RoutesSchedule:
+        ' its GET ScheduleInventory also takes a station's channel, POST DaysStatus is the same)
+        RoutesPush.Register()
         ' 009 frmSchedule and the screens it opens (Routes.Schedule.vb)
         RoutesSchedule.Register()
-        ' 003 clsMyTSP_push and the station-side schedule functions of forIntegration
-        RoutesPush.Register()
-        ' 010 CUser.UpdateVersionOnline (the vendor's version report)
-        RoutesSession.Register()
         ' 003 forObData.ReadData_API: keep last
         Add("GET", "{what}/{id}", AddressOf ReadOne)
     End Sub

@@ -122,12 +122,12 @@ Partial Public Class MyTSpLibPTests
         a.SaveAppVersion("2.0", "Admin")
         Assert.Equal("Client: 1.2.3 | Admin: 2.0", Scalar("SELECT u_appversions FROM sys_Users WHERE u_id = @p0", a.u_ID))
 
-        ' Reported on a thread of its own to the version service (the web API stand-in here).
+        ' Reported on a thread of its own to the version service (the web API stand-in's Routes.LibP.vb here).
         Dim serial = "TEST-" & Guid.NewGuid().ToString("N")
         a.UpdateVersionOnline(serial, "1.2.3", "7")
         Dim stored As Object = Nothing
         For i = 1 To 50
-            stored = Scalar("SELECT sv_ver_app || '/' || sv_ver_db FROM sys_SoftwareVersionsOnline WHERE sv_serial = @p0", serial)
+            stored = Scalar("SELECT sv_ver_app || '/' || sv_ver_db FROM sys_SoftwareVersions WHERE sv_serial = @p0", serial)
             If stored IsNot Nothing Then Exit For
             Threading.Thread.Sleep(200)
         Next
