@@ -6,7 +6,9 @@
 INSERT INTO sys_dbInterfSettings (itfs_itf_name, itfs_camp, itfs_camptype, itfs_campvalue, itfs_campencrypt) VALUES
     ('MyTSp', 'UniqueID', 0, '7', 0),
     ('MyTSp', 'WithPrice', 0, '1', 0);
-UPDATE tblChannels SET ch_MyTSp_link_id = ch_ID, ch_link_id = '7|' || ch_ID WHERE ch_name IN ('TV One', 'TV Two');
+INSERT INTO tblMedia (m_name, m_status) VALUES ('Station TV', 0);
+UPDATE tblChannels SET ch_MyTSp_link_id = ch_ID, ch_link_id = '7|' || ch_ID, ch_m_id = IFNULL(ch_m_id, (SELECT m_id FROM tblMedia WHERE m_name = 'Station TV'))
+WHERE ch_name IN ('TV One', 'TV Two');
 CREATE TEMP TABLE seed_days AS
 WITH RECURSIVE n(i) AS (SELECT 0 UNION ALL SELECT i + 1 FROM n WHERE i < 2)
 SELECT CAST(c.ch_ID AS TEXT) AS ch, c.ch_name AS name, n.i AS i,
