@@ -25,6 +25,8 @@ Public Module Routes
         RoutesPush.Register()
         ' 009 frmSchedule and the screens it opens (Routes.Schedule.vb)
         RoutesSchedule.Register()
+        ' 010 CUser.UpdateVersionOnline and 008 LibP's version report (the vendor's version service)
+        RoutesSession.Register()
         ' 003 forObData.ReadData_API: keep last
         Add("GET", "{what}/{id}", AddressOf ReadOne)
     End Sub
