@@ -1,80 +1,6 @@
 ' Stand-in for more DevExpress.XtraEditors controls (not to be had here), the ones the media-plan
-' import wizards use: radio group, track bars, splitter, HTML content; plain WinForms underneath.
+' import wizards use: toggle switch, track bars, splitter, HTML content; plain WinForms underneath.
 Namespace DevExpress.XtraEditors
-
-    Public Class RepositoryItemRadioGroup
-        Inherits DevExpress.XtraEditors.Repository.RepositoryItem
-        Public Property Columns As Integer
-        Public ReadOnly Property Items As New DevExpress.XtraEditors.Controls.RadioGroupItemCollection
-    End Class
-
-    ''' <summary>Radio buttons, one per item; EditValue is the checked item's value.</summary>
-    Public Class RadioGroup
-        Inherits FlowLayoutPanel
-        Private mValue As Object
-        Private mIndex As Integer = -1
-        Public Event EditValueChanged As EventHandler
-        Public Event SelectedIndexChanged As EventHandler
-        Public ReadOnly Property Properties As New RepositoryItemRadioGroup
-        Public Property MenuManager As Object
-        Public Property StyleController As Object
-
-        Public Sub New()
-            AddHandler Properties.Items.Changed, Sub() ShowItems()
-        End Sub
-
-        Private Sub ShowItems()
-            Controls.Clear()
-            For i As Integer = 0 To Properties.Items.Count - 1
-                Dim it = Properties.Items(i)
-                Dim idx = i
-                Dim rb As New RadioButton With {.Text = it.Description, .AutoSize = True, .Tag = it, .Enabled = it.Enabled}
-                AddHandler rb.CheckedChanged, Sub(s, e)
-                                                  If CType(s, RadioButton).Checked Then SelectedIndex = idx
-                                              End Sub
-                Controls.Add(rb)
-            Next
-            Check()
-        End Sub
-
-        Private Sub Check()
-            For i As Integer = 0 To Controls.Count - 1
-                Dim rb = TryCast(Controls(i), RadioButton)
-                If rb IsNot Nothing Then rb.Checked = (i = mIndex)
-            Next
-        End Sub
-
-        Public Property SelectedIndex As Integer
-            Get
-                Return mIndex
-            End Get
-            Set(value As Integer)
-                If value = mIndex Then Return
-                mIndex = value
-                mValue = If(value >= 0 AndAlso value < Properties.Items.Count, Properties.Items(value).Value, Nothing)
-                Check()
-                RaiseEvent SelectedIndexChanged(Me, EventArgs.Empty)
-                RaiseEvent EditValueChanged(Me, EventArgs.Empty)
-            End Set
-        End Property
-
-        Public Property EditValue As Object
-            Get
-                Return mValue
-            End Get
-            Set(value As Object)
-                Dim idx = -1
-                For i As Integer = 0 To Properties.Items.Count - 1
-                    If Object.Equals(Properties.Items(i).Value, value) OrElse (value IsNot Nothing AndAlso Properties.Items(i).Value IsNot Nothing AndAlso Properties.Items(i).Value.ToString = value.ToString) Then idx = i
-                Next
-                If idx >= 0 Then
-                    SelectedIndex = idx
-                Else
-                    mValue = value
-                End If
-            End Set
-        End Property
-    End Class
 
     Public Class RepositoryItemToggleSwitch
         Inherits DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
@@ -234,31 +160,6 @@ Namespace DevExpress.XtraEditors
             HtmlTemplate = New HtmlTemplate(Me)
         End Sub
         Public ReadOnly Property HtmlTemplate As HtmlTemplate
-    End Class
-
-End Namespace
-
-Namespace DevExpress.XtraEditors.Controls
-
-    Public Class RadioGroupItem
-        Public Sub New()
-        End Sub
-        Public Sub New(ByVal value As Object, ByVal description As String)
-            Me.Value = value
-            Me.Description = description
-        End Sub
-        Public Sub New(ByVal value As Object, ByVal description As String, ByVal enabled As Boolean)
-            Me.New(value, description)
-            Me.Enabled = enabled
-        End Sub
-        Public Property Value As Object
-        Public Property Description As String = ""
-        Public Property Enabled As Boolean = True
-        Public Property Tag As Object
-    End Class
-
-    Public Class RadioGroupItemCollection
-        Inherits NotifyingCollection(Of RadioGroupItem)
     End Class
 
 End Namespace
