@@ -16,11 +16,18 @@ Public Module Functii
     Public Function IsDBNullOrNothingOrEmpty(ByVal Value As Object) As Boolean
         Return MyFunctions.IsDBNullOrNothingOrEmpty(Value)
     End Function
+    ''' <summary>Also True for the text "null" (any case).</summary>
+    Public Function IsDBNullOrNothingOrEmptyOrNull(ByVal Value As Object) As Boolean
+        Return MyFunctions.IsDBNullOrNothingOrEmpty(Value) OrElse Value.ToString.Trim.ToLower = "null"
+    End Function
     Public Function IsDatasetUsableAndTableIndex(ByVal Value As DataSet, ByVal TableIndex As Integer) As Boolean
         Return MyFunctions.IsDatasetUsableAndTableIndex(Value, TableIndex)
     End Function
     Public Function IsDatasetUsableAndTableIndexWithRecords(ByVal Value As DataSet, ByVal TableIndex As Integer) As Boolean
         Return MyFunctions.IsDatasetUsableAndTableIndexWithRecords(Value, TableIndex)
+    End Function
+    Public Function IsDatasetUsableAndTableNameWithRecords(ByVal Value As DataSet, ByVal TableName As String) As Boolean
+        Return MyFunctions.IsDatasetUsable(Value) AndAlso Value.Tables.Contains(TableName) AndAlso Value.Tables(TableName).Rows.Count > 0
     End Function
 
     ''' <summary>
