@@ -9,9 +9,9 @@ Imports PhoneNumbers
 Public Class frmPhoneCountries
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Friend WithEvents lstCountries As New ListBox With {.Dock = DockStyle.Fill, .IntegralHeight = False}
-    Friend WithEvents cmdOK As New DevExpress.XtraEditors.SimpleButton With {.Text = "Select", .Dock = DockStyle.Right, .Width = 112}
-    Friend WithEvents cmdCancel As New DevExpress.XtraEditors.SimpleButton With {.Text = "Cancel", .Dock = DockStyle.Right, .Width = 112}
+    Friend WithEvents lstCountries As New ListBox With {.Name = "lstCountries", .Dock = DockStyle.Fill, .IntegralHeight = False}
+    Friend WithEvents cmdOK As New DevExpress.XtraEditors.SimpleButton With {.Name = "cmdOK", .Text = "Select", .Dock = DockStyle.Right, .Width = 112}
+    Friend WithEvents cmdCancel As New DevExpress.XtraEditors.SimpleButton With {.Name = "cmdCancel", .Text = "Cancel", .Dock = DockStyle.Right, .Width = 112}
     Private ReadOnly mCodes As New List(Of String)
 
     Public ReadOnly Property SelectedCountryCode As String

@@ -28,6 +28,11 @@ Partial Public Class StartTests
         RunAlone(NameOf(ChangesNotificationMailed))
     End Sub
 
+    <Fact>
+    Public Sub The_phone_box_takes_the_country_picked_in_its_list()
+        RunAlone(NameOf(PhoneCountryPicked))
+    End Sub
+
     Public Sub UserAddedLogsIn()
         LogInNewUser(1)
         Dim login As String = String.Format("added{0}@company.example", Date.Now.Ticks)
@@ -119,5 +124,23 @@ Partial Public Class StartTests
         Next
         Assert.Contains("Subject: MyTSp version 0.0.0.0", mails.Single())
         Assert.Contains("ver. 0.0.0.0", mails.Single()) ' the newest entry of History.txt
+    End Sub
+
+    Public Sub PhoneCountryPicked()
+        Dim messages As New List(Of String)
+        Using host As New Form(), phone As New ucPhone()
+            host.Controls.Add(phone)
+            host.Show()
+            Answering(Of frmPhoneCountries)(Sub() phone.PerformClick(phone.Properties.Buttons(0)), messages,
+                                            Sub(d)
+                                                Assert.Equal("RO", d.SelectedCountryCode) ' the code it was given
+                                                Dim list As ListBox = Find(d, "lstCountries")
+                                                list.SelectedIndex = list.FindString("DE ")
+                                                Click(d, "cmdOK")
+                                            End Sub)
+            Assert.Equal("DE", CStr(phone.Tag))
+            Assert.Equal(" DE ", phone.Properties.Buttons(0).Caption)
+        End Using
+        Assert.Empty(messages)
     End Sub
 End Class
