@@ -20,9 +20,46 @@ Namespace DevExpress.XtraRichEdit
         Public Property Visibility As RichEditRulerVisibility
     End Class
 
+    Public Enum RichEditViewType
+        Simple
+        Draft
+        PrintLayout
+    End Enum
+
+    Public Enum DocumentLayoutUnit
+        Document
+        Pixel
+    End Enum
+
+    Public Enum DocumentCapability
+        [Default]
+        Disabled
+        Enabled
+        Hidden
+    End Enum
+
+    Public Class RichEditBehaviorOptions
+        Public Property CreateNew As DocumentCapability
+        Public Property Cut As DocumentCapability
+        Public Property Drag As DocumentCapability
+        Public Property Drop As DocumentCapability
+        Public Property Open As DocumentCapability
+        Public Property Paste As DocumentCapability
+    End Class
+
+    Public Class RichEditView
+        Public Property BackColor As Color
+    End Class
+
+    Public Class RichEditViews
+        Public ReadOnly Property DraftView As New RichEditView
+        Public ReadOnly Property SimpleView As New RichEditView
+    End Class
+
     Public Class RichEditControlOptions
         Public ReadOnly Property HorizontalRuler As New RulerOptions
         Public ReadOnly Property VerticalRuler As New RulerOptions
+        Public ReadOnly Property Behavior As New RichEditBehaviorOptions
     End Class
 
     Public Class CharacterProperties
@@ -48,6 +85,21 @@ Namespace DevExpress.XtraRichEdit
 
         Public ReadOnly Property Options As New RichEditControlOptions
         Public ReadOnly Property Document As New Document
+        Public ReadOnly Property Views As New RichEditViews
+        Public Property ActiveViewType As RichEditViewType
+        Public Property LayoutUnit As DocumentLayoutUnit
+        Public Property MenuManager As Object
+        Public Property [ReadOnly] As Boolean = True
+
+        ' Plain text shown as it is (the import wizard's field list).
+        Public Overrides Property Text As String
+            Get
+                Return mView.Text
+            End Get
+            Set(value As String)
+                mView.Text = value
+            End Set
+        End Property
 
         ''' <summary>The document as HTML; setting it loads a new document (DocumentLoaded, or
         ''' EmptyDocumentCreated for an empty text). The view shows its text without the tags.</summary>

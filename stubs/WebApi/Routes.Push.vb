@@ -35,6 +35,43 @@ Public Module RoutesPush
         Add("POST", "ScheduleInventory", Function(r) Body(r, Function(o) NumberReply(SaveInventory(r, o))))
         Add("GET", "ScheduleInventory/MarkAsDel", Function(r) NumberReply(Exec(r.Db, "UPDATE tblScheduleInventory SET so_status = -1 WHERE what = 'P' AND so_id = @id", "@id", r.Int("ID"))))
         Add("DELETE", "ScheduleInventory/ScheduleInventory_DeleteOld", Function(r) NumberReply(Exec(r.Db, "DELETE FROM tblScheduleInventory WHERE what = 'P' AND (so_status = -1 OR so_date < @today)", "@today", Date.Today.Ticks)))
+        ' 003 links: ACC_Link_Update_API, ACC_Link_Delete_API, *_Get_IDfromLink_API, *_Get_Links_API,
+        ' Companies_Get_NotLinked_API, Get_LinkIDs_ClAgPr_API, Get_ChannelsLink_API, Sync_Channel_API
+        Add("POST", "ACClink/Update", Function(r) Body(r, Function(o) NumberReply(Exec(r.Db, "INSERT INTO tblACCLinks (acl_table, acl_MyTSpID, acl_xxx, acl_m_id, acl_link_id, acl_link_name) " &
+                                                                                         "VALUES (@t, @my, @x, @m, @l, @n) ON CONFLICT (acl_table, acl_m_id, acl_xxx) DO UPDATE SET acl_MyTSpID = excluded.acl_MyTSpID, " &
+                                                                                         "acl_link_id = excluded.acl_link_id, acl_link_name = excluded.acl_link_name, acl_md_date = datetime('now', 'localtime')",
+                                                                                         "@t", Entity(CStr(o("mTable")))(0), "@my", CInt(o("mMyTSpID")), "@x", CInt(o("mXXX")), "@m", CInt(o("m_mediagroup_id")),
+                                                                                         "@l", CStr(o("m_link_id")), "@n", If(CStr(o("m_link_name")), "")))))
+        Add("POST", "ACClink/Delete", Function(r) Body(r, Function(o) NumberReply(Exec(r.Db, "DELETE FROM tblACCLinks WHERE acl_table = @t AND acl_m_id = @m AND acl_link_id = @l",
+                                                                                         "@t", Entity(CStr(o("mTable")))(0), "@m", CInt(o("m_mediagroup_id")), "@l", CStr(o("m_link_id"))))))
+        For Each kind In {"Company", "Advertiser", "Campaign"}
+            Dim k = kind
+            Add("GET", k & "/IDfromLink", Function(r) LinkInfo(r, k))
+            Add("GET", k & "/Links", Function(r) DataSetReply(Query(r.Db, $"SELECT l.acl_xxx AS m_id, e.{Entity(k)(3)} AS m_name, l.acl_m_id AS m_m_id, l.acl_MyTSpID, l.acl_link_id AS link_id, l.acl_link_name AS link_name " &
+                                                                    $"FROM tblACCLinks l JOIN {Entity(k)(1)} e ON e.{Entity(k)(2)} = l.acl_xxx WHERE l.acl_table = @t AND l.acl_m_id = @m ORDER BY m_name",
+                                                                    "@t", k, "@m", r.Int("m_id"))))
+        Next
+        Add("GET", "Company/NotLinked", Function(r) DataSetReply(Query(r.Db, "SELECT cy_id, cy_name FROM Companies WHERE cy_id NOT IN (SELECT acl_xxx FROM tblACCLinks WHERE acl_table = 'Company' AND acl_m_id = @m) ORDER BY cy_name",
+                                                                     "@m", r.Int("m_id"))))
+        Add("GET", "ACClink/LinkIDs", AddressOf LinkIDs)
+        Add("GET", "ChannelsLink", Function(r) NumberReply(CLng(If(Query(r.Db, "SELECT ch_ID FROM tblChannels WHERE ch_link_id = @l", "@l", r.Value("MyTSpID") & "|" & r.Value("link_id")).AsEnumerable().FirstOrDefault()?(0), 0))))
+        Add("POST", "Sync/Channel", AddressOf SyncChannel)
+        ' 003 Schedule_DeleteOldRecords_API: a station's spots (m_id its UniqueID) of the days before m_date
+        Add("POST", "Schedule/DeleteOldRecords", Function(r) Body(r, Function(o) NumberReply(Exec(r.Db, "DELETE FROM tblSchedule WHERE cm_ID LIKE @p AND cm_date < @d",
+                                                                                                    "@p", CInt(o("m_id")) & "|%", "@d", CLng(o("m_date"))))))
+        ' 003 media-plan items a station works on: MediaPlan_Item_UpdateImported_API, _InsertFromMedia_API,
+        ' _UpdateFromMedia_API, MediaPlan_Channels_UpdateStatus_received_API, Get_MPitemMarker(Many)_API
+        Add("POST", "MediaPlan/Item/UpdateImported", Function(r) Body(r, Function(o) NumberReply(Exec(r.Db, "UPDATE tbl_mediaplan_items SET mp_imported = @imp, mp_imported_date = datetime('now', 'localtime'), " &
+                                                                                                        "mp_import_link = @l, mp_import_link_ct = @ct, updated_by = @by, updated_at = datetime('now', 'localtime') WHERE id = @id",
+                                                                                                        "@imp", CInt(o("mp_imported")), "@l", CStr(o("mp_import_link")), "@ct", CStr(o("mp_import_link_ct")),
+                                                                                                        "@by", If(CStr(o("user_email")), ""), "@id", CLng(o("mp_id"))))))
+        Add("POST", "MediaPlan/Item/InsertFromMedia", Function(r) Body(r, Function(o) MediaItem(r, o, True)))
+        Add("POST", "MediaPlan/Item/UpdateFromMedia", Function(r) Body(r, Function(o) MediaItem(r, o, False)))
+        Add("GET", "MediaPlan/UpdateStatus_received", Function(r) NumberReply(Exec(r.Db, "UPDATE MediaPlans_channels SET mpc_status = 2, mpc_received_by = @by, mpc_received_at = datetime('now', 'localtime') " &
+                                                                                    "WHERE mpc_id = @mpc AND mpc_mpi_id = @mpi", "@by", r.Value("received_by"), "@mpc", r.Int("mpc_id"), "@mpi", r.Int("mpi_id"))))
+        Add("GET", "MediaPlan/ItemMarker", Function(r) CStr(If(Query(r.Db, "SELECT IFNULL(mp_marker, '') FROM tbl_mediaplan_items WHERE id = @id", "@id", r.Int("mp_ID")).AsEnumerable().FirstOrDefault()?(0), "")))
+        Add("GET", "MediaPlan/ItemMarkerMany", Function(r) DataSetReply(Query(r.Db, "SELECT id AS mp_ID, mp_marker FROM tbl_mediaplan_items WHERE instr(',' || @ids || ',', ',' || id || ',') > 0 ORDER BY id",
+                                                                              "@ids", r.Value("mp_IDs").Replace(" ", ""))))
         ' 003 forEmails: EmailTemplate_Insert_API (answers the new id), EmailTemplate_Update_API, DeleteEmailTemplate_API
         Add("POST", "Email/Templates/Insert", Function(r) Body(r, Function(o) NumberReply(CLng(Query(r.Db, "INSERT INTO sys_EmailTemplates (emt_id, emt_name, emt_subject, emt_variabiles, emt_body) " &
                                                                                                 "SELECT IFNULL(MAX(emt_id), 0) + 1, @n, @s, @v, @b FROM sys_EmailTemplates; SELECT MAX(emt_id) FROM sys_EmailTemplates",
@@ -43,6 +80,76 @@ Public Module RoutesPush
                                                                                                 "@id", CInt(o("emt_id")), "@n", CStr(o("emt_name")), "@s", CStr(o("emt_subject")), "@v", If(CStr(o("emt_variabiles")), ""), "@b", CStr(o("emt_body"))))))
         Add("GET", "Email/Templates/Delete/{id}", Function(r) NumberReply(Exec(r.Db, "DELETE FROM sys_EmailTemplates WHERE emt_id = @id", "@id", r.Int("id"))))
     End Sub
+
+    ''' <summary>The link kind's name, table, id and name columns.</summary>
+    Private Function Entity(kind As String) As String()
+        Select Case kind.ToLowerInvariant()
+            Case "company" : Return {"Company", "Companies", "cy_id", "cy_name"}
+            Case "advertiser" : Return {"Advertiser", "tblAdvertisers", "adv_id", "adv_name"}
+            Case "campaign" : Return {"Campaign", "tblCampaigns", "cmp_id", "cmp_name"}
+        End Select
+        Throw New ArgumentException("No link kind " & kind)
+    End Function
+
+    ''' <summary>The MyTSp row a station's id is linked to (m_id 0 and a message when none), as one JSON object.</summary>
+    Private Function LinkInfo(r As ApiRequest, kind As String) As String
+        Dim e = Entity(kind)
+        Dim t = Query(r.Db, $"SELECT l.acl_xxx, l.acl_m_id, e.{e(3)}, l.acl_link_id, l.acl_link_name FROM tblACCLinks l JOIN {e(1)} e ON e.{e(2)} = l.acl_xxx " &
+                      "WHERE l.acl_table = @t AND l.acl_MyTSpID = @my AND l.acl_link_id = @l ORDER BY l.acl_ID LIMIT 1", "@t", e(0), "@my", r.Int("MyTSpID"), "@l", r.Value("link_id"))
+        Dim o As New JObject From {{"m_id", 0}, {"m_m_id", 0}, {"m_name", ""}, {"link_id", r.Value("link_id")}, {"link_name", ""}, {"message", "not linked"}}
+        If t.Rows.Count > 0 Then
+            o = New JObject From {{"m_id", CInt(t.Rows(0)(0))}, {"m_m_id", CInt(t.Rows(0)(1))}, {"m_name", CStr(t.Rows(0)(2))}, {"link_id", CStr(t.Rows(0)(3))}, {"link_name", CStr(t.Rows(0)(4))}, {"message", ""}}
+        End If
+        Return JsonConvert.SerializeObject(o.ToString(Newtonsoft.Json.Formatting.None))
+    End Function
+
+    ''' <summary>The station ids a company, advertiser and campaign of a media group are linked to, as one JSON object.</summary>
+    Private Function LinkIDs(r As ApiRequest) As String
+        Dim o As New JObject From {{"hasError", False}, {"message", ""}}
+        For Each k In {({"Company", "cy_id", "cyl"}), ({"Advertiser", "adv_id", "advl"}), ({"Campaign", "cmp_id", "cmpl"})}
+            Dim t = Query(r.Db, "SELECT acl_link_id, acl_link_name FROM tblACCLinks WHERE acl_table = @t AND acl_m_id = @m AND acl_xxx = @x", "@t", k(0), "@m", r.Int("m_id"), "@x", r.Int(k(1)))
+            o(k(2) & "_link_id") = If(t.Rows.Count > 0, CStr(t.Rows(0)(0)), "")
+            o(k(2) & "_link_name") = If(t.Rows.Count > 0, CStr(t.Rows(0)(1)), "")
+        Next
+        Return JsonConvert.SerializeObject(o.ToString(Newtonsoft.Json.Formatting.None))
+    End Function
+
+    ''' <summary>The station's channel (m_link_id) added to MyTSp's channels, or renamed; answers its MyTSp id.</summary>
+    Private Function SyncChannel(r As ApiRequest) As String
+        Dim o = JObject.Parse(r.Body)
+        Dim link = CStr(o("m_link_id"))
+        If Exec(r.Db, "UPDATE tblChannels SET ch_name = @n, ch_md_date = datetime('now', 'localtime') WHERE ch_link_id = @l", "@n", CStr(o("m_name")), "@l", link) = 0 Then
+            Exec(r.Db, "INSERT INTO tblChannels (ch_name, ch_status, ch_link_id, ch_cr_date, ch_md_date) VALUES (@n, 0, @l, datetime('now', 'localtime'), datetime('now', 'localtime'))", "@n", CStr(o("m_name")), "@l", link)
+        End If
+        Return NumberReply(CLng(Query(r.Db, "SELECT ch_ID FROM tblChannels WHERE ch_link_id = @l", "@l", link).Rows(0)(0)))
+    End Function
+
+    ''' <summary>
+    ''' A spot the station (Media) adds to a plan (mp_imported 2), in the channel entry whose spots carry
+    ''' the same contract link (mp_import_link_ct), answering its id; or the spot mp_ID it changes,
+    ''' answering the rows changed.
+    ''' </summary>
+    Private Function MediaItem(r As ApiRequest, o As JObject, insert As Boolean) As String
+        Dim names = {"mp_import_link", "mp_import_link_ct", "mp_starttime", "mp_endtime", "mp_program", "mp_spotname", "mp_spotduration", "mp_spotcode",
+                     "mp_broadcast_id", "mp_notes", "mp_pib", "mp_tail", "mp_tail_notes", "mp_choose_break", "mp_solospot", "mp_splitscreen",
+                     "mp_graphicinsertion", "mp_nonpremiumprog", "mp_marker"}
+        Dim day = CDate(o("mp_date"))
+        Dim values As New List(Of Object) From {"@mp_date", DbText(day), "@mp_year", day.Year, "@mp_month", day.Month, "@by", If(CStr(o("user_email")), "")}
+        For Each n In names
+            values.Add("@" & n) : values.Add(CType(o(n), JValue)?.Value)
+        Next
+        Dim cols = {"mp_date", "mp_year", "mp_month"}.Concat(names).ToList()
+        If Not insert Then
+            values.AddRange({"@id", CLng(o("mp_ID"))})
+            Return NumberReply(Exec(r.Db, $"UPDATE tbl_mediaplan_items SET {String.Join(", ", cols.Select(Function(c) $"{c} = @{c}"))}, updated_by = @by, updated_at = datetime('now', 'localtime') WHERE id = @id", values.ToArray()))
+        End If
+        Dim entry = Query(r.Db, "SELECT mpi_id, mpc_id, ch_id FROM tbl_mediaplan_items WHERE mp_import_link_ct = @ct ORDER BY id LIMIT 1", "@ct", CStr(o("mp_import_link_ct")))
+        If entry.Rows.Count = 0 Then Throw New KeyNotFoundException("No plan holds contract " & CStr(o("mp_import_link_ct")))
+        values.AddRange({"@mpi_id", entry.Rows(0)(0), "@mpc_id", entry.Rows(0)(1), "@ch_id", entry.Rows(0)(2)})
+        Exec(r.Db, $"INSERT INTO tbl_mediaplan_items (mpi_id, mpc_id, ch_id, {String.Join(", ", cols)}, mp_imported, mp_imported_date, created_by, created_at) " &
+             $"VALUES (@mpi_id, @mpc_id, @ch_id, {String.Join(", ", cols.Select(Function(c) "@" & c))}, 2, datetime('now', 'localtime'), @by, datetime('now', 'localtime'))", values.ToArray())
+        Return NumberReply(CLng(Query(r.Db, "SELECT last_insert_rowid()").Rows(0)(0)))
+    End Function
 
     Private Function Body(r As ApiRequest, f As Func(Of JObject, String)) As String
         Return f(JObject.Parse(r.Body))
@@ -85,7 +192,7 @@ Public Module RoutesPush
         Dim ch As Long
         Dim sql = "SELECT what || inv_id AS ID, * FROM tblScheduleInventory WHERE so_date BETWEEN @d1 AND @d2 AND "
         If Long.TryParse(r.Value("ChID"), ch) Then
-            sql &= "so_ch_id = @ch"
+            sql &= "so_ch_id = @ch AND (what <> 'P' OR so_status >= 0)"
         Else
             sql &= "what = 'P' AND so_status >= 0 AND so_ch_id IN (SELECT ch_ID FROM tblChannels WHERE ch_link_id = @ch)"
         End If

@@ -16,15 +16,20 @@ Public Module Routes
         Add("GET", "Email/Templates/{id}", Function(r) EmailTemplates(r, r.Value("id")))
         ' 003 forMediaPlan: 009 frmMediaPlans, ucMediaPlan, ucMediaPlanViewGrid
         MediaPlanRoutes.Register()
+        ' 003 forMediaPlan: 009 ucMediaPlanImportFromExcel, ucMediaPlanImport
+        RoutesMediaPlanImport.Register()
+        ' 003 forConvertTemplatesSettings: the import wizard's and the converter's templates
+        RoutesConvertTemplates.Register()
         ' 009 frmScheduleMediaPlans, frmScheduleStatistics and the spots 003 posts
         RoutesScheduleMediaPlans.Register()
         ' 009 ObdeRo/clsSoftwareVersion (the update site)
         RoutesUsers.Register()
+        ' 003 clsMyTSP_push and the station-side schedule functions of forIntegration (before RoutesSchedule:
+        ' its GET ScheduleInventory also takes a station's channel, POST DaysStatus is the same)
+        RoutesPush.Register()
         ' 009 frmSchedule and the screens it opens (Routes.Schedule.vb)
         RoutesSchedule.Register()
-        ' 003 clsMyTSP_push and the station-side schedule functions of forIntegration
-        RoutesPush.Register()
-        ' 010 CUser.UpdateVersionOnline (the vendor's version report)
+        ' 010 CUser.UpdateVersionOnline and 008 LibP's version report (the vendor's version service)
         RoutesSession.Register()
         ' 003 forObData.ReadData_API: keep last
         Add("GET", "{what}/{id}", AddressOf ReadOne)

@@ -50,6 +50,18 @@ Public Class PushTests
         ' Channel B's last day is view only: its inventory goes out for the two open days alone.
         Dim a = StationChannel("PushA" & tag, first, {2, 2, 2})
         Dim b = StationChannel("PushB" & tag, first, {2, 2, 1})
+        Try
+            PushAndReadBack(first, tag, a, b)
+        Finally
+            ' The station's test channels go, so a push of all linked channels does not take them.
+            For Each ch In {a.chID, b.chID}
+                Exec("DELETE FROM tblWebTS_Spots WHERE cm_ch_ID = @p0; DELETE FROM tblWebTS_DayIndex WHERE dpi_ch_ID = @p0; DELETE FROM tblWebTS_DealPremium WHERE de_ch_ID = @p0; " &
+                     "DELETE FROM tblWebTS_Programs WHERE dpp_ch_ID = @p0; DELETE FROM tblChannels WHERE CAST(ch_ID AS TEXT) = @p0", ch)
+            Next
+        End Try
+    End Sub
+
+    Private Sub PushAndReadBack(ByVal first As Date, ByVal tag As String, ByVal a As LibEnms.obChIdName, ByVal b As LibEnms.obChIdName)
         Dim push As New clsMyTSP_push()
         Dim progress As New List(Of String), errors As New List(Of String), ended As Integer = 99
         AddHandler push.OnUpdate_PushToMyTSp, Sub(s, m, p) progress.Add(m)
@@ -102,5 +114,46 @@ Public Class PushTests
             Assert.Equal("1", CStr(forEmails.DeleteEmailTemplate_API(ApiRoot, id).Result))
         End Try
         Assert.Empty(Rows(forEmails.GetEmailTemplate_API(ApiRoot, id)))
+    End Sub
+
+    <Fact>
+    Public Sub A_company_link_is_set_read_and_removed()
+        Dim linkID = "7|CL" & Guid.NewGuid().ToString("N").Substring(0, 8)
+        Dim media = 1000 + New Random().Next(100000) ' a media group of this test alone
+        Assert.False(forIntegration.ACC_Link_Update_API(ApiRoot, 7, "Company", 1, media, linkID, "Station client").hasError)
+        Dim info = CType(forIntegration.Company_Get_IDfromLink_API(ApiRoot, 7, linkID).Result, clsLinkInfo)
+        Assert.Equal(1, info.m_id)
+        Assert.Equal(media, info.m_m_id)
+        Assert.Equal("Station client", info.link_name)
+        Assert.Equal(linkID, CType(forIntegration.Get_LinkIDs_ClAgPr_API(ApiRoot, media, 1, 0, 0).Result, clsLinkIDs_ClAgPr).cyl_link_id)
+        Assert.Equal({linkID}, Rows(forIntegration.Companies_Get_Links_API(ApiRoot, media)).Select(Function(r) CStr(r("link_id"))).ToArray())
+        Assert.DoesNotContain(1, Rows(forIntegration.Companies_Get_NotLinked_API(ApiRoot, media)).Select(Function(r) CInt(r("cy_id"))))
+
+        Assert.Equal("1", CStr(forIntegration.ACC_Link_Delete_API(ApiRoot, 7, "Company", media, linkID).Result))
+        Assert.Equal(0, CType(forIntegration.Company_Get_IDfromLink_API(ApiRoot, 7, linkID).Result, clsLinkInfo).m_id)
+        Assert.Contains(1, Rows(forIntegration.Companies_Get_NotLinked_API(ApiRoot, media)).Select(Function(r) CInt(r("cy_id"))))
+    End Sub
+
+    <Fact>
+    Public Sub A_station_marks_a_plan_spot_imported_adds_one_and_changes_it()
+        Dim ct = "7|CT" & Guid.NewGuid().ToString("N").Substring(0, 8)
+        Dim mpi = CLng(Exec("INSERT INTO MediaPlans (mpi_cy_id, mpi_adv_id, mpi_cmp_id) VALUES (1, 1, 1); SELECT last_insert_rowid()"))
+        Dim mpc = CLng(Exec("INSERT INTO MediaPlans_channels (mpc_mpi_id, mpc_ch_id, mpc_status) VALUES (@p0, 1, 1); SELECT last_insert_rowid()", mpi))
+        Dim item = CLng(Exec("INSERT INTO tbl_mediaplan_items (mpi_id, mpc_id, ch_id, mp_date, mp_spotname) VALUES (@p0, @p1, 1, '2027-03-01 00:00:00.000', 'Spot 1'); SELECT last_insert_rowid()", mpi, mpc))
+        Dim day As New Date(2027, 3, 1)
+
+        Assert.Equal("1", CStr(forMediaPlan.MediaPlan_Item_UpdateImported_API(ApiRoot, 7, item, 1, "SP1", ct.Substring(2), False, "tv@station.example").Result))
+        Assert.Equal(ct, CStr(Exec("SELECT mp_import_link_ct FROM tbl_mediaplan_items WHERE id = @p0 AND mp_imported = 1", item)))
+        Dim added = CLng(forMediaPlan.MediaPlan_Item_InsertFromMedia_API(ApiRoot, "7|SP2", ct, day, 19.5D, 19.6D, "News", "Spot 2", 20, "A2", "", "", "", 0, "", 0, 0, 0, 0, 0, "M2", False, "tv@station.example").Result)
+        Assert.Equal(mpc, CLng(Exec("SELECT mpc_id FROM tbl_mediaplan_items WHERE id = @p0 AND mp_imported = 2", added)))
+        Assert.Equal("M2", CStr(forIntegration.Get_MPitemMarker_API(ApiRoot, added.ToString()).Result))
+
+        ' Changing the added spot changes it, and adds none.
+        forMediaPlan.MediaPlan_Item_UpdateFromMedia_API(ApiRoot, added, "7|SP2", ct, day, 20D, 20.1D, "News", "Spot 2 changed", 30, "A2", "", "", "", 0, "", 0, 0, 0, 0, 0, "M2", False, "tv@station.example")
+        Assert.Equal(2L, CLng(Exec("SELECT COUNT(*) FROM tbl_mediaplan_items WHERE mpc_id = @p0", mpc)))
+        Assert.Equal("Spot 2 changed", CStr(Exec("SELECT mp_spotname FROM tbl_mediaplan_items WHERE id = @p0", added)))
+
+        Assert.Equal("1", CStr(forMediaPlan.MediaPlan_Channels_UpdateStatus_received_API(ApiRoot, mpi, mpc, "tv@station.example").Result))
+        Assert.Equal(2, CInt(Exec("SELECT mpc_status FROM MediaPlans_channels WHERE mpc_id = @p0", mpc)))
     End Sub
 End Class
