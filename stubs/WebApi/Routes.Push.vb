@@ -56,6 +56,17 @@ Public Module RoutesPush
         Add("GET", "ACClink/LinkIDs", AddressOf LinkIDs)
         Add("GET", "ChannelsLink", Function(r) NumberReply(CLng(If(Query(r.Db, "SELECT ch_ID FROM tblChannels WHERE ch_link_id = @l", "@l", r.Value("MyTSpID") & "|" & r.Value("link_id")).AsEnumerable().FirstOrDefault()?(0), 0))))
         Add("POST", "Sync/Channel", AddressOf SyncChannel)
+        ' 003 Sync_MediaGroup_API: the station's media group (m_link_id) added to MyTSp's, or renamed; answers its MyTSp id
+        Add("POST", "Sync/MediaGroup", Function(r) Body(r, Function(o) SyncMediaGroup(r, o)))
+        ' 003 Companies_Get_ForLink_API: the companies of a status with the ids the stations (arMyTSpIDs) link them to
+        Add("POST", "Company/ForLink", Function(r) Body(r, Function(o) DataSetReply(Query(r.Db, "SELECT c.cy_id, c.cy_name, l.acl_MyTSpID, l.acl_m_id AS m_m_id, l.acl_link_id AS link_id, l.acl_link_name AS link_name " &
+                                                                                              "FROM Companies c LEFT JOIN tblACCLinks l ON l.acl_table = 'Company' AND l.acl_xxx = c.cy_id AND instr(@ids, ',' || l.acl_MyTSpID || ',') > 0 " &
+                                                                                              "WHERE c.cy_status = @st ORDER BY c.cy_name, l.acl_link_id",
+                                                                                              "@ids", "," & String.Join(",", o("arMyTSpIDs").Select(Function(i) CInt(i))) & ",", "@st", CInt(o("mStatus"))))))
+        ' 003 ScheduleRequests_GetForUser_API: a user's requests of a channel-day
+        Add("GET", "ScheduleRequests/GetForUser", Function(r) DataSetReply(Query(r.Db, "SELECT * FROM tblScheduleRequests WHERE schr_what = @what AND schr_date = @date AND schr_ch_id = @ch " &
+                                                                                  "AND schr_cy_id = @cy AND schr_u_id = @u ORDER BY schr_id",
+                                                                                  "@what", r.Int("schr_what"), "@date", r.Int("schr_date"), "@ch", r.Int("schr_ch_id"), "@cy", r.Int("schr_u_cy_id"), "@u", r.Int("schr_u_ID"))))
         ' 003 Schedule_DeleteOldRecords_API: a station's spots (m_id its UniqueID) of the days before m_date
         Add("POST", "Schedule/DeleteOldRecords", Function(r) Body(r, Function(o) NumberReply(Exec(r.Db, "DELETE FROM tblSchedule WHERE cm_ID LIKE @p AND cm_date < @d",
                                                                                                     "@p", CInt(o("m_id")) & "|%", "@d", CLng(o("m_date"))))))
@@ -70,6 +81,10 @@ Public Module RoutesPush
         Add("GET", "MediaPlan/UpdateStatus_received", Function(r) NumberReply(Exec(r.Db, "UPDATE MediaPlans_channels SET mpc_status = 2, mpc_received_by = @by, mpc_received_at = datetime('now', 'localtime') " &
                                                                                     "WHERE mpc_id = @mpc AND mpc_mpi_id = @mpi", "@by", r.Value("received_by"), "@mpc", r.Int("mpc_id"), "@mpi", r.Int("mpi_id"))))
         Add("GET", "MediaPlan/ItemMarker", Function(r) CStr(If(Query(r.Db, "SELECT IFNULL(mp_marker, '') FROM tbl_mediaplan_items WHERE id = @id", "@id", r.Int("mp_ID")).AsEnumerable().FirstOrDefault()?(0), "")))
+        ' 003 Get_MPindex_API: the plan spots (not deleted) whose name, code, marker or station link holds the filter
+        Add("GET", "MediaPlan/Index", Function(r) DataSetReply(Query(r.Db, "SELECT id AS mp_ID, mpi_id, mpc_id, ch_id, mp_date, mp_spotname, mp_spotcode, mp_marker, mp_imported, mp_import_link " &
+                                                                       "FROM tbl_mediaplan_items WHERE mp_deleted = 0 AND (instr(mp_spotname, @f) > 0 OR instr(IFNULL(mp_spotcode, ''), @f) > 0 " &
+                                                                       "OR instr(IFNULL(mp_marker, ''), @f) > 0 OR instr(IFNULL(mp_import_link, ''), @f) > 0) ORDER BY mp_date, id", "@f", r.Value("filter"))))
         Add("GET", "MediaPlan/ItemMarkerMany", Function(r) DataSetReply(Query(r.Db, "SELECT id AS mp_ID, mp_marker FROM tbl_mediaplan_items WHERE instr(',' || @ids || ',', ',' || id || ',') > 0 ORDER BY id",
                                                                               "@ids", r.Value("mp_IDs").Replace(" ", ""))))
         ' 003 forEmails: EmailTemplate_Insert_API (answers the new id), EmailTemplate_Update_API, DeleteEmailTemplate_API
@@ -114,14 +129,30 @@ Public Module RoutesPush
         Return JsonConvert.SerializeObject(o.ToString(Newtonsoft.Json.Formatting.None))
     End Function
 
-    ''' <summary>The station's channel (m_link_id) added to MyTSp's channels, or renamed; answers its MyTSp id.</summary>
+    ''' <summary>
+    ''' The station's channel (m_link_id) added to MyTSp's channels, or renamed, in the media group the
+    ''' station's media group (m_ch_cp_ID) is synced to; answers its MyTSp id.
+    ''' </summary>
     Private Function SyncChannel(r As ApiRequest) As String
         Dim o = JObject.Parse(r.Body)
         Dim link = CStr(o("m_link_id"))
-        If Exec(r.Db, "UPDATE tblChannels SET ch_name = @n, ch_md_date = datetime('now', 'localtime') WHERE ch_link_id = @l", "@n", CStr(o("m_name")), "@l", link) = 0 Then
-            Exec(r.Db, "INSERT INTO tblChannels (ch_name, ch_status, ch_link_id, ch_cr_date, ch_md_date) VALUES (@n, 0, @l, datetime('now', 'localtime'), datetime('now', 'localtime'))", "@n", CStr(o("m_name")), "@l", link)
+        Dim media = "(SELECT m_id FROM tblMedia WHERE m_link_id = @cp)"
+        If Exec(r.Db, $"UPDATE tblChannels SET ch_name = @n, ch_m_id = IFNULL({media}, ch_m_id), ch_md_date = datetime('now', 'localtime') WHERE ch_link_id = @l",
+                "@n", CStr(o("m_name")), "@l", link, "@cp", If(CStr(o("m_ch_cp_ID")), "")) = 0 Then
+            Exec(r.Db, $"INSERT INTO tblChannels (ch_name, ch_status, ch_m_id, ch_link_id, ch_cr_date, ch_md_date) VALUES (@n, 0, {media}, @l, datetime('now', 'localtime'), datetime('now', 'localtime'))",
+                 "@n", CStr(o("m_name")), "@l", link, "@cp", If(CStr(o("m_ch_cp_ID")), ""))
         End If
         Return NumberReply(CLng(Query(r.Db, "SELECT ch_ID FROM tblChannels WHERE ch_link_id = @l", "@l", link).Rows(0)(0)))
+    End Function
+
+    ''' <summary>The station's media group (m_link_id) added to MyTSp's (a group of its name takes the link), or renamed; answers its MyTSp id.</summary>
+    Private Function SyncMediaGroup(r As ApiRequest, o As JObject) As String
+        Dim link = CStr(o("m_link_id"))
+        If Exec(r.Db, "UPDATE tblMedia SET m_name = @n, m_md_date = datetime('now', 'localtime') WHERE m_link_id = @l", "@n", CStr(o("m_name")), "@l", link) = 0 Then
+            Exec(r.Db, "INSERT INTO tblMedia (m_name, m_status, m_link_id, m_cr_date, m_md_date) VALUES (@n, 0, @l, datetime('now', 'localtime'), datetime('now', 'localtime')) " &
+                 "ON CONFLICT (m_name) DO UPDATE SET m_link_id = excluded.m_link_id, m_md_date = excluded.m_md_date", "@n", CStr(o("m_name")), "@l", link)
+        End If
+        Return NumberReply(CLng(Query(r.Db, "SELECT m_id FROM tblMedia WHERE m_link_id = @l", "@l", link).Rows(0)(0)))
     End Function
 
     ''' <summary>

@@ -128,6 +128,7 @@ Public Class PushTests
         Assert.Equal(linkID, CType(forIntegration.Get_LinkIDs_ClAgPr_API(ApiRoot, media, 1, 0, 0).Result, clsLinkIDs_ClAgPr).cyl_link_id)
         Assert.Equal({linkID}, Rows(forIntegration.Companies_Get_Links_API(ApiRoot, media)).Select(Function(r) CStr(r("link_id"))).ToArray())
         Assert.DoesNotContain(1, Rows(forIntegration.Companies_Get_NotLinked_API(ApiRoot, media)).Select(Function(r) CInt(r("cy_id"))))
+        Assert.Contains(Rows(forIntegration.Companies_Get_ForLink_API(ApiRoot, 7)), Function(r) CInt(r("cy_id")) = 1 AndAlso CStr(r("link_id")) = linkID)
 
         Assert.Equal("1", CStr(forIntegration.ACC_Link_Delete_API(ApiRoot, 7, "Company", media, linkID).Result))
         Assert.Equal(0, CType(forIntegration.Company_Get_IDfromLink_API(ApiRoot, 7, linkID).Result, clsLinkInfo).m_id)
@@ -152,8 +153,62 @@ Public Class PushTests
         forMediaPlan.MediaPlan_Item_UpdateFromMedia_API(ApiRoot, added, "7|SP2", ct, day, 20D, 20.1D, "News", "Spot 2 changed", 30, "A2", "", "", "", 0, "", 0, 0, 0, 0, 0, "M2", False, "tv@station.example")
         Assert.Equal(2L, CLng(Exec("SELECT COUNT(*) FROM tbl_mediaplan_items WHERE mpc_id = @p0", mpc)))
         Assert.Equal("Spot 2 changed", CStr(Exec("SELECT mp_spotname FROM tbl_mediaplan_items WHERE id = @p0", added)))
+        Assert.Contains(added, Rows(forIntegration.Get_MPindex_API(ApiRoot, "Spot%202%20changed")).Select(Function(r) CLng(r("mp_ID"))))
 
         Assert.Equal("1", CStr(forMediaPlan.MediaPlan_Channels_UpdateStatus_received_API(ApiRoot, mpi, mpc, "tv@station.example").Result))
         Assert.Equal(2, CInt(Exec("SELECT mpc_status FROM MediaPlans_channels WHERE mpc_id = @p0", mpc)))
+    End Sub
+
+    <Fact>
+    Public Sub A_station_media_group_and_its_channel_are_synced_and_renamed()
+        Dim tag = Guid.NewGuid().ToString("N").Substring(0, 8)
+        Dim media = CLng(forIntegration.Sync_MediaGroup_API(ApiRoot, "Group " & tag, "7|MG" & tag, 5).Result)
+        Try
+            Assert.Equal(media, CLng(forIntegration.Sync_MediaGroup_API(ApiRoot, "Group renamed " & tag, "7|MG" & tag, 5).Result))
+            Assert.Equal("Group renamed " & tag, CStr(Exec("SELECT m_name FROM tblMedia WHERE m_id = @p0", media)))
+
+            Dim ch = CLng(forIntegration.Sync_Channel_API(ApiRoot, "Channel " & tag, "7|CH" & tag, "7|MG" & tag, 3).Result)
+            Assert.Equal(media, CLng(Exec("SELECT ch_m_id FROM tblChannels WHERE ch_ID = @p0", ch)))
+            Assert.Equal(ch, CLng(forIntegration.Sync_Channel_API(ApiRoot, "Channel renamed " & tag, "7|CH" & tag, "7|MG" & tag, 3).Result))
+            Assert.Equal(ch, CLng(forIntegration.Get_ChannelsLink_API(ApiRoot, 7, "CH" & tag).Result))
+            Assert.Equal("Channel renamed " & tag, CStr(Exec("SELECT ch_name FROM tblChannels WHERE ch_ID = @p0", ch)))
+        Finally
+            Exec("DELETE FROM tblChannels WHERE ch_link_id = @p0; DELETE FROM tblMedia WHERE m_id = @p1", "7|CH" & tag, media)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub A_push_without_prices_leaves_out_spots_of_ignored_length_until_asked()
+        Dim tag = Guid.NewGuid().ToString("N").Substring(0, 8)
+        Dim first = Today.AddDays(300 + New Random().Next(1000))
+        Dim ch = StationChannel("PushP" & tag, first, {2})
+        Try
+            Exec("UPDATE tblWebTS_Spots SET Price = 100, cm_ignlg = CASE WHEN cm_ID LIKE '%-2' THEN 1 ELSE 0 END WHERE cm_ch_ID = @p0", ch.chID)
+            Dim push As New clsMyTSP_push()
+            push.RunPushToMyTSp(Cs, ApiRoot, 7, False, False, False, first.Ticks, first.Ticks, New ArrayList({ch}), False, -1, 0, False, "1", "test", "", "")
+            Dim spots = Rows(forIntegration.Schedule_Get_API(ApiRoot, first.Ticks, first.Ticks, $"7|{ch.chID}"))
+            Assert.Equal({$"7|PushP{tag}-0-1"}, spots.Select(Function(r) CStr(r("cm_ID"))).ToArray())
+            Assert.Equal(0D, CDec(spots(0)("Price")))
+
+            push.RunPushToMyTSp(Cs, ApiRoot, 7, True, False, True, first.Ticks, first.Ticks, New ArrayList({ch}), False, -1, 0, False, "1", "test", "", "")
+            spots = Rows(forIntegration.Schedule_Get_API(ApiRoot, first.Ticks, first.Ticks, $"7|{ch.chID}"))
+            Assert.Equal(2, spots.Length)
+            Assert.All(spots, Sub(r) Assert.Equal(100D, CDec(r("Price"))))
+        Finally
+            Exec("DELETE FROM tblWebTS_Spots WHERE cm_ch_ID = @p0; DELETE FROM tblWebTS_DayIndex WHERE dpi_ch_ID = @p0; DELETE FROM tblWebTS_DealPremium WHERE de_ch_ID = @p0; " &
+                 "DELETE FROM tblWebTS_Programs WHERE dpp_ch_ID = @p0; DELETE FROM tblChannels WHERE CAST(ch_ID AS TEXT) = @p0", ch.chID)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub A_users_requests_of_a_channel_day_are_his_alone()
+        Dim day = Today.AddDays(2000 + New Random().Next(1000)).Ticks
+        Assert.False(forIntegration.ScheduleReplace_Update_API(ApiRoot, 1, 41, day, 1, "{""spots"":[]}", 0).hasError)
+        Try
+            Assert.Equal({41}, Rows(forIntegration.ScheduleRequests_GetForUser_API(ApiRoot, 0, 1, 41, day, 1)).Select(Function(r) CInt(r("schr_u_id"))).ToArray())
+            Assert.Empty(Rows(forIntegration.ScheduleRequests_GetForUser_API(ApiRoot, 0, 1, 42, day, 1)))
+        Finally
+            forIntegration.ScheduleReplace_Delete_API(ApiRoot, 1, 41, day, 1, 0)
+        End Try
     End Sub
 End Class

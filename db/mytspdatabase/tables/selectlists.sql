@@ -6,6 +6,7 @@ CREATE TABLE tblMedia (
     m_name nvarchar(100) NOT NULL,
     m_status int NOT NULL DEFAULT 0,
     m_defa bit NOT NULL DEFAULT 0,
+    m_link_id varchar(50) NULL,
     m_cr_date datetime NULL,
     m_md_date datetime NULL
 );
