@@ -48,7 +48,7 @@ Public Class frmPush
             ("Unlink", Sub() Log("Links removed: " & CStr(forIntegration.ACC_Link_Delete_API(mApiRoot, UniqueID(), Kind(), 1, forIntegration.FormatID(UniqueID(), txtInput.Text)).Result))),
             ("Links", Sub() Show(If(Kind() = "Advertiser", forIntegration.Advertisers_Get_Links_API(mApiRoot, 1), forIntegration.Companies_Get_Links_API(mApiRoot, 1)))),
             ("Link IDs", AddressOf LinkIDs),
-            ("Companies not linked", Sub() Show(forIntegration.Companies_Get_NotLinked_API(mApiRoot, 1))),
+            ("Not linked", Sub() Show(forIntegration.Companies_Get_NotLinked_API(mApiRoot, 1))),
             ("Companies for link", Sub() Show(forIntegration.Companies_Get_ForLink_API(mApiRoot, UniqueID()))),
             ("Plan index", Sub() Show(forIntegration.Get_MPindex_API(mApiRoot, txtInput.Text))),
             ("Plan spot marker", Sub() Log($"Marker of spot {numID.Value}: '{forIntegration.Get_MPitemMarker_API(mApiRoot, numID.Value.ToString()).Result}'")),
