@@ -31,6 +31,12 @@ Namespace DevExpress.XtraEditors
 
     Public Class XtraUserControl
         Inherits UserControl
+        ' Mono scales only the location of a child user control that scales itself (it did so in its own
+        ' InitializeComponent, before the host set the size it designed); WinForms scales its size as well.
+        Protected Overrides Sub ScaleControl(ByVal factor As SizeF, ByVal specified As BoundsSpecified)
+            If specified = BoundsSpecified.Location Then specified = BoundsSpecified.All
+            MyBase.ScaleControl(factor, specified)
+        End Sub
     End Class
 
     Public Enum ImageLocation
