@@ -141,7 +141,9 @@ Namespace DevExpress.XtraEditors
         End Property
         Private Sub ShowHeaderButtons()
             If mHeader Is Nothing Then
-                mHeader = New FlowLayoutPanel With {.Dock = DockStyle.Top, .AutoSize = True, .FlowDirection = FlowDirection.RightToLeft}
+                ' In the caption line at the right, as DevExpress draws them: docked, the strip would push the group's body down.
+                mHeader = New FlowLayoutPanel With {.WrapContents = False, .FlowDirection = FlowDirection.RightToLeft,
+                    .Anchor = AnchorStyles.Top Or AnchorStyles.Right, .Padding = Padding.Empty, .Margin = Padding.Empty}
                 Controls.Add(mHeader)
             End If
             mHeader.Controls.Clear()
@@ -155,11 +157,35 @@ Namespace DevExpress.XtraEditors
                 End If
                 c.Text = If(String.IsNullOrWhiteSpace(p.Caption), p.ToolTip, p.Caption.Trim())
                 c.AutoSize = True
+                c.Margin = New Padding(2, 0, 0, 0)
                 c.Visible = p.Visible
                 c.Enabled = p.Enabled
                 AddHandler c.Click, Sub() OnHeaderButtonClick(b, c)
                 mHeader.Controls.Add(c)
             Next
+            PlaceHeader()
+        End Sub
+        ' Sized here where it fits in the caption line: the strip's AutoSize leaves it a few pixels high under Mono once the host scales.
+        Private Sub PlaceHeader()
+            Dim w = mHeader.Controls.Cast(Of Control).Sum(Function(x) x.PreferredSize.Width + 2) + 2
+            Dim h = mHeader.Controls.Cast(Of Control).Select(Function(x) x.PreferredSize.Height).DefaultIfEmpty(0).Max()
+            If w + 6 > ClientSize.Width Then ' too narrow for one line: a wrapping strip on top of the body
+                If mHeader.Dock <> DockStyle.Top Then
+                    mHeader.WrapContents = True
+                    mHeader.AutoSize = True
+                    mHeader.Dock = DockStyle.Top
+                End If
+                Return
+            End If
+            mHeader.Dock = DockStyle.None
+            mHeader.AutoSize = False
+            mHeader.WrapContents = False
+            mHeader.Bounds = New Rectangle(ClientSize.Width - w - 6, 0, w, h)
+            mHeader.BringToFront()
+        End Sub
+        Protected Overrides Sub OnLayout(ByVal e As LayoutEventArgs)
+            MyBase.OnLayout(e)
+            If mHeader IsNot Nothing Then PlaceHeader()
         End Sub
         Private Sub OnHeaderButtonClick(ByVal b As DevExpress.XtraEditors.ButtonPanel.IBaseButton, ByVal c As ButtonBase)
             Dim e As New DevExpress.XtraBars.Docking2010.BaseButtonEventArgs(b)
