@@ -80,6 +80,25 @@ Partial Public Class ucMediaPlanImportFromExcel
         If Not Me.DesignMode AndAlso oUser IsNot Nothing Then PopulateForCompany()
     End Sub
 
+    ''' <summary>The header's add buttons: a new campaign / advertiser of the agency, then selected.</summary>
+    Private Sub UcSelectCampaign_OnAddClick(ByVal sender As Object) Handles UcSelectCampaign.OnAddClick
+        Using frm As New frmCampaignsAdd(CInt(Functii.IsNull(UcSelectCompany.EditValue, 0)))
+            If frm.ShowDialog(Me) = DialogResult.OK Then
+                UcSelectCampaign.Populate("0")
+                UcSelectCampaign.EditValue = frm.NewID
+            End If
+        End Using
+    End Sub
+
+    Private Sub UcSelectAdvertiser_OnAddClick(ByVal sender As Object) Handles UcSelectAdvertiser.OnAddClick
+        Using frm As New frmAdvertisersAdd(CInt(Functii.IsNull(UcSelectCompany.EditValue, 0)))
+            If frm.ShowDialog(Me) = DialogResult.OK Then
+                UcSelectAdvertiser.Populate("0")
+                UcSelectAdvertiser.EditValue = frm.NewID
+            End If
+        End Using
+    End Sub
+
     ''' <summary>Fills the "Set field values" menu: one entry per flag of the items, set on the selected rows.</summary>
     Private Sub SetMenu_barMediaPlanList_SetFieldValues()
         barMediaPlanList_SetFieldValues.ClearLinks()
