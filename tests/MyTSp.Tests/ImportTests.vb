@@ -143,7 +143,8 @@ Partial Public Class StartTests
         Dim p = NewPlanParties()
         Dim file = Template("media_plan_import_template_example.xlsx")
         Dim ids As Long() = Nothing
-        RunWizard(file, "chkTemplate4", p, ids)
+        Dim m = RunWizard(file, "chkTemplate4", p, ids)
+        Assert.DoesNotContain("wrong", m(0)) ' the wizard's Next refuses items with issues
         Assert.Equal(3, CInt(Exec("SELECT count(*) FROM tbl_mediaplan_items WHERE mpc_id = @p0", ids(1))))
         Dim more = Template("media_plan_import_template.xlsx", {New Date(2025, 1, 9), TimeSpan.FromHours(8), TimeSpan.FromHours(8.5), "Talk", "Spring Sale C", 10.0, "C"})
         Dim ids2 As Long() = Nothing
