@@ -739,6 +739,7 @@ Partial Public Class ucMediaPlanImportFromExcel
                             newDRm("SpotDuration") = row("Length")
                             newDRm("broadcast_id") = row("broadcast_id")
 
+                            newDRm("BuyingRtg") = row("BuyingRtg")
                             newDRm("BuyingGRP") = row("BuyingGRP")
                             newDRm("Rtg") = row("Rtg")
                             newDRm("TRP") = row("TRP")

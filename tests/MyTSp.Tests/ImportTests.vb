@@ -146,6 +146,7 @@ Partial Public Class StartTests
         Dim m = RunWizard(file, "chkTemplate4", p, ids)
         Assert.DoesNotContain("wrong", m(0)) ' the wizard's Next refuses items with issues
         Assert.Equal(3, CInt(Exec("SELECT count(*) FROM tbl_mediaplan_items WHERE mpc_id = @p0", ids(1))))
+        Assert.Equal("1.2,5.5,2.0", Items(ids(1), "printf('%.1f', mp_buying_rtg)"))
         Dim more = Template("media_plan_import_template.xlsx", {New Date(2025, 1, 9), TimeSpan.FromHours(8), TimeSpan.FromHours(8.5), "Talk", "Spring Sale C", 10.0, "C"})
         Dim ids2 As Long() = Nothing
         RunWizard(more, "chkTemplate4", p, ids2, ids(0), ids(1))
