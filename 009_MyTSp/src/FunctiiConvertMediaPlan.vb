@@ -124,4 +124,136 @@ Public Module FunctiiConvertMediaPlan
         Return True
     End Function
 
+    ''' <summary>
+    ''' Grid layout of the plan. Unlike the list layout, it has no date1st, spot, code or length
+    ''' columns.
+    ''' </summary>
+    Public Function Init_mDTmediaplan_Grid() As DataTable
+        Dim dt As New DataTable
+        dt.Columns.Add("id", Type.GetType("System.Int32"))
+        dt.Columns.Add("status", Type.GetType("System.String"))
+        dt.Columns.Add("hasissues", Type.GetType("System.Boolean"))
+        dt.Columns.Add("issues", Type.GetType("System.String"))
+        dt.Columns.Add("errors", Type.GetType("System.String"))
+        ' Names are lowercased so they match the keys from GetColsFromFile.
+        dt.Columns.Add("StartTime".ToLower, Type.GetType("System.String"))
+        dt.Columns.Add("EndTime".ToLower, Type.GetType("System.String"))
+        dt.Columns.Add("Program".ToLower, Type.GetType("System.String"))
+        dt.Columns.Add("BuyingRtg".ToLower, Type.GetType("System.Double"))
+        dt.Columns.Add("BuyingGRP".ToLower, Type.GetType("System.Double"))
+        dt.Columns.Add("Rtg".ToLower, Type.GetType("System.Double"))
+        dt.Columns.Add("TRP".ToLower, Type.GetType("System.Double"))
+        dt.Columns.Add("PositionInBreak".ToLower, Type.GetType("System.String"))
+        dt.Columns.Add("Tail".ToLower, Type.GetType("System.String"))
+        dt.Columns.Add("TailNotes".ToLower, Type.GetType("System.String"))
+        dt.Columns.Add("ChooseBreak".ToLower, Type.GetType("System.String"))
+        dt.Columns.Add("SoloSpot".ToLower, Type.GetType("System.String"))
+        dt.Columns.Add("SplitScreen".ToLower, Type.GetType("System.String"))
+        dt.Columns.Add("GraphicInsertion".ToLower, Type.GetType("System.String"))
+        dt.Columns.Add("NonPremiumProg".ToLower, Type.GetType("System.String"))
+        dt.Columns.Add("Notes".ToLower, Type.GetType("System.String"))
+        ' DataColumnCollection lookups ignore case when there is no exact match, so "Notes" finds
+        ' the "notes" column.
+        dt.Columns("Notes").DefaultValue = ""
+        dt.Columns.Add("broadcast_id".ToLower, Type.GetType("System.String"))
+        dt.Columns("broadcast_id").DefaultValue = ""
+        dt.Columns.Add("SourceID".ToLower, Type.GetType("System.String"))
+        dt.Columns("SourceID").DefaultValue = ""
+        Return dt
+    End Function
+
+    Public Function Init_mDTmediaplan_List() As DataTable
+        Dim dt As New DataTable
+        dt.Columns.Add("id", Type.GetType("System.Int32"))
+        dt.Columns.Add("status", Type.GetType("System.String"))
+        dt.Columns.Add("hasissues", Type.GetType("System.Boolean"))
+        dt.Columns.Add("issues", Type.GetType("System.String"))
+        dt.Columns.Add("errors", Type.GetType("System.String"))
+        dt.Columns.Add("Date1st".ToLower, Type.GetType("System.String"))
+        dt.Columns.Add("StartTime".ToLower, Type.GetType("System.String"))
+        dt.Columns.Add("EndTime".ToLower, Type.GetType("System.String"))
+        dt.Columns.Add("Program".ToLower, Type.GetType("System.String"))
+        dt.Columns.Add("Spot".ToLower, Type.GetType("System.String"))
+        dt.Columns.Add("Code".ToLower, Type.GetType("System.String"))
+        dt.Columns.Add("Length".ToLower, Type.GetType("System.String"))
+        dt.Columns.Add("BuyingRtg".ToLower, Type.GetType("System.Double"))
+        dt.Columns.Add("BuyingGRP".ToLower, Type.GetType("System.Double"))
+        dt.Columns.Add("Rtg".ToLower, Type.GetType("System.Double"))
+        dt.Columns.Add("TRP".ToLower, Type.GetType("System.Double"))
+        dt.Columns.Add("PositionInBreak".ToLower, Type.GetType("System.String"))
+        dt.Columns.Add("Tail".ToLower, Type.GetType("System.String"))
+        dt.Columns.Add("TailNotes".ToLower, Type.GetType("System.String"))
+        dt.Columns.Add("ChooseBreak".ToLower, Type.GetType("System.String"))
+        dt.Columns.Add("SoloSpot".ToLower, Type.GetType("System.String"))
+        dt.Columns.Add("SplitScreen".ToLower, Type.GetType("System.String"))
+        dt.Columns.Add("GraphicInsertion".ToLower, Type.GetType("System.String"))
+        dt.Columns.Add("NonPremiumProg".ToLower, Type.GetType("System.String"))
+        dt.Columns.Add("Notes".ToLower, Type.GetType("System.String"))
+        dt.Columns("Notes").DefaultValue = ""
+        dt.Columns.Add("broadcast_id".ToLower, Type.GetType("System.String"))
+        dt.Columns("broadcast_id").DefaultValue = ""
+        dt.Columns.Add("SourceID".ToLower, Type.GetType("System.String"))
+        dt.Columns("SourceID").DefaultValue = ""
+        Return dt
+    End Function
+
+    ''' <summary>
+    ''' Builds a new, empty table for imported schedule rows on every call. No primary key, unique
+    ''' constraint or autoincrement is set, so "id" accepts duplicates and every column accepts
+    ''' DBNull.
+    ''' </summary>
+    Public Function Init_mDTmediaplanList() As DataTable
+        Dim DTms As New DataTable
+        DTms.Columns.Add(New DataColumn("id", System.Type.GetType("System.Int32")))
+        DTms.Columns.Add(New DataColumn("status", System.Type.GetType("System.String")))
+        DTms.Columns.Add(New DataColumn("hasissues", System.Type.GetType("System.Boolean")))
+        DTms.Columns.Add(New DataColumn("issues", System.Type.GetType("System.String")))
+        DTms.Columns.Add(New DataColumn("errors", System.Type.GetType("System.String")))
+        ' ToLower stores each column name in lowercase, so any code that matches names
+        ' case-sensitively, such as grid field names, must use the lowercase form.
+        DTms.Columns.Add(New DataColumn("Date".ToLower, System.Type.GetType("System.DateTime")))
+        ' Start and end times stay as text, unlike the DateTime date, so nothing here checks that
+        ' they are valid times.
+        DTms.Columns.Add(New DataColumn("StartTime".ToLower, System.Type.GetType("System.String")))
+        DTms.Columns.Add(New DataColumn("EndTime".ToLower, System.Type.GetType("System.String")))
+        DTms.Columns.Add(New DataColumn("Program".ToLower, System.Type.GetType("System.String")))
+        DTms.Columns.Add(New DataColumn("SpotName".ToLower, System.Type.GetType("System.String")))
+        DTms.Columns.Add(New DataColumn("SpotDuration".ToLower, System.Type.GetType("System.Int32")))
+        DTms.Columns.Add(New DataColumn("SpotCode".ToLower, System.Type.GetType("System.String")))
+        DTms.Columns.Add(New DataColumn("broadcast_id".ToLower, System.Type.GetType("System.String")))
+        DTms.Columns.Add(New DataColumn("SourceID".ToLower, System.Type.GetType("System.String")))
+        DTms.Columns.Add(New DataColumn("Notes".ToLower, System.Type.GetType("System.String")))
+        DTms.Columns.Add(New DataColumn("BuyingRtg".ToLower, System.Type.GetType("System.Double")))
+        DTms.Columns.Add(New DataColumn("BuyingGRP".ToLower, System.Type.GetType("System.Double")))
+        DTms.Columns.Add(New DataColumn("Rtg".ToLower, System.Type.GetType("System.Double")))
+        DTms.Columns.Add(New DataColumn("TRP".ToLower, System.Type.GetType("System.Double")))
+        DTms.Columns.Add(New DataColumn("PositionInBreak".ToLower, System.Type.GetType("System.String")))
+        ' These flag columns are Int32, not Boolean like hasissues.
+        DTms.Columns.Add(New DataColumn("Tail".ToLower, System.Type.GetType("System.Int32")))
+        DTms.Columns.Add(New DataColumn("TailNotes".ToLower, System.Type.GetType("System.String")))
+        DTms.Columns.Add(New DataColumn("ChooseBreak".ToLower, System.Type.GetType("System.Int32")))
+        DTms.Columns.Add(New DataColumn("SoloSpot".ToLower, System.Type.GetType("System.Int32")))
+        DTms.Columns.Add(New DataColumn("SplitScreen".ToLower, System.Type.GetType("System.Int32")))
+        DTms.Columns.Add(New DataColumn("GraphicInsertion".ToLower, System.Type.GetType("System.Int32")))
+        DTms.Columns.Add(New DataColumn("NonPremiumProg".ToLower, System.Type.GetType("System.Int32")))
+        Return DTms
+    End Function
+
+    ''' <summary>
+    ''' Builds the spot list table. Its columns repeat the names and types of the matching media
+    ''' plan columns, without the status, errors or schedule fields.
+    ''' </summary>
+    Public Function Init_mDTspots() As DataTable
+        Dim DTms As New DataTable
+        DTms.Columns.Add(New DataColumn("id", System.Type.GetType("System.Int32")))
+
+        DTms.Columns.Add(New DataColumn("hasissues", System.Type.GetType("System.Boolean")))
+        DTms.Columns.Add(New DataColumn("issues", System.Type.GetType("System.String")))
+        DTms.Columns.Add(New DataColumn("SpotName".ToLower, System.Type.GetType("System.String")))
+        DTms.Columns.Add(New DataColumn("SpotDuration".ToLower, System.Type.GetType("System.Int32")))
+        DTms.Columns.Add(New DataColumn("SpotCode".ToLower, System.Type.GetType("System.String")))
+        DTms.Columns.Add(New DataColumn("broadcast_id".ToLower, System.Type.GetType("System.String")))
+        Return DTms
+    End Function
+
 End Module

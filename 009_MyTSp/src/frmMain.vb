@@ -48,6 +48,8 @@ Public Class frmMain
         Next
         mnuScreens.DropDownItems.Add("Import template: &grid", Nothing, Sub() OpenScreen(GetType(frmViewImportMediaPlanTemplate), FunctiiConvertMediaPlan.MpImportTemplate.Template1))
         mnuScreens.DropDownItems.Add("Import template: &list", Nothing, Sub() OpenScreen(GetType(frmViewImportMediaPlanTemplate), FunctiiConvertMediaPlan.MpImportTemplate.Template4))
+        mnuScreens.DropDownItems.Add("Convert media plan: grid to lis&t", Nothing, Sub() OpenScreen(GetType(frmConvertMPGridToList), 0))
+        mnuScreens.DropDownItems.Add("Convert media plan: list to list", Nothing, Sub() OpenScreen(GetType(frmConvertMPGridToList), 1))
         Dim mnuWindow As New ToolStripMenuItem("&Window")
         MenuMain.MdiWindowListItem = mnuWindow
         MenuMain.Items.AddRange(New ToolStripItem() {mnuFile, mnuScreens, mnuWindow})

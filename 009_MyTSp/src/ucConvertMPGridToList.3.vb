@@ -51,7 +51,7 @@ Partial Public Class ucConvertMPGridToList
                 Dim HasMandatory As Boolean = False
                 Dim strOptional As String = "<b>Optional fields missing:</b> "
                 Dim strMandatory As String = "<b>Mandatory fields missing:</b> "
-                Dim dicFields As Dictionary(Of String, Boolean) = Init_MPfields(chkUseTemplate.Checked, 0)
+                Dim dicFields As Dictionary(Of String, Boolean) = FunctiiData.Init_MPfields(chkUseTemplate.Checked, 0)
 
 
                 For Each MyKey As KeyValuePair(Of String, Boolean) In dicFields

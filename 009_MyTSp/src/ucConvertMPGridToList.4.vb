@@ -49,7 +49,7 @@ Partial Public Class ucConvertMPGridToList
                 ' Each entry maps a column name to whether it is mandatory. A missing mandatory
                 ' column sets HasError, while a missing optional one is only listed in the
                 ' message.
-                Dim fStruct As Dictionary(Of String, Boolean) = Init_MPfields(chkUseTemplate.Checked, 1)
+                Dim fStruct As Dictionary(Of String, Boolean) = FunctiiData.Init_MPfields(chkUseTemplate.Checked, 1)
 
                 For Each de As KeyValuePair(Of String, Boolean) In fStruct
                     If ValStr.Contains(de.Key) Then

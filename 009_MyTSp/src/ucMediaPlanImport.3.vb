@@ -23,7 +23,7 @@ Partial Public Class ucMediaPlanImport
         lResults.Message = ""
 
         ' mDTmp is rebuilt on every call, so rows from an earlier import never mix with this one.
-        mDTmp = Init_mDTmediaplan()
+        mDTmp = Init_mDTmediaplanList()
 
         Try
 

@@ -183,6 +183,7 @@ Namespace DevExpress.XtraEditors
         Public Property ToolTipController As DevExpress.Utils.ToolTipController
         Public Property SuperTip As DevExpress.Utils.SuperToolTip
         Public Property StyleController As Object
+        Public Property MenuManager As Object
 
         Public Sub New()
             mProperties = CreateProperties()
