@@ -258,7 +258,7 @@ Partial Public Class ucConvertMPGridToList
     ''' One sheet: a header row of the table's field names (without its review columns), then a row
     ''' per record; empty values stay empty cells.
     ''' </summary>
-    Friend Shared Sub ExportTable(ByVal dt As DataTable, ByVal fileName As String)
+    Public Shared Sub ExportTable(ByVal dt As DataTable, ByVal fileName As String)
         Dim wb As New Workbook
         Dim ws = wb.Worksheets(0)
         Dim cols = dt.Columns.Cast(Of DataColumn).Where(Function(c) Not {"id", "status", "hasissues", "issues", "errors"}.Contains(c.ColumnName.ToLower)).ToList

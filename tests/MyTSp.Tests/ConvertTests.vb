@@ -1,0 +1,132 @@
+Imports System.IO
+Imports DevExpress.Spreadsheet
+Imports MyTSp
+Imports Xunit
+
+''' <summary>
+''' The media-plan converter (frmConvertMPGridToList): a grid plan whose day cells hold codes read
+''' into the standard list and its spots, a saved template mapping another file's layout, and the
+''' exported list imported into a plan.
+''' </summary>
+Partial Public Class StartTests
+
+    <Fact>
+    Public Sub A_grid_plan_converts_to_the_list_and_its_export_imports_the_same_items()
+        RunAlone(NameOf(ConvertGridExportImport))
+    End Sub
+
+    <Fact>
+    Public Sub A_saved_grid_template_maps_a_second_file()
+        RunAlone(NameOf(ConvertWithTemplate))
+    End Sub
+
+    ''' <summary>rows written from A1 to a temp .xlsx.</summary>
+    Private Shared Function Sheet(ParamArray rows()() As Object) As String
+        Dim wb As New Workbook
+        Dim ws = wb.Worksheets.ActiveWorksheet
+        For r As Integer = 0 To rows.Length - 1
+            For c As Integer = 0 To rows(r).Length - 1
+                If rows(r)(c) IsNot Nothing Then ws.Cells(r, c).Value = CellValue.FromObject(rows(r)(c))
+            Next
+        Next
+        Dim file = Path.Combine(Path.GetTempPath(), String.Format("conv_{0}.xlsx", Date.Now.Ticks))
+        wb.SaveDocument(file)
+        Return file
+    End Function
+
+    ''' <summary>Opens the converter (grid to list), lets setUp fill the file step, then Next; returns the control.</summary>
+    Private Shared Function RunConverter(ByVal file As String, ByVal setUp As Action(Of Control), ByVal messages As List(Of String)) As Control
+        Dim uc As Control = Nothing
+        Dim f As New frmConvertMPGridToList(0)
+        Drive(Function()
+                  f.Show()
+                  uc = f.Controls.OfType(Of ucConvertMPGridToList)().Single()
+                  Dim wiz = CType(Find(uc, "WizardControl1"), DevExpress.XtraWizard.WizardControl)
+                  wiz.PerformNext()
+                  Find(uc, "txtFile").Text = file
+                  setUp(uc)
+                  wiz.PerformNext()
+                  Assert.IsType(Of DevExpress.XtraWizard.CompletionWizardPage)(wiz.SelectedPage)
+                  Return True
+              End Function, messages)
+        Return uc
+    End Function
+
+    Private Shared Function Column(ByVal uc As Control, ByVal grid As String, ByVal field As String) As String
+        Dim dt = CType(CType(Find(uc, grid), DevExpress.XtraGrid.GridControl).DataSource, DataTable)
+        Return String.Join(",", dt.Rows.Cast(Of DataRow).Select(Function(r) If(TypeOf r(field) Is Date, CDate(r(field)).ToString("MM-dd"), r(field).ToString)))
+    End Function
+
+    Public Sub ConvertGridExportImport()
+        LogInNewUser()
+        Dim p = NewPlanParties()
+        Dim file = Sheet({"StartTime", "EndTime", "Program", New Date(2025, 3, 3), New Date(2025, 3, 4), New Date(2025, 3, 5)},
+                         {"20:00", "20:30", "News", "A", "A+B", Nothing},
+                         {"21:00", "22:00", "Movie", Nothing, "3*A", "B"})
+        Dim messages As New List(Of String)
+        Dim uc = RunConverter(file, Sub(c) CType(Find(c, "txtColDateNr"), DevExpress.XtraEditors.SpinEdit).Value = 4, messages)
+        Assert.Equal("A,A,B,A,A,A,B", Column(uc, "GridControl_GetData_MediaPlanList", "spotcode"))
+        Assert.Equal("03-03,03-04,03-04,03-04,03-04,03-04,03-05", Column(uc, "GridControl_GetData_MediaPlanList", "date"))
+        Assert.Equal("20:00,20:00,20:00,21:00,21:00,21:00,21:00", Column(uc, "GridControl_GetData_MediaPlanList", "starttime"))
+        Assert.Equal("A,B", Column(uc, "GridControl_GetData_Spots", "spotcode"))
+
+        ' The exported list goes into the import (frmMediaPlanImport with the file, as the menu hands it on).
+        Dim list = Path.Combine(Path.GetTempPath(), String.Format("list_{0}.xlsx", Date.Now.Ticks))
+        ucConvertMPGridToList.ExportTable(CType(CType(Find(uc, "GridControl_GetData_MediaPlanList"), DevExpress.XtraGrid.GridControl).DataSource, DataTable), list)
+        Dim f As New frmMediaPlanImport(list)
+        Drive(Function()
+                  f.Show()
+                  Dim imp = Find(f, "ucMediaPlanImport")
+                  Dim wiz = CType(Find(imp, "WizardControl1"), DevExpress.XtraWizard.WizardControl)
+                  wiz.PerformNext()
+                  wiz.PerformNext()
+                  Find(imp, "UcSelectAdvertiser").EditValue = p(0)
+                  Find(imp, "UcSelectCampaign").EditValue = p(1)
+                  Find(imp, "UcSelectChannel").EditValue = p(2)
+                  wiz.PerformNext()
+                  wiz.PerformFinish()
+                  Return True
+              End Function, messages)
+        Dim mpc = CLng(Exec("SELECT mpc_id FROM MediaPlans_channels INNER JOIN MediaPlans ON mpi_id = mpc_mpi_id WHERE mpi_adv_id = @p0", p(0)))
+        Assert.Equal("2025-03-03 A,2025-03-04 A,2025-03-04 B,2025-03-04 A,2025-03-04 A,2025-03-04 A,2025-03-05 B",
+                     Items(mpc, "substr(mp_date, 1, 10) || ' ' || mp_spotcode"))
+    End Sub
+
+    ''' <summary>
+    ''' A grid template (program, start, end, first day in columns 1..4) saved for the user, chosen in
+    ''' the converter for a file with a title row; the range is picked on the sheet.
+    ''' </summary>
+    Public Sub ConvertWithTemplate()
+        Dim u = LogInNewUser()
+        Dim map = FunctiiConvertMediaPlan.Init_mDTsettings_ConvertToList()
+        For Each kv In {("Program", 1), ("StartTime", 2), ("EndTime", 3), ("Date1st", 4)}
+            map.Rows(0)(kv.Item1) = kv.Item2
+        Next
+        Dim ob As New obConvertTemplates_Settings(u)
+        ob.EmptyRec()
+        ob.ctgl_name.aValue = "Grid" & Date.Now.Ticks
+        ob.ctgl_type.aValue = 0
+        ob.ctgl_settings.aValue = ob.ctgl_settings_get(map)
+        ob.ctgl_created_u_id.aValue = u.u_ID
+        Assert.True(ob.SaveData(True))
+
+        Dim file = Sheet({"Station plan, week 10"},
+                         {"Program", "From", "To", "Mon", "Tue"},
+                         {"Morning", "07:00", "07:30", "2*C", Nothing},
+                         {"Evening", "19:00", "19:30", Nothing, "C+D"})
+        Dim messages As New List(Of String)
+        Dim uc = RunConverter(file, Sub(c)
+                                        CType(Find(c, "chkUseTemplate"), DevExpress.XtraEditors.CheckEdit).Checked = True
+                                        Find(c, "UcSelectTemplate").EditValue = CInt(ob.ctgl_ID.aValue)
+                                        Click(c.FindForm(), "cmdGetTemplate")
+                                        Find(c, "txtDateStart").DateTime = New Date(2025, 3, 10)
+                                        Dim sc = CType(Find(c, "SpreadsheetControl1"), DevExpress.XtraSpreadsheet.SpreadsheetControl)
+                                        sc.ActiveWorksheet.SetSelectedRanges({sc.ActiveWorksheet.Range.FromLTRB(0, 2, 4, 3)})
+                                        Dim range = CType(Find(c, "txtMediaPlanRange"), DevExpress.XtraEditors.ButtonEdit)
+                                        range.PerformClick(range.Properties.Buttons.Cast(Of DevExpress.XtraEditors.Controls.EditorButton).First(Function(b) CStr(b.Tag) = "get"))
+                                    End Sub, messages)
+        Assert.Equal("C,C,C,D", Column(uc, "GridControl_GetData_MediaPlanList", "spotcode"))
+        Assert.Equal("03-10,03-10,03-11,03-11", Column(uc, "GridControl_GetData_MediaPlanList", "date"))
+        Assert.Equal("Morning,Morning,Evening,Evening", Column(uc, "GridControl_GetData_MediaPlanList", "program"))
+    End Sub
+End Class
