@@ -48,6 +48,8 @@ Partial Public Class ucConvertMPGridToList
     ''' </summary>
     Private Sub FillTemplateSheets()
         Dim fields = FunctiiConvertMediaPlan.Init_MPfields(ctgl_type).Keys.ToList
+        ' A grid's days start at the first date column the file step offers.
+        If ctgl_type = 0 Then fields = fields.Take(Math.Max(1, CInt(txtColDateNr.Value) - 1)).ToList
         For Each sc In {SpreadsheetControlTemplate, SpreadsheetControlTemplateExample}
             sc.CreateNewDocument()
             Dim ws = sc.ActiveWorksheet
@@ -62,11 +64,11 @@ Partial Public Class ucConvertMPGridToList
         Next
         Dim ex = SpreadsheetControlTemplateExample.ActiveWorksheet
         Dim sample As String()() = If(ctgl_type = 0,
-            {New String() {"20:00", "20:30", "News", "", "", "", "", ""}, New String() {"21:00", "22:00", "Movie", "", "", "", "", ""}},
+            {New String() {"20:00", "20:30", "News"}, New String() {"21:00", "22:00", "Movie"}},
             {New String() {Today.ToString("dd.MM.yyyy"), "20:00", "30", "20:30", "A", "Spot A", "News"}, New String() {Today.AddDays(1).ToString("dd.MM.yyyy"), "21:00", "20", "22:00", "B", "Spot B", "Movie"}})
         For r = 0 To sample.Length - 1
             For c = 0 To sample(r).Length - 1
-                If sample(r)(c) <> "" Then ex.Cells(r + 1, c).Value = sample(r)(c)
+                If c < fields.Count AndAlso sample(r)(c) <> "" Then ex.Cells(r + 1, c).Value = sample(r)(c)
             Next
         Next
         If ctgl_type = 0 Then
@@ -111,6 +113,7 @@ Partial Public Class ucConvertMPGridToList
         Try
             SpreadsheetControl1.LoadDocument(f)
             mSpreadsheetControlDocumentLoaded = True
+            SplitContainerControl_SpreadsheetControl1.Visible = True
         Catch ex As Exception
             MyErrorBox(ex, 0)
         End Try
