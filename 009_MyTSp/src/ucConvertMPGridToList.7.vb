@@ -180,10 +180,19 @@ Partial Public Class ucConvertMPGridToList
 
 #Region "Results"
 
-    ''' <summary>Edit on a spot: its name, duration and broadcast_id go to every list item of its code.</summary>
+    ''' <summary>
+    ''' Edit on a spot (the spots grid is read-only): its name, duration and broadcast_id in the spot
+    ''' dialog, then on the spot and on every list item of its code.
+    ''' </summary>
     Private Sub riSpotEdit_ButtonClick(sender As Object, e As ButtonPressedEventArgs) Handles riSpotEdit.ButtonClick
         Dim sp = GridView_GetData_Spots.GetDataRow(GridView_GetData_Spots.FocusedRowHandle)
         If sp Is Nothing OrElse mDTmpl Is Nothing Then Return
+        Using frm As New frmEditSpot01(Functii.IsNull(sp("spotcode"), "").ToString, Functii.IsNull(sp("spotname"), "").ToString, CInt(Functii.IsNull(sp("spotduration"), 0)), Functii.IsNull(sp("broadcast_id"), "").ToString, False)
+            If frm.ShowDialog(Me) <> DialogResult.OK Then Return
+            sp("spotname") = frm.SpotName
+            sp("spotduration") = frm.SpotDuration
+            sp("broadcast_id") = frm.broadcast_id
+        End Using
         For Each row As DataRow In mDTmpl.Rows
             If Functii.IsNull(row("spotcode"), "").ToString = Functii.IsNull(sp("spotcode"), "").ToString Then
                 row("spotname") = sp("spotname")
