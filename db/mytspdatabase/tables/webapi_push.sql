@@ -13,40 +13,8 @@ CREATE TABLE tblDealPremium (
     premium_md_date datetime
 );
 CREATE UNIQUE INDEX IX_tblDealPremium_dv_ID ON tblDealPremium (dv_ID);
--- The programs' inventory (what 'P', so_status -1 once the station marked it deleted), in the shape the
--- schedule screen reads it (spots a company put in a program are what 'S' rows); pushed programs are
--- keyed by so_dpp_ID, and so_id is their own inv_id (the id the push marks deleted).
-CREATE TABLE IF NOT EXISTS tblScheduleInventory (
-    inv_id int IDENTITY(1,1) PRIMARY KEY,
-    what varchar(1) NOT NULL DEFAULT 'P',
-    ParentID varchar(40) NOT NULL DEFAULT '',
-    so_ch_id int NOT NULL,
-    so_date bigint NOT NULL,
-    so_cy_id int NOT NULL DEFAULT 0,
-    so_dpp_ID varchar(60) NOT NULL DEFAULT '',
-    so_dpp_prog nvarchar(200) NOT NULL DEFAULT '',
-    so_dpphmin varchar(10) NOT NULL DEFAULT '',
-    so_dpphmax varchar(10) NOT NULL DEFAULT '',
-    so_dpp_hmin bigint NOT NULL DEFAULT 0,
-    so_delta int NOT NULL DEFAULT 0,
-    so_Timeband varchar(20) NOT NULL DEFAULT '',
-    so_status int NOT NULL DEFAULT 0,
-    so_id bigint NOT NULL DEFAULT 0,
-    dpp_ispremium int NOT NULL DEFAULT 0,
-    cm_spname nvarchar(200) NOT NULL DEFAULT '',
-    cm_splg int NOT NULL DEFAULT 0,
-    cl_name nvarchar(200) NOT NULL DEFAULT '',
-    pr_name nvarchar(200) NOT NULL DEFAULT '',
-    ag_name nvarchar(200) NOT NULL DEFAULT '',
-    cm_istail int NOT NULL DEFAULT 0,
-    inv_as_special_type int NOT NULL DEFAULT 0,
-    inv_ct_nr int NOT NULL DEFAULT 0,
-    cm_tandem_ID varchar(60) NOT NULL DEFAULT '',
-    inv_fromShedule bit NOT NULL DEFAULT 0,
-    inv_cm_dp_ID varchar(60) NOT NULL DEFAULT '',
-    inv_cm_ID varchar(60) NOT NULL DEFAULT '',
-    inv_u_id int NOT NULL DEFAULT 0
-);
+-- Pushed programs of tblScheduleInventory (schedule_requests.sql: what 'P', so_status -1 once the station
+-- marked it deleted) are keyed by so_dpp_ID, and so_id is their own inv_id (the id the push marks deleted).
 CREATE UNIQUE INDEX IX_tblScheduleInventory_pushed ON tblScheduleInventory (so_dpp_ID) WHERE what = 'P';
 -- Links of MyTSp's companies, advertisers and campaigns (acl_table Company / Advertiser / Campaign, the
 -- row's id acl_xxx) to a station's own ids (acl_link_id, "UniqueID|id", and name), per media group.
