@@ -352,6 +352,7 @@ Partial Class frmSchedule
         ' --- the filter panel (Panel1 of the main split)
         Me.SplitContainerControlMain.Dock = DockStyle.Fill
         Me.SplitContainerControlMain.Horizontal = False
+        Me.SplitContainerControlMain.CollapsePanel = DevExpress.XtraEditors.SplitCollapsePanel.Panel1
         Me.SplitContainerControlMain.Name = "SplitContainerControlMain"
         Me.SplitContainerControlMain.FixedPanel = DevExpress.XtraEditors.SplitFixedPanel.Panel1
         Me.SplitContainerControlMain.Size = New Size(1280, 760)
@@ -579,6 +580,7 @@ Partial Class frmSchedule
         Me.GroupControl_inventory.Controls.Add(Me.TreeList_Inventory)
         Me.TreeList_Inventory.Dock = DockStyle.Fill
         Me.TreeList_Inventory.Name = "TreeList_Inventory"
+        Me.TreeList_Inventory.AllowDrop = True
         SetColumn(Me.TreeListColumn18, "what", "what", -1)
         SetColumn(Me.TreeListColumn19, "so_dpp_prog", "Program", 0)
         SetColumn(Me.TreeListColumn20, "so_dpphmin", "Start", 1)

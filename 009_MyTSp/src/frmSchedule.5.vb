@@ -432,6 +432,47 @@ Partial Public Class frmSchedule
         If Not IsDBNullOrNothingOrEmpty(mSelChannelID) Then PopulateInventory("")
     End Sub
 
+    ''' <summary>A commercial of the commercials list is dragged (left button held) towards the inventory of a future open day.</summary>
+    Private Sub GridControl_Spots_MouseMove(sender As Object, e As MouseEventArgs) Handles GridControl_Spots.MouseMove
+        If mIsDraging OrElse e.Button <> MouseButtons.Left OrElse New Date(mSelDateTicks) <= Today OrElse mDayStatus.Status <> 2 Then Exit Sub
+        Dim dr As DataRow = GridView_Spots.GetDataRow(GridView_Spots.FocusedRowHandle)
+        If dr Is Nothing OrElse TreeList_Inventory.DataSource Is Nothing Then Exit Sub
+        mIsDraging = True
+        Try
+            GridControl_Spots.DoDragDrop(dr, DragDropEffects.Copy)
+        Finally
+            mIsDraging = False
+        End Try
+    End Sub
+
+    ''' <summary>The sold-out programme (what P) under the point of a drag, or Nothing.</summary>
+    Private Function InventoryProgramAt(ByVal e As DragEventArgs) As TreeListNode
+        Dim nd = TryCast(TreeList_Inventory.GetNodeAt(TreeList_Inventory.PointToClient(New Point(e.X, e.Y))), TreeListNode)
+        If nd Is Nothing OrElse Not e.Data.GetDataPresent(GetType(DataRow)) OrElse CStr(isNull(nd.Item("what"), "")) <> "P" Then Return Nothing
+        Return nd
+    End Function
+
+    Private Sub TreeList_Inventory_DragOver(sender As Object, e As DragEventArgs) Handles TreeList_Inventory.DragOver
+        e.Effect = If(InventoryProgramAt(e) Is Nothing, DragDropEffects.None, DragDropEffects.Copy)
+    End Sub
+
+    ''' <summary>A commercial dropped on a sold-out programme is put into the day's inventory (ScheduleInventory_InsertSpot) and shown there.</summary>
+    Private Sub TreeList_Inventory_DragDrop(sender As Object, e As DragEventArgs) Handles TreeList_Inventory.DragDrop
+        Dim nd = InventoryProgramAt(e)
+        If nd Is Nothing Then Exit Sub
+        Dim dr = CType(e.Data.GetData(GetType(DataRow)), DataRow)
+        Dim ar = forIntegration.ScheduleInventory_InsertSpot_API(oUser.mAPIroot, False, oUser.u_cy_id, mSelDateTicks, CInt(mSelChannelID), "", CLng(nd.Item("so_id")), CStr(nd.Item("so_dpp_ID")),
+                                                                 CInt(dr("MPsplg")), False, 0, "", 0, CStr(dr("MPspname")), CStr(dr("cl_name")), CStr(dr("pr_name")), CStr(dr("as_code")), CStr(dr("as_TVDID")),
+                                                                 CStr(dr("broadcast_id")), CStr(dr("ct_cl_ID")), CStr(dr("ct_pr_ID")), CInt(dr("as_special_type")), "", CInt(dr("cm_ct_nr")), oUser.u_ID)
+        If ar.hasError OrElse CInt(ar.Result) = 0 Then
+            MyMsgBox(If(ar.hasError, ar.ErrorMessage, "The programme is no longer in the inventory."), MsgBoxStyle.Exclamation)
+            Exit Sub
+        End If
+        PopulateInventory("S" & CInt(ar.Result))
+        ' A change of the inventory: the TV station is to be notified, and the spot can be removed.
+        TreeList_Inventory.Columns("Remove").Visible = NeedNotifyTV
+    End Sub
+
     Private Sub ribeRemoveSpotInventory_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles ribeRemoveSpotInventory.ButtonClick
         Dim nd = TreeList_Inventory.FocusedNode
         If nd Is Nothing OrElse CStr(isNull(nd.Item("what"), "")) <> "S" Then Exit Sub

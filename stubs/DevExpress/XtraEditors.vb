@@ -174,6 +174,7 @@ Namespace DevExpress.XtraEditors
                     mHeader.WrapContents = True
                     mHeader.AutoSize = True
                     mHeader.Dock = DockStyle.Top
+                    mHeader.SendToBack() ' docked before the body's Fill control, so it does not cover the body's top
                 End If
                 Return
             End If

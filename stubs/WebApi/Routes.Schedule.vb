@@ -1,7 +1,7 @@
 ' Stand-in for the MyTSp web API: the routes of the schedule screen (009 frmSchedule and the screens
 ' it opens, through 003 forIntegration / forEmails): the spots of a channel-day (pushed in through
 ' Routes.ScheduleMediaPlans.vb, the days' status and inventory through Routes.Push.vb), the filter
-' lists, change requests, an inventory spot's removal and the e-mail address book. Tables:
+' lists, change requests, an inventory spot's insertion and removal, and the e-mail address book. Tables:
 ' db/mytspdatabase/tables/schedule_spots.sql, schedule_requests.sql, schedule.sql.
 Imports Newtonsoft.Json.Linq
 
@@ -23,7 +23,8 @@ Public Module RoutesSchedule
         Add("POST", "ScheduleRequests/Delete", AddressOf RequestDelete)
         Add("GET", "ScheduleRequests/GetForChannel", Function(r) DataSetReply(Query(r.Db, "SELECT * FROM tblScheduleRequests WHERE schr_what = @what AND schr_date = @date AND schr_ch_id = @ch ORDER BY schr_id",
                                                                                    "@what", r.Int("schr_what"), "@date", r.Int("schr_date"), "@ch", r.Int("schr_ch_id"))))
-        ' 003 ScheduleInventory_DeleteSpot_API (the inventory read, ScheduleInventory, is in Routes.Push.vb)
+        ' 003 ScheduleInventory_InsertSpot_API, ScheduleInventory_DeleteSpot_API (the inventory read, ScheduleInventory, is in Routes.Push.vb)
+        Add("POST", "ScheduleInventory/InsertSpot", AddressOf InventoryInsertSpot)
         Add("GET", "ScheduleInventory/DeleteSpot", Function(r) NumberReply(Exec(r.Db, "DELETE FROM tblScheduleInventory WHERE inv_id = @id AND what = 'S'", "@id", r.Int("inv_id"))))
         ' 003 forEmails GetEmails_API / CheckEmail_API (the same route), SaveEmail_API
         Add("POST", "Email/CheckEmail", AddressOf CheckEmail)
@@ -57,6 +58,27 @@ Public Module RoutesSchedule
         Return DataSetReply(Query(r.Db, $"SELECT DISTINCT {idCol} AS ID, {titleCol} AS title FROM tblSchedule WHERE (@cy = 0 OR cy_id = @cy) AND ch_id = @ch AND cm_date = @d AND {idCol} <> '' " &
                                   "AND (@cln = '' OR cln_ID = @cln) AND (@cl = '' OR ct_cl_ID = @cl) ORDER BY title",
                                   "@cy", r.Int("cy_id"), "@ch", r.Int("ch_ID"), "@d", r.Int("cm_date"), "@cln", r.Value("cln_ID"), "@cl", r.Value("ct_cl_ID")))
+    End Function
+
+    ''' <summary>
+    ''' A spot put into a sold-out programme of the channel-day (the 'P' row whose so_id is given): a
+    ''' row what 'S' under it (ParentID its ID) with the programme's fields; returns its inv_id, 0 when
+    ''' the programme is not in the day's inventory.
+    ''' </summary>
+    Private Function InventoryInsertSpot(ByVal r As ApiRequest) As String
+        Dim o = JObject.Parse(r.Body)
+        Dim n = Exec(r.Db, "INSERT INTO tblScheduleInventory (what, ParentID, so_ch_id, so_date, so_cy_id, so_dpp_ID, so_dpp_prog, so_dpphmin, so_dpphmax, so_dpp_hmin, so_Timeband, so_id, " &
+                     "cm_spname, cm_splg, cl_name, pr_name, cm_istail, inv_as_special_type, inv_ct_nr, cm_tandem_ID, inv_fromShedule, inv_cm_dp_ID, inv_cm_ID, inv_u_id) " &
+                     "SELECT 'S', 'P' || inv_id, so_ch_id, so_date, @cy, so_dpp_ID, so_dpp_prog, so_dpphmin, so_dpphmax, so_dpp_hmin, so_Timeband, so_id, " &
+                     "@spname, @splg, @cl, @pr, @tail, @st, @ctnr, @tandem, @fromsch, @dp, @cm, @u FROM tblScheduleInventory " &
+                     "WHERE what = 'P' AND so_status >= 0 AND so_id = @so AND so_ch_id = @ch AND so_date = @date",
+                     "@cy", o.Value(Of Integer)("inv_cy_ID"), "@spname", If(o.Value(Of String)("cm_spname"), ""), "@splg", o.Value(Of Integer)("cm_splg"),
+                     "@cl", If(o.Value(Of String)("cl_name"), ""), "@pr", If(o.Value(Of String)("pr_name"), ""), "@tail", If(o.Value(Of Boolean)("cm_istail"), 1, 0),
+                     "@st", o.Value(Of Integer)("as_special_type"), "@ctnr", o.Value(Of Integer)("inv_ct_nr"), "@tandem", If(o.Value(Of String)("cm_tandem_ID"), ""),
+                     "@fromsch", If(o.Value(Of Boolean)("inv_fromShedule"), 1, 0), "@dp", If(o.Value(Of String)("inv_cm_dp_ID"), ""), "@cm", If(o.Value(Of String)("inv_cm_ID"), ""),
+                     "@u", o.Value(Of Integer)("inv_u_id"), "@so", o.Value(Of Long)("inv_so_id"), "@ch", o.Value(Of Integer)("inv_ch_ID"), "@date", o.Value(Of Long)("inv_date"))
+        If n = 0 Then Return NumberReply(0)
+        Return NumberReply(CLng(Query(r.Db, "SELECT last_insert_rowid()").Rows(0)(0)))
     End Function
 
     ''' <summary>The stored request (its marker-encoded JSON) as a JSON string; empty when there is none.</summary>

@@ -87,6 +87,47 @@ Partial Public Class StartTests
         RunAlone(NameOf(ScheduleReplacement))
     End Sub
 
+    <Fact>
+    Public Sub A_commercial_dropped_on_a_sold_out_programme_is_put_into_the_inventory_and_removed()
+        RunAlone(NameOf(ScheduleInventorySpot))
+    End Sub
+
+    Public Sub ScheduleInventorySpot()
+        Dim u = LogInNewUser()
+        MainModule.fMainForm = New frmMain()
+        Dim day = Date.Today.AddDays(1), chName As String = ""
+        Dim ch = PostTwoChannelsTwoDays(u, day, chName)
+        ' The station's sold-out programme of the day, with free seconds (as its inventory push stores it).
+        Exec("INSERT INTO tblScheduleInventory (what, so_ch_id, so_date, so_dpp_ID, so_dpp_prog, so_delta, so_Timeband) VALUES ('P', @p0, @p1, @p2, 'Movie', 300, 'PT')", ch, day.Ticks, chName)
+        Exec("UPDATE tblScheduleInventory SET so_id = inv_id WHERE so_dpp_ID = @p0", chName)
+        Dim spots As Func(Of Integer) = Function() CInt(Exec("SELECT count(*) FROM tblScheduleInventory WHERE what = 'S' AND so_ch_id = @p0 AND so_date = @p1 AND cm_spname = 'Spot A30' AND ParentID <> ''", ch, day.Ticks))
+        Using f = OpenSchedule(ch, chName, day)
+            Click(f, "cmdCommercialsList")
+            BarItem(f, "barShowInventory").PerformClick()
+            Application.DoEvents()
+            Dim list As DevExpress.XtraGrid.GridControl = Find(f, "GridControl_Spots")
+            Dim view As DevExpress.XtraGrid.Views.Grid.GridView = list.MainView
+            view.FocusedRowHandle = CType(list.DataSource, DataTable).Rows.Cast(Of DataRow).ToList().FindIndex(Function(r) CStr(r("MPspname")) = "Spot A30")
+            ' The commercial is dragged from the list and dropped on the programme's row of the inventory tree.
+            Dim tree As DevExpress.XtraTreeList.TreeList = Find(f, "TreeList_Inventory")
+            Dim prog = tree.Nodes(0)
+            Dim at = tree.PointToScreen(New Drawing.Point(prog.Bounds.X + 5, prog.Bounds.Y + prog.Bounds.Height \ 2))
+            Dim drop As New DragEventArgs(New DataObject(view.GetDataRow(view.FocusedRowHandle)), 0, at.X, at.Y, DragDropEffects.Copy, DragDropEffects.Copy)
+            GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(tree, {drop})
+            Assert.Equal(1, spots())
+            Dim spot = CType(tree.Nodes(0).Nodes(0), DevExpress.XtraTreeList.Nodes.TreeListNode)
+            Assert.Equal("S Spot A30 30", String.Format("{0} {1} {2}", spot.Item("what"), spot.Item("cm_spname"), spot.Item("cm_splg")))
+            ' Remove (confirmed) takes it out of the day's inventory.
+            Assert.True(tree.Columns("Remove").Visible)
+            tree.FocusedNode = spot
+            Dim remove = CType(tree.Columns("Remove").ColumnEdit, DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit)
+            Dim messages As New List(Of String)
+            Answering(Of frmScheduleReplaceSpots)(Sub() remove.RaiseButtonClick(New DevExpress.XtraEditors.Controls.ButtonPressedEventArgs(remove.Buttons(0))), messages, Sub(d) d.Close(), True)
+            Assert.Equal(0, spots())
+            Assert.Equal(0, tree.Nodes(0).Nodes.Count)
+        End Using
+    End Sub
+
     Public Sub ScheduleOfADay()
         Dim u = LogInNewUser()
         MainModule.fMainForm = New frmMain()
