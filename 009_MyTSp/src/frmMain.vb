@@ -2,7 +2,8 @@ Imports DevExpress.XtraBars.Docking
 
 ''' <summary>
 ''' The main window: MDI parent with one menu that opens the program's screens, the dock panel of
-''' channel-days, the session's messages, and log-out on close.
+''' channel-days, the session's messages (a quick message or alert shown as it comes, the list on a
+''' double-click of the messages panel), change password, and log-out on close.
 ''' </summary>
 Public Class frmMain
     Inherits DevExpress.XtraEditors.XtraForm
@@ -41,6 +42,7 @@ Public Class frmMain
 
         Dim mnuFile As New ToolStripMenuItem("&File")
         mnuFile.DropDownItems.Add("&Channels / dates", Nothing, Sub() DockPanel_ChannelsDates.Visibility = If(DockPanel_ChannelsDates.Visibility = DockVisibility.Visible, DockVisibility.Hidden, DockVisibility.Visible))
+        mnuFile.DropDownItems.Add("Change &password", Nothing, Sub() ChangePassword())
         mnuFile.DropDownItems.Add("&Log out", Nothing, Sub() Close())
         For i As Integer = 0 To Screens.GetUpperBound(0)
             Dim t As Type = GetType(frmMain).Assembly.GetType("MyTSp." & Screens(i, 0))
@@ -55,6 +57,8 @@ Public Class frmMain
         MenuMain.Items.AddRange(New ToolStripItem() {mnuFile, mnuScreens, mnuWindow})
         Dim status As New StatusStrip()
         status.Items.Add(StatusMessages)
+        StatusMessages.DoubleClickEnabled = True
+        AddHandler StatusMessages.DoubleClick, Sub() ShowMessages()
         Controls.AddRange(New Control() {DockPanel_ChannelsDates, MenuMain, status})
         MainMenuStrip = MenuMain
 
@@ -107,7 +111,25 @@ Public Class frmMain
             Close()
         ElseIf cMsgType = "message" Then
             StatusMessages.Text = cMesaj.Replace(vbCrLf, " ")
+        ElseIf cMsgType = "quickmessage" OrElse cMsgType = "alert" Then
+            MyLibUtils.MyMsgBox.ModuleUtilsMsgBox.MyMsgBox(cMesaj & cFrom, If(cMsgType = "alert", MsgBoxStyle.Exclamation, MsgBoxStyle.Information))
         End If
+    End Sub
+
+    ''' <summary>The user's messages, unread first (008's frmMesaje over sys_Messages, where 010's frmMesaj writes them).</summary>
+    Public Sub ShowMessages()
+        Using f As New LibP.frmMesaje(oUser.ULogginName, oUser.u_ID.ToString(), oUser.Conn, True)
+            f.ShowDialog(Me)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' 010's change-password page for the logged-in user. It runs on a session of its own: the login form
+    ''' closes its session's connection, on which this session's message poll runs.
+    ''' </summary>
+    Private Sub ChangePassword()
+        Dim u As New MyTSpLibP.CUser("MyTSp") With {.mConnectString = oUser.mConnectString, .mAPIroot = oUser.mAPIroot}
+        u.LoggIn(oUser.ULogginName, oUser.mConnectString, True)
     End Sub
 
     Private Sub LogOut(ByVal action As String)
