@@ -49,12 +49,12 @@ Public Module Routes
     End Function
 
     ''' <summary>
-    ''' The roles a user of the given role may hand out: its own and those below it (a lower r_id is
-    ''' the stronger role: 1 system administrator, 2 administrator, 3 company administrator, 4 user).
+    ''' The roles a user of the given role may hand out: its own and those below it (strongest first: 2
+    ''' administrator, 3 company administrator, 4 user, 1 collaborator (read only), 5 deleted).
     ''' </summary>
     Private Function Roles(r As ApiRequest) As String
         Return DataSetReply(Query(r.Db, "SELECT r_id AS ID, r_name AS title FROM sys_Roles " &
-                                  "WHERE r_id >= @role AND EXISTS (SELECT 1 FROM sys_Roles WHERE r_id = @role) ORDER BY r_id", "@role", r.Int("role")))
+                                  "WHERE (CASE r_id WHEN 1 THEN 4.5 ELSE r_id END) >= (CASE @role WHEN 1 THEN 4.5 ELSE @role END) AND EXISTS (SELECT 1 FROM sys_Roles WHERE r_id = @role) ORDER BY r_id", "@role", r.Int("role")))
     End Function
 
     Private Function UserStatuses(r As ApiRequest) As String

@@ -97,7 +97,7 @@ Partial Public Class StartTests
     End Sub
 
     Public Sub SetStatusRole()
-        LogInNewUser(1) ' an administrator: all roles are offered
+        LogInNewUser(2) ' an administrator: all roles are offered
         Dim login As String = String.Format("pending{0}@company.example", Date.Now.Ticks)
         Exec("INSERT INTO sys_Users (u_login, u_password, u_role, u_status, u_cy_id) VALUES (@p0, 'x', 4, 0, 1)", login)
         Dim id As Integer = CInt(Exec("SELECT u_id FROM sys_Users WHERE u_login = @p0", login))

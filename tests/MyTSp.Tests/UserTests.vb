@@ -34,7 +34,7 @@ Partial Public Class StartTests
     End Sub
 
     Public Sub UserAddedLogsIn()
-        LogInNewUser(1)
+        LogInNewUser(2)
         Dim login As String = String.Format("added{0}@company.example", Date.Now.Ticks)
         Dim messages As New List(Of String)
         Using main As New frmMain()
@@ -63,7 +63,7 @@ Partial Public Class StartTests
     End Sub
 
     Public Sub SetStatusRoleFails()
-        Dim u = LogInNewUser(1)
+        Dim u = LogInNewUser(2)
         u.mConnectString = Cs.Replace("mytspdatabase", "nousers") ' a catalog without sys_Users: the UPDATE fails
         Dim messages As New List(Of String)
         Using f As New frmUserSetStatusRole(u.u_ID, 1, 1)
@@ -102,7 +102,7 @@ Partial Public Class StartTests
     End Function
 
     Public Sub ChangesNotificationMailed()
-        LogInNewUser(1)
+        LogInNewUser(2)
         Dim a1 As String = String.Format("notified{0}a@company.example", Date.Now.Ticks)
         Dim a2 As String = a1.Replace("a@", "b@")
         Exec("INSERT INTO sys_Users (u_login, u_password, u_role, u_status, u_cy_id) VALUES (@p0, 'x', 4, 1, 1), (@p1, 'x', 4, 1, 1)", a1, a2)
