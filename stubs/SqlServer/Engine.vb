@@ -47,6 +47,7 @@ Class Engine
                     If Not Directory.Exists(dir) Then Continue For
                     For Each f In Directory.GetFiles(dir, "*.sql").OrderBy(Function(x) x, StringComparer.Ordinal)
                         cmd.CommandText = Rewrite(IO.File.ReadAllText(f))
+                        If part = "tables" Then cmd.CommandText = NoCase(cmd.CommandText)
                         Try
                             cmd.ExecuteNonQuery()
                         Catch ex As SqliteException
@@ -58,6 +59,13 @@ Class Engine
         End Using
         IO.File.Move(tmp, file)
     End Sub
+
+    ''' <summary>Text columns get COLLATE NOCASE: as under SQL Server's default collation, their unique indexes and
+    ''' comparisons (=, IN, ORDER BY) take no account of case.</summary>
+    Private Shared Function NoCase(sql As String) As String
+        Return Regex.Replace(sql, "(?<=[(,]\s*[\w\[\]""]+\s+)(n?varchar|n?char|ntext)\b(\s*\([^)]*\))?(\s+COLLATE\b)?",
+                             Function(m) If(m.Groups(3).Success, m.Value, m.Value & " COLLATE NOCASE"), RegexOptions.IgnoreCase)
+    End Function
 
     Public Function ProcText(name As String) As String
         Dim dir = Path.Combine(DbDir, Catalog, "procs")
