@@ -1,6 +1,7 @@
 ' Stand-in for the SMTP server the program mails through (smtp.office365.com in the code; the
 ' settings point it at 127.0.0.1). Plain SMTP without TLS; AUTH is accepted with any credentials.
-' Each message received is stored as <dir>/<ticks>-<n>.eml: the envelope (X-Mail-From, X-Rcpt-To) then the data.
+' Each message received is stored as <dir>/<ticks>-<n>.eml: the envelope (X-Mail-From, X-Rcpt-To) then the data;
+' DATA before any RCPT TO is refused (503), as a mail server does.
 ' Usage: dotnet Smtp.dll PORT DIR
 Imports System
 Imports System.IO
@@ -61,6 +62,8 @@ Imports System.Collections.Generic
                         ElseIf cmd.StartsWith("RCPT TO:") Then
                             rcpts.Add(line.Substring(8).Trim())
                             writer.WriteLine("250 OK")
+                        ElseIf cmd = "DATA" AndAlso rcpts.Count = 0 Then
+                            writer.WriteLine("503 5.5.1 No valid recipients (RCPT first)") ' a mail server takes no message without one
                         ElseIf cmd = "DATA" Then
                             writer.WriteLine("354 End data with <CR><LF>.<CR><LF>")
                             Dim sb As New StringBuilder()

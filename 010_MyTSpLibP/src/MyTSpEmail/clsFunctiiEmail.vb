@@ -23,7 +23,7 @@ Namespace Global.MyTSpEmail
     End Class
 
     ''' <summary>
-    ''' Sends the program's mails through an SMTP server (System.Net.Mail). Addresses in a list are
+    ''' Sends the program's mails through an SMTP server (System.Net.Mail); a failed send shows the error box. Addresses in a list are
     ''' separated by ";" or "," (an entry that is no address is left out); bodies are HTML. SSL is used when the caller asks for it unless
     ''' the appSettings key EnableSsl says "false" (the local mail stand-in has no TLS).
     ''' </summary>
@@ -34,6 +34,7 @@ Namespace Global.MyTSpEmail
         Private ReadOnly mSsl As Boolean
         Private ReadOnly mUser As String
         Private ReadOnly mPassword As String
+        Private ReadOnly mContext As Threading.SynchronizationContext = Threading.SynchronizationContext.Current ' the thread that made it shows a failed send
 
         Public Sub New(ByVal apiRoot As String, ByVal smtpHost As String, ByVal port As Integer, ByVal ssl As Boolean, ByVal from As String, ByVal password As String)
             mAPIroot = apiRoot
@@ -115,6 +116,12 @@ Namespace Global.MyTSpEmail
                 Return True
             Catch ex As Exception
                 Trace.WriteLine("MyTSpEmail: " & ex.Message)
+                ' The error box the program shows for its errors, on the caller's thread (SendEmail sends on another).
+                If mContext IsNot Nothing Then
+                    mContext.Post(Sub(o) MyLibUtils.MyMsgBox.ModuleUtilsMsgBox.MyErrorBox(ex), Nothing)
+                Else
+                    MyLibUtils.MyMsgBox.ModuleUtilsMsgBox.MyErrorBox(ex)
+                End If
                 Return False
             End Try
         End Function
