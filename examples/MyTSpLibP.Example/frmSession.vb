@@ -100,6 +100,8 @@ Public Class frmSession
         If u Is Nothing Then Return
         Dim p = Ask("Password")
         If p Is Nothing Then Return
+        ' A host logs in silently before it opens the session's connection, and LoggInSilent opens it.
+        If mUser.Conn.State = ConnectionState.Open Then mUser.Conn.Close()
         mUser.LoggInSilent(u, p)
         Log($"Silent login as {mUser.ULogginName}: connection {mUser.Conn.State}")
     End Sub
