@@ -114,8 +114,10 @@ Public Class frmLogin
             Next
         End If
         cmbDBs.EditValue = mSection
-        lblDB.Visible = cmbDBs.Properties.Items.Count > 1
-        cmbDBs.Visible = lblDB.Visible
+        ' Set from the count: Visible reads False until the form itself is shown.
+        Dim bSeveral As Boolean = cmbDBs.Properties.Items.Count > 1
+        lblDB.Visible = bSeveral
+        cmbDBs.Visible = bSeveral
     End Sub
 
     Private Sub frmLogin_Shown(sender As Object, e As EventArgs) Handles Me.Shown

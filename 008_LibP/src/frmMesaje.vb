@@ -142,11 +142,11 @@ Public Class frmMesaje
         ' These strings must match the Tag values set on the toolbar buttons in the designer.
         Select Case e.Button.Tag
             Case "New"
-
+                Msg_New("")
             Case "Reply"
                 Msg_Reply()
             Case "Forward"
-
+                Msg_Forward()
             Case "Delete"
                 Msg_Delete()
 
@@ -217,6 +217,31 @@ Public Class frmMesaje
             oForm.cn = Cn
             oForm.ShowDialog()
 
+        Else
+            MyMsgBox("Nothing Selected!")
+        End If
+    End Sub
+
+    ''' <summary>frmMesaj with no recipient (picked there) and the given text.</summary>
+    Private Sub Msg_New(ByVal cText As String)
+        Dim oForm As New frmMesaj
+        oForm.toUsLoggin = {}
+        oForm.fromULoggin = UUser
+        oForm.fromUCookie = ""
+        oForm.fromUID = UID
+        oForm.MsgType = "message"
+        oForm.cn = Cn
+        oForm.txtMesaj.Text = cText
+        oForm.ShowDialog()
+    End Sub
+
+    ''' <summary>A new message holding the whole text (msg_text) of the first selected one.</summary>
+    Private Sub Msg_Forward()
+        If Lv.SelectedItems.Count > 0 Then
+            Using cmd As New SqlCommand("select msg_text from sys_Messages where msg_ID = @id", Cn)
+                cmd.Parameters.AddWithValue("@id", Lv.SelectedItems(0).Tag)
+                Msg_New(Trim(cmd.ExecuteScalar()))
+            End Using
         Else
             MyMsgBox("Nothing Selected!")
         End If

@@ -93,6 +93,32 @@ Public Module Host
         End Using
     End Sub
 
+    ''' <summary>007's WaitDialogFormB over a counted piece of work: its bar, and above its chart the count and the time left.</summary>
+    Public Function WaitWithTimeLeft(ByVal parent As Form, ByVal steps As Integer) As String
+        Dim dlg As New LibMsg.Utils.WaitDialogFormB(parent, "Counting...", AppName, True, True)
+        For i As Integer = 1 To steps
+            Threading.Thread.Sleep(200) ' one piece of the work
+            dlg.Caption = String.Format("Item {0} of {1}", i, steps)
+            dlg.ShowProgress(i, steps)
+            Application.DoEvents() ' the work runs on the UI thread: the windows repaint between pieces
+        Next
+        dlg.Close()
+        Return String.Format("WaitDialogFormB: {0} items counted.", steps)
+    End Function
+
+    ''' <summary>007's WaitDialogFormProgress over a counted piece of work: its caption and bar.</summary>
+    Public Function WaitWithProgress(ByVal parent As Form, ByVal steps As Integer) As String
+        Dim dlg As New LibMsg.WaitDialogFormProgress("Counting...", AppName, New Size(300, 100), parent)
+        For i As Integer = 1 To steps
+            Threading.Thread.Sleep(200) ' one piece of the work
+            dlg.Caption = String.Format("Item {0} of {1}", i, steps)
+            dlg.Progress = i * 100 / steps
+            Application.DoEvents() ' the work runs on the UI thread: the windows repaint between pieces
+        Next
+        dlg.Close()
+        Return String.Format("WaitDialogFormProgress: {0} items counted.", steps)
+    End Function
+
     ''' <summary>The licence status: GetLdata reads and checks the stored licence; IsLdata warns (frmHalt) near its end.</summary>
     Public Function Licence(ByVal u As CUser) As String
         If Not u.GetLdata() Then Return String.Format("No valid licence for ""{0}"" (serial ""{1}"").", u.Lname, u.Lserial)

@@ -39,6 +39,9 @@ Public Class frmHost
             Item("Newsletter: unsubscribe", Sub() ShowResponse(Host.Newsletter(oUser, "delete"))),
             Item("Report version", Sub() Show(Host.ReportVersion(oUser))),
             New ToolStripSeparator(),
+            Item("Wait dialog with time left", Sub() Show(Host.WaitWithTimeLeft(Me, 20))),
+            Item("Wait dialog with progress", Sub() Show(Host.WaitWithProgress(Me, 20))),
+            New ToolStripSeparator(),
             Item("E&xit", Sub() Close())})
         menu.Items.Add(jobs)
         Dim status As New StatusStrip

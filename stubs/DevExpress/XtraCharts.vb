@@ -493,7 +493,7 @@ Namespace DevExpress.XtraCharts
             Return Point.Empty
         End Function
 
-        ''' <summary>Titles on top, then one bar per visible series point, grouped by argument,
+        ''' <summary>Titles (the chart's, then its pane's) on top, then one bar per visible series point, grouped by argument,
         ''' with the series names as a legend line.</summary>
         Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
             MyBase.OnPaint(e)
@@ -509,6 +509,12 @@ Namespace DevExpress.XtraCharts
                 mTitleBoxes.Add(Tuple.Create(r, t))
                 y += r.Height + 2
             Next
+            Dim paneTitle = TryCast(mDiagram, XYDiagram)?.DefaultPane.Title ' the pane's title, e.g. a wait dialog's count and time left
+            If paneTitle IsNot Nothing AndAlso paneTitle.Visibility = DevExpress.Utils.DefaultBoolean.True AndAlso paneTitle.Text <> "" Then
+                Dim sz = g.MeasureString(paneTitle.Text, If(paneTitle.Font, Font))
+                g.DrawString(paneTitle.Text, If(paneTitle.Font, Font), Brushes.Black, CSng((Width - sz.Width) / 2), y)
+                y += CInt(sz.Height) + 2
+            End If
             Dim data = VisibleSeriesPoints()
             If data.Count = 0 Then Return
             If Legend.Visibility <> DevExpress.Utils.DefaultBoolean.False Then

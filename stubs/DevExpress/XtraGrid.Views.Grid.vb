@@ -245,7 +245,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 Dim dc As DataGridViewColumn
                 If TypeOf c.ColumnEdit Is DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit Then
                     Dim ce = DirectCast(c.ColumnEdit, DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit)
-                    dc = New DataGridViewCheckBoxColumn With {.TrueValue = ce.ValueChecked, .FalseValue = ce.ValueUnchecked, .ThreeState = ce.AllowGrayed}
+                    dc = New DataGridViewCheckBoxColumn With {.CellTemplate = New CheckEditCell, .TrueValue = ce.ValueChecked, .FalseValue = ce.ValueUnchecked, .ThreeState = ce.AllowGrayed}
                 ElseIf c.ColumnEdit IsNot Nothing AndAlso c.ColumnEdit.GetType() Is GetType(DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit) Then
                     dc = New DataGridViewButtonColumn
                 Else
@@ -517,6 +517,26 @@ Namespace DevExpress.XtraGrid.Views.Grid
     End Class
 
     Public Delegate Sub CustomMasterRowEventHandler(ByVal sender As Object, ByVal e As CustomMasterRowEventArgs)
+
+    ''' <summary>
+    ''' A check-edit cell drawn from its column's TrueValue / FalseValue (ValueChecked / ValueUnchecked,
+    ''' e.g. 1 and 0), any other value grayed when three-state: Mono's own cell draws only Boolean and
+    ''' CheckState values.
+    ''' </summary>
+    Friend Class CheckEditCell
+        Inherits DataGridViewCheckBoxCell
+        Protected Overrides Sub Paint(g As Graphics, clipBounds As Rectangle, cellBounds As Rectangle, rowIndex As Integer, elementState As DataGridViewElementStates, value As Object, formattedValue As Object, errorText As String, cellStyle As DataGridViewCellStyle, advancedBorderStyle As DataGridViewAdvancedBorderStyle, paintParts As DataGridViewPaintParts)
+            MyBase.Paint(g, clipBounds, cellBounds, rowIndex, elementState, value, formattedValue, errorText, cellStyle, advancedBorderStyle, paintParts And Not DataGridViewPaintParts.ContentForeground)
+            If (paintParts And DataGridViewPaintParts.ContentForeground) = 0 Then Return
+            Dim state = VisualStyles.CheckBoxState.UncheckedNormal
+            If Object.Equals(value, TrueValue) OrElse (TrueValue Is Nothing AndAlso Object.Equals(value, True)) Then
+                state = VisualStyles.CheckBoxState.CheckedNormal
+            ElseIf ThreeState AndAlso Not Object.Equals(value, FalseValue) Then
+                state = VisualStyles.CheckBoxState.MixedNormal
+            End If
+            CheckBoxRenderer.DrawCheckBox(g, New Point(cellBounds.X + (cellBounds.Width - 13) \ 2, cellBounds.Y + (cellBounds.Height - 13) \ 2), state)
+        End Sub
+    End Class
 
 
 End Namespace

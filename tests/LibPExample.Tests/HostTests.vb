@@ -179,6 +179,63 @@ Public Class HostTests
         RunAlone(NameOf(VersionReport))
     End Sub
 
+    <Fact>
+    Public Sub The_login_offers_every_database_section_and_logs_into_the_one_picked()
+        RunAlone(NameOf(SectionPicked))
+    End Sub
+
+    <Fact>
+    Public Sub User_info_shows_the_rights_and_channels_the_Rights_item_computes()
+        RunAlone(NameOf(UserInfoRights))
+    End Sub
+
+    Public Sub SectionPicked()
+        Dim u As CUser = Host.NewSession()
+        Dim offered As New List(Of String)
+        Dim pick = Sub(f As Form)
+                       Dim cmbDBs = CType(Member(f, "cmbDBs"), DevExpress.XtraEditors.ComboBoxEdit)
+                       If cmbDBs.Visible Then offered.AddRange(cmbDBs.Properties.Items.Cast(Of Object).Select(Function(x) x.ToString()))
+                       cmbDBs.EditValue = "Local"
+                       LogInWith("dan", "Dan#2024").Item2(f)
+                   End Sub
+        Assert.True(Drive(Function() u.LoggIn(""), New List(Of String), ("frmLogin", pick)))
+        Assert.Equal({"DB", "Local"}, offered)
+        Assert.Equal("localhost,14330", u.Conn.DataSource) ' LibPExample.xml's section Local
+        Assert.Equal("usr-dan", u.dbu_ID)
+    End Sub
+
+    Public Sub UserInfoRights()
+        For Each account In {("ana", "Ana#2024"), ("dan", "Dan#2024")}
+            Dim u As CUser = LogIn(account.Item1, account.Item2)
+            Dim shown As New Dictionary(Of String, DataTable)
+            Dim look = Sub(f As Form)
+                           For Each name In {"GridControl0", "GridControl1", "GridControl2", "TreeListM", "TreeListS"}
+                               shown(name) = CType(Member(Member(f, name), "DataSource"), DataTable)
+                           Next
+                           f.Close()
+                       End Sub
+            Drive(Function()
+                      Host.UserInfo(u)
+                      Return True
+                  End Function, New List(Of String), ("frmUserInfo", look))
+            ' Rights: the general areas, as GetAreaAcc gives them
+            Assert.Equal({"Users", "Reports"}, shown("GridControl0").Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Area"))))
+            For Each r As DataRow In shown("GridControl0").Rows
+                For l As Integer = 0 To 7
+                    Assert.Equal(u.GetAreaAcc(Array.IndexOf(Host.Areas, r("Area")), l, ""), CInt(r("i" & l)) = 1)
+                Next
+            Next
+            ' Schedule per channel: main rights on the main channels, secondary on the secondary ones
+            Dim main As DataRow = shown("GridControl1").Rows(0), secondary As DataRow = shown("GridControl2").Rows(0)
+            Assert.Equal("Schedule", main("Area"))
+            Dim ids = Function(tree As String, r As DataRow, l As Integer) If(CInt(r("i" & l)) = 1, shown(tree).Rows.Cast(Of DataRow).Select(Function(c) CStr(c("uc_ch_ID"))), {})
+            For l As Integer = 0 To 7
+                Assert.Equal(u.GetActualChannelsWithRights(2, l).Cast(Of String).OrderBy(Function(c) c),
+                             ids("TreeListM", main, l).Concat(ids("TreeListS", secondary, l)).OrderBy(Function(c) c))
+            Next
+        Next
+    End Sub
+
     Public Sub WrongThenRightPassword()
         Dim messages As New List(Of String)
         Dim u As CUser = Host.NewSession()

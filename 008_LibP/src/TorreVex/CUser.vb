@@ -291,6 +291,12 @@ Partial Public Class CUser
             URights2 = mURights2
         End Get
     End Property
+    ''' <summary>The rights areas (RightsList) GetUserData read from sys_dbRights (frmUserInfo shows them).</summary>
+    Friend ReadOnly Property RightsAreas As ArrayList
+        Get
+            Return arRights
+        End Get
+    End Property
 
 
     '' all values from Users table
