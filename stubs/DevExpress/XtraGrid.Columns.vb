@@ -40,9 +40,29 @@ Namespace DevExpress.XtraGrid.Columns
     Public Class GridColumn
         Inherits System.ComponentModel.Component
         Public Property FieldName As String = ""
-        Public Property Caption As String = ""
+        Private mCaption As String = ""
+        Private mVisible As Boolean
+        ''' <summary>The view whose Columns hold this column; told when Visible or Caption changes.</summary>
+        Friend Property View As DevExpress.XtraGrid.Views.Base.ColumnView
+        Public Property Caption As String
+            Get
+                Return mCaption
+            End Get
+            Set(value As String)
+                mCaption = value
+                View?.OnColumnChanged(Me)
+            End Set
+        End Property
         Public Property Name As String = ""
         Public Property Visible As Boolean
+            Get
+                Return mVisible
+            End Get
+            Set(value As Boolean)
+                mVisible = value
+                View?.OnColumnChanged(Me)
+            End Set
+        End Property
         Public Property VisibleIndex As Integer = -1
         Public Property Width As Integer = 75
         Public ReadOnly Property DisplayFormat As New DevExpress.Utils.FormatInfo
@@ -73,6 +93,14 @@ Namespace DevExpress.XtraGrid.Columns
 
     Public Class GridColumnCollection
         Inherits System.Collections.ObjectModel.Collection(Of GridColumn)
+        Private ReadOnly mView As DevExpress.XtraGrid.Views.Base.ColumnView
+
+        Public Sub New()
+        End Sub
+
+        Public Sub New(ByVal view As DevExpress.XtraGrid.Views.Base.ColumnView)
+            mView = view
+        End Sub
 
         Public Sub AddRange(ByVal cols As IEnumerable(Of GridColumn))
             For Each c In cols
@@ -82,6 +110,7 @@ Namespace DevExpress.XtraGrid.Columns
 
         Protected Overrides Sub InsertItem(index As Integer, item As GridColumn)
             MyBase.InsertItem(index, item)
+            item.View = mView
             For i As Integer = 0 To Count - 1
                 Me(i).AbsoluteIndex = i
             Next

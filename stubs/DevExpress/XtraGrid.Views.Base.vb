@@ -118,7 +118,10 @@ Namespace DevExpress.XtraGrid.Views.Base
 
     Public Class ColumnView
         Inherits BaseView
-        Public ReadOnly Property Columns As New DevExpress.XtraGrid.Columns.GridColumnCollection
+        Public ReadOnly Property Columns As New DevExpress.XtraGrid.Columns.GridColumnCollection(Me)
+        ''' <summary>A column's visibility or caption changed by code.</summary>
+        Protected Friend Overridable Sub OnColumnChanged(ByVal column As DevExpress.XtraGrid.Columns.GridColumn)
+        End Sub
     End Class
 
 End Namespace

@@ -165,6 +165,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public Property GroupCount As Integer
         Private mFocused As Integer = -1
         Private mOldGrid As DevExpress.XtraGrid.GridControl
+        Private mHeadersPending As Boolean
 
         Public Sub New()
         End Sub
@@ -184,6 +185,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 RemoveHandler mOldGrid.CellContentClick, AddressOf GridButtonClick
                 RemoveHandler mOldGrid.DataBindingComplete, AddressOf GridBindingComplete
                 RemoveHandler mOldGrid.RowPostPaint, AddressOf GridRowPostPaint
+                RemoveHandler mOldGrid.CellClick, AddressOf GridCellClick
             End If
             mOldGrid = GridControl
             If GridControl Is Nothing Then Return
@@ -196,7 +198,9 @@ Namespace DevExpress.XtraGrid.Views.Grid
             AddHandler GridControl.CellContentClick, AddressOf GridButtonClick
             AddHandler GridControl.DataBindingComplete, AddressOf GridBindingComplete
             AddHandler GridControl.RowPostPaint, AddressOf GridRowPostPaint
-            If GridControl.MainView IsNot Me Then GridControl.MainView = Me
+            AddHandler GridControl.CellClick, AddressOf GridCellClick
+            ' A level view given the grid (its detail template) leaves the main view as it is.
+            If GridControl.MainView Is Nothing Then GridControl.MainView = Me
         End Sub
 
         Public Overrides Sub EndInit()
@@ -209,7 +213,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
         End Sub
 
         Private Sub GridRowPostPaint(sender As Object, e As DataGridViewRowPostPaintEventArgs)
-            If Not GridControl.RowHeadersVisible Then Return
+            If Not GridControl.RowHeadersVisible OrElse GridControl.MainView IsNot Me Then Return
             Dim a As New RowIndicatorCustomDrawEventArgs(e.RowIndex)
             RaiseEvent CustomDrawRowIndicator(Me, a)
             If String.IsNullOrEmpty(a.Info.DisplayText) Then Return
@@ -223,7 +227,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
             For Each dc As DataGridViewColumn In GridControl.Columns
                 If TypeOf dc Is DataGridViewButtonColumn OrElse ColumnAt(dc.Index) Is Nothing Then Continue For
                 For Each row As DataGridViewRow In GridControl.Rows
-                    If TypeOf CellEdit(row.Index, dc.Index) Is DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit AndAlso Not TypeOf row.Cells(dc.Index) Is DataGridViewButtonCell Then
+                    Dim ed = CellEdit(row.Index, dc.Index)
+                    If TypeOf ed Is DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit AndAlso ListItems(ed) Is Nothing AndAlso Not TypeOf row.Cells(dc.Index) Is DataGridViewButtonCell Then
                         row.Cells(dc.Index) = New DataGridViewButtonCell()
                     End If
                 Next
@@ -245,7 +250,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 Dim dc As DataGridViewColumn
                 If TypeOf c.ColumnEdit Is DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit Then
                     Dim ce = DirectCast(c.ColumnEdit, DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit)
-                    dc = New DataGridViewCheckBoxColumn With {.TrueValue = ce.ValueChecked, .FalseValue = ce.ValueUnchecked, .ThreeState = ce.AllowGrayed}
+                    dc = New DataGridViewCheckBoxColumn With {.CellTemplate = New CheckCell, .TrueValue = ce.ValueChecked, .FalseValue = ce.ValueUnchecked, .ThreeState = ce.AllowGrayed}
                 ElseIf c.ColumnEdit IsNot Nothing AndAlso c.ColumnEdit.GetType() Is GetType(DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit) Then
                     dc = New DataGridViewButtonColumn
                 Else
@@ -269,6 +274,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
         End Sub
 
         Private Sub GridDoubleClick(sender As Object, e As EventArgs)
+            If GridControl.MainView IsNot Me Then Return
             Dim m = TryCast(e, MouseEventArgs)
             Dim pt = If(m Is Nothing, GridControl.PointToClient(Control.MousePosition), m.Location)
             RaiseEvent DoubleClick(Me, New DevExpress.Utils.DXMouseEventArgs(If(m Is Nothing, MouseButtons.Left, m.Button), 2, pt.X, pt.Y, 0))
@@ -279,28 +285,29 @@ Namespace DevExpress.XtraGrid.Views.Grid
         End Function
 
         Private Sub GridCellValueChanged(sender As Object, e As DataGridViewCellEventArgs)
-            If e.RowIndex < 0 OrElse e.ColumnIndex < 0 Then Return
+            If e.RowIndex < 0 OrElse e.ColumnIndex < 0 OrElse GridControl.MainView IsNot Me Then Return
             RaiseEvent CellValueChanged(Me, New DevExpress.XtraGrid.Views.Base.CellValueChangedEventArgs(e.RowIndex, ColumnAt(e.ColumnIndex), GridControl(e.ColumnIndex, e.RowIndex).Value))
         End Sub
 
         Private Sub GridCellFormatting(sender As Object, e As DataGridViewCellFormattingEventArgs)
-            If e.RowIndex < 0 OrElse e.ColumnIndex < 0 Then Return
+            If e.RowIndex < 0 OrElse e.ColumnIndex < 0 OrElse GridControl.MainView IsNot Me Then Return
             Dim a As New DevExpress.XtraGrid.Views.Base.RowCellCustomDrawEventArgs(e.RowIndex, ColumnAt(e.ColumnIndex), e.Value)
-            ' An image combo shows its item's description; a button column shows the first button's caption.
+            ' A combo or lookup shows its item's text; a button column shows the first button's caption.
             Dim ed = CellEdit(e.RowIndex, e.ColumnIndex)
-            Dim icb = TryCast(ed, DevExpress.XtraEditors.Repository.RepositoryItemImageComboBox)
-            Dim item = If(icb Is Nothing, Nothing, icb.Items.FirstOrDefault(Function(i) Convert.ToString(i.Value) = Convert.ToString(e.Value)))
+            Dim list = ListItems(ed)
+            Dim item = If(list Is Nothing, Nothing, list.FirstOrDefault(Function(i) Convert.ToString(i.Key) = Convert.ToString(e.Value)).Value)
             Dim be = TryCast(ed, DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit)
             Dim col = ColumnAt(e.ColumnIndex)
             Dim drv = TryCast(GridControl.Rows(e.RowIndex).DataBoundItem, DataRowView)
             If col IsNot Nothing AndAlso col.UnboundDataType IsNot Nothing AndAlso drv IsNot Nothing AndAlso Not drv.Row.Table.Columns.Contains(col.FieldName) Then
                 Dim u As New DevExpress.XtraGrid.Views.Base.CustomColumnDataEventArgs(col, drv.Row.Table.Rows.IndexOf(drv.Row), drv)
-                RaiseEvent CustomUnboundColumnData(Me, u)
-                e.Value = u.Value
+                If col.UnboundExpression <> "" Then u.Value = Evaluate(col.UnboundExpression, drv.Row) Else RaiseEvent CustomUnboundColumnData(Me, u)
+                Dim fs = col.DisplayFormat.FormatString
+                e.Value = If(u.Value Is Nothing OrElse fs = "", u.Value, String.Format(If(fs.Contains("{"), fs, "{0:" & fs & "}"), u.Value))
                 e.FormattingApplied = True
             End If
             If item IsNot Nothing Then
-                e.Value = item.Description
+                e.Value = item
                 e.FormattingApplied = True
             ElseIf TypeOf GridControl(e.ColumnIndex, e.RowIndex) Is DataGridViewButtonCell AndAlso be IsNot Nothing AndAlso be.Buttons.Count > 0 Then
                 e.Value = be.Buttons(0).DisplayText.Trim()
@@ -316,6 +323,142 @@ Namespace DevExpress.XtraGrid.Views.Grid
             If a.Appearance.Font IsNot Nothing Then e.CellStyle.Font = a.Appearance.Font
         End Sub
 
+        ''' <summary>
+        ''' A check edit's cell: ticked when its value is the item's checked value (TrueValue), also where
+        ''' that is a number and the value a number of another type (Mono's own cell ticks only a Boolean).
+        ''' </summary>
+        Private Class CheckCell
+            Inherits DataGridViewCheckBoxCell
+            Protected Overrides Function GetFormattedValue(value As Object, rowIndex As Integer, ByRef cellStyle As DataGridViewCellStyle, valueTypeConverter As System.ComponentModel.TypeConverter, formattedValueTypeConverter As System.ComponentModel.TypeConverter, context As DataGridViewDataErrorContexts) As Object
+                Return If(TrueValue Is Nothing, TypeOf value Is Boolean AndAlso CBool(value), SameValue(value, TrueValue))
+            End Function
+            Protected Overrides Sub Paint(graphics As Graphics, clipBounds As Rectangle, cellBounds As Rectangle, rowIndex As Integer, cellState As DataGridViewElementStates, value As Object, formattedValue As Object, errorText As String, cellStyle As DataGridViewCellStyle, advancedBorderStyle As DataGridViewAdvancedBorderStyle, paintParts As DataGridViewPaintParts)
+                MyBase.Paint(graphics, clipBounds, cellBounds, rowIndex, cellState, value, formattedValue, errorText, cellStyle, advancedBorderStyle, paintParts And Not DataGridViewPaintParts.ContentForeground)
+                If (paintParts And DataGridViewPaintParts.ContentForeground) = 0 Then Return
+                Dim ticked = TypeOf formattedValue Is Boolean AndAlso CBool(formattedValue)
+                CheckBoxRenderer.DrawCheckBox(graphics, New Point(cellBounds.X + (cellBounds.Width - 13) \ 2, cellBounds.Y + (cellBounds.Height - 13) \ 2), If(ticked, VisualStyles.CheckBoxState.CheckedNormal, VisualStyles.CheckBoxState.UncheckedNormal))
+            End Sub
+        End Class
+
+        ''' <summary>A cell value against a check edit's value: as numbers where both are (1 = True), else as text.</summary>
+        Private Shared Function SameValue(ByVal value As Object, ByVal checkValue As Object) As Boolean
+            If value Is Nothing OrElse IsDBNull(value) Then Return False
+            Try
+                Return Convert.ToDecimal(value) = Convert.ToDecimal(checkValue)
+            Catch ex As Exception When TypeOf ex Is FormatException OrElse TypeOf ex Is InvalidCastException
+                Return String.Equals(Convert.ToString(value), Convert.ToString(checkValue), StringComparison.OrdinalIgnoreCase)
+            End Try
+        End Function
+
+        ''' <summary>
+        ''' An unbound column's expression over a row: fields [x], numbers, + - * /, ToDecimal(x),
+        ''' DateDiffDay(start, end) and Today(); Nothing where a value is missing, a division is by zero or
+        ''' the expression uses anything else.
+        ''' </summary>
+        Private Shared Function Evaluate(ByVal expression As String, ByVal row As DataRow) As Object
+            Dim t = System.Text.RegularExpressions.Regex.Matches(expression, "\[[^\]]*\]|\d+(\.\d+)?|\w+|\S").Cast(Of System.Text.RegularExpressions.Match).Select(Function(m) m.Value).ToList()
+            Dim i As Integer = 0
+            Dim sum As Func(Of Object) = Nothing
+            Dim atom As Func(Of Object) =
+                Function() As Object
+                    Dim k = t(i)
+                    i += 1
+                    If k = "(" Then
+                        Dim v = sum()
+                        i += 1
+                        Return v
+                    ElseIf k.StartsWith("[") Then
+                        Return row(k.Substring(1, k.Length - 2))
+                    ElseIf Char.IsDigit(k(0)) Then
+                        Return Decimal.Parse(k, Globalization.CultureInfo.InvariantCulture)
+                    End If
+                    Dim args As New List(Of Object)
+                    i += 1
+                    While t(i) <> ")"
+                        args.Add(sum())
+                        If t(i) = "," Then i += 1
+                    End While
+                    i += 1
+                    Select Case k.ToLowerInvariant()
+                        Case "todecimal" : Return Convert.ToDecimal(args(0))
+                        Case "today" : Return Date.Today
+                        Case "datediffday" : Return (CDate(args(1)).Date - CDate(args(0)).Date).Days
+                    End Select
+                    Throw New NotSupportedException(k)
+                End Function
+            Dim product As Func(Of Object) =
+                Function() As Object
+                    Dim v = atom()
+                    While i < t.Count AndAlso (t(i) = "*" OrElse t(i) = "/")
+                        Dim op = t(i)
+                        i += 1
+                        Dim w = atom()
+                        v = If(op = "*", Convert.ToDecimal(v) * Convert.ToDecimal(w), Convert.ToDecimal(v) / Convert.ToDecimal(w))
+                    End While
+                    Return v
+                End Function
+            sum = Function() As Object
+                      Dim v = product()
+                      While i < t.Count AndAlso (t(i) = "+" OrElse t(i) = "-")
+                          Dim op = t(i)
+                          i += 1
+                          Dim w = product()
+                          v = If(op = "+", Convert.ToDecimal(v) + Convert.ToDecimal(w), Convert.ToDecimal(v) - Convert.ToDecimal(w))
+                      End While
+                      Return v
+                  End Function
+            Try
+                Return sum()
+            Catch ex As Exception ' a missing value, a division by zero, or a function not listed above
+                Return Nothing
+            End Try
+        End Function
+
+        ''' <summary>The (value, text) choices of a combo, image combo or lookup item; Nothing for other items.</summary>
+        Private Shared Function ListItems(ByVal item As DevExpress.XtraEditors.Repository.RepositoryItem) As List(Of KeyValuePair(Of Object, String))
+            Dim cb = TryCast(item, DevExpress.XtraEditors.Repository.RepositoryItemComboBox)
+            If cb IsNot Nothing Then Return cb.Items.Select(Function(o) New KeyValuePair(Of Object, String)(o, Convert.ToString(o))).ToList()
+            Dim icb = TryCast(item, DevExpress.XtraEditors.Repository.RepositoryItemImageComboBox)
+            If icb IsNot Nothing Then Return icb.Items.Select(Function(o) New KeyValuePair(Of Object, String)(o.Value, o.Description)).ToList()
+            Dim lu = TryCast(item, DevExpress.XtraEditors.Repository.RepositoryItemLookUpEdit)
+            Dim glu = TryCast(item, DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit)
+            If lu Is Nothing AndAlso glu Is Nothing Then Return Nothing
+            Dim ds = If(lu IsNot Nothing, lu.DataSource, glu.DataSource)
+            Dim dm = If(lu IsNot Nothing, lu.DisplayMember, glu.DisplayMember)
+            Dim vm = If(lu IsNot Nothing, lu.ValueMember, glu.ValueMember)
+            Dim result As New List(Of KeyValuePair(Of Object, String))
+            If ds Is Nothing Then Return result
+            For Each o In CType(ListBindingHelper.GetList(ds), IEnumerable)
+                Dim props = System.ComponentModel.TypeDescriptor.GetProperties(o)
+                Dim v = If(vm = "", o, props(vm).GetValue(o))
+                result.Add(New KeyValuePair(Of Object, String)(v, Convert.ToString(If(dm = "", v, props(dm).GetValue(o)))))
+            Next
+            Return result
+        End Function
+
+        ''' <summary>
+        ''' A click on a combo or lookup cell of an editable view drops down its choices; the one
+        ''' picked goes into the row and raises CellValueChanged.
+        ''' </summary>
+        Private Sub GridCellClick(sender As Object, e As DataGridViewCellEventArgs)
+            If GridControl.MainView IsNot Me OrElse e.RowIndex < 0 OrElse e.ColumnIndex < 0 OrElse Not OptionsBehavior.Editable OrElse OptionsBehavior.ReadOnly Then Return
+            Dim col = ColumnAt(e.ColumnIndex)
+            Dim ed = CellEdit(e.RowIndex, e.ColumnIndex)
+            Dim list = ListItems(ed)
+            Dim row = GetDataRow(e.RowIndex)
+            If list Is Nothing OrElse row Is Nothing OrElse ed.ReadOnly OrElse Not col.OptionsColumn.AllowEdit OrElse col.OptionsColumn.ReadOnly Then Return
+            Dim menu As New ContextMenuStrip
+            For Each p In list
+                Dim value = p.Key
+                menu.Items.Add(If(p.Value = "", " ", p.Value), Nothing, Sub()
+                                                                          row(col.FieldName) = If(value, DBNull.Value)
+                                                                          RaiseEvent CellValueChanged(Me, New DevExpress.XtraGrid.Views.Base.CellValueChangedEventArgs(e.RowIndex, col, value))
+                                                                      End Sub)
+            Next
+            Dim r = GridControl.GetCellDisplayRectangle(e.ColumnIndex, e.RowIndex, False)
+            menu.Show(GridControl, New Point(r.Left, r.Bottom))
+        End Sub
+
         ''' <summary>The cell's repository item: the column's, or the one a CustomRowCellEdit handler puts instead.</summary>
         Private Function CellEdit(ByVal rowHandle As Integer, ByVal columnIndex As Integer) As DevExpress.XtraEditors.Repository.RepositoryItem
             Dim c = ColumnAt(columnIndex)
@@ -325,9 +468,9 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Return a.RepositoryItem
         End Function
 
-        ''' <summary>A click on a button cell focuses its row and raises the item's ButtonClick for its first button.</summary>
+        ''' <summary>A click on a button cell of an editable view focuses its row and raises the item's ButtonClick for its first button.</summary>
         Private Sub GridButtonClick(sender As Object, e As DataGridViewCellEventArgs)
-            If e.RowIndex < 0 OrElse e.ColumnIndex < 0 OrElse Not TypeOf GridControl(e.ColumnIndex, e.RowIndex) Is DataGridViewButtonCell Then Return
+            If Not OptionsBehavior.Editable OrElse GridControl.MainView IsNot Me OrElse e.RowIndex < 0 OrElse e.ColumnIndex < 0 OrElse Not TypeOf GridControl(e.ColumnIndex, e.RowIndex) Is DataGridViewButtonCell Then Return
             Dim be = TryCast(CellEdit(e.RowIndex, e.ColumnIndex), DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit)
             If be Is Nothing OrElse be.Buttons.Count = 0 Then Return
             FocusedRowHandle = e.RowIndex
@@ -335,7 +478,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
         End Sub
 
         Private Sub GridHeaderClick(sender As Object, e As DataGridViewCellMouseEventArgs)
-            If e.Button <> MouseButtons.Right OrElse Not OptionsMenu.EnableColumnMenu Then Return
+            If e.Button <> MouseButtons.Right OrElse Not OptionsMenu.EnableColumnMenu OrElse GridControl.MainView IsNot Me Then Return
             Dim a As New PopupMenuShowingEventArgs(GridMenuType.Column, New DevExpress.XtraGrid.Menu.GridViewColumnMenu(Me, ColumnAt(e.ColumnIndex)))
             RaiseEvent PopupMenuShowing(Me, a)
             If a.Allow AndAlso a.Menu IsNot Nothing Then a.Menu.Show(GridControl, GridControl.PointToClient(Control.MousePosition))
@@ -346,12 +489,35 @@ Namespace DevExpress.XtraGrid.Views.Grid
             If GridControl Is Nothing Then Return
             For Each dc As DataGridViewColumn In GridControl.Columns
                 Dim c = TryCast(dc.Tag, GridColumn)
-                If c Is Nothing Then Continue For
-                dc.HeaderText = c.ToString
-                dc.HeaderCell.Style.Font = c.AppearanceHeader.Font
-                If Not c.AppearanceHeader.ForeColor.IsEmpty Then dc.HeaderCell.Style.ForeColor = c.AppearanceHeader.ForeColor
+                If c IsNot Nothing Then ShowHeader(dc, c)
             Next
             GridControl.Invalidate()
+        End Sub
+
+        Private Shared Sub ShowHeader(ByVal dc As DataGridViewColumn, ByVal c As GridColumn)
+            dc.HeaderText = c.ToString
+            dc.HeaderCell.Style.Font = c.AppearanceHeader.Font
+            If Not c.AppearanceHeader.ForeColor.IsEmpty Then dc.HeaderCell.Style.ForeColor = c.AppearanceHeader.ForeColor
+        End Sub
+
+        ''' <summary>Once data is shown, a column's Visible and Caption set by code show at once.</summary>
+        Protected Friend Overrides Sub OnColumnChanged(ByVal column As GridColumn)
+            If GridControl Is Nothing OrElse GridControl.MainView IsNot Me OrElse GridControl.DataSource Is Nothing Then Return
+            Dim dc = GridControl.Columns.Cast(Of DataGridViewColumn).FirstOrDefault(Function(x) x.Tag Is column)
+            If dc IsNot Nothing Then
+                dc.Visible = column.Visible AndAlso column.VisibleIndex >= 0
+                ShowHeader(dc, column)
+                ' Header fonts and colours the code sets after the caption show once it is done.
+                If GridControl.IsHandleCreated AndAlso Not mHeadersPending Then
+                    mHeadersPending = True
+                    GridControl.BeginInvoke(New MethodInvoker(Sub()
+                                                                  mHeadersPending = False
+                                                                  Invalidate()
+                                                              End Sub))
+                End If
+            ElseIf column.Visible AndAlso column.VisibleIndex >= 0 Then
+                ShowColumns(Me, EventArgs.Empty)
+            End If
         End Sub
 
         Public Sub PopulateColumns()
@@ -402,9 +568,64 @@ Namespace DevExpress.XtraGrid.Views.Grid
             End Get
         End Property
 
-        ' Print preview is not to be had here: the grid stays as it is.
+        ''' <summary>
+        ''' A print preview of the rows: the shown columns' captions, then their cells' texts, page after
+        ''' page. Where no printer is installed (Mono lays out no PrintDocument then) the pages are drawn
+        ''' as images in a preview window of their own.
+        ''' </summary>
         Public Sub ShowPrintPreview()
+            If GridControl Is Nothing Then Return
+            Dim nextRow As Integer = 0
+            Dim title = If(GridControl.FindForm()?.Text, "")
+            If New Printing.PrinterSettings().IsValid Then
+                Using doc As New Printing.PrintDocument With {.DocumentName = title}, dlg As New PrintPreviewDialog With {.Document = doc}
+                    AddHandler doc.BeginPrint, Sub() nextRow = 0
+                    AddHandler doc.PrintPage, Sub(s, pe) pe.HasMorePages = DrawPage(pe.Graphics, pe.MarginBounds, nextRow)
+                    dlg.ShowDialog(GridControl.FindForm())
+                End Using
+                Return
+            End If
+            Using f As New Form With {.Text = "Print preview " & title, .Size = New Size(900, 700), .StartPosition = FormStartPosition.CenterParent}
+                Dim pages As New FlowLayoutPanel With {.Dock = DockStyle.Fill, .AutoScroll = True, .FlowDirection = FlowDirection.TopDown, .WrapContents = False, .BackColor = SystemColors.AppWorkspace}
+                Dim more As Boolean = True
+                While more
+                    Dim page As New Bitmap(827, 1169)
+                    Using g = Graphics.FromImage(page)
+                        g.Clear(Color.White)
+                        more = DrawPage(g, New Rectangle(60, 60, 707, 1049), nextRow)
+                    End Using
+                    pages.Controls.Add(New PictureBox With {.Image = page, .Size = page.Size, .Margin = New Padding(20)})
+                End While
+                f.Controls.Add(pages)
+                f.ShowDialog(GridControl.FindForm())
+            End Using
         End Sub
+
+        ''' <summary>Draws the shown columns' captions, then the rows from nextRow that fit in the bounds; True while rows remain.</summary>
+        Private Function DrawPage(ByVal g As Graphics, ByVal b As Rectangle, ByRef nextRow As Integer) As Boolean
+            Dim grid = GridControl
+            Dim cols = grid.Columns.Cast(Of DataGridViewColumn).Where(Function(c) c.Visible).OrderBy(Function(c) c.DisplayIndex).ToList()
+            Dim total = Math.Max(1, cols.Sum(Function(c) c.Width))
+            Dim h = CInt(grid.Font.GetHeight(g)) + 4
+            Dim y = b.Top
+            Dim drawRow = Sub(texts As IEnumerable(Of String), f As Font)
+                              Dim x = b.Left
+                              For Each t In texts.Zip(cols, Function(a, c) New With {a, .w = CInt(c.Width * b.Width / total)})
+                                  g.DrawString(t.a, f, Brushes.Black, New RectangleF(x, y, t.w - 2, h))
+                                  x += t.w
+                              Next
+                              y += h
+                          End Sub
+            Using bold As New Font(grid.Font, FontStyle.Bold)
+                drawRow(cols.Select(Function(c) c.HeaderText), bold)
+            End Using
+            While nextRow < grid.Rows.Count AndAlso y + h <= b.Bottom
+                Dim r = nextRow
+                drawRow(cols.Select(Function(c) Convert.ToString(grid(c.Index, r).FormattedValue)), grid.Font)
+                nextRow += 1
+            End While
+            Return nextRow < grid.Rows.Count
+        End Function
 
         ''' <summary>The column chooser: a check list of the view's columns; the checked ones are shown.</summary>
         Public Sub ShowCustomization()

@@ -55,21 +55,35 @@ Namespace DevExpress.XtraGrid
         Public Sub ForceInitialize()
         End Sub
 
-        Private mDetail As GridControl
-        Private mDetailNode As GridLevelNode
+        Private ReadOnly mDetails As New List(Of KeyValuePair(Of GridLevelNode, GridControl))
         ''' <summary>
-        ''' Master-detail: when the DataSource table is the parent of a level's relation, the level's
-        ''' view shows the focused row's child rows in a second grid below this one.
+        ''' Master-detail: each level whose relation has the DataSource table as its parent shows the
+        ''' focused row's child rows in a grid below this one (one tab per level when there are more).
         ''' </summary>
         Protected Overrides Sub OnDataSourceChanged(ByVal e As EventArgs)
             MyBase.OnDataSourceChanged(e)
             Dim t = TryCast(DataSource, DataTable)
-            mDetailNode = LevelTree.Nodes.FirstOrDefault(Function(n) TypeOf n.LevelTemplate Is DevExpress.XtraGrid.Views.Grid.GridView AndAlso
-                t IsNot Nothing AndAlso t.ChildRelations.Contains(n.RelationName))
-            If mDetail Is Nothing AndAlso mDetailNode IsNot Nothing Then
-                mDetail = New GridControl With {.Dock = DockStyle.Bottom, .Height = Math.Max(120, Height \ 2)}
-                Parent?.Controls.Add(mDetail)
-                mDetail.MainView = mDetailNode.LevelTemplate
+            If mDetails.Count = 0 AndAlso t IsNot Nothing AndAlso Parent IsNot Nothing Then
+                Dim nodes = LevelTree.Nodes.Where(Function(n) TypeOf n.LevelTemplate Is DevExpress.XtraGrid.Views.Grid.GridView AndAlso t.ChildRelations.Contains(n.RelationName)).ToList()
+                Dim tabs = If(nodes.Count > 1, New TabControl With {.Dock = DockStyle.Bottom}, Nothing)
+                For Each n In nodes
+                    Dim d As New GridControl With {.Dock = If(tabs Is Nothing, DockStyle.Bottom, DockStyle.Fill)}
+                    d.MainView = n.LevelTemplate
+                    If tabs Is Nothing Then
+                        Parent.Controls.Add(d)
+                    Else
+                        tabs.TabPages.Add(n.RelationName)
+                        tabs.TabPages(tabs.TabPages.Count - 1).Controls.Add(d)
+                    End If
+                    mDetails.Add(New KeyValuePair(Of GridLevelNode, GridControl)(n, d))
+                Next
+                If tabs IsNot Nothing Then Parent.Controls.Add(tabs)
+                ' The details take the lower half of the parent, also when it is resized.
+                Dim below As Control = If(tabs, CType(mDetails.FirstOrDefault().Value, Control))
+                If below IsNot Nothing Then
+                    below.Height = Parent.ClientSize.Height \ 2
+                    AddHandler Parent.Resize, Sub(o, ev) below.Height = below.Parent.ClientSize.Height \ 2
+                End If
             End If
             ShowDetailRows()
         End Sub
@@ -80,13 +94,14 @@ Namespace DevExpress.XtraGrid
         End Sub
 
         Private Sub ShowDetailRows()
-            If mDetail Is Nothing Then Return
             Dim drv = If(CurrentRow Is Nothing, Nothing, TryCast(CurrentRow.DataBoundItem, DataRowView))
-            If mDetailNode Is Nothing OrElse drv Is Nothing OrElse Not drv.Row.Table.ChildRelations.Contains(mDetailNode.RelationName) Then
-                mDetail.DataSource = Nothing
-            Else
-                mDetail.DataSource = drv.CreateChildView(mDetailNode.RelationName)
-            End If
+            For Each p In mDetails
+                If drv Is Nothing OrElse Not drv.Row.Table.ChildRelations.Contains(p.Key.RelationName) Then
+                    p.Value.DataSource = Nothing
+                Else
+                    p.Value.DataSource = drv.CreateChildView(p.Key.RelationName)
+                End If
+            Next
         End Sub
     End Class
 
@@ -160,7 +175,7 @@ Namespace DevExpress.XtraGrid
         Inherits List(Of GridSummaryItem)
     End Class
 
-    ''' <summary>A detail level of a grid (master-detail is not shown by the stand-in grid).</summary>
+    ''' <summary>A detail level of a grid: its view shows the child rows of the relation (GridControl).</summary>
     Public Class GridLevelNode
         Public Property RelationName As String = ""
         Public Property LevelTemplate As DevExpress.XtraGrid.Views.Base.BaseView

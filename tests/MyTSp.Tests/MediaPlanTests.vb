@@ -48,6 +48,11 @@ Partial Public Class StartTests
     End Function
 
     <Fact>
+    Public Sub A_plan_opened_read_only_opens_no_spot_editor_from_its_button_cells()
+        RunAlone(NameOf(MediaPlanReadOnlyButtons))
+    End Sub
+
+    <Fact>
     Public Sub A_plan_put_in_through_the_api_is_in_the_filtered_list()
         RunAlone(NameOf(MediaPlansList))
     End Sub
@@ -154,6 +159,31 @@ Partial Public Class StartTests
             Assert.Equal("20:00-20:30", CStr(r("timeslot")))
             Assert.Equal("B2", CStr(r(Date.Today.AddDays(1).ToString("dd.MM.yyyy") & "_sp")))
         End Using
+    End Sub
+
+    ''' <summary>Clicks the spot grid's button cells (spot index, broadcast id) of the plan's first spot, opened editable and read only.</summary>
+    Public Sub MediaPlanReadOnlyButtons()
+        Dim u = LogInNewUser()
+        Dim plan = NewPlan(u, NewListItem("tblAdvertisers", "ADV"), NewListItem("tblCampaigns", "CMP"), NewListItem("tblChannels", "CH"), "A1")
+        Dim clickButtons = Function(readOnlyPlan As Boolean) As List(Of String)
+                               Dim host As New Form With {.Size = New Size(1200, 800)}
+                               host.Controls.Add(New ucMediaPlan(plan(0), plan(1), readOnlyPlan) With {.Dock = DockStyle.Fill})
+                               host.Show()
+                               Dim grid As DataGridView = Find(host, "GridControl_spots")
+                               Dim buttons = grid.Columns.Cast(Of DataGridViewColumn).Where(Function(c) TypeOf grid(c.Index, 0) Is DataGridViewButtonCell).ToList()
+                               Assert.Equal(2, buttons.Count)
+                               Dim onClick = GetType(DataGridView).GetMethod("OnCellContentClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                               Dim editors As New List(Of String)
+                               Drive(Function()
+                                         buttons.ForEach(Sub(c) onClick.Invoke(grid, {New DataGridViewCellEventArgs(c.Index, 0)}))
+                                         Return True
+                                     End Function, editors)
+                               host.Dispose()
+                               Return editors
+                           End Function
+        Assert.Equal(2, clickButtons(False).Count)
+        Assert.Empty(clickButtons(True))
+        Assert.Equal("Spot A1", CStr(Exec("SELECT mp_spotname FROM tbl_mediaplan_items WHERE mpc_id = @p0", plan(1))))
     End Sub
 
     Public Sub MediaPlanHeaderSave()
