@@ -230,6 +230,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
                     Dim ed = CellEdit(row.Index, dc.Index)
                     If TypeOf ed Is DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit AndAlso ListItems(ed) Is Nothing AndAlso Not TypeOf row.Cells(dc.Index) Is DataGridViewButtonCell Then
                         row.Cells(dc.Index) = New DataGridViewButtonCell()
+                        ' Mono's Cells(i) = inserts the cell: the one it stands for goes, or the later cells sit a column too far.
+                        If row.Cells.Count > GridControl.Columns.Count Then row.Cells.RemoveAt(dc.Index + 1)
                     End If
                 Next
             Next
