@@ -353,38 +353,53 @@ Namespace DevExpress.XtraGrid.Views.Grid
         End Function
 
         ''' <summary>
-        ''' An unbound column's expression over a row: fields [x], numbers, + - * /, ToDecimal(x),
-        ''' DateDiffDay(start, end) and Today(); Nothing where a value is missing, a division is by zero or
-        ''' the expression uses anything else.
+        ''' An unbound column's expression over a row, in the forms the designers use: fields [x], numbers,
+        ''' 'texts', ? (null), True / False, + - * / (+ joins texts), = &lt;&gt; &lt; &gt; &lt;= &gt;=, and the functions
+        ''' ToDecimal, ToInt, Today, GetDate, DateDiffDay(start, end), IsNullOrEmpty and Iif(test, value, ..., else).
+        ''' Nothing where a value is missing, a division is by zero or the expression uses anything else.
         ''' </summary>
         Private Shared Function Evaluate(ByVal expression As String, ByVal row As DataRow) As Object
-            Dim t = System.Text.RegularExpressions.Regex.Matches(expression, "\[[^\]]*\]|\d+(\.\d+)?|\w+|\S").Cast(Of System.Text.RegularExpressions.Match).Select(Function(m) m.Value).ToList()
+            Dim t = System.Text.RegularExpressions.Regex.Matches(expression, "\[[^\]]*\]|'[^']*'|\d+(\.\d+)?|\w+|<>|<=|>=|\S").Cast(Of System.Text.RegularExpressions.Match).Select(Function(m) m.Value).ToList()
             Dim i As Integer = 0
-            Dim sum As Func(Of Object) = Nothing
+            Dim compare As Func(Of Object) = Nothing
             Dim atom As Func(Of Object) =
                 Function() As Object
                     Dim k = t(i)
                     i += 1
                     If k = "(" Then
-                        Dim v = sum()
+                        Dim v = compare()
                         i += 1
                         Return v
+                    ElseIf k = "?" Then
+                        Return Nothing
                     ElseIf k.StartsWith("[") Then
                         Return row(k.Substring(1, k.Length - 2))
+                    ElseIf k.StartsWith("'") Then
+                        Return k.Substring(1, k.Length - 2)
                     ElseIf Char.IsDigit(k(0)) Then
                         Return Decimal.Parse(k, Globalization.CultureInfo.InvariantCulture)
+                    ElseIf i >= t.Count OrElse t(i) <> "(" Then
+                        Return Boolean.Parse(k)
                     End If
                     Dim args As New List(Of Object)
                     i += 1
                     While t(i) <> ")"
-                        args.Add(sum())
+                        args.Add(compare())
                         If t(i) = "," Then i += 1
                     End While
                     i += 1
                     Select Case k.ToLowerInvariant()
                         Case "todecimal" : Return Convert.ToDecimal(args(0))
+                        Case "toint" : Return Convert.ToInt32(args(0))
                         Case "today" : Return Date.Today
+                        Case "getdate" : Return CDate(args(0)).Date
                         Case "datediffday" : Return (CDate(args(1)).Date - CDate(args(0)).Date).Days
+                        Case "isnullorempty" : Return args(0) Is Nothing OrElse IsDBNull(args(0)) OrElse Convert.ToString(args(0)) = ""
+                        Case "iif"
+                            For a As Integer = 0 To args.Count - 2 Step 2
+                                If TypeOf args(a) Is Boolean AndAlso CBool(args(a)) Then Return args(a + 1)
+                            Next
+                            Return args(args.Count - 1)
                     End Select
                     Throw New NotSupportedException(k)
                 End Function
@@ -399,19 +414,48 @@ Namespace DevExpress.XtraGrid.Views.Grid
                     End While
                     Return v
                 End Function
-            sum = Function() As Object
-                      Dim v = product()
-                      While i < t.Count AndAlso (t(i) = "+" OrElse t(i) = "-")
+            Dim sum As Func(Of Object) =
+                Function() As Object
+                    Dim v = product()
+                    While i < t.Count AndAlso (t(i) = "+" OrElse t(i) = "-")
+                        Dim op = t(i)
+                        i += 1
+                        Dim w = product()
+                        If op = "+" AndAlso (TypeOf v Is String OrElse TypeOf w Is String) Then
+                            v = Convert.ToString(v) & Convert.ToString(w)
+                        Else
+                            v = If(op = "+", Convert.ToDecimal(v) + Convert.ToDecimal(w), Convert.ToDecimal(v) - Convert.ToDecimal(w))
+                        End If
+                    End While
+                    Return v
+                End Function
+            compare = Function() As Object
+                          Dim v = sum()
+                          If i >= t.Count OrElse Not {"=", "<>", "<", ">", "<=", ">="}.Contains(t(i)) Then Return v
                           Dim op = t(i)
                           i += 1
-                          Dim w = product()
-                          v = If(op = "+", Convert.ToDecimal(v) + Convert.ToDecimal(w), Convert.ToDecimal(v) - Convert.ToDecimal(w))
-                      End While
-                      Return v
-                  End Function
+                          Dim w = sum()
+                          If v Is Nothing OrElse w Is Nothing OrElse IsDBNull(v) OrElse IsDBNull(w) Then Return False
+                          Dim c As Integer
+                          If TypeOf v Is Date AndAlso TypeOf w Is Date Then
+                              c = Date.Compare(CDate(v), CDate(w))
+                          ElseIf TypeOf v Is String OrElse TypeOf w Is String Then
+                              c = String.CompareOrdinal(Convert.ToString(v), Convert.ToString(w))
+                          Else
+                              c = Convert.ToDecimal(v).CompareTo(Convert.ToDecimal(w))
+                          End If
+                          Select Case op
+                              Case "=" : Return c = 0
+                              Case "<>" : Return c <> 0
+                              Case "<" : Return c < 0
+                              Case ">" : Return c > 0
+                              Case "<=" : Return c <= 0
+                              Case Else : Return c >= 0
+                          End Select
+                      End Function
             Try
-                Return sum()
-            Catch ex As Exception ' a missing value, a division by zero, or a function not listed above
+                Return compare()
+            Catch ex As Exception ' a missing value, a division by zero, or anything not listed above
                 Return Nothing
             End Try
         End Function
