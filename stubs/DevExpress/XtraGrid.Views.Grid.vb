@@ -138,7 +138,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
         Public Event FocusedRowChanged As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventHandler
         Public Event DoubleClick As EventHandler
-        ''' <summary>Not raised here: this grid shows no detail rows (GetDetailView gives Nothing).</summary>
+        ''' <summary>Not raised here: a level's rows show in a grid of their own below (GridControl); GetDetailView gives Nothing.</summary>
         Public Event MasterRowExpanded As CustomMasterRowEventHandler
         Public Function GetDetailView(ByVal rowHandle As Integer, ByVal relationIndex As Integer) As GridView
             Return Nothing
