@@ -52,8 +52,9 @@ Public Module FunctiiGen
     End Function
 
     ''' <summary>
-    ''' Reads a time cell's text as the template's TimeFormat says (0 Excel day fraction, 1 number
-    ''' h.mm, 2 text H:mm) and returns it as "HH:mm"; "" when the text does not fit.
+    ''' Reads a time cell's text as the template's TimeFormat says (0 Excel day fraction, or the time
+    ''' as Excel shows it, H:mm; 1 number h.mm, 2 text H:mm) and returns it as "HH:mm"; "" when the
+    ''' text does not fit.
     ''' </summary>
     Function ParseTime02(ByVal mValue As String, ByVal TimeFormat As Integer) As String
         Dim inv = Globalization.CultureInfo.InvariantCulture
@@ -62,7 +63,7 @@ Public Module FunctiiGen
         Dim t As TimeSpan
         Select Case TimeFormat
             Case 0
-                If Not Double.TryParse(s, Globalization.NumberStyles.Float, inv, n) OrElse n < 0 Then Return ""
+                If Not Double.TryParse(s, Globalization.NumberStyles.Float, inv, n) OrElse n < 0 Then Return ParseTime02(s, 2)
                 Dim mins As Integer = CInt(Math.Round((n - Math.Floor(n)) * 1440)) Mod 1440
                 Return String.Format("{0:00}:{1:00}", mins \ 60, mins Mod 60)
             Case 1

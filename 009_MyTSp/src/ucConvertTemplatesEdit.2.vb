@@ -97,7 +97,8 @@ Partial Public Class ucConvertTemplates_Edit
         cmbOverwrite.ValueMember = "ctgl_ID"
         cmbOverwrite.DataSource = t.DefaultView
         cmbOverwrite.SelectedIndex = -1
-        If Not String.IsNullOrEmpty(sel) Then cmbOverwrite.SelectedValue = CInt(sel)
+        ' By the id's text: the web API's table holds it as Int64, which an Integer never equals.
+        If Not String.IsNullOrEmpty(sel) Then cmbOverwrite.SelectedIndex = t.DefaultView.Cast(Of DataRowView).ToList.FindIndex(Function(r) r("ctgl_ID").ToString = sel)
     End Sub
 
     Public Sub TShowImages_ReadSettings()

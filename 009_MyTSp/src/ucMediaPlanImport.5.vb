@@ -56,6 +56,25 @@ Partial Public Class ucMediaPlanImport
         If Not Me.DesignMode AndAlso oUser IsNot Nothing Then PopulateForCompany()
     End Sub
 
+    ''' <summary>The header's add buttons: a new campaign / advertiser of the agency, then selected.</summary>
+    Private Sub UcSelectCampaign_OnAddClick(ByVal sender As Object) Handles UcSelectCampaign.OnAddClick
+        Using frm As New frmCampaignsAdd(CInt(IsNull(UcSelectCompany.EditValue, 0)))
+            If frm.ShowDialog(Me) = DialogResult.OK Then
+                UcSelectCampaign.Populate("0")
+                UcSelectCampaign.EditValue = frm.NewID
+            End If
+        End Using
+    End Sub
+
+    Private Sub UcSelectAdvertiser_OnAddClick(ByVal sender As Object) Handles UcSelectAdvertiser.OnAddClick
+        Using frm As New frmAdvertisersAdd(CInt(IsNull(UcSelectCompany.EditValue, 0)))
+            If frm.ShowDialog(Me) = DialogResult.OK Then
+                UcSelectAdvertiser.Populate("0")
+                UcSelectAdvertiser.EditValue = frm.NewID
+            End If
+        End Using
+    End Sub
+
     ''' <summary>Shows one of the program's embedded template files.</summary>
     Private Sub LoadEmbedded(ByVal name As String, ByVal view As DevExpress.XtraSpreadsheet.SpreadsheetControl)
         Using s = Reflection.Assembly.GetExecutingAssembly().GetManifestResourceStream("MyTSp." & name)

@@ -211,6 +211,9 @@ Partial Public Class ucMediaPlanImportFromExcel
     Private Sub ShowTemplateChoice()
         GroupControlTemplate.Enabled = Not IsStandardTemplate
         VGridControl1.Enabled = Not IsStandardTemplate
+        ' A mapping by hand can be saved; Get applies the template picked.
+        cmdSaveTemplate.Enabled = Not IsStandardTemplate
+        cmdGetTemplate.Enabled = Not IsStandardTemplate AndAlso Not Functii.IsDBNullOrNothingOrEmpty(cmbTemplates.EditValue)
         categoryProgDuration.Visible = ctgl_type = 1
         rowDate.Properties.Caption = If(ctgl_type = 0, "First day column", "Date Column")
     End Sub
@@ -425,6 +428,7 @@ Partial Public Class ucMediaPlanImportFromExcel
 
     Private Sub cmbTemplates_EditValueChanged(sender As Object, e As EventArgs) Handles cmbTemplates.EditValueChanged
         If Not IsStandardTemplate Then LoadTemplate()
+        cmdGetTemplate.Enabled = Not IsStandardTemplate AndAlso Not Functii.IsDBNullOrNothingOrEmpty(cmbTemplates.EditValue)
     End Sub
 
     Private Sub cmdGetTemplate_Click(sender As Object, e As EventArgs) Handles cmdGetTemplate.Click

@@ -97,7 +97,13 @@ Namespace DevExpress.XtraEditors
         Public Sub New()
             Properties = New RepositoryItemTrackBar(Me)
             TickStyle = TickStyle.None
+            ' Mono's TrackBar raises ValueChanged without calling OnValueChanged: EditValueChanged follows
+            ' the event, once the designer's values are in (not between BeginInit and EndInit).
+            AddHandler ValueChanged, Sub()
+                                         If Not mInit Then RaiseEvent EditValueChanged(Me, EventArgs.Empty)
+                                     End Sub
         End Sub
+        Private mInit As Boolean
         Public Property EditValue As Object
             Get
                 Return Value
@@ -106,13 +112,11 @@ Namespace DevExpress.XtraEditors
                 Value = Math.Max(Minimum, Math.Min(Maximum, CInt(v)))
             End Set
         End Property
-        Protected Overrides Sub OnValueChanged(e As EventArgs)
-            MyBase.OnValueChanged(e)
-            RaiseEvent EditValueChanged(Me, EventArgs.Empty)
-        End Sub
         Public Overloads Sub BeginInit() Implements System.ComponentModel.ISupportInitialize.BeginInit
+            mInit = True
         End Sub
         Public Overloads Sub EndInit() Implements System.ComponentModel.ISupportInitialize.EndInit
+            mInit = False
         End Sub
     End Class
 

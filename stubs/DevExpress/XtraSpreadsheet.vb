@@ -136,6 +136,8 @@ Namespace DevExpress.XtraSpreadsheet
         Private Sub OnCellValuePushed(sender As Object, e As DataGridViewCellValueEventArgs)
             If mSheet Is Nothing Then Return
             Dim s = If(e.Value, "").ToString
+            ' An edit that ends with the text shown (a click into the cell) leaves the value as it is.
+            If s = mSheet.Cells(e.RowIndex, e.ColumnIndex).DisplayText Then Return
             Dim d As Double
             If Double.TryParse(s, Globalization.NumberStyles.Float, Globalization.CultureInfo.CurrentCulture, d) Then
                 mSheet.Cells(e.RowIndex, e.ColumnIndex).Value = d

@@ -253,6 +253,8 @@ Namespace DevExpress.XtraVerticalGrid
                         mGrid.Rows(i).Cells(1 + rec).Value = DisplayOf(er, GetCellValue(er, rec))
                     Next
                 Next
+                ' An editor open on a cell shows the value set, so ending the edit keeps it.
+                If mGrid.IsCurrentCellInEditMode AndAlso TypeOf mGrid.EditingControl Is TextBox Then mGrid.EditingControl.Text = If(mGrid.CurrentCell.Value, "").ToString
             Finally
                 mBuilding = False
             End Try

@@ -177,7 +177,11 @@ Public Module Server
             While rd.Read()
                 Dim row = t.NewRow()
                 For i = 0 To rd.FieldCount - 1
-                    If Not rd.IsDBNull(i) Then row(i) = Convert.ChangeType(rd.GetValue(i), t.Columns(i).DataType, CultureInfo.InvariantCulture)
+                    If rd.IsDBNull(i) Then Continue For
+                    ' A varbinary value (a BLOB) goes out as base64 text, as JSON writes bytes.
+                    Dim v = rd.GetValue(i)
+                    If TypeOf v Is Byte() Then v = Convert.ToBase64String(CType(v, Byte()))
+                    row(i) = Convert.ChangeType(v, t.Columns(i).DataType, CultureInfo.InvariantCulture)
                 Next
                 t.Rows.Add(row)
             End While

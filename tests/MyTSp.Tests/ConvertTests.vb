@@ -20,6 +20,11 @@ Partial Public Class StartTests
         RunAlone(NameOf(ConvertWithTemplate))
     End Sub
 
+    <Fact>
+    Public Sub A_list_with_text_times_converts_with_its_times()
+        RunAlone(NameOf(ConvertListTextTimes))
+    End Sub
+
     ''' <summary>rows written from A1 to a temp .xlsx.</summary>
     Private Shared Function Sheet(ParamArray rows()() As Object) As String
         Dim wb As New Workbook
@@ -34,10 +39,10 @@ Partial Public Class StartTests
         Return file
     End Function
 
-    ''' <summary>Opens the converter (grid to list), lets setUp fill the file step, then Next; returns the control.</summary>
-    Private Shared Function RunConverter(ByVal file As String, ByVal setUp As Action(Of Control), ByVal messages As List(Of String)) As Control
+    ''' <summary>Opens the converter (grid to list, or list to list for type 1), lets setUp fill the file step, then Next; returns the control.</summary>
+    Private Shared Function RunConverter(ByVal file As String, ByVal setUp As Action(Of Control), ByVal messages As List(Of String), Optional ByVal type As Integer = 0) As Control
         Dim uc As Control = Nothing
-        Dim f As New frmConvertMPGridToList(0)
+        Dim f As New frmConvertMPGridToList(type)
         Drive(Function()
                   f.Show()
                   uc = f.Controls.OfType(Of ucConvertMPGridToList)().Single()
@@ -90,6 +95,18 @@ Partial Public Class StartTests
         Dim mpc = CLng(Exec("SELECT mpc_id FROM MediaPlans_channels INNER JOIN MediaPlans ON mpi_id = mpc_mpi_id WHERE mpi_adv_id = @p0", p(0)))
         Assert.Equal("2025-03-03 A,2025-03-04 A,2025-03-04 B,2025-03-04 A,2025-03-04 A,2025-03-04 A,2025-03-05 B",
                      Items(mpc, "substr(mp_date, 1, 10) || ' ' || mp_spotcode"))
+    End Sub
+
+    ''' <summary>A list read by its header row (as the converter's example), its times written as text.</summary>
+    Public Sub ConvertListTextTimes()
+        LogInNewUser()
+        Dim file = Sheet({"date1st", "starttime", "length", "endtime", "code", "spot", "program"},
+                         {New Date(2025, 3, 3), "20:00", 30.0, "20:30", "A", "Spot A", "News"},
+                         {New Date(2025, 3, 4), "21:00", 20.0, "22:00", "B", "Spot B", "Movie"})
+        Dim uc = RunConverter(file, Sub(c)
+                                    End Sub, New List(Of String), 1)
+        Assert.Equal("20:00,21:00", Column(uc, "GridControl_GetData_MediaPlanList", "starttime"))
+        Assert.Equal("20:30,22:00", Column(uc, "GridControl_GetData_MediaPlanList", "endtime"))
     End Sub
 
     ''' <summary>

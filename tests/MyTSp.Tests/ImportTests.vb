@@ -294,44 +294,60 @@ End Class
 Partial Public Class StartTests
 
     <Fact>
-    Public Sub The_wizard_saves_its_mapping_as_a_new_template()
+    Public Sub The_wizard_saves_a_grid_mapped_by_hand_as_a_template_over_it_and_gets_it_for_a_second_file()
         RunAlone(NameOf(WizardSavesTemplate))
     End Sub
 
-    ''' <summary>Save template in the wizard: the save dialog (frmConvertTemplates_Save) names it and saves it as new.</summary>
+    ''' <summary>
+    ''' The wizard's template group on a grid mapped by hand: Save opens frmConvertTemplates_Save (save
+    ''' as new, then overwrite with Program mapped too), Get applies the picked template to a second file.
+    ''' </summary>
     Public Sub WizardSavesTemplate()
         Dim u = LogInNewUser()
+        Dim p = NewPlanParties()
         Dim name = "Wz" & Date.Now.Ticks
         Dim messages As New List(Of String)
-        ' The save dialog is filled in and saved as new; any other modal box is noted and closed.
-        Dim seen As New HashSet(Of Form)
-        Using t As New Timer With {.Interval = 300}
-            AddHandler t.Tick, Sub()
-                                   For Each d As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                       If Not d.Visible OrElse Not d.Modal OrElse seen.Contains(d) Then Continue For
-                                       seen.Add(d)
-                                       If TypeOf d Is frmConvertTemplates_Save Then
-                                           d.BeginInvoke(Sub()
-                                                             Find(d, "UcConvertTemplates_Edit1").m_txt_ctgl_name = name
-                                                             Click(d, "cmdSaveNew")
-                                                         End Sub)
-                                       Else
-                                           messages.Add(String.Join(" ", AllTexts(d)))
-                                           d.Close()
-                                       End If
-                                   Next
-                               End Sub
-            t.Start()
-            Using f As New frmMediaPlanImportFromExcel()
-                f.Show()
-                Dim uc = CType(Find(f, "UcMediaPlanImportFromExcel1"), ucMediaPlanImportFromExcel)
-                Find(uc, "chkTemplateL").Checked = True
-                Find(uc, "txtMediaPlanRange").Text = "2;1;9;6"
-                Click(f, "cmdSaveTemplate")
-            End Using
-        End Using
+        Dim saves = 0
+        Dim ids As Long() = Nothing
+        Answering(Of frmConvertTemplates_Save)(
+            Sub()
+                Using f As New frmMediaPlanImportFromExcel()
+                    f.Show()
+                    Dim uc = CType(Find(f, "UcMediaPlanImportFromExcel1"), ucMediaPlanImportFromExcel)
+                    Dim vg = CType(Find(uc, "VGridControl1"), DevExpress.XtraVerticalGrid.VGridControl)
+                    Dim map = Sub(field As String, v As Object) vg.SetCellValue(vg.Rows.SelectMany(Function(r) r.ChildRows.Prepend(r)).First(Function(r) r.Properties.FieldName = field), 0, v)
+                    Find(uc, "chkTemplateG").Checked = True
+                    Find(uc, "txtFile").Text = Sheet({"From", "To", "Show", "Day 1"}, {"07:00", "07:30", "Morning", "C"})
+                    For Each kv In {("StartTime", 1), ("EndTime", 2), ("Date1st", 4)}
+                        map(kv.Item1, kv.Item2)
+                    Next
+                    Find(uc, "txtMediaPlanRange").Text = "2;1;2;4"
+                    Assert.True(Find(uc, "cmdSaveTemplate").Enabled)
+                    Click(f, "cmdSaveTemplate")
+                    map("Program", 3)
+                    Click(f, "cmdSaveTemplate")
+                    Find(uc, "txtFile").Text = Sheet({"From", "To", "Show", "Day 1"}, {"19:00", "19:30", "Evening", "2*D"})
+                    Click(f, "lbl_clear")
+                    Assert.True(Find(uc, "cmdGetTemplate").Enabled)
+                    Click(f, "cmdGetTemplate")
+                    Find(uc, "UcSelectAdvertiser").EditValue = p(0)
+                    Find(uc, "UcSelectCampaign").EditValue = p(1)
+                    Find(uc, "UcSelectChannel").EditValue = p(2)
+                    Dim wiz = CType(Find(uc, "WizardControl1"), DevExpress.XtraWizard.WizardControl)
+                    wiz.PerformNext()
+                    wiz.PerformNext()
+                    wiz.PerformFinish()
+                    ids = uc.ImportedIds
+                End Using
+            End Sub, messages,
+            Sub(d)
+                Find(d, "UcConvertTemplates_Edit1").m_txt_ctgl_name = name
+                saves += 1
+                Click(d, If(saves = 1, "cmdSaveNew", "cmdOverwrite"))
+            End Sub, yes:=True)
         Assert.Contains(messages, Function(m) m.Contains("Template added!"))
-        Assert.Equal("id=0|Range=2;1;9;6|StartEndTimeCols=0|ProgDuration=59|DateFormat=0|DateSeparator=/|TimeFormat=0",
-                     CStr(Exec("SELECT ctgl_settings FROM ConvertTemplatesSettings WHERE ctgl_name = @p0 AND ctgl_type = 1 AND ctgl_created_u_id = @p1", name, u.u_ID)))
+        Assert.Contains(messages, Function(m) m.Contains("Template Overwritten!"))
+        Assert.Contains("Program=3", CStr(Exec("SELECT ctgl_settings FROM ConvertTemplatesSettings WHERE ctgl_name = @p0 AND ctgl_type = 0 AND ctgl_created_u_id = @p1", name, u.u_ID)))
+        Assert.Equal("D 19 Evening,D 19 Evening", Items(ids(1), "mp_spotcode || ' ' || CAST(mp_starttime AS INTEGER) || ' ' || mp_program"))
     End Sub
 End Class
