@@ -164,22 +164,30 @@ Namespace DevExpress.XtraVerticalGrid
                 For Each r In Rows
                     AddShown(r)
                 Next
-                mButtonCols = 0
+                ' One button column per editor button, as wide as its widest text.
+                Dim buttonWidths As New List(Of Integer)
                 For Each r In mShown.OfType(Of EditorRow)()
                     Dim be = TryCast(r.Properties.RowEdit, RepositoryItemButtonEdit)
                     If be IsNot Nothing AndAlso Not TypeOf be Is RepositoryItemComboBox AndAlso Not TypeOf be Is RepositoryItemImageComboBox Then
-                        mButtonCols = Math.Max(mButtonCols, be.Buttons.Count)
+                        For b As Integer = 0 To be.Buttons.Count - 1
+                            Dim w = Math.Max(28, TextRenderer.MeasureText(ButtonText(be.Buttons(b)).Trim, mGrid.Font, Size.Empty, TextFormatFlags.NoPadding).Width + 10)
+                            If b < buttonWidths.Count Then buttonWidths(b) = Math.Max(buttonWidths(b), w) Else buttonWidths.Add(w)
+                        Next
                     End If
                 Next
+                mButtonCols = buttonWidths.Count
                 mGrid.Rows.Clear()
                 mGrid.Columns.Clear()
-                mGrid.Columns.Add(New DataGridViewTextBoxColumn With {.Width = RowHeaderWidth, .ReadOnly = True, .SortMode = DataGridViewColumnSortMode.NotSortable})
+                ' Caption and records share the width the buttons leave, in the ratio of RowHeaderWidth to
+                ' RecordWidth, so the buttons stay in the panel as they do inside a record's cell (a
+                ' DataGridView under Mono scrolls by whole columns and cannot scroll past a wide column).
+                mGrid.Columns.Add(New DataGridViewTextBoxColumn With {.Width = RowHeaderWidth, .MinimumWidth = Math.Min(RowHeaderWidth, 80), .FillWeight = Math.Max(1, RowHeaderWidth), .AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill, .ReadOnly = True, .SortMode = DataGridViewColumnSortMode.NotSortable})
                 Dim nRec = Math.Max(1, RecordCount)
                 For i As Integer = 0 To nRec - 1
-                    mGrid.Columns.Add(New DataGridViewTextBoxColumn With {.Width = RecordWidth, .SortMode = DataGridViewColumnSortMode.NotSortable})
+                    mGrid.Columns.Add(New DataGridViewTextBoxColumn With {.Width = RecordWidth, .MinimumWidth = Math.Min(RecordWidth, 60), .FillWeight = Math.Max(1, RecordWidth), .AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill, .SortMode = DataGridViewColumnSortMode.NotSortable})
                 Next
-                For i As Integer = 0 To mButtonCols - 1
-                    mGrid.Columns.Add(New DataGridViewTextBoxColumn With {.Width = 28, .ReadOnly = True, .SortMode = DataGridViewColumnSortMode.NotSortable})
+                For Each w In buttonWidths
+                    mGrid.Columns.Add(New DataGridViewTextBoxColumn With {.Width = w, .ReadOnly = True, .SortMode = DataGridViewColumnSortMode.NotSortable})
                 Next
                 For Each r In mShown
                     ' The row's cells: caption, one per record (a drop-down for combo rows), one per editor button.
