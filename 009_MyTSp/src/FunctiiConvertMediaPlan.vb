@@ -89,9 +89,10 @@ Public Module FunctiiConvertMediaPlan
         Return DBConnectorMsSQL.FunctiiGen.ParseDate02(mValue, DateFormat, DateSeparator)
     End Function
 
-    ''' <summary>A day column name ("M/d/yyyy", as the readers build them) back to its date.</summary>
-    Public Function ParseDate01(ByVal mValue As String) As DateTime
-        Return DateTime.ParseExact(mValue.Trim, {"M/d/yyyy", "MM/dd/yyyy"}, Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.None)
+    ''' <summary>A day column name ("M/d/yyyy", as the readers build them) back to its date; DBNull when empty (a row flagged for its date).</summary>
+    Public Function ParseDate01(ByVal mValue As Object) As Object
+        If IsDBNullOrNothingOrEmpty(mValue) Then Return DBNull.Value
+        Return DateTime.ParseExact(mValue.ToString.Trim, {"M/d/yyyy", "MM/dd/yyyy"}, Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.None)
     End Function
 
     ''' <summary>

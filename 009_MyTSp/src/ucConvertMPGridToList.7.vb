@@ -63,12 +63,13 @@ Partial Public Class ucConvertMPGridToList
             End If
         Next
         Dim ex = SpreadsheetControlTemplateExample.ActiveWorksheet
-        Dim sample As String()() = If(ctgl_type = 0,
-            {New String() {"20:00", "20:30", "News"}, New String() {"21:00", "22:00", "Movie"}},
-            {New String() {Today.ToString("dd.MM.yyyy"), "20:00", "30", "20:30", "A", "Spot A", "News"}, New String() {Today.AddDays(1).ToString("dd.MM.yyyy"), "21:00", "20", "22:00", "B", "Spot B", "Movie"}})
+        ' A list's dates are date cells, as header mode reads them (and as the grid's day columns are).
+        Dim sample As Object()() = If(ctgl_type = 0,
+            {New Object() {"20:00", "20:30", "News"}, New Object() {"21:00", "22:00", "Movie"}},
+            {New Object() {Today, "20:00", "30", "20:30", "A", "Spot A", "News"}, New Object() {Today.AddDays(1), "21:00", "20", "22:00", "B", "Spot B", "Movie"}})
         For r = 0 To sample.Length - 1
             For c = 0 To sample(r).Length - 1
-                If c < fields.Count AndAlso sample(r)(c) <> "" Then ex.Cells(r + 1, c).Value = sample(r)(c)
+                If c < fields.Count Then ex.Cells(r + 1, c).Value = CellValue.FromObject(sample(r)(c))
             Next
         Next
         If ctgl_type = 0 Then
@@ -142,7 +143,8 @@ Partial Public Class ucConvertMPGridToList
         GridControl_GetData_MediaPlan.DataSource = mDTmp
         GridControl_GetData_Spots.DataSource = mDTspots
         Settings_Save()
-        If res.HasError Then
+        ' Rows read with issues go on to the list, flagged under the red banner; a file that gave no rows stays.
+        If res.HasError AndAlso mDTmp.Rows.Count = 0 Then
             MyMsgBox(res.Message.Replace(" | ", vbCrLf).Replace("<b>", "").Replace("</b>", ""), MsgBoxStyle.Exclamation)
             e.Cancel = True
         End If

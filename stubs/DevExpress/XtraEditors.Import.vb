@@ -135,7 +135,7 @@ Namespace DevExpress.XtraEditors
         Friend Sub New(ByVal owner As HtmlContentControl)
             mOwner = owner
         End Sub
-        ''' <summary>The HTML shown; line breaks and block ends become new lines, other tags are dropped.</summary>
+        ''' <summary>The HTML shown; line breaks and block ends become new lines, other tags are dropped; a text color the HTML sets (a red banner) colors the text.</summary>
         Public Property Template As String
             Get
                 Return mTemplate
@@ -144,6 +144,8 @@ Namespace DevExpress.XtraEditors
                 mTemplate = If(value, "")
                 Dim t = System.Text.RegularExpressions.Regex.Replace(mTemplate, "<br\s*/?>|</div>|</p>", vbCrLf, System.Text.RegularExpressions.RegexOptions.IgnoreCase)
                 mOwner.Text = System.Net.WebUtility.HtmlDecode(System.Text.RegularExpressions.Regex.Replace(t, "<[^>]+>", ""))
+                Dim c = System.Text.RegularExpressions.Regex.Match(mTemplate, "color:\s*(#[0-9A-Fa-f]{3,6})")
+                mOwner.ForeColor = If(c.Success, ColorTranslator.FromHtml(c.Groups(1).Value), SystemColors.WindowText)
             End Set
         End Property
         Public Property Styles As String = ""

@@ -51,8 +51,14 @@ Namespace DevExpress.XtraSpreadsheet
             End Get
             Set(value As Integer)
                 mZoom = Math.Max(10, value)
-                mGrid.Font = New Font(mBaseFont.FontFamily, Math.Max(1.0F, mBaseFont.Size * mZoom / 100.0F))
-                mGrid.RowTemplate.Height = Math.Max(4, CInt(22 * mZoom / 100.0))
+                ' The cells' styles: Mono's DataGridView does not pass its Font on to them; a row lower than the
+                ' font's height and the cell's padding (5) shows no text under Mono.
+                mGrid.DefaultCellStyle.Font = New Font(mBaseFont.FontFamily, Math.Max(1.0F, mBaseFont.Size * mZoom / 100.0F))
+                mGrid.RowHeadersDefaultCellStyle.Font = mGrid.DefaultCellStyle.Font
+                mGrid.RowTemplate.Height = Math.Max(mGrid.DefaultCellStyle.Font.Height + 5, CInt(22 * mZoom / 100.0))
+                For Each c As DataGridViewColumn In mGrid.Columns
+                    c.Width = CInt(80 * mZoom / 100.0)
+                Next
                 ShowSheet()
             End Set
         End Property
@@ -115,7 +121,7 @@ Namespace DevExpress.XtraSpreadsheet
             If mGrid.ColumnCount <> nCols Then
                 mGrid.Columns.Clear()
                 For c As Integer = 0 To nCols - 1
-                    mGrid.Columns.Add(New DataGridViewTextBoxColumn With {.HeaderText = Worksheet.ColumnName(c), .Width = 80, .SortMode = DataGridViewColumnSortMode.NotSortable})
+                    mGrid.Columns.Add(New DataGridViewTextBoxColumn With {.HeaderText = Worksheet.ColumnName(c), .Width = CInt(80 * mZoom / 100.0), .SortMode = DataGridViewColumnSortMode.NotSortable})
                 Next
             End If
             mGrid.RowCount = nRows

@@ -25,6 +25,11 @@ Partial Public Class StartTests
         RunAlone(NameOf(ConvertListTextTimes))
     End Sub
 
+    <Fact>
+    Public Sub The_list_example_converts_by_its_header_row_and_a_row_with_an_unreadable_date_shows_flagged()
+        RunAlone(NameOf(ConvertListExample))
+    End Sub
+
     ''' <summary>rows written from A1 to a temp .xlsx.</summary>
     Private Shared Function Sheet(ParamArray rows()() As Object) As String
         Dim wb As New Workbook
@@ -107,6 +112,29 @@ Partial Public Class StartTests
                                     End Sub, New List(Of String), 1)
         Assert.Equal("20:00,21:00", Column(uc, "GridControl_GetData_MediaPlanList", "starttime"))
         Assert.Equal("20:30,22:00", Column(uc, "GridControl_GetData_MediaPlanList", "endtime"))
+    End Sub
+
+    ''' <summary>
+    ''' The list layout's own example, saved as its "Save example" does with a third row whose date
+    ''' is text (header mode reads date cells only), read by its header row: the third row is listed
+    ''' without a date, flagged, under the red banner.
+    ''' </summary>
+    Public Sub ConvertListExample()
+        LogInNewUser()
+        Dim file = Path.Combine(Path.GetTempPath(), String.Format("example_{0}.xlsx", Date.Now.Ticks))
+        Dim uc = RunConverter(file, Sub(c)
+                                        Dim ex = CType(Find(c, "SpreadsheetControlTemplateExample"), DevExpress.XtraSpreadsheet.SpreadsheetControl)
+                                        For Each kv In {(0, "17.12.2025"), (1, "22:00"), (2, "30"), (3, "22:30"), (4, "A"), (5, "Spot A"), (6, "Late")}
+                                            ex.ActiveWorksheet.Cells(3, kv.Item1).Value = kv.Item2
+                                        Next
+                                        ex.SaveDocument(file)
+                                        Find(c, "txtFile").Text = file & " " ' the file exists now: load it
+                                    End Sub, New List(Of String), 1)
+        Dim days = Today.ToString("MM-dd") & "," & Today.AddDays(1).ToString("MM-dd") & ","
+        Assert.Equal(days, Column(uc, "GridControl_GetData_MediaPlanList", "date"))
+        Assert.Equal("20:00,21:00,22:00", Column(uc, "GridControl_GetData_MediaPlanList", "starttime"))
+        Assert.Equal(",,'date1st' - wrong format; ", Column(uc, "GridControl_GetData_MediaPlan", "issues"))
+        Assert.Contains("There are errors in file's fields!", CType(Find(uc, "htmlGetDataMessage"), DevExpress.XtraEditors.HtmlContentControl).HtmlTemplate.Template)
     End Sub
 
     ''' <summary>
