@@ -187,12 +187,21 @@ Namespace DevExpress.XtraBars
         Private mChecked As Boolean
         Public Event CheckedChanged As ItemClickEventHandler
 
+        ''' <summary>The bar manager whose Items hold this item (its EndInit sets it).</summary>
+        Friend Property Manager As BarManager
+
+        ''' <summary>Checking an item of a group (GroupIndex not 0) unchecks the other items of its group.</summary>
         Public Property Checked As Boolean
             Get
                 Return mChecked
             End Get
             Set(value As Boolean)
                 If mChecked = value Then Return
+                If value AndAlso GroupIndex <> 0 AndAlso Manager IsNot Nothing Then
+                    For Each other In Manager.Items.OfType(Of BarCheckItem)().Where(Function(x) x IsNot Me AndAlso x.GroupIndex = GroupIndex)
+                        other.Checked = False
+                    Next
+                End If
                 mChecked = value
                 For Each t In Shown.OfType(Of ToolStripButton)()
                     t.Checked = value
@@ -201,10 +210,17 @@ Namespace DevExpress.XtraBars
             End Set
         End Property
 
+        ''' <summary>A click toggles the item; a checked item of a group stays checked until another of its group is clicked.</summary>
         Protected Overrides Sub OnClick()
-            Checked = Not Checked
+            If Not (Checked AndAlso GroupIndex <> 0) Then Checked = Not Checked
             MyBase.OnClick()
         End Sub
+
+        Friend Overrides Function CreateToolStripItem() As ToolStripItem
+            Dim b = CType(MyBase.CreateToolStripItem(), ToolStripButton)
+            b.Checked = mChecked
+            Return b
+        End Function
     End Class
 
     Public Enum BarLinkUserDefines
@@ -290,6 +306,9 @@ Namespace DevExpress.XtraBars
         End Sub
 
         Public Sub EndInit() Implements System.ComponentModel.ISupportInitialize.EndInit
+            For Each c In Items.OfType(Of BarCheckItem)()
+                c.Manager = Me
+            Next
             For Each b In Bars.Where(Function(x) x.Visible)
                 Dim dock = DockControls.FirstOrDefault(Function(d) d.Dock.ToString = b.DockStyle.ToString)
                 If dock Is Nothing Then Continue For

@@ -35,9 +35,10 @@ Namespace DevExpress.XtraTreeList
 
     ''' <summary>
     ''' The tree list: its nodes come from DataSource (a DataTable or DataView: KeyFieldName and
-    ''' ParentFieldName make the tree) or from AppendNode. A node shows its visible columns' values;
-    ''' its context menu offers the buttons of the columns whose ColumnEdit is a button editor, and a
-    ''' click raises that editor's ButtonClick with the node focused.
+    ''' ParentFieldName make the tree) or from AppendNode. A node shows its visible columns' values (an
+    ''' image combo's item text); its context menu offers the buttons of the columns visible
+    ''' when it opens whose ColumnEdit is a plain button editor, and a click raises that editor's
+    ''' ButtonClick with the node focused.
     ''' </summary>
     Public Class TreeList
         Inherits TreeView
@@ -84,8 +85,9 @@ Namespace DevExpress.XtraTreeList
             End Set
         End Property
 
-        ''' <summary>Remakes the nodes from the DataSource rows (in the view's order).</summary>
+        ''' <summary>Remakes the nodes from the DataSource rows (in the view's order); a node whose key was expanded stays so.</summary>
         Public Sub RefreshDataSource()
+            Dim expanded As New HashSet(Of String)(AllNodes(Nodes).Where(Function(n) n.IsExpanded).Select(Function(n) n.Name))
             Dim rows As IEnumerable(Of DataRow) = Nothing
             If TypeOf mDataSource Is DataView Then rows = CType(mDataSource, DataView).Cast(Of DataRowView).Select(Function(r) r.Row).ToList()
             If TypeOf mDataSource Is DataTable Then rows = CType(mDataSource, DataTable).Rows.Cast(Of DataRow).ToList()
@@ -97,7 +99,7 @@ Namespace DevExpress.XtraTreeList
                 For Each r In rows
                     Dim n As New TreeListNode With {.Row = r}
                     made.Add(n)
-                    If r.Table.Columns.Contains(KeyFieldName) Then byKey(Convert.ToString(r(KeyFieldName))) = n
+                    If r.Table.Columns.Contains(KeyFieldName) Then n.Name = Convert.ToString(r(KeyFieldName)) : byKey(n.Name) = n
                 Next
                 For Each n In made
                     Dim parentKey = If(n.Row.Table.Columns.Contains(ParentFieldName), Convert.ToString(n.Row(ParentFieldName)), "")
@@ -105,6 +107,7 @@ Namespace DevExpress.XtraTreeList
                     If parentKey <> "" AndAlso byKey.TryGetValue(parentKey, p) AndAlso p IsNot n Then p.Nodes.Add(n) Else Nodes.Add(n)
                     ShowNode(n)
                 Next
+                made.Where(Function(n) n.Name <> "" AndAlso expanded.Contains(n.Name)).ToList().ForEach(Sub(n) n.Expand())
             End If
             EndUpdate()
         End Sub
@@ -139,18 +142,36 @@ Namespace DevExpress.XtraTreeList
             Return c.OfType(Of TreeListNode).SelectMany(Function(n) {n}.Concat(AllNodes(n.Nodes)))
         End Function
 
-        ''' <summary>Shows the node's visible columns' values (button columns left out).</summary>
+        ''' <summary>Shows the node's visible columns' values (button columns left out); its menu is made when it opens.</summary>
         Public Sub RefreshNode(ByVal n As TreeListNode)
             ShowNode(n)
         End Sub
 
         Private Sub ShowNode(ByVal n As TreeListNode)
-            Dim cols = Columns.Where(Function(c) c.Visible AndAlso Not TypeOf c.ColumnEdit Is DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit).OrderBy(Function(c) c.VisibleIndex)
-            n.Text = String.Join("  |  ", cols.Select(Function(c) Convert.ToString(n.Item(c.FieldName))).Where(Function(t) t <> ""))
-            Dim buttons = Columns.Where(Function(c) c.Visible AndAlso TypeOf c.ColumnEdit Is DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit).ToList()
-            If buttons.Count = 0 Then Return
-            Dim menu As New ContextMenuStrip
-            For Each c In buttons
+            Dim cols = Columns.Where(Function(c) c.Visible AndAlso Not IsButton(c)).OrderBy(Function(c) c.VisibleIndex)
+            n.Text = String.Join("  |  ", cols.Select(Function(c) DisplayText(c, n.Item(c.FieldName))).Where(Function(t) t <> ""))
+            If n.ContextMenuStrip Is Nothing AndAlso Columns.Any(AddressOf IsButton) Then
+                n.ContextMenuStrip = New ContextMenuStrip
+                AddHandler n.ContextMenuStrip.Opening, Sub(s, e) e.Cancel = Not FillMenu(n)
+            End If
+        End Sub
+
+        Private Shared Function IsButton(ByVal c As DevExpress.XtraTreeList.Columns.TreeListColumn) As Boolean
+            Return c.ColumnEdit IsNot Nothing AndAlso c.ColumnEdit.GetType() Is GetType(DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit)
+        End Function
+
+        ''' <summary>The text of a value: an image combo's item description where it lists the value.</summary>
+        Private Shared Function DisplayText(ByVal c As DevExpress.XtraTreeList.Columns.TreeListColumn, ByVal value As Object) As String
+            Dim icb = TryCast(c.ColumnEdit, DevExpress.XtraEditors.Repository.RepositoryItemImageComboBox)
+            Dim item = If(icb Is Nothing, Nothing, icb.Items.FirstOrDefault(Function(i) Convert.ToString(i.Value) = Convert.ToString(value)))
+            Return If(item Is Nothing, Convert.ToString(value), item.Description)
+        End Function
+
+        ''' <summary>Fills a node's menu with the buttons of the columns visible now; False when there are none.</summary>
+        Private Function FillMenu(ByVal n As TreeListNode) As Boolean
+            Dim menu = n.ContextMenuStrip
+            menu.Items.Clear()
+            For Each c In Columns.Where(Function(x) x.Visible AndAlso IsButton(x))
                 Dim edit = CType(c.ColumnEdit, DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit)
                 Dim b = If(edit.Buttons.Count > 0, edit.Buttons(0), New DevExpress.XtraEditors.Controls.EditorButton)
                 Dim caption = If(c.Caption <> "", c.Caption, If(b.Caption <> "", b.Caption, c.FieldName))
@@ -159,8 +180,8 @@ Namespace DevExpress.XtraTreeList
                                                      edit.RaiseButtonClick(New DevExpress.XtraEditors.Controls.ButtonPressedEventArgs(b))
                                                  End Sub)
             Next
-            n.ContextMenuStrip = menu
-        End Sub
+            Return menu.Items.Count > 0
+        End Function
 
         Public Sub BestFitColumns()
         End Sub

@@ -230,7 +230,8 @@ Public Module RoutesPush
         Return DataSetReply(Query(r.Db, sql & " ORDER BY so_dpp_hmin, inv_id", "@ch", If(ch <> 0, CObj(ch), r.Value("ChID")), "@d1", r.Int("DateStart"), "@d2", r.Int("DateEnd")))
     End Function
 
-    ''' <summary>Inserts a program's inventory or updates the one with its dpp_ID (a row marked deleted comes back). Returns the rows written.</summary>
+    ''' <summary>Inserts a program's inventory or updates the one with its dpp_ID (a row marked deleted comes back); its premium
+    ''' flag is stored 0/1 (003 sends the station's bit as -1). Returns the rows written.</summary>
     Private Function SaveInventory(r As ApiRequest, p As JObject) As Integer
         Dim n = Exec(r.Db, "INSERT INTO tblScheduleInventory (what, so_ch_id, so_date, so_cy_id, so_dpp_ID, so_dpp_prog, so_dpphmin, so_dpphmax, so_dpp_hmin, so_delta, so_Timeband, so_status, dpp_ispremium, cm_splg) " &
                      "VALUES ('P', @ch, @date, @cy, @dpp, @prog, @hmin, @hmax, @hminf, @delta, @tb, 0, @prem, @splg) ON CONFLICT (so_dpp_ID) WHERE what = 'P' DO UPDATE SET " &
@@ -239,7 +240,7 @@ Public Module RoutesPush
                      "dpp_ispremium = excluded.dpp_ispremium, cm_splg = excluded.cm_splg",
                      "@ch", CInt(p("ch_MyTSp_link_id")), "@date", CDate(p("dpp_date")).Date.Ticks, "@cy", CInt(p("cy_MyTSp_link_id")), "@dpp", CStr(p("dpp_ID")),
                      "@prog", If(CStr(p("dpp_prog")), ""), "@hmin", If(CStr(p("dpphmin")), ""), "@hmax", If(CStr(p("dpphmax")), ""), "@hminf", CLng(p("dpp_hmin")),
-                     "@delta", CInt(p("delta")), "@tb", If(CStr(p("Timeband")), ""), "@prem", CInt(p("dpp_ispremium")), "@splg", CInt(p("cm_splg")))
+                     "@delta", CInt(p("delta")), "@tb", If(CStr(p("Timeband")), ""), "@prem", If(CInt(p("dpp_ispremium")) <> 0, 1, 0), "@splg", CInt(p("cm_splg")))
         Exec(r.Db, "UPDATE tblScheduleInventory SET so_id = inv_id WHERE what = 'P' AND so_dpp_ID = @dpp", "@dpp", CStr(p("dpp_ID")))
         Return n
     End Function
