@@ -33,6 +33,8 @@ Public Class frmSession
             ("&Lock record...", AddressOf LockRecord),
             ("&Unlock record...", AddressOf UnlockRecord),
             ("Send &message...", Sub() Log("Message sent: " & mUser.SendMessageToUser(New String() {}, New String() {}, New String() {}, mUser.ULogginName, mUser.UserCookie, mUser.u_ID.ToString()))),
+            ("Send &quick message...", Sub() SendToSession("quickmessage")),
+            ("Send &alert...", Sub() SendToSession("alert")),
             ("Save application &version...", AddressOf SaveVersion),
             ("Report version &online...", AddressOf ReportVersion)}
         For Each it In items
@@ -117,6 +119,25 @@ Public Class frmSession
         If String.IsNullOrEmpty(id) Then Return
         Dim r = mUser.UnLockRecord(id)
         Log($"Unlock {id}: {If(r = 0, "unlocked", CType(r, MyTSpLibP.CUser.enumLock).ToString())}")
+    End Sub
+
+    ''' <summary>A quick message or alert (frmMesaj) to the newest other session of a login that is in (sys_Cookies, ck_out empty).</summary>
+    Private Sub SendToSession(ByVal kind As String)
+        Dim login = Ask("To the session of login", mUser.ULogginName)
+        If String.IsNullOrEmpty(login) Then Return
+        Dim cookie As String = Nothing
+        Using cmd As New SqlCommand("SELECT TOP 1 ck_login, ck_cookie FROM sys_Cookies WHERE ck_login = @login AND ck_out IS NULL AND ck_cookie <> @own ORDER BY ck_in DESC", mUser.Conn)
+            cmd.Parameters.AddWithValue("@login", login)
+            cmd.Parameters.AddWithValue("@own", mUser.UserCookie)
+            Using r = cmd.ExecuteReader()
+                If r.Read() Then login = r.GetString(0) : cookie = r.GetString(1)
+            End Using
+        End Using
+        If cookie Is Nothing Then
+            Log($"No session of {login} is in")
+            Return
+        End If
+        Log($"{kind} to {login} (session {cookie}) sent: " & mUser.SendMessageToUser({login}, {cookie}, {""}, mUser.ULogginName, mUser.UserCookie, mUser.u_ID.ToString(), kind))
     End Sub
 
     Private Sub SaveVersion()

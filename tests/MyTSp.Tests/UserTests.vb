@@ -37,6 +37,20 @@ Partial Public Class StartTests
         LogInNewUser(2)
         Dim login As String = String.Format("added{0}@company.example", Date.Now.Ticks)
         Dim messages As New List(Of String)
+        AddUserInEditor(login, messages)
+        Assert.Empty(messages)
+        Dim u As MyTSpLibP.CUser = MainModule.NewSession(Cs)
+        Dim hash As New Simple3Des.Hash(Simple3Des.Hash.Provider.SHA512) ' LoggInUser takes the password as frmLogin hands it on
+        hash.Calculate(New Simple3Des.Data("Added#Pass2024"))
+        Dim ok As Boolean
+        Answering(Of frmMain)(Sub() ok = u.LoggInUser(login, hash.Value.Hex), messages, Nothing)
+        Assert.Empty(messages)
+        Assert.True(ok)
+        Assert.Equal(4, u.u_role_id)
+    End Sub
+
+    ''' <summary>Adds an active user of company 1 (password Added#Pass2024) through the main form's Accounts > New user.</summary>
+    Private Shared Sub AddUserInEditor(ByVal login As String, ByVal messages As List(Of String))
         Using main As New frmMain()
             main.Show()
             Dim mnu = main.MainMenuStrip.Items.OfType(Of ToolStripMenuItem).Single(Function(m) m.Text = "&Accounts")
@@ -51,15 +65,6 @@ Partial Public Class StartTests
             Answering(Of frmMain)(Sub() Click(f, "cmdSave"), messages, Nothing)
             Assert.True(f.IsDisposed)
         End Using
-        Assert.Empty(messages)
-        Dim u As MyTSpLibP.CUser = MainModule.NewSession(Cs)
-        Dim hash As New Simple3Des.Hash(Simple3Des.Hash.Provider.SHA512) ' LoggInUser takes the password as frmLogin hands it on
-        hash.Calculate(New Simple3Des.Data("Added#Pass2024"))
-        Dim ok As Boolean
-        Answering(Of frmMain)(Sub() ok = u.LoggInUser(login, hash.Value.Hex), messages, Nothing)
-        Assert.Empty(messages)
-        Assert.True(ok)
-        Assert.Equal(4, u.u_role_id)
     End Sub
 
     Public Sub SetStatusRoleFails()

@@ -44,3 +44,12 @@ CREATE TABLE sys_PasswordPolicy (
     pp_changedays int, pp_nrhist int, pp_sirNot varchar(50), pp_locktimes int
 );
 CREATE TABLE sys_PasswordResetCodes (u_login varchar(128), pr_code varchar(50), pr_expire datetime);
+-- 010's frmMesaj picks message recipients from sys_dbUsers (the sibling programs' users): each MyTSp user is
+-- listed there too, by login (id mytsp-<u_id>, apart from the sibling programs' ids), as a non-user of the
+-- sibling programs (dbu_isuser 0), so a message reaches their MyTSp sessions.
+CREATE TRIGGER trg_sys_Users_dbUsers_Insert AFTER INSERT ON sys_Users BEGIN
+    INSERT OR IGNORE INTO sys_dbUsers (dbu_ID, dbu_nume, dbu_functie, dbu_isuser) VALUES ('mytsp-' || NEW.u_id, NEW.u_login, 'MyTSp user', 0);
+END;
+CREATE TRIGGER trg_sys_Users_dbUsers_Login AFTER UPDATE OF u_login ON sys_Users BEGIN
+    UPDATE OR IGNORE sys_dbUsers SET dbu_nume = NEW.u_login WHERE dbu_ID = 'mytsp-' || NEW.u_id;
+END;
