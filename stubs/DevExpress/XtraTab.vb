@@ -62,23 +62,36 @@ Namespace DevExpress.XtraTab
         End Property
 
         ' Header buttons: shown in a strip over the tab control's top right corner; a click raises
-        ' CustomHeaderButtonClick.
+        ' CustomHeaderButtonClick. The strip follows the buttons' list and captions (the designer adds
+        ' the buttons after the tab control's parent).
         Public Event CustomHeaderButtonClick As DevExpress.XtraTab.ViewInfo.CustomHeaderButtonEventHandler
-        Public ReadOnly Property CustomHeaderButtons As New List(Of DevExpress.XtraTab.Buttons.CustomHeaderButton)
+        Public ReadOnly Property CustomHeaderButtons As New DevExpress.XtraEditors.Controls.EditorButtonCollection
         Private mHeader As FlowLayoutPanel
+
+        Public Sub New()
+            AddHandler CustomHeaderButtons.CollectionChanged, Sub() ShowHeader()
+        End Sub
 
         Protected Overrides Sub OnParentChanged(ByVal e As EventArgs)
             MyBase.OnParentChanged(e)
+            ShowHeader()
+        End Sub
+
+        Private Sub ShowHeader()
             If CustomHeaderButtons.Count = 0 OrElse Parent Is Nothing Then Return
-            If mHeader Is Nothing Then
-                mHeader = New FlowLayoutPanel With {.AutoSize = True, .FlowDirection = FlowDirection.RightToLeft, .Anchor = AnchorStyles.Top Or AnchorStyles.Right}
-                For Each b In CustomHeaderButtons
-                    Dim btn As New Button With {.Text = b.Caption.Trim(), .AutoSize = True, .Visible = b.Visible, .Enabled = b.Enabled}
-                    Dim hb = b
-                    AddHandler btn.Click, Sub() RaiseEvent CustomHeaderButtonClick(Me, New DevExpress.XtraTab.ViewInfo.CustomHeaderButtonEventArgs(hb))
-                    mHeader.Controls.Add(btn)
-                Next
-            End If
+            If mHeader Is Nothing Then mHeader = New FlowLayoutPanel With {.AutoSize = True, .FlowDirection = FlowDirection.RightToLeft, .Anchor = AnchorStyles.Top Or AnchorStyles.Right, .AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink, .Padding = System.Windows.Forms.Padding.Empty}
+            For i As Integer = 0 To CustomHeaderButtons.Count - 1
+                Dim hb = DirectCast(CustomHeaderButtons(i), DevExpress.XtraTab.Buttons.CustomHeaderButton)
+                If i = mHeader.Controls.Count Then
+                    Dim added As New Button With {.AutoSize = True, .Margin = New System.Windows.Forms.Padding(2, 0, 0, 0)}
+                    AddHandler added.Click, Sub() RaiseEvent CustomHeaderButtonClick(Me, New DevExpress.XtraTab.ViewInfo.CustomHeaderButtonEventArgs(hb))
+                    mHeader.Controls.Add(added)
+                End If
+                Dim btn = mHeader.Controls(i)
+                btn.Text = hb.Caption.Trim()
+                btn.Visible = hb.Visible
+                btn.Enabled = hb.Enabled
+            Next
             Parent.Controls.Add(mHeader)
             PlaceHeader()
         End Sub

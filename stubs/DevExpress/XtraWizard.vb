@@ -137,9 +137,13 @@ Namespace DevExpress.XtraWizard
             AddHandler mCancel.Click, Sub() PerformCancel()
         End Sub
 
+        ' While the designer sets the pages up, the page area does not lay them out: a page keeps the
+        ' size the designer gives it, which its anchored controls measure from (Mono measures at once).
         Public Sub BeginInit() Implements System.ComponentModel.ISupportInitialize.BeginInit
+            mBody.SuspendLayout()
         End Sub
         Public Sub EndInit() Implements System.ComponentModel.ISupportInitialize.EndInit
+            mBody.ResumeLayout(False)
         End Sub
 
         ''' <summary>A page added to the wizard (through Controls or Pages) sits in the page area.</summary>
