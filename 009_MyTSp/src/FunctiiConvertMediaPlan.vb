@@ -89,10 +89,15 @@ Public Module FunctiiConvertMediaPlan
         Return DBConnectorMsSQL.FunctiiGen.ParseDate02(mValue, DateFormat, DateSeparator)
     End Function
 
-    ''' <summary>A day column name ("M/d/yyyy", as the readers build them) back to its date; DBNull when empty (a row flagged for its date).</summary>
+    ''' <summary>
+    ''' A day column name ("M/d/yyyy", as the readers build them), or a Date the list reader put into its
+    ''' text column (the culture's date and time), back to its date; DBNull when empty (a row flagged for its date).
+    ''' </summary>
     Public Function ParseDate01(ByVal mValue As Object) As Object
         If IsDBNullOrNothingOrEmpty(mValue) Then Return DBNull.Value
-        Return DateTime.ParseExact(mValue.ToString.Trim, {"M/d/yyyy", "MM/dd/yyyy"}, Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.None)
+        Dim d As Date
+        If DateTime.TryParseExact(mValue.ToString.Trim, {"M/d/yyyy", "MM/dd/yyyy"}, Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.None, d) Then Return d
+        Return DateTime.Parse(mValue.ToString.Trim, Globalization.CultureInfo.CurrentCulture).Date
     End Function
 
     ''' <summary>

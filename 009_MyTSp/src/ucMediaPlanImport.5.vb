@@ -178,7 +178,7 @@ Partial Public Class ucMediaPlanImport
                 Return False
             End If
             DBConnectorMsSQL.forMediaPlan.MediaPlan_UpdateInfo_API(api, mpi_id)
-            DBConnectorMsSQL.forMediaPlan.MediaPlan_Actions_Insert_API(api, mpi_id, mpc_id, oUser.u_ID, oUser.ULogginName, action, file, file)
+            DBConnectorMsSQL.forMediaPlan.MediaPlan_Actions_Insert_API(api, mpi_id, mpc_id, oUser.u_ID, oUser.ULogginName, action, file, txtNotes.Text)
             GridControl_ImportResults.DataSource = mDTmp
             Return True
         Catch ex As Exception

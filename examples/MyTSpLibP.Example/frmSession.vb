@@ -121,14 +121,14 @@ Public Class frmSession
         Log($"Unlock {id}: {If(r = 0, "unlocked", CType(r, MyTSpLibP.CUser.enumLock).ToString())}")
     End Sub
 
-    ''' <summary>A quick message or alert (frmMesaj) to the newest other session of a login that is in (sys_Cookies, ck_out empty).</summary>
+    ''' <summary>A quick message or alert (frmMesaj) to the newest MyTSp session of a login that is in (sys_Cookies, ck_app MyTSp, ck_out empty).</summary>
     Private Sub SendToSession(ByVal kind As String)
         Dim login = Ask("To the session of login", mUser.ULogginName)
         If String.IsNullOrEmpty(login) Then Return
         Dim cookie As String = Nothing
-        Using cmd As New SqlCommand("SELECT TOP 1 ck_login, ck_cookie FROM sys_Cookies WHERE ck_login = @login AND ck_out IS NULL AND ck_cookie <> @own ORDER BY ck_in DESC", mUser.Conn)
+        Using cmd As New SqlCommand("SELECT TOP 1 ck_login, ck_cookie FROM sys_Cookies WHERE ck_login = @login AND ck_app = @app AND ck_out IS NULL ORDER BY ck_in DESC", mUser.Conn)
+            cmd.Parameters.AddWithValue("@app", "MyTSp")
             cmd.Parameters.AddWithValue("@login", login)
-            cmd.Parameters.AddWithValue("@own", mUser.UserCookie)
             Using r = cmd.ExecuteReader()
                 If r.Read() Then login = r.GetString(0) : cookie = r.GetString(1)
             End Using

@@ -26,6 +26,11 @@ Partial Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub A_list_with_text_dates_converts_through_a_template_with_a_text_date_format()
+        RunAlone(NameOf(ConvertListTextDates))
+    End Sub
+
+    <Fact>
     Public Sub The_list_example_converts_by_its_header_row_and_a_row_with_an_unreadable_date_shows_flagged()
         RunAlone(NameOf(ConvertListExample))
     End Sub
@@ -112,6 +117,40 @@ Partial Public Class StartTests
                                     End Sub, New List(Of String), 1)
         Assert.Equal("20:00,21:00", Column(uc, "GridControl_GetData_MediaPlanList", "starttime"))
         Assert.Equal("20:30,22:00", Column(uc, "GridControl_GetData_MediaPlanList", "endtime"))
+    End Sub
+
+    ''' <summary>A list template reading dates as text "dd.MM.yyyy" (Date Format "dd/MM/yyyy (string)", separator "."), the range picked on the sheet.</summary>
+    Public Sub ConvertListTextDates()
+        Dim u = LogInNewUser()
+        Dim map = FunctiiConvertMediaPlan.Init_mDTsettings_ConvertToList()
+        For Each kv In {("Date1st", 1), ("StartTime", 2), ("Length", 3), ("Code", 4), ("DateFormat", 1), ("TimeFormat", 2)}
+            map.Rows(0)(kv.Item1) = kv.Item2
+        Next
+        map.Rows(0)("DateSeparator") = "."
+        Dim ob As New obConvertTemplates_Settings(u)
+        ob.EmptyRec()
+        ob.ctgl_name.aValue = "List" & Date.Now.Ticks
+        ob.ctgl_type.aValue = 1
+        ob.ctgl_settings.aValue = ob.ctgl_settings_get(map)
+        ob.ctgl_created_u_id.aValue = u.u_ID
+        Assert.True(ob.SaveData(True))
+
+        Dim file = Sheet({"Day", "Hour", "Sec", "Spot"},
+                         {"17.12.2026", "20:00", 30.0, "A"},
+                         {"18.12.2026", "21:00", 20.0, "B"})
+        Dim messages As New List(Of String)
+        Dim uc = RunConverter(file, Sub(c)
+                                        CType(Find(c, "chkUseTemplate"), DevExpress.XtraEditors.CheckEdit).Checked = True
+                                        Find(c, "UcSelectTemplate").EditValue = CInt(ob.ctgl_ID.aValue)
+                                        Click(c.FindForm(), "cmdGetTemplate")
+                                        Dim sc = CType(Find(c, "SpreadsheetControl1"), DevExpress.XtraSpreadsheet.SpreadsheetControl)
+                                        sc.ActiveWorksheet.SetSelectedRanges({sc.ActiveWorksheet.Range.FromLTRB(0, 1, 3, 2)})
+                                        Dim range = CType(Find(c, "txtMediaPlanRange"), DevExpress.XtraEditors.ButtonEdit)
+                                        range.PerformClick(range.Properties.Buttons.Cast(Of DevExpress.XtraEditors.Controls.EditorButton).First(Function(b) CStr(b.Tag) = "get"))
+                                    End Sub, messages, 1)
+        Assert.Empty(messages)
+        Assert.Equal("12-17,12-18", Column(uc, "GridControl_GetData_MediaPlanList", "date"))
+        Assert.Equal("A,B", Column(uc, "GridControl_GetData_MediaPlanList", "spotcode"))
     End Sub
 
     ''' <summary>

@@ -282,12 +282,14 @@ Partial Public Class StartTests
                   Find(uc, "UcSelectAdvertiser").EditValue = p(0)
                   Find(uc, "UcSelectCampaign").EditValue = p(1)
                   Find(uc, "UcSelectChannel").EditValue = p(2)
+                  Find(uc, "txtNotes").Text = "Week 51 plan"
                   wiz.PerformNext()
                   wiz.PerformFinish()
                   Return True
               End Function, messages)
         Dim mpc = CLng(Exec("SELECT mpc_id FROM MediaPlans_channels INNER JOIN MediaPlans ON mpi_id = mpc_mpi_id WHERE mpi_adv_id = @p0", p(0)))
         Assert.Equal("A,B,A", Items(mpc, "mp_spotcode"))
+        Assert.Equal("Week 51 plan", Exec("SELECT mpa_notes FROM MediaPlans_actions WHERE mpa_mpc_id = @p0", mpc))
     End Sub
 End Class
 
