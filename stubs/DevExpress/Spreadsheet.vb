@@ -373,6 +373,7 @@ Namespace DevExpress.Spreadsheet
         Friend ReadOnly ColumnFills As New Dictionary(Of Integer, Color)
         Private mSelection As New List(Of CellRange)
         Friend Event Changed As EventHandler
+        Friend Event SelectionSet As EventHandler
 
         Public Property Name As String
 
@@ -435,6 +436,7 @@ Namespace DevExpress.Spreadsheet
 
         Public Sub SetSelectedRanges(ByVal ranges As IEnumerable(Of CellRange), Optional ByVal expandToMergedCells As Boolean = False)
             mSelection = New List(Of CellRange)(ranges)
+            RaiseEvent SelectionSet(Me, EventArgs.Empty)
             OnChanged()
         End Sub
 

@@ -11,6 +11,7 @@ Namespace DevExpress.XtraSpreadsheet
         Private mZoom As Integer = 100
         Private mBaseFont As Font
         Private mSheet As Worksheet
+        Private mSyncing As Boolean
         Public Event DocumentLoaded As EventHandler
         Public Event SelectionChanged As EventHandler
         Public Property MenuManager As Object
@@ -86,6 +87,11 @@ Namespace DevExpress.XtraSpreadsheet
             Return l
         End Function
 
+        ''' <summary>Mono's DrawToBitmap paints the control alone, not its grid: the grid's cells are drawn.</summary>
+        Public Shadows Sub DrawToBitmap(ByVal bitmap As Bitmap, ByVal targetBounds As Rectangle)
+            mGrid.DrawToBitmap(bitmap, targetBounds)
+        End Sub
+
         Public Overrides Sub Refresh()
             ShowSheet()
             MyBase.Refresh()
@@ -109,13 +115,16 @@ Namespace DevExpress.XtraSpreadsheet
         Private Sub ShowSheet()
             If mSheet IsNot ActiveWorksheet Then
                 If mSheet IsNot Nothing Then RemoveHandler mSheet.Changed, AddressOf OnSheetChanged
+                If mSheet IsNot Nothing Then RemoveHandler mSheet.SelectionSet, AddressOf OnSheetSelectionSet
                 mSheet = ActiveWorksheet
                 If mSheet IsNot Nothing Then AddHandler mSheet.Changed, AddressOf OnSheetChanged
+                If mSheet IsNot Nothing Then AddHandler mSheet.SelectionSet, AddressOf OnSheetSelectionSet
             End If
             If mSheet Is Nothing Then Return
             Dim used = mSheet.GetUsedRange()
             Dim nCols = Math.Max(used.RightColumnIndex + 6, 26)
             Dim nRows = Math.Max(used.BottomRowIndex + 21, 100)
+            mSyncing = True
             mGrid.SuspendLayout()
             mGrid.RowCount = 0
             If mGrid.ColumnCount <> nCols Then
@@ -131,7 +140,35 @@ Namespace DevExpress.XtraSpreadsheet
                 If Not mSheet.Rows(r).Visible Then mGrid.Rows(r).Height = 2
             Next
             mGrid.ResumeLayout()
+            mSyncing = False
+            ShowSelection()
             mGrid.Invalidate()
+        End Sub
+
+        Private Sub OnSheetSelectionSet(sender As Object, e As EventArgs)
+            If mSyncing Then Return
+            ShowSelection()
+            RaiseEvent SelectionChanged(Me, EventArgs.Empty)
+        End Sub
+
+        ''' <summary>The sheet's selection is selected in the grid (as far as the grid reaches), its first cell current.</summary>
+        Private Sub ShowSelection()
+            If mSheet Is Nothing OrElse mGrid.RowCount = 0 OrElse mGrid.ColumnCount = 0 Then Return
+            Dim ranges = GetSelectedRanges()
+            mSyncing = True
+            Try
+                mGrid.CurrentCell = mGrid(Math.Min(ranges(0).LeftColumnIndex, mGrid.ColumnCount - 1), Math.Min(ranges(0).TopRowIndex, mGrid.RowCount - 1))
+                mGrid.ClearSelection()
+                For Each rng In ranges
+                    For r As Integer = rng.TopRowIndex To Math.Min(rng.BottomRowIndex, mGrid.RowCount - 1)
+                        For c As Integer = rng.LeftColumnIndex To Math.Min(rng.RightColumnIndex, mGrid.ColumnCount - 1)
+                            mGrid(c, r).Selected = True
+                        Next
+                    Next
+                Next
+            Finally
+                mSyncing = False
+            End Try
         End Sub
 
         Private Sub OnCellValueNeeded(sender As Object, e As DataGridViewCellValueEventArgs)
@@ -164,11 +201,13 @@ Namespace DevExpress.XtraSpreadsheet
 
         ''' <summary>The grid's selected cells become the sheet's selection (their bounding range).</summary>
         Private Sub OnGridSelectionChanged(sender As Object, e As EventArgs)
-            If mSheet Is Nothing OrElse mGrid.SelectedCells.Count = 0 Then Return
+            If mSyncing OrElse mSheet Is Nothing OrElse mGrid.SelectedCells.Count = 0 Then Return
             Dim cells = mGrid.SelectedCells.Cast(Of DataGridViewCell)().ToList
             Dim rng = mSheet.Range.FromLTRB(cells.Min(Function(c) c.ColumnIndex), cells.Min(Function(c) c.RowIndex), cells.Max(Function(c) c.ColumnIndex), cells.Max(Function(c) c.RowIndex))
             RemoveHandler mSheet.Changed, AddressOf OnSheetChanged
+            mSyncing = True
             mSheet.SetSelectedRanges({rng})
+            mSyncing = False
             AddHandler mSheet.Changed, AddressOf OnSheetChanged
             RaiseEvent SelectionChanged(Me, EventArgs.Empty)
         End Sub
