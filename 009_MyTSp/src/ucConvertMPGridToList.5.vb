@@ -248,7 +248,7 @@ Partial Public Class ucConvertMPGridToList
             mDTsettings.Rows(0).Item(mField) = mStr
             txtMediaPlanRange.EditValue = mStr
             mDTsettings.Rows(0).Item("Range") = mStr
-        ElseIf Functii.IsNull(e.Button.Tag, "") = "select" Then
+        ElseIf Functii.IsNull(e.Button.Tag, "") = "select" OrElse Functii.IsNull(e.Button.Tag, "") = "show" Then
             Dim mStr As String = mDTsettings.Rows(0).Item(mField)
             If Not Functii.IsDBNullOrNothingOrEmpty(mStr) Then
                 Dim mWS_Current As Worksheet = SpreadsheetControl1.ActiveWorksheet
