@@ -60,6 +60,12 @@ Namespace DevExpress.XtraGrid.Columns
             End Get
             Set(value As Boolean)
                 mVisible = value
+                ' A column shown by code that has no place yet goes at the end; a hidden one loses its place.
+                If Not value Then
+                    VisibleIndex = -1
+                ElseIf VisibleIndex < 0 AndAlso View IsNot Nothing Then
+                    VisibleIndex = View.Columns.Max(Function(c) c.VisibleIndex) + 1
+                End If
                 View?.OnColumnChanged(Me)
             End Set
         End Property

@@ -255,6 +255,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
                     dc = New DataGridViewCheckBoxColumn With {.CellTemplate = New CheckCell, .TrueValue = ce.ValueChecked, .FalseValue = ce.ValueUnchecked, .ThreeState = ce.AllowGrayed}
                 ElseIf c.ColumnEdit IsNot Nothing AndAlso c.ColumnEdit.GetType() Is GetType(DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit) Then
                     dc = New DataGridViewButtonColumn
+                ElseIf TypeOf c.ColumnEdit Is DevExpress.XtraEditors.Repository.RepositoryItemPictureEdit Then
+                    dc = New DataGridViewImageColumn With {.CellTemplate = New PictureCell, .ImageLayout = DataGridViewImageCellLayout.Zoom}
                 Else
                     dc = New DataGridViewTextBoxColumn
                 End If
@@ -344,6 +346,19 @@ Namespace DevExpress.XtraGrid.Views.Grid
                     state = VisualStyles.CheckBoxState.MixedNormal   ' a value neither checked nor unchecked (AllowGrayed)
                 End If
                 CheckBoxRenderer.DrawCheckBox(graphics, New Point(cellBounds.X + (cellBounds.Width - 13) \ 2, cellBounds.Y + (cellBounds.Height - 13) \ 2), state)
+            End Sub
+        End Class
+
+        ''' <summary>A picture edit's cell: the image (or the bytes of one) whole in the cell; nothing when there is none.</summary>
+        Private Class PictureCell
+            Inherits DataGridViewImageCell
+            Protected Overrides Function GetFormattedValue(value As Object, rowIndex As Integer, ByRef cellStyle As DataGridViewCellStyle, valueTypeConverter As System.ComponentModel.TypeConverter, formattedValueTypeConverter As System.ComponentModel.TypeConverter, context As DataGridViewDataErrorContexts) As Object
+                If value Is Nothing OrElse IsDBNull(value) Then Return Nothing
+                Return MyBase.GetFormattedValue(value, rowIndex, cellStyle, valueTypeConverter, formattedValueTypeConverter, context)
+            End Function
+            Protected Overrides Sub Paint(graphics As Graphics, clipBounds As Rectangle, cellBounds As Rectangle, rowIndex As Integer, cellState As DataGridViewElementStates, value As Object, formattedValue As Object, errorText As String, cellStyle As DataGridViewCellStyle, advancedBorderStyle As DataGridViewAdvancedBorderStyle, paintParts As DataGridViewPaintParts)
+                If formattedValue Is Nothing Then paintParts = paintParts And Not DataGridViewPaintParts.ContentForeground ' not Mono's missing-image cross
+                MyBase.Paint(graphics, clipBounds, cellBounds, rowIndex, cellState, value, formattedValue, errorText, cellStyle, advancedBorderStyle, paintParts)
             End Sub
         End Class
 
