@@ -62,14 +62,25 @@ Namespace DevExpress.XtraGrid.Columns
                 mVisible = value
                 ' A column shown by code that has no place yet goes at the end; a hidden one loses its place.
                 If Not value Then
-                    VisibleIndex = -1
-                ElseIf VisibleIndex < 0 AndAlso View IsNot Nothing Then
-                    VisibleIndex = View.Columns.Max(Function(c) c.VisibleIndex) + 1
+                    mVisibleIndex = -1
+                ElseIf mVisibleIndex < 0 AndAlso View IsNot Nothing Then
+                    mVisibleIndex = View.Columns.Max(Function(c) c.VisibleIndex) + 1
                 End If
                 View?.OnColumnChanged(Me)
             End Set
         End Property
-        Public Property VisibleIndex As Integer = -1
+        Private mVisibleIndex As Integer = -1
+        ''' <summary>A place (0 or more) shows the column, -1 hides it, as Visible follows it in DevExpress.</summary>
+        Public Property VisibleIndex As Integer
+            Get
+                Return mVisibleIndex
+            End Get
+            Set(value As Integer)
+                mVisibleIndex = value
+                mVisible = value >= 0
+                View?.OnColumnChanged(Me)
+            End Set
+        End Property
         Public Property Width As Integer = 75
         Public ReadOnly Property DisplayFormat As New DevExpress.Utils.FormatInfo
         Public ReadOnly Property Summary As New DevExpress.XtraGrid.GridColumnSummaryItemCollection
