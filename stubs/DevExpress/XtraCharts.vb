@@ -2,7 +2,8 @@
 ' series; each series makes its points from its (or the chart's) data source: the rows its
 ' FilterString keeps, one point per ArgumentDataMember value with the summary function
 ' (COUNT()/SUM([x])) or the ValueDataMembers column summed. The control lists the visible series
-' and draws their points as plain bars. Zoom, scroll, scale breaks and print preview are inert.
+' and draws their points as plain bars (again when a series' name, value members or visibility
+' change). Zoom, scroll, scale breaks and print preview are inert.
 ' Called members only.
 Imports System.ComponentModel
 
@@ -277,8 +278,13 @@ Namespace DevExpress.XtraCharts
 
     Public Class ValueDataMemberCollection
         Inherits List(Of String)
+        Private ReadOnly mOwner As SeriesBase
+        Friend Sub New(ByVal owner As SeriesBase)
+            mOwner = owner
+        End Sub
         Public Overloads Sub AddRange(ByVal members As String())
             MyBase.AddRange(members)
+            mOwner.Changed()
         End Sub
         Default Public Overloads Property Item(ByVal index As Integer) As String
             Get
@@ -289,15 +295,17 @@ Namespace DevExpress.XtraCharts
                     Add("")
                 End While
                 MyBase.Item(index) = value
+                mOwner.Changed()
             End Set
         End Property
     End Class
 
     Public Class SeriesBase
         Inherits ChartElement
+        Friend Chart As ChartControl
         Public Property ArgumentDataMember As String = ""
         Public Property ArgumentScaleType As ScaleType
-        Public ReadOnly Property ValueDataMembers As New ValueDataMemberCollection
+        Public ReadOnly Property ValueDataMembers As New ValueDataMemberCollection(Me)
         Public Property ValueDataMembersSerializable As String
             Get
                 Return String.Join(";", ValueDataMembers)
@@ -315,15 +323,39 @@ Namespace DevExpress.XtraCharts
         Public Property SeriesPointsSorting As SortingMode
         Public ReadOnly Property QualitativeSummaryOptions As New SummaryOptions
         Public ReadOnly Property DateTimeSummaryOptions As New SummaryOptions
+
+        ''' <summary>The chart draws the series again.</summary>
+        Friend Sub Changed()
+            Chart?.Invalidate()
+        End Sub
     End Class
 
     Public Class Series
         Inherits SeriesBase
-        Friend Chart As ChartControl
-        Public Property Name As String = ""
+        Private mName As String = ""
+        Private mVisible As Boolean = True
         Public Property DataSource As Object
         Public Property FilterString As String = ""
-        Public Property Visible As Boolean = True
+
+        Public Property Name As String
+            Get
+                Return mName
+            End Get
+            Set(value As String)
+                mName = value
+                Changed()
+            End Set
+        End Property
+
+        Public Property Visible As Boolean
+            Get
+                Return mVisible
+            End Get
+            Set(value As Boolean)
+                mVisible = value
+                Changed()
+            End Set
+        End Property
 
         ''' <summary>The series' points, made from its data each time they are read.</summary>
         Public ReadOnly Property Points As List(Of SeriesPoint)
