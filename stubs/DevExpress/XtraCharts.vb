@@ -3,7 +3,7 @@
 ' FilterString keeps, one point per ArgumentDataMember value with the summary function
 ' (COUNT()/SUM([x])) or the ValueDataMembers column summed. The control lists the visible series
 ' and draws their points as plain bars (again when a series' name, value members or visibility
-' change). Zoom, scroll, scale breaks and print preview are inert.
+' change), on screen and in its print preview. Zoom, scroll and scale breaks are inert.
 ' Called members only.
 Imports System.ComponentModel
 
@@ -490,7 +490,13 @@ Namespace DevExpress.XtraCharts
             Invalidate()
         End Sub
 
+        ''' <summary>A print preview of the chart as it is drawn, one page wide and as high as the control's proportions make it.</summary>
         Public Sub ShowPrintPreview()
+            DevExpress.XtraPrinting.PrintPreview.Show(Me, Function(g, b)
+                                                              Dim h = If(Width > 0 AndAlso Height > 0, Math.Min(b.Height, b.Width * Height \ Width), b.Height \ 2)
+                                                              Draw(g, New Rectangle(b.Left, b.Top, b.Width, h), New List(Of Tuple(Of Rectangle, Series, SeriesPoint)), New List(Of Tuple(Of Rectangle, ChartTitle)))
+                                                              Return False
+                                                          End Function)
         End Sub
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
@@ -525,43 +531,47 @@ Namespace DevExpress.XtraCharts
             Return Point.Empty
         End Function
 
-        ''' <summary>Titles (the chart's, then its pane's) on top, then one bar per visible series point, grouped by argument,
-        ''' with the series names as a legend line.</summary>
         Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
             MyBase.OnPaint(e)
             mBars.Clear()
             mTitleBoxes.Clear()
-            Dim g = e.Graphics
-            Dim y = 4
+            Draw(e.Graphics, ClientRectangle, mBars, mTitleBoxes)
+        End Sub
+
+        ''' <summary>Titles (the chart's, then its pane's) on top, then one bar per visible series point, grouped by argument,
+        ''' with the series names as a legend line, in the bounds b; the bars and titles drawn are added to bars and titleBoxes.</summary>
+        Private Sub Draw(ByVal g As Graphics, ByVal b As Rectangle, ByVal bars As List(Of Tuple(Of Rectangle, Series, SeriesPoint)), ByVal titleBoxes As List(Of Tuple(Of Rectangle, ChartTitle)))
+            Dim fh = CInt(Math.Ceiling(Font.GetHeight(g)))
+            Dim y = b.Top + 4
             For Each t In Titles.Where(Function(x) x.Visibility <> DevExpress.Utils.DefaultBoolean.False)
                 Dim f = If(t.Font, Font)
                 Dim sz = g.MeasureString(t.Text, f)
-                Dim r As New Rectangle(CInt((Width - sz.Width) / 2), y, CInt(sz.Width) + 1, CInt(sz.Height) + 1)
+                Dim r As New Rectangle(b.Left + CInt((b.Width - sz.Width) / 2), y, CInt(sz.Width) + 1, CInt(sz.Height) + 1)
                 g.DrawString(t.Text, f, Brushes.Black, r.Location)
-                mTitleBoxes.Add(Tuple.Create(r, t))
+                titleBoxes.Add(Tuple.Create(r, t))
                 y += r.Height + 2
             Next
             Dim paneTitle = TryCast(mDiagram, XYDiagram)?.DefaultPane.Title ' the pane's title, e.g. a wait dialog's count and time left
             If paneTitle IsNot Nothing AndAlso paneTitle.Visibility = DevExpress.Utils.DefaultBoolean.True AndAlso paneTitle.Text <> "" Then
                 Dim sz = g.MeasureString(paneTitle.Text, If(paneTitle.Font, Font))
-                g.DrawString(paneTitle.Text, If(paneTitle.Font, Font), Brushes.Black, CSng((Width - sz.Width) / 2), y)
+                g.DrawString(paneTitle.Text, If(paneTitle.Font, Font), Brushes.Black, CSng(b.Left + (b.Width - sz.Width) / 2), y)
                 y += CInt(sz.Height) + 2
             End If
             Dim data = VisibleSeriesPoints()
             If data.Count = 0 Then Return
             If Legend.Visibility <> DevExpress.Utils.DefaultBoolean.False Then
-                g.DrawString(String.Join("   ", data.Select(Function(d) d.Item1.Name)), Font, Brushes.DimGray, 4, y)
-                y += Font.Height + 4
+                g.DrawString(String.Join("   ", data.Select(Function(d) d.Item1.Name)), Font, Brushes.DimGray, b.Left + 4, y)
+                y += fh + 4
             End If
             Dim args = data.SelectMany(Function(d) d.Item2.Select(Function(p) p.Argument)).Distinct().ToList()
             Dim maxV = Math.Max(1.0, data.SelectMany(Function(d) d.Item2.Select(Function(p) p.Values(0))).DefaultIfEmpty(0).Max())
             If args.Count = 0 Then Return
-            Dim bottom = Height - Font.Height - 6
-            Dim slot = Math.Max(1, (Width - 8) \ args.Count)
+            Dim bottom = b.Bottom - fh - 6
+            Dim slot = Math.Max(1, (b.Width - 8) \ args.Count)
             Dim barW = Math.Max(1, CInt(slot * 0.8) \ data.Count)
             Dim colors = {Color.SteelBlue, Color.IndianRed, Color.SeaGreen, Color.Goldenrod, Color.MediumPurple, Color.Gray}
             For ai = 0 To args.Count - 1
-                Dim x0 = 4 + ai * slot + CInt(slot * 0.1)
+                Dim x0 = b.Left + 4 + ai * slot + CInt(slot * 0.1)
                 Dim arg = args(ai)
                 For si = 0 To data.Count - 1
                     Dim p = data(si).Item2.FirstOrDefault(Function(q) Object.Equals(q.Argument, arg))
@@ -571,7 +581,7 @@ Namespace DevExpress.XtraCharts
                     Using br As New SolidBrush(colors(si Mod colors.Length))
                         g.FillRectangle(br, r)
                     End Using
-                    mBars.Add(Tuple.Create(r, data(si).Item1, p))
+                    bars.Add(Tuple.Create(r, data(si).Item1, p))
                 Next
                 g.DrawString(Convert.ToString(arg), Font, Brushes.Black, x0, bottom + 2)
             Next

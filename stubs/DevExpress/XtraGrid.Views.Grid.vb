@@ -627,34 +627,11 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public Sub ShowPrintPreview()
             If GridControl Is Nothing Then Return
             Dim nextRow As Integer = 0
-            Dim title = If(GridControl.FindForm()?.Text, "")
-            If New Printing.PrinterSettings().IsValid Then
-                Using doc As New Printing.PrintDocument With {.DocumentName = title}, dlg As New PrintPreviewDialog With {.Document = doc}
-                    AddHandler doc.BeginPrint, Sub() nextRow = 0
-                    AddHandler doc.PrintPage, Sub(s, pe) pe.HasMorePages = DrawPage(pe.Graphics, pe.MarginBounds, nextRow)
-                    dlg.ShowDialog(GridControl.FindForm())
-                End Using
-                Return
-            End If
-            Using f As New Form With {.Text = "Print preview " & title, .Size = New Size(900, 700), .StartPosition = FormStartPosition.CenterParent}
-                Dim pages As New FlowLayoutPanel With {.Dock = DockStyle.Fill, .AutoScroll = True, .FlowDirection = FlowDirection.TopDown, .WrapContents = False, .BackColor = SystemColors.AppWorkspace}
-                Dim more As Boolean = True
-                While more
-                    Dim page As New Bitmap(827, 1169)
-                    Using g = Graphics.FromImage(page)
-                        g.Clear(Color.White)
-                        more = DrawPage(g, New Rectangle(60, 60, 707, 1049), nextRow)
-                    End Using
-                    pages.Controls.Add(New PictureBox With {.Image = page, .Size = page.Size, .Margin = New Padding(20)})
-                End While
-                f.Controls.Add(pages)
-                f.ShowDialog(GridControl.FindForm())
-            End Using
+            DevExpress.XtraPrinting.PrintPreview.Show(GridControl, Function(g, b) DrawPage(GridControl, g, b, nextRow), Sub() nextRow = 0)
         End Sub
 
         ''' <summary>Draws the shown columns' captions, then the rows from nextRow that fit in the bounds; True while rows remain.</summary>
-        Private Function DrawPage(ByVal g As Graphics, ByVal b As Rectangle, ByRef nextRow As Integer) As Boolean
-            Dim grid = GridControl
+        Friend Shared Function DrawPage(ByVal grid As DataGridView, ByVal g As Graphics, ByVal b As Rectangle, ByRef nextRow As Integer) As Boolean
             Dim cols = grid.Columns.Cast(Of DataGridViewColumn).Where(Function(c) c.Visible).OrderBy(Function(c) c.DisplayIndex).ToList()
             Dim total = Math.Max(1, cols.Sum(Function(c) c.Width))
             Dim h = CInt(grid.Font.GetHeight(g)) + 4

@@ -2,8 +2,9 @@
 ' DataGridView that groups the rows of its DataSource (DataTable or DataView) by the values of its
 ' row and column fields and totals its data fields (Sum/Count/Min/Max/Average) in every cell, with
 ' row/column totals and grand totals as OptionsView asks and percent display types; a double click
-' on a cell hands the rows behind it to CellDoubleClick. Unbound fields take their values from
-' their expression (Iif, IsNullOrEmpty, [field], + as the criteria language writes them).
+' on a cell hands the rows behind it to CellDoubleClick; the print preview shows the cells. Unbound
+' fields take their values from their expression (Iif, IsNullOrEmpty, [field], + as the criteria
+' language writes them).
 ' Called members only.
 Imports System.ComponentModel
 Imports System.Globalization
@@ -388,7 +389,10 @@ Namespace DevExpress.XtraPivotGrid
             AutoResizeColumns(DataGridViewAutoSizeColumnsMode.AllCells)
         End Sub
 
+        ''' <summary>A print preview of the cells as the grid's is drawn: the column captions, then the rows, page after page.</summary>
         Public Sub ShowPrintPreview()
+            Dim nextRow As Integer = 0
+            DevExpress.XtraPrinting.PrintPreview.Show(Me, Function(g, b) DevExpress.XtraGrid.Views.Grid.GridView.DrawPage(Me, g, b, nextRow), Sub() nextRow = 0)
         End Sub
 
         ''' <summary>Stores each field's area, place, visibility, width and display type as XML.</summary>
