@@ -249,7 +249,7 @@ Partial Public Class ucConvertMPGridToList
             txtMediaPlanRange.EditValue = mStr
             mDTsettings.Rows(0).Item("Range") = mStr
         ElseIf Functii.IsNull(e.Button.Tag, "") = "select" OrElse Functii.IsNull(e.Button.Tag, "") = "show" Then
-            Dim mStr As String = mDTsettings.Rows(0).Item(mField)
+            Dim mStr As String = Functii.IsNull(mDTsettings.Rows(0).Item(mField), "")
             If Not Functii.IsDBNullOrNothingOrEmpty(mStr) Then
                 Dim mWS_Current As Worksheet = SpreadsheetControl1.ActiveWorksheet
                 ' Splitting on ";" alone leaves the leading space that the format string puts
