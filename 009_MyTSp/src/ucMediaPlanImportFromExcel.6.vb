@@ -114,7 +114,7 @@ Partial Public Class ucMediaPlanImportFromExcel
                         res = res_.Result
 
                         Dim filee = txtFile.Text
-                        res = DBConnectorMsSQL.forMediaPlan.MediaPlan_Actions_Insert_API(oUser.mAPIroot, mpi_id, mpc_id, oUseru_ID, oUseraid_name, "first import", filee, filee).Result
+                        res = DBConnectorMsSQL.forMediaPlan.MediaPlan_Actions_Insert_API(oUser.mAPIroot, mpi_id, mpc_id, oUseru_ID, oUseraid_name, "first import", filee, notesText).Result
 
 
                     ElseIf (mRgUpdateOptions = 0) Then
@@ -136,7 +136,7 @@ Partial Public Class ucMediaPlanImportFromExcel
                         res = res_.Result
 
                         Dim filee = txtFile.Text
-                        res = DBConnectorMsSQL.forMediaPlan.MediaPlan_Actions_Insert_API(oUser.mAPIroot, mpi_id, mpc_id, oUseru_ID, oUseraid_name, "import - Add", filee, filee).Result
+                        res = DBConnectorMsSQL.forMediaPlan.MediaPlan_Actions_Insert_API(oUser.mAPIroot, mpi_id, mpc_id, oUseru_ID, oUseraid_name, "import - Add", filee, notesText).Result
 
                     Else
                         '' ------------------------------------------------------------------------------------
@@ -162,7 +162,7 @@ Partial Public Class ucMediaPlanImportFromExcel
                         Dim dofile = txtFile.Text
                         ' The log text carries the replace date as day.month.year, unlike the
                         ' month-first dates in the JSON view.
-                        res = DBConnectorMsSQL.forMediaPlan.MediaPlan_Actions_Insert_API(oUser.mAPIroot, mpi_id, mpc_id, oUseru_ID, oUseraid_name, $"import - Replace with  {Convert.ToDateTime(AvalDate).ToString("dd.MM.yyyy")}", dofile, dofile).Result
+                        res = DBConnectorMsSQL.forMediaPlan.MediaPlan_Actions_Insert_API(oUser.mAPIroot, mpi_id, mpc_id, oUseru_ID, oUseraid_name, $"import - Replace with  {Convert.ToDateTime(AvalDate).ToString("dd.MM.yyyy")}", dofile, notesText).Result
 
                     End If
 

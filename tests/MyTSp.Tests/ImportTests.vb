@@ -79,6 +79,7 @@ Partial Public Class StartTests
                           Find(uc, "UcSelectChannel").EditValue = parties(2)
                       End If
                       Find(uc, "txtFile").Text = file
+                      Find(uc, "txtNotes").Text = "From the station"
                       Dim wiz = CType(Find(uc, "WizardControl1"), DevExpress.XtraWizard.WizardControl)
                       wiz.PerformNext()
                       messages.Add(CType(Find(uc, "htmlGetDataMessage"), Control).Text)
@@ -115,6 +116,7 @@ Partial Public Class StartTests
                      Items(ids(1), "substr(mp_date, 1, 10) || ' ' || mp_spotcode"))
         Assert.Equal("6,6,21,6,6,6", Items(ids(1), "CAST(mp_starttime AS INTEGER)"))
         Assert.Equal(CLng(p(1)), CLng(Exec("SELECT mpi_cmp_id FROM MediaPlans WHERE mpi_id = @p0", ids(0))))
+        Assert.Equal("From the station", Exec("SELECT mpa_notes FROM MediaPlans_actions WHERE mpa_mpc_id = @p0", ids(1)))
     End Sub
 
     Public Sub ImportGridExample()
