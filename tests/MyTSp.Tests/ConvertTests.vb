@@ -67,6 +67,30 @@ Partial Public Class StartTests
         Return uc
     End Function
 
+    ''' <summary>
+    ''' Saves map as u's template of the type, then runs the converter on file with it: Use template,
+    ''' Get, more (if any), the range (left, top, right, bottom) selected on the sheet and got.
+    ''' </summary>
+    Private Shared Function RunWithTemplate(ByVal u As MyTSpLibP.CUser, ByVal map As DataTable, ByVal type As Integer, ByVal file As String, ByVal ltrb() As Integer, ByVal messages As List(Of String), Optional ByVal more As Action(Of Control) = Nothing) As Control
+        Dim ob As New obConvertTemplates_Settings(u)
+        ob.EmptyRec()
+        ob.ctgl_name.aValue = "T" & Date.Now.Ticks
+        ob.ctgl_type.aValue = type
+        ob.ctgl_settings.aValue = ob.ctgl_settings_get(map)
+        ob.ctgl_created_u_id.aValue = u.u_ID
+        Assert.True(ob.SaveData(True))
+        Return RunConverter(file, Sub(c)
+                                      CType(Find(c, "chkUseTemplate"), DevExpress.XtraEditors.CheckEdit).Checked = True
+                                      Find(c, "UcSelectTemplate").EditValue = CInt(ob.ctgl_ID.aValue)
+                                      Click(c.FindForm(), "cmdGetTemplate")
+                                      more?.Invoke(c)
+                                      Dim sc = CType(Find(c, "SpreadsheetControl1"), DevExpress.XtraSpreadsheet.SpreadsheetControl)
+                                      sc.ActiveWorksheet.SetSelectedRanges({sc.ActiveWorksheet.Range.FromLTRB(ltrb(0), ltrb(1), ltrb(2), ltrb(3))})
+                                      Dim range = CType(Find(c, "txtMediaPlanRange"), DevExpress.XtraEditors.ButtonEdit)
+                                      range.PerformClick(range.Properties.Buttons.Cast(Of DevExpress.XtraEditors.Controls.EditorButton).First(Function(b) CStr(b.Tag) = "get"))
+                                  End Sub, messages, type)
+    End Function
+
     Private Shared Function Column(ByVal uc As Control, ByVal grid As String, ByVal field As String) As String
         Dim dt = CType(CType(Find(uc, grid), DevExpress.XtraGrid.GridControl).DataSource, DataTable)
         Return String.Join(",", dt.Rows.Cast(Of DataRow).Select(Function(r) If(TypeOf r(field) Is Date, CDate(r(field)).ToString("MM-dd"), r(field).ToString)))
@@ -127,27 +151,11 @@ Partial Public Class StartTests
             map.Rows(0)(kv.Item1) = kv.Item2
         Next
         map.Rows(0)("DateSeparator") = "."
-        Dim ob As New obConvertTemplates_Settings(u)
-        ob.EmptyRec()
-        ob.ctgl_name.aValue = "List" & Date.Now.Ticks
-        ob.ctgl_type.aValue = 1
-        ob.ctgl_settings.aValue = ob.ctgl_settings_get(map)
-        ob.ctgl_created_u_id.aValue = u.u_ID
-        Assert.True(ob.SaveData(True))
-
         Dim file = Sheet({"Day", "Hour", "Sec", "Spot"},
                          {"17.12.2026", "20:00", 30.0, "A"},
                          {"18.12.2026", "21:00", 20.0, "B"})
         Dim messages As New List(Of String)
-        Dim uc = RunConverter(file, Sub(c)
-                                        CType(Find(c, "chkUseTemplate"), DevExpress.XtraEditors.CheckEdit).Checked = True
-                                        Find(c, "UcSelectTemplate").EditValue = CInt(ob.ctgl_ID.aValue)
-                                        Click(c.FindForm(), "cmdGetTemplate")
-                                        Dim sc = CType(Find(c, "SpreadsheetControl1"), DevExpress.XtraSpreadsheet.SpreadsheetControl)
-                                        sc.ActiveWorksheet.SetSelectedRanges({sc.ActiveWorksheet.Range.FromLTRB(0, 1, 3, 2)})
-                                        Dim range = CType(Find(c, "txtMediaPlanRange"), DevExpress.XtraEditors.ButtonEdit)
-                                        range.PerformClick(range.Properties.Buttons.Cast(Of DevExpress.XtraEditors.Controls.EditorButton).First(Function(b) CStr(b.Tag) = "get"))
-                                    End Sub, messages, 1)
+        Dim uc = RunWithTemplate(u, map, 1, file, {0, 1, 3, 2}, messages)
         Assert.Empty(messages)
         Assert.Equal("12-17,12-18", Column(uc, "GridControl_GetData_MediaPlanList", "date"))
         Assert.Equal("A,B", Column(uc, "GridControl_GetData_MediaPlanList", "spotcode"))
@@ -186,29 +194,12 @@ Partial Public Class StartTests
         For Each kv In {("Program", 1), ("StartTime", 2), ("EndTime", 3), ("Date1st", 4)}
             map.Rows(0)(kv.Item1) = kv.Item2
         Next
-        Dim ob As New obConvertTemplates_Settings(u)
-        ob.EmptyRec()
-        ob.ctgl_name.aValue = "Grid" & Date.Now.Ticks
-        ob.ctgl_type.aValue = 0
-        ob.ctgl_settings.aValue = ob.ctgl_settings_get(map)
-        ob.ctgl_created_u_id.aValue = u.u_ID
-        Assert.True(ob.SaveData(True))
-
         Dim file = Sheet({"Station plan, week 10"},
                          {"Program", "From", "To", "Mon", "Tue"},
                          {"Morning", "07:00", "07:30", "2*C", Nothing},
                          {"Evening", "19:00", "19:30", Nothing, "C+D"})
         Dim messages As New List(Of String)
-        Dim uc = RunConverter(file, Sub(c)
-                                        CType(Find(c, "chkUseTemplate"), DevExpress.XtraEditors.CheckEdit).Checked = True
-                                        Find(c, "UcSelectTemplate").EditValue = CInt(ob.ctgl_ID.aValue)
-                                        Click(c.FindForm(), "cmdGetTemplate")
-                                        Find(c, "txtDateStart").DateTime = New Date(2025, 3, 10)
-                                        Dim sc = CType(Find(c, "SpreadsheetControl1"), DevExpress.XtraSpreadsheet.SpreadsheetControl)
-                                        sc.ActiveWorksheet.SetSelectedRanges({sc.ActiveWorksheet.Range.FromLTRB(0, 2, 4, 3)})
-                                        Dim range = CType(Find(c, "txtMediaPlanRange"), DevExpress.XtraEditors.ButtonEdit)
-                                        range.PerformClick(range.Properties.Buttons.Cast(Of DevExpress.XtraEditors.Controls.EditorButton).First(Function(b) CStr(b.Tag) = "get"))
-                                    End Sub, messages)
+        Dim uc = RunWithTemplate(u, map, 0, file, {0, 2, 4, 3}, messages, Sub(c) Find(c, "txtDateStart").DateTime = New Date(2025, 3, 10))
         Assert.Equal("C,C,C,D", Column(uc, "GridControl_GetData_MediaPlanList", "spotcode"))
         Assert.Equal("03-10,03-10,03-11,03-11", Column(uc, "GridControl_GetData_MediaPlanList", "date"))
         Assert.Equal("Morning,Morning,Evening,Evening", Column(uc, "GridControl_GetData_MediaPlanList", "program"))
