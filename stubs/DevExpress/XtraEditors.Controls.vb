@@ -192,6 +192,8 @@ Namespace DevExpress.XtraEditors.Controls
                     Case ButtonPredefines.Right : Return ">"
                     Case ButtonPredefines.Left : Return "<"
                     Case ButtonPredefines.Search : Return "?"
+                    Case ButtonPredefines.Redo : Return ChrW(&H21BB)
+                    Case ButtonPredefines.Undo : Return ChrW(&H21BA)
                     Case ButtonPredefines.Glyph : Return ""
                     Case Else : Return "..."
                 End Select

@@ -274,8 +274,8 @@ Namespace DevExpress.XtraEditors
             Next
             For i As Integer = 0 To Properties.Buttons.Count - 1
                 Dim eb = Properties.Buttons(i)
-                Dim b As New Button With {.Text = eb.DisplayText, .Dock = DockStyle.Right, .Visible = eb.Visible,
-                    .Enabled = eb.Enabled, .Width = If(eb.Width > 0, eb.Width, 22), .Tag = eb, .Cursor = Cursors.Default}
+                Dim b As New EditorButtonBox With {.Dock = DockStyle.Right, .Visible = eb.Visible, .Enabled = eb.Enabled,
+                    .Width = Math.Max(If(eb.Width > 0, eb.Width, 22), TextRenderer.MeasureText(eb.DisplayText, Font).Width + 6), .Tag = eb, .Cursor = Cursors.Default}
                 AddHandler b.Click, Sub(s, a) PerformClick(DirectCast(DirectCast(s, Button).Tag, DevExpress.XtraEditors.Controls.EditorButton))
                 Controls.Add(b)
             Next
@@ -286,6 +286,20 @@ Namespace DevExpress.XtraEditors
             RaiseEvent ButtonPressed(Me, e)
             RaiseEvent ButtonClick(Me, e)
             Properties.RaiseButtonClick(e)
+        End Sub
+    End Class
+
+    ''' <summary>The button shown for an EditorButton (its Tag): draws the button's DisplayText itself, since a Button
+    ''' as low as the box leaves its own text out; its face has the button colour, not the box's.</summary>
+    Friend Class EditorButtonBox
+        Inherits Button
+        Public Sub New()
+            BackColor = SystemColors.Control
+        End Sub
+        Protected Overrides Sub OnPaint(e As PaintEventArgs)
+            MyBase.OnPaint(e)
+            TextRenderer.DrawText(e.Graphics, DirectCast(Tag, DevExpress.XtraEditors.Controls.EditorButton).DisplayText, Font, ClientRectangle,
+                If(Enabled, ForeColor, SystemColors.GrayText), TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter Or TextFormatFlags.NoPadding)
         End Sub
     End Class
 
@@ -850,7 +864,7 @@ Namespace DevExpress.XtraEditors
                 Controls.Remove(b)
             Next
             For Each eb In Properties.Buttons.Where(Function(x) x.Kind <> DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)
-                Dim b As New Button With {.Text = eb.DisplayText, .Dock = DockStyle.Right, .Visible = eb.Visible, .Width = 20, .Tag = eb, .Cursor = Cursors.Default}
+                Dim b As New EditorButtonBox With {.Dock = DockStyle.Right, .Visible = eb.Visible, .Width = Math.Max(20, TextRenderer.MeasureText(eb.DisplayText, Font).Width + 6), .Tag = eb, .Cursor = Cursors.Default}
                 AddHandler b.Click, Sub(s, a) RaiseEvent ButtonClick(Me, New DevExpress.XtraEditors.Controls.ButtonPressedEventArgs(DirectCast(DirectCast(s, Button).Tag, DevExpress.XtraEditors.Controls.EditorButton)))
                 Controls.Add(b)
             Next
