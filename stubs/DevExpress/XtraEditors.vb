@@ -742,6 +742,14 @@ Namespace DevExpress.XtraEditors
     Public Class SplitGroupPanel
         Inherits Panel
         Implements System.ComponentModel.ISupportInitialize
+        ' Mono scales only the location of a child user control that scales itself; WinForms scales its size
+        ' as well. An XtraUserControl does so itself, a plain UserControl here is sized with the panel.
+        Protected Overrides Sub ScaleControl(ByVal factor As SizeF, ByVal specified As BoundsSpecified)
+            MyBase.ScaleControl(factor, specified)
+            For Each c In Controls.OfType(Of UserControl)().Where(Function(u) TypeOf u IsNot XtraUserControl).ToList()
+                c.Size = New Size(CInt(Math.Round(c.Width * factor.Width)), CInt(Math.Round(c.Height * factor.Height)))
+            Next
+        End Sub
         Public Sub BeginInit() Implements System.ComponentModel.ISupportInitialize.BeginInit
         End Sub
         Public Sub EndInit() Implements System.ComponentModel.ISupportInitialize.EndInit
