@@ -68,6 +68,14 @@ Namespace DevExpress.XtraEditors
         Public ReadOnly Property LookAndFeel As New DevExpress.LookAndFeel.UserLookAndFeel
         Public ReadOnly Property Appearance As New DevExpress.Utils.AppearanceObject
         Public Property StyleController As Object
+
+        ' Mono leaves a button's text out when the button is no higher than the text and its padding (8 px): drawn here then.
+        Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
+            MyBase.OnPaint(e)
+            If ClientSize.Height - 8 <= Font.Height AndAlso Text <> "" Then
+                TextRenderer.DrawText(e.Graphics, Text, Font, ClientRectangle, If(Enabled, ForeColor, SystemColors.GrayText), TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter Or TextFormatFlags.NoPadding)
+            End If
+        End Sub
     End Class
 
     Public Class LabelControl
