@@ -72,9 +72,12 @@ Namespace DevExpress.XtraEditors
         ' Mono leaves a button's text out when the button is no higher than the text and its padding (8 px): drawn here then.
         Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
             MyBase.OnPaint(e)
-            If ClientSize.Height - 8 <= Font.Height AndAlso Text <> "" Then
-                TextRenderer.DrawText(e.Graphics, Text, Font, ClientRectangle, If(Enabled, ForeColor, SystemColors.GrayText), TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter Or TextFormatFlags.NoPadding)
-            End If
+            If ClientSize.Height - 8 <= Font.Height AndAlso Text <> "" Then DrawCaption(Me, e.Graphics, Text)
+        End Sub
+
+        ''' <summary>The caption centred on the button, grey while it is disabled.</summary>
+        Friend Shared Sub DrawCaption(ByVal b As Button, ByVal g As Graphics, ByVal caption As String)
+            TextRenderer.DrawText(g, caption, b.Font, b.ClientRectangle, If(b.Enabled, b.ForeColor, SystemColors.GrayText), TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter Or TextFormatFlags.NoPadding)
         End Sub
     End Class
 
@@ -306,8 +309,7 @@ Namespace DevExpress.XtraEditors
         End Sub
         Protected Overrides Sub OnPaint(e As PaintEventArgs)
             MyBase.OnPaint(e)
-            TextRenderer.DrawText(e.Graphics, DirectCast(Tag, DevExpress.XtraEditors.Controls.EditorButton).DisplayText, Font, ClientRectangle,
-                If(Enabled, ForeColor, SystemColors.GrayText), TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter Or TextFormatFlags.NoPadding)
+            SimpleButton.DrawCaption(Me, e.Graphics, DirectCast(Tag, DevExpress.XtraEditors.Controls.EditorButton).DisplayText)
         End Sub
     End Class
 

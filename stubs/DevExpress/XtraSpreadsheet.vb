@@ -114,11 +114,15 @@ Namespace DevExpress.XtraSpreadsheet
         ''' <summary>Lays the grid out for the active sheet: its used range and some spare rows/columns.</summary>
         Private Sub ShowSheet()
             If mSheet IsNot ActiveWorksheet Then
-                If mSheet IsNot Nothing Then RemoveHandler mSheet.Changed, AddressOf OnSheetChanged
-                If mSheet IsNot Nothing Then RemoveHandler mSheet.SelectionSet, AddressOf OnSheetSelectionSet
+                If mSheet IsNot Nothing Then
+                    RemoveHandler mSheet.Changed, AddressOf OnSheetChanged
+                    RemoveHandler mSheet.SelectionSet, AddressOf OnSheetSelectionSet
+                End If
                 mSheet = ActiveWorksheet
-                If mSheet IsNot Nothing Then AddHandler mSheet.Changed, AddressOf OnSheetChanged
-                If mSheet IsNot Nothing Then AddHandler mSheet.SelectionSet, AddressOf OnSheetSelectionSet
+                If mSheet IsNot Nothing Then
+                    AddHandler mSheet.Changed, AddressOf OnSheetChanged
+                    AddHandler mSheet.SelectionSet, AddressOf OnSheetSelectionSet
+                End If
             End If
             If mSheet Is Nothing Then Return
             Dim used = mSheet.GetUsedRange()
