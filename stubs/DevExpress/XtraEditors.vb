@@ -483,6 +483,7 @@ Namespace DevExpress.XtraEditors
             Properties.OwnerEdit = Me
             Format = DateTimePickerFormat.Custom
             CustomFormat = " "
+            CalendarFont = New Font(CalendarFont.FontFamily, 8.0F) ' the drop-down's days show under Mono (see DateNavigator)
         End Sub
 
         Public Property EditValue As Object

@@ -36,6 +36,8 @@ Namespace DevExpress.XtraScheduler
 
         Public Sub New()
             MaxSelectionCount = 1
+            ' Mono's MonthCalendar leaves out day names and numbers whose line is taller than Font.Height (8.25 pt); 8 pt fits.
+            Font = New Font(Font.FontFamily, 8.0F)
         End Sub
 
         Public Property EditValue As Object
