@@ -186,6 +186,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 RemoveHandler mOldGrid.DataBindingComplete, AddressOf GridBindingComplete
                 RemoveHandler mOldGrid.RowPostPaint, AddressOf GridRowPostPaint
                 RemoveHandler mOldGrid.CellClick, AddressOf GridCellClick
+                RemoveHandler mOldGrid.ColumnWidthChanged, AddressOf FitRowHeights
             End If
             mOldGrid = GridControl
             If GridControl Is Nothing Then Return
@@ -199,6 +200,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             AddHandler GridControl.DataBindingComplete, AddressOf GridBindingComplete
             AddHandler GridControl.RowPostPaint, AddressOf GridRowPostPaint
             AddHandler GridControl.CellClick, AddressOf GridCellClick
+            AddHandler GridControl.ColumnWidthChanged, AddressOf FitRowHeights
             ' A level view given the grid (its detail template) leaves the main view as it is.
             If GridControl.MainView Is Nothing Then GridControl.MainView = Me
         End Sub
@@ -234,6 +236,20 @@ Namespace DevExpress.XtraGrid.Views.Grid
                         If row.Cells.Count > GridControl.Columns.Count Then row.Cells.RemoveAt(dc.Index + 1)
                     End If
                 Next
+            Next
+            FitRowHeights(Me, Nothing)
+        End Sub
+
+        ''' <summary>RowAutoHeight: a row is as tall as its pictures need at their columns' widths (aspect kept).</summary>
+        Private Sub FitRowHeights(sender As Object, e As EventArgs)
+            If Not OptionsView.RowAutoHeight OrElse GridControl.MainView IsNot Me Then Return
+            For Each row As DataGridViewRow In GridControl.Rows
+                Dim h = GridControl.RowTemplate.Height
+                For Each dc In GridControl.Columns.OfType(Of DataGridViewImageColumn)()
+                    Dim img = TryCast(row.Cells(dc.Index).FormattedValue, Image)
+                    If img IsNot Nothing AndAlso img.Width > 0 Then h = Math.Max(h, (dc.Width - 2) * img.Height \ img.Width + 2)
+                Next
+                row.Height = h
             Next
         End Sub
 
