@@ -1,9 +1,11 @@
 ' Stand-in for DevExpress.XtraCharts (not to be had here): a chart holds its settings, titles and
 ' series; each series makes its points from its (or the chart's) data source: the rows its
-' FilterString keeps, one point per ArgumentDataMember value with the summary function
-' (COUNT()/SUM([x])) or the ValueDataMembers column summed. The control lists the visible series
-' and draws their points as plain bars (again when a series' name, value members or visibility
-' change), on screen and in its print preview. Zoom, scroll and scale breaks are inert.
+' FilterString keeps (of a DataTable, those its DefaultView shows), one point per ArgumentDataMember
+' value with the summary function (COUNT()/SUM([x])) or the ValueDataMembers column summed. The
+' control lists the visible series and draws their points as plain bars, each with its value where
+' the series' labels are visible (in the label's TextPattern), the arguments in the X axis' label
+' pattern (again when a series' name, value members or visibility or the bound list change), on
+' screen and in its print preview. Zoom, scroll and scale breaks are inert.
 ' Called members only.
 Imports System.ComponentModel
 
@@ -317,7 +319,7 @@ Namespace DevExpress.XtraCharts
         End Property
         Public Property View As SeriesViewBase
         Public Property Label As SeriesLabelBase
-        Public Property LabelsVisibility As DevExpress.Utils.DefaultBoolean
+        Public Property LabelsVisibility As DevExpress.Utils.DefaultBoolean = DevExpress.Utils.DefaultBoolean.Default
         Public Property CrosshairLabelPattern As String = ""
         Public Property LegendTextPattern As String = ""
         Public Property SeriesPointsSorting As SortingMode
@@ -367,13 +369,12 @@ Namespace DevExpress.XtraCharts
         Private Function SourceRows() As IEnumerable(Of DataRow)
             Dim src As Object = If(DataSource, Chart?.DataSource)
             If TypeOf src Is BindingSource Then src = CType(src, BindingSource).List
+            If TypeOf src Is DataTable Then src = CType(src, DataTable).DefaultView ' as a bound DataTable is read
             Dim t As DataTable = Nothing
             Dim filter As String = ""
             If TypeOf src Is DataView Then
                 t = CType(src, DataView).Table
                 filter = CType(src, DataView).RowFilter
-            ElseIf TypeOf src Is DataTable Then
-                t = CType(src, DataTable)
             End If
             If t Is Nothing Then Return Enumerable.Empty(Of DataRow)()
             ' The criteria language marks long literals with L (0L); DataView filters do not.
@@ -436,6 +437,7 @@ Namespace DevExpress.XtraCharts
 
         Private mDiagram As Diagram
         Private mDataSource As Object
+        Private mList As IBindingList
         Private ReadOnly mBars As New List(Of Tuple(Of Rectangle, Series, SeriesPoint))
         Private ReadOnly mTitleBoxes As New List(Of Tuple(Of Rectangle, ChartTitle))
 
@@ -460,7 +462,11 @@ Namespace DevExpress.XtraCharts
                 Return mDataSource
             End Get
             Set(value As Object)
+                If mList IsNot Nothing Then RemoveHandler mList.ListChanged, AddressOf ListChanged
                 mDataSource = value
+                ' A DataTable's DefaultView (a filter set on it raises ListChanged), a DataView, a BindingSource.
+                mList = TryCast(If(TypeOf value Is IListSource, CType(value, IListSource).GetList(), value), IBindingList)
+                If mList IsNot Nothing Then AddHandler mList.ListChanged, AddressOf ListChanged
                 Invalidate()
             End Set
         End Property
@@ -489,6 +495,21 @@ Namespace DevExpress.XtraCharts
         Public Sub RefreshData()
             Invalidate()
         End Sub
+
+        Private Sub ListChanged(ByVal sender As Object, ByVal e As ListChangedEventArgs)
+            If InvokeRequired Then BeginInvoke(New MethodInvoker(AddressOf Invalidate)) Else Invalidate()
+        End Sub
+
+        ''' <summary>A text pattern with its {A} (argument), {V} (value) and {S} (series name) filled in, each
+        ''' in the format given after a colon ({V:n1}, {A:dd.MM}); a date without one as a short date.</summary>
+        Private Shared Function FormatPattern(ByVal pattern As String, ByVal argument As Object, ByVal value As Object, ByVal seriesName As String) As String
+            Return System.Text.RegularExpressions.Regex.Replace(pattern, "\{([AVS])(?::([^}]*))?\}",
+                Function(m)
+                    Dim v As Object = If(m.Groups(1).Value = "A", argument, If(m.Groups(1).Value = "V", value, seriesName))
+                    Dim fmt As String = If(m.Groups(2).Success, m.Groups(2).Value, If(TypeOf v Is Date, "d", Nothing))
+                    Return If(TypeOf v Is IFormattable AndAlso fmt IsNot Nothing, CType(v, IFormattable).ToString(fmt, Nothing), Convert.ToString(v))
+                End Function)
+        End Function
 
         ''' <summary>A print preview of the chart as it is drawn, one page wide and as high as the control's proportions make it.</summary>
         Public Sub ShowPrintPreview()
@@ -539,7 +560,7 @@ Namespace DevExpress.XtraCharts
         End Sub
 
         ''' <summary>Titles (the chart's, then its pane's) on top, then one bar per visible series point, grouped by argument,
-        ''' with the series names as a legend line, in the bounds b; the bars and titles drawn are added to bars and titleBoxes.</summary>
+        ''' with the series names as a legend line, values above the bars and arguments below, in the bounds b; the bars and titles drawn are added to bars and titleBoxes.</summary>
         Private Sub Draw(ByVal g As Graphics, ByVal b As Rectangle, ByVal bars As List(Of Tuple(Of Rectangle, Series, SeriesPoint)), ByVal titleBoxes As List(Of Tuple(Of Rectangle, ChartTitle)))
             Dim fh = CInt(Math.Ceiling(Font.GetHeight(g)))
             Dim y = b.Top + 4
@@ -567,6 +588,9 @@ Namespace DevExpress.XtraCharts
             Dim maxV = Math.Max(1.0, data.SelectMany(Function(d) d.Item2.Select(Function(p) p.Values(0))).DefaultIfEmpty(0).Max())
             If args.Count = 0 Then Return
             Dim bottom = b.Bottom - fh - 6
+            If data.Any(Function(d) d.Item1.LabelsVisibility = DevExpress.Utils.DefaultBoolean.True) Then y += fh ' room for the values
+            Dim axisLabel = TryCast(mDiagram, XYDiagram)?.AxisX.Label
+            Dim argPattern = If(String.IsNullOrEmpty(axisLabel?.TextPattern), "{A}", axisLabel.TextPattern)
             Dim slot = Math.Max(1, (b.Width - 8) \ args.Count)
             Dim barW = Math.Max(1, CInt(slot * 0.8) \ data.Count)
             Dim colors = {Color.SteelBlue, Color.IndianRed, Color.SeaGreen, Color.Goldenrod, Color.MediumPurple, Color.Gray}
@@ -582,8 +606,13 @@ Namespace DevExpress.XtraCharts
                         g.FillRectangle(br, r)
                     End Using
                     bars.Add(Tuple.Create(r, data(si).Item1, p))
+                    If data(si).Item1.LabelsVisibility = DevExpress.Utils.DefaultBoolean.True Then
+                        Dim lbl = data(si).Item1.Label
+                        Dim text = FormatPattern(If(String.IsNullOrEmpty(lbl?.TextPattern), "{V}", lbl.TextPattern), arg, p.Values(0), data(si).Item1.Name)
+                        g.DrawString(text, Font, Brushes.Black, r.Left + (r.Width - g.MeasureString(text, Font).Width) / 2, r.Top - fh)
+                    End If
                 Next
-                g.DrawString(Convert.ToString(arg), Font, Brushes.Black, x0, bottom + 2)
+                If axisLabel Is Nothing OrElse axisLabel.Visible Then g.DrawString(FormatPattern(argPattern, arg, Nothing, ""), Font, Brushes.Black, x0, bottom + 2)
             Next
         End Sub
     End Class
