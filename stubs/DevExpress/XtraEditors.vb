@@ -988,8 +988,11 @@ Namespace DevExpress.XtraEditors
             Set(value As Object)
                 Dim i = IndexOf(value)
                 If i < 0 Then
+                    ' A value set before the items arrive (the designer) is a change too.
+                    Dim changed = mIndex = -1 AndAlso Not Object.Equals(mValue, value)
                     mValue = value
                     SelectedIndex = -1
+                    If changed Then RaiseEvent EditValueChanged(Me, EventArgs.Empty)
                 Else
                     SelectedIndex = i
                 End If
