@@ -710,7 +710,7 @@ Namespace DevExpress.XtraEditors
         End Function
         Public Overrides Sub ShowPopup()
             If Properties.DataSource Is Nothing OrElse Properties.ReadOnly OrElse IsPopupOpen Then Return
-            Dim grid As New DevExpress.XtraGrid.GridControl With {.Size = New Size(Math.Max(Width, Properties.PopupFormWidth), 250)}
+            Dim grid As New DevExpress.XtraGrid.GridControl With {.Size = New Size(Math.Max(Math.Max(Width, Properties.PopupFormWidth), Properties.PopupFormMinSize.Width), Math.Max(250, Properties.PopupFormMinSize.Height))}
             grid.BindingContext = New BindingContext() ' the drop-down is no child of the form, whose context the grid would bind in
             grid.MainView = Properties.View
             grid.DataSource = Properties.DataSource
