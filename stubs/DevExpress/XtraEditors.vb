@@ -888,6 +888,18 @@ Namespace DevExpress.XtraEditors
             Next
         End Sub
 
+        ' Mono scales only the location of a NumericUpDown (a ContainerControl) in a scaling form; WinForms its size as well.
+        Protected Overrides Sub ScaleControl(ByVal factor As SizeF, ByVal specified As BoundsSpecified)
+            If specified = BoundsSpecified.Location Then specified = BoundsSpecified.All
+            MyBase.ScaleControl(factor, specified)
+        End Sub
+
+        ' Mono's font is wider than the designer's: a label placed just before the box runs into it and would hide its number.
+        Protected Overrides Sub OnParentChanged(e As EventArgs)
+            MyBase.OnParentChanged(e)
+            If Parent IsNot Nothing Then BringToFront()
+        End Sub
+
         ''' <summary>Nothing when cleared (Properties.AllowNullInput True); else the Decimal value.</summary>
         Public Property EditValue As Object
             Get

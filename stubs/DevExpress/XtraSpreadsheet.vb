@@ -29,6 +29,8 @@ Namespace DevExpress.XtraSpreadsheet
             AddHandler mGrid.CellValuePushed, AddressOf OnCellValuePushed
             AddHandler mGrid.CellFormatting, AddressOf OnCellFormatting
             AddHandler mGrid.SelectionChanged, AddressOf OnGridSelectionChanged
+            ' A click on a column's header selects that column, as in a spreadsheet.
+            AddHandler mGrid.ColumnHeaderMouseClick, Sub(s, e) If mSheet IsNot Nothing Then mSheet.Columns(e.ColumnIndex).Select()
             AddHandler mDocument.DocumentLoaded, AddressOf OnDocumentLoaded
             ShowSheet()
         End Sub
