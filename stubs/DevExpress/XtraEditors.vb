@@ -713,6 +713,7 @@ Namespace DevExpress.XtraEditors
             Dim grid As New DevExpress.XtraGrid.GridControl With {.Size = New Size(Math.Max(Math.Max(Width, Properties.PopupFormWidth), Properties.PopupFormMinSize.Width), Math.Max(250, Properties.PopupFormMinSize.Height))}
             grid.BindingContext = New BindingContext() ' the drop-down is no child of the form, whose context the grid would bind in
             grid.MainView = Properties.View
+            If Properties.View.OptionsView.ColumnAutoWidth Then grid.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
             grid.DataSource = Properties.DataSource
             AddHandler grid.CellDoubleClick, Sub(s, e)
                                                  Dim r = TryCast(grid.CurrentRow?.DataBoundItem, DataRowView)

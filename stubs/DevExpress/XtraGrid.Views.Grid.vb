@@ -280,6 +280,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 dc.DataPropertyName = c.FieldName
                 dc.HeaderText = c.ToString
                 dc.Width = Math.Max(c.Width, 20)
+                dc.FillWeight = dc.Width ' ColumnAutoWidth (a look-up's drop-down): the columns share the width as their widths do
                 dc.Tag = c
                 g.Columns.Add(dc)
             Next
