@@ -105,7 +105,7 @@ Namespace DevExpress.XtraSpreadsheet
         End Sub
 
         Private Sub OnSheetChanged(sender As Object, e As EventArgs)
-            If IsHandleCreated Then BeginInvoke(New MethodInvoker(AddressOf ShowSheetLater))
+            If Not mSyncing AndAlso IsHandleCreated Then BeginInvoke(New MethodInvoker(AddressOf ShowSheetLater))
         End Sub
 
         Private mPending As Boolean
@@ -210,11 +210,9 @@ Namespace DevExpress.XtraSpreadsheet
             If mSyncing OrElse mSheet Is Nothing OrElse mGrid.SelectedCells.Count = 0 Then Return
             Dim cells = mGrid.SelectedCells.Cast(Of DataGridViewCell)().ToList
             Dim rng = mSheet.Range.FromLTRB(cells.Min(Function(c) c.ColumnIndex), cells.Min(Function(c) c.RowIndex), cells.Max(Function(c) c.ColumnIndex), cells.Max(Function(c) c.RowIndex))
-            RemoveHandler mSheet.Changed, AddressOf OnSheetChanged
             mSyncing = True
             mSheet.SetSelectedRanges({rng})
             mSyncing = False
-            AddHandler mSheet.Changed, AddressOf OnSheetChanged
             RaiseEvent SelectionChanged(Me, EventArgs.Empty)
         End Sub
     End Class
