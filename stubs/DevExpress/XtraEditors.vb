@@ -223,7 +223,16 @@ Namespace DevExpress.XtraEditors
         Inherits TextBox
         Private ReadOnly mProperties As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
         Public Event EditValueChanged As EventHandler
-        Public Property ToolTip As String = ""
+        Private Shared ReadOnly Tips As New ToolTip With {.ShowAlways = True}
+        ''' <summary>Shown when the mouse rests on the box.</summary>
+        Public Property ToolTip As String
+            Get
+                Return Tips.GetToolTip(Me)
+            End Get
+            Set(value As String)
+                Tips.SetToolTip(Me, value)
+            End Set
+        End Property
         Public Property ToolTipController As DevExpress.Utils.ToolTipController
         Public Property SuperTip As DevExpress.Utils.SuperToolTip
         Public Property StyleController As Object

@@ -20,13 +20,15 @@ Public Module RoutesConvertTemplates
         Return DateTime.Now.ToString("yyyy-MM-dd HH:mm:ss.fff", Globalization.CultureInfo.InvariantCulture)
     End Function
 
-    ''' <summary>The user's templates and (m_ctgl_public 1) the public ones; mStatus 0 the active, else the disabled.</summary>
+    ''' <summary>The user's templates and (m_ctgl_public 1) the public ones: Public Everybody (ctgl_Public 2), and Public
+    ''' Agency (1) of the user's company; mStatus 0 the active, else the disabled.</summary>
     Private Function View(r As ApiRequest) As String
         Dim b = JObject.Parse(r.Body)
         Return DataSetReply(Query(r.Db, "SELECT t.ctgl_ID, t.ctgl_name, t.ctgl_description, t.ctgl_type, t.ctgl_Public AS ctgl_public, t.ctgl_Status AS ctgl_status, " &
             "t.ctgl_Defa AS ctgl_defa, t.ctgl_created_u_id, u.u_login AS ctgl_created_by, t.ctgl_created_at, t.ctgl_updated_at FROM ConvertTemplatesSettings t " &
             "LEFT JOIN sys_Users u ON u.u_id = t.ctgl_created_u_id WHERE ((@st = 0 AND t.ctgl_Status = 0) OR (@st <> 0 AND t.ctgl_Status <> 0)) " &
-            "AND (t.ctgl_created_u_id = @u OR (@pub = 1 AND t.ctgl_Public <> 0)) ORDER BY t.ctgl_name",
+            "AND (t.ctgl_created_u_id = @u OR (@pub = 1 AND (t.ctgl_Public = 2 OR (t.ctgl_Public = 1 AND " &
+            "u.u_cy_id = (SELECT me.u_cy_id FROM sys_Users me WHERE me.u_id = @u))))) ORDER BY t.ctgl_name",
             "@st", b.Value(Of Integer)("mStatus"), "@u", b.Value(Of Integer)("m_u_id"), "@pub", b.Value(Of Integer)("m_ctgl_public")))
     End Function
 

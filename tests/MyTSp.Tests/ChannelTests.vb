@@ -90,7 +90,7 @@ Partial Public Class StartTests
     Public Sub ChannelPickedAndRenamed()
         LogInNewUser()
         Dim name As String = String.Format("CH{0}", Date.Now.Ticks)
-        Exec("INSERT INTO tblChannels (ch_name, ch_status, ch_cr_date, ch_md_date) VALUES (@p0, 0, getdate(), getdate())", name)
+        Exec("INSERT INTO tblChannels (ch_name, ch_status) VALUES (@p0, 0)", name) ' as the seeded channels, without dates
         Dim id As Integer = CInt(Exec("SELECT ch_ID FROM tblChannels WHERE ch_name = @p0", name))
         Dim messages As New List(Of String)
         Using main As New frmMain()

@@ -355,3 +355,49 @@ Partial Public Class StartTests
         Assert.Equal("D 19 Evening,D 19 Evening", Items(ids(1), "mp_spotcode || ' ' || CAST(mp_starttime AS INTEGER) || ' ' || mp_program"))
     End Sub
 End Class
+
+Partial Public Class StartTests
+
+    <Fact>
+    Public Sub The_template_picker_offers_templates_by_visibility_and_ticks_the_users_own()
+        RunAlone(NameOf(TemplatePickerVisibility))
+    End Sub
+
+    ''' <summary>The list templates the import wizard's picker offers the logged-in user: name, visibility, owner.</summary>
+    Private Shared Function OfferedTemplates(ByVal prefix As String) As String
+        Dim offered As String = Nothing
+        Using f As New frmMediaPlanImportFromExcel()
+            Drive(Function()
+                      f.Show()
+                      Dim uc = CType(Find(f, "UcMediaPlanImportFromExcel1"), ucMediaPlanImportFromExcel)
+                      Find(uc, "chkTemplateL").Checked = True
+                      Dim v = CType(Find(uc, "cmbTemplates").Properties.DataSource, DataView)
+                      offered = String.Join(",", v.Cast(Of DataRowView).Where(Function(r) CStr(r("fName")).StartsWith(prefix)).
+                                                 Select(Function(r) String.Format("{0}:{1}:{2}", r("fName"), r("ctgl_public"), r("fOwner"))))
+                      Return True
+                  End Function, New List(Of String))
+        End Using
+        Return offered
+    End Function
+
+    Public Sub TemplatePickerVisibility()
+        Dim author = LogInNewUser()
+        Dim prefix = "Vis" & Date.Now.Ticks
+        For Each visibility In {0, 1, 2}
+            Dim ob As New obConvertTemplates_Settings(author)
+            ob.EmptyRec()
+            ob.ctgl_name.aValue = prefix & visibility
+            ob.ctgl_type.aValue = 1
+            ob.ctgl_public.aValue = visibility
+            ob.ctgl_settings.aValue = ob.ctgl_settings_get(FunctiiConvertMediaPlan.Init_mDTsettings_ConvertToList())
+            ob.ctgl_created_u_id.aValue = author.u_ID
+            Assert.True(ob.SaveData(True))
+        Next
+        Assert.Equal(String.Format("{0}0:0:1,{0}1:1:1,{0}2:2:1", prefix), OfferedTemplates(prefix))
+        LogInNewUser()
+        Assert.Equal(String.Format("{0}1:1:0,{0}2:2:0", prefix), OfferedTemplates(prefix))
+        Dim stranger = LogInNewUser()
+        Exec("UPDATE sys_Users SET u_cy_id = 2 WHERE u_id = @p0", stranger.u_ID)
+        Assert.Equal(String.Format("{0}2:2:0", prefix), OfferedTemplates(prefix))
+    End Sub
+End Class
