@@ -334,6 +334,7 @@ Namespace DevExpress.XtraPivotGrid
         Private mInit As Boolean
         Private mWork As DataTable
         Private mBuckets As Dictionary(Of String, List(Of Integer))
+        Private ReadOnly mSummaries As New List(Of WeakReference) ' the summary data sources made, refilled on each refresh
 
         Public Sub New()
             Fields = New PivotGridFieldCollection(Me)
@@ -554,9 +555,17 @@ Namespace DevExpress.XtraPivotGrid
             Return v.ToString()
         End Function
 
-        ''' <summary>Regroups and retotals the DataSource into the grid.</summary>
+        ''' <summary>Regroups and retotals the DataSource into the grid, and into each summary data source still in use.</summary>
         Public Sub RefreshData()
             If mInit Then Return
+            Regroup()
+            For Each v In mSummaries.Select(Function(w) TryCast(w.Target, DataView)).Where(Function(d) d IsNot Nothing).ToList()
+                v.Table = SummaryTable()
+            Next
+            mSummaries.RemoveAll(Function(w) Not w.IsAlive)
+        End Sub
+
+        Private Sub Regroup()
             Rows.Clear()
             Columns.Clear()
             mWork = BuildWorkTable()
@@ -635,10 +644,16 @@ Namespace DevExpress.XtraPivotGrid
             RaiseEvent CellDoubleClick(Me, New PivotCellEventArgs(mWork, hits, info.Field, info.Value, e.ColumnIndex, e.RowIndex))
         End Sub
 
-        ''' <summary>The totals of every row-field and column-field value pair (no totals rows).</summary>
+        ''' <summary>The totals of every row-field and column-field value pair (no totals rows), again on each RefreshData.</summary>
         Public Function CreateSummaryDataSource() As PivotSummaryDataSource
+            Dim s As New PivotSummaryDataSource(SummaryTable())
+            mSummaries.Add(New WeakReference(s))
+            Return s
+        End Function
+
+        Private Function SummaryTable() As DataTable
             Dim t As New DataTable("Summary")
-            If mWork Is Nothing Then Return New PivotSummaryDataSource(t)
+            If mWork Is Nothing Then Return t
             Dim rowFields = AreaFields(PivotArea.RowArea), colFields = AreaFields(PivotArea.ColumnArea), dataFields = AreaFields(PivotArea.DataArea)
             For Each f In rowFields.Concat(colFields)
                 If Not t.Columns.Contains(f.FieldName) Then t.Columns.Add(f.FieldName, GetType(Object))
@@ -666,7 +681,7 @@ Namespace DevExpress.XtraPivotGrid
                 Next
                 t.Rows.Add(nr)
             Next
-            Return New PivotSummaryDataSource(t)
+            Return t
         End Function
 
         ''' <summary>
