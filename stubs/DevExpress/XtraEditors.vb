@@ -91,6 +91,15 @@ Namespace DevExpress.XtraEditors
         Public Property ToolTip As String = ""
         Public Property AutoSizeMode As LabelAutoSizeMode
 
+        ' The appearance's font and colours where its options ask for them (set before the label is shown, as the designer does);
+        ' the text opaque, as GDI draws it (the Transparent text of ucScheduleChannelsDates' red lblClose is white).
+        Protected Overrides Sub OnCreateControl()
+            If Appearance.Options.UseFont Then Font = Appearance.Font
+            If Appearance.Options.UseForeColor Then ForeColor = Color.FromArgb(255, Appearance.ForeColor)
+            If Appearance.Options.UseBackColor Then BackColor = Appearance.BackColor
+            MyBase.OnCreateControl()
+        End Sub
+
         ' With AllowHtmlString the text's tags (<b>, <br> ...) are not shown, only what they mark.
         Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
             If Not AllowHtmlString OrElse Not Text.Contains("<") Then
