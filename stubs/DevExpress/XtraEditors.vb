@@ -100,6 +100,18 @@ Namespace DevExpress.XtraEditors
             MyBase.OnCreateControl()
         End Sub
 
+        ' A transparent label shows the sibling controls beneath it too (ucTimerProgressBar's time over its bar), not only its parent.
+        Protected Overrides Sub OnPaintBackground(ByVal e As PaintEventArgs)
+            MyBase.OnPaintBackground(e)
+            If BackColor.A = 255 OrElse Parent Is Nothing Then Return
+            For Each c In Parent.Controls.Cast(Of Control)().Reverse().Where(Function(x) x IsNot Me AndAlso x.Visible AndAlso Parent.Controls.GetChildIndex(x) > Parent.Controls.GetChildIndex(Me) AndAlso x.Bounds.IntersectsWith(Bounds))
+                Using b As New Bitmap(c.Width, c.Height)
+                    c.DrawToBitmap(b, New Rectangle(Point.Empty, c.Size))
+                    e.Graphics.DrawImage(b, c.Left - Left, c.Top - Top)
+                End Using
+            Next
+        End Sub
+
         ' With AllowHtmlString the text's tags (<b>, <br> ...) are not shown, only what they mark.
         Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
             If Not AllowHtmlString OrElse Not Text.Contains("<") Then
@@ -747,6 +759,10 @@ Namespace DevExpress.XtraEditors
     Public Class ProgressBarControl
         Inherits ProgressBar
         Public ReadOnly Property Properties As New DevExpress.XtraEditors.Repository.RepositoryItemProgressBar
+        Protected Overrides Sub OnCreateControl()
+            If Not Properties.Appearance.BackColor.IsEmpty Then BackColor = Properties.Appearance.BackColor
+            MyBase.OnCreateControl()
+        End Sub
         Public Property EditValue As Object
             Get
                 Return Value
