@@ -635,12 +635,25 @@ Namespace DevExpress.XtraEditors
         End Property
         Public Overridable Sub ShowPopup()
         End Sub
-        ''' <summary>Shows content in a new drop-down under the box.</summary>
-        Protected Sub ShowDropDown(ByVal content As Control)
-            mDrop = New ToolStripDropDown With {.Padding = Padding.Empty}
-            mDrop.Items.Add(New ToolStripControlHost(content) With {.Margin = Padding.Empty, .AutoSize = False, .Size = content.Size})
+        ''' <summary>Shows content in a new drop-down under the box, disposed with its host and content once it has closed (Mono's finalizers would dispose them after the display is gone); kept content (the program's) goes back, hidden, to where it was.</summary>
+        Protected Sub ShowDropDown(ByVal content As Control, Optional ByVal keep As Boolean = False)
+            Dim home = content.Parent, drop As New PopupDropDown With {.Padding = Padding.Empty}, host As New ToolStripControlHost(content) With {.Margin = Padding.Empty, .AutoSize = False, .Size = content.Size}
+            drop.Items.Add(host)
+            AddHandler drop.Closed, Sub() BeginInvoke(New MethodInvoker(Sub()
+                                                                             If keep Then drop.Items.Remove(host) : GC.SuppressFinalize(host) : content.Visible = False : home?.Controls.Add(content)
+                                                                             drop.Dispose()
+                                                                         End Sub))
+            mDrop = drop
             mDrop.Show(Me, New Point(0, Height))
         End Sub
+        ' Mono keeps a drop-down closed by code as the keyboard capture (it takes the keys, and once disposed fails the next click); an item click lets go of it.
+        Private Class PopupDropDown
+            Inherits ToolStripDropDown
+            Protected Overrides Sub OnClosed(ByVal e As ToolStripDropDownClosedEventArgs)
+                OnItemClicked(New ToolStripItemClickedEventArgs(Nothing))
+                MyBase.OnClosed(e)
+            End Sub
+        End Class
         Public Sub ClosePopup()
             If IsPopupOpen Then mDrop.Close()
         End Sub
@@ -662,7 +675,7 @@ Namespace DevExpress.XtraEditors
         Public Overrides Sub ShowPopup()
             If Properties.PopupControl Is Nothing OrElse IsPopupOpen Then Return
             Properties.PopupControl.Visible = True
-            ShowDropDown(Properties.PopupControl)
+            ShowDropDown(Properties.PopupControl, True)
             AddHandler mDrop.Closed, Sub(s, e)
                                          Dim q As New DevExpress.XtraEditors.Controls.QueryResultValueEventArgs With {.Value = EditValue}
                                          RaiseEvent QueryResultValue(Me, q)
