@@ -104,7 +104,8 @@ Namespace DevExpress.XtraEditors
         Protected Overrides Sub OnPaintBackground(ByVal e As PaintEventArgs)
             MyBase.OnPaintBackground(e)
             If BackColor.A = 255 OrElse Parent Is Nothing Then Return
-            For Each c In Parent.Controls.Cast(Of Control)().Reverse().Where(Function(x) x IsNot Me AndAlso x.Visible AndAlso Parent.Controls.GetChildIndex(x) > Parent.Controls.GetChildIndex(Me) AndAlso x.Bounds.IntersectsWith(Bounds))
+            Dim mine = Parent.Controls.GetChildIndex(Me)
+            For Each c In Parent.Controls.Cast(Of Control)().Skip(mine + 1).Reverse().Where(Function(x) x.Visible AndAlso x.Bounds.IntersectsWith(Bounds))
                 Using b As New Bitmap(c.Width, c.Height)
                     c.DrawToBitmap(b, New Rectangle(Point.Empty, c.Size))
                     e.Graphics.DrawImage(b, c.Left - Left, c.Top - Top)
