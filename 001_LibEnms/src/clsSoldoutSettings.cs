@@ -370,9 +370,9 @@ namespace LibEnms
             catch (Exception)
             {
                 mReturn = false;
-                // On any error the connection string is shown in a message box. This blocks the
+                // On any error a message box is shown. This blocks the
                 // caller until it is dismissed.
-                Interaction.MsgBox(oUser.mConnectString, MsgBoxStyle.OkOnly, null);
+                Interaction.MsgBox("The layout setting could not be read.", MsgBoxStyle.OkOnly, null);
             }
 
             finally
