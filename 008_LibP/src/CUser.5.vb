@@ -660,7 +660,7 @@ Partial Public Class CUser
         Catch ex As Exception
 
             LayoutRead = False
-            MsgBox(mConnectString)
+            MsgBox("The layout setting could not be read.")
             MyErrorBox(ex)
 
 

@@ -2012,7 +2012,7 @@ Public Class CUser
             cn.Close()
         Catch ex As Exception
             res = False
-            MsgBox(mConnectString)
+            MsgBox("The layout setting could not be read.")
             MyErrorBox(ex)
         Finally
             sComm.Dispose()
