@@ -1,5 +1,5 @@
 ''' <summary>
-''' Example of 003's station jobs that no screen of MyTSp runs (issue 20): clsMyTSP_push sends the
+''' Example of 003's station jobs that no screen of MyTSp runs: clsMyTSP_push sends the
 ''' station's days of chosen channels to the MyTSp web API (progress, end and error events shown), and
 ''' the reads of forIntegration / forEmails show what MyTSp holds. Run it with the stand-ins up
 ''' (scripts/standins.sh) and MONO_IOMAP=all.

@@ -1,7 +1,7 @@
 Imports System.Threading
 
 ''' <summary>
-''' Example of 010's session calls that MyTSp itself does not make (issue 21). It logs in as MyTSp's
+''' Example of 010's session calls that MyTSp itself does not make. It logs in as MyTSp's
 ''' MainModule does (the login form; the seeded user is admin / Admin#2024) and offers the calls from
 ''' one menu. Run it with the stand-ins up (scripts/standins.sh) and MONO_IOMAP=all.
 ''' </summary>

@@ -1,4 +1,4 @@
-' Stand-in routes of the user screens (issue: user editor, change notification, version check).
+' Stand-in routes of the user screens (user editor, change notification, version check).
 ' SoftwareUpdate/get_software_version.aspx stands in for the update site that 009 ObdeRo/clsSoftwareVersion
 ' asks (no token: that site is not the token-secured API); it answers the published version as bare text
 ' from the second catalog DATADIR/softwareupdates.db (db/softwareupdates).

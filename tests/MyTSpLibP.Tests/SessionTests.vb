@@ -2,7 +2,7 @@ Imports MyTSpLibP
 Imports Xunit
 
 ''' <summary>
-''' 010 CUser's session calls that the program does not make (issue 21; examples/MyTSpLibPSession makes
+''' 010 CUser's session calls that the program does not make (examples/MyTSpLibP.Example makes
 ''' them): settings, record locks, messages between sessions, application versions. Each session is
 ''' logged in as the seeded administrator and has its connection opened, as the host does.
 ''' </summary>
