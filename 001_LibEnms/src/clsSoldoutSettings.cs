@@ -142,9 +142,8 @@ namespace LibEnms
                     prmmTSe.Value = mTSe;
 
                     oAdapt.SelectCommand = mCmd;
-                    var _with9 = oAdapt;
 
-                    _with9.Fill(mDS);
+                    oAdapt.Fill(mDS);
 
                     if ((object)mDS != DBNull.Value & mDS != null && mDS.Tables.Count > 0 && mDS.Tables[0].Rows.Count > 0)
                     {
@@ -242,9 +241,8 @@ namespace LibEnms
                     prmmTSe2.Value = mTSe2;
 
                     oAdapt.SelectCommand = mCmd;
-                    var _with9 = oAdapt;
 
-                    _with9.Fill(mDS);
+                    oAdapt.Fill(mDS);
 
                     mConn.Close();
                 }
@@ -347,9 +345,8 @@ namespace LibEnms
                 prmmUser.Value = mUserID;
 
                 oAdapt.SelectCommand = mCmd;
-                var _with9 = oAdapt;
 
-                _with9.Fill(mDS);
+                oAdapt.Fill(mDS);
 
                 if ((object)mDS != DBNull.Value && mDS != null && mDS.Tables.Count > 0 && mDS.Tables[0].Rows.Count > 0)
                 {
