@@ -36,9 +36,7 @@ namespace LibEnms
             {
                 // Example: 6 h gives 6 * 3600 * 25 = 540000 units. The checked context throws on
                 // overflow rather than wrapping.
-                long mTL1_start = checked(mTL1_startH * 3600 * 25);
-
-                return mTL1_start;
+                return checked(mTL1_startH * 3600 * 25);
             }
         }
 
@@ -46,9 +44,7 @@ namespace LibEnms
         {
             get
             {
-                long mTL1_end = checked(mTL1_endH * 3600 * 25);
-
-                return mTL1_end;
+                return checked(mTL1_endH * 3600 * 25);
             }
         }
 
@@ -56,9 +52,7 @@ namespace LibEnms
         {
             get
             {
-                long mTL2_start = checked(mTL2_startH * 3600 * 25);
-
-                return mTL2_start;
+                return checked(mTL2_startH * 3600 * 25);
             }
         }
 
@@ -67,9 +61,7 @@ namespace LibEnms
             get
             {
                 // 24 h gives 2160000 units, the end of the day.
-                long mTL2_end = checked(mTL2_endH * 3600 * 25);
-
-                return mTL2_end;
+                return checked(mTL2_endH * 3600 * 25);
             }
         }
 
@@ -80,9 +72,7 @@ namespace LibEnms
                 // Allowed sold-out time for band 1. For example, (18 - 6) * 3600 * 25 = 1080000
                 // units, times 0.2, gives 216000. Convert.ToInt64 rounds the decimal product to
                 // the nearest integer.
-                long mTL1_TL = Convert.ToInt64(decimal.Multiply(new decimal(checked((mTL1_endH - mTL1_startH) * 3600 * 25)), mTL_percent));
-
-                return mTL1_TL;
+                return Convert.ToInt64(decimal.Multiply(new decimal(checked((mTL1_endH - mTL1_startH) * 3600 * 25)), mTL_percent));
             }
         }
 
@@ -91,9 +81,7 @@ namespace LibEnms
             get
             {
                 // For band 2, (24 - 18) * 90000 = 540000 units, times 0.2, gives 108000.
-                long mTL2_TL = Convert.ToInt64(decimal.Multiply(new decimal(checked((mTL2_endH - mTL2_startH) * 3600 * 25)), mTL_percent));
-
-                return mTL2_TL;
+                return Convert.ToInt64(decimal.Multiply(new decimal(checked((mTL2_endH - mTL2_startH) * 3600 * 25)), mTL_percent));
             }
         }
 
