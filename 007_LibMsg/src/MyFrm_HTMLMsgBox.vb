@@ -37,7 +37,7 @@ Public Class MyFrm_HtmlMsgBox
         Dim i As Integer = CInt(Int((Width - PanelButtons.Width) / 2))
         PanelButtons.Left = i + 8
         Me.Text = CStr(Title)
-        Dim msgboxbutton As Integer = Buttons And 16
+        Dim msgboxbutton As Integer = Buttons And MsgBoxStyle.Critical
         'imagine
         If (Buttons And MsgBoxStyle.Critical) = MsgBoxStyle.Critical Then
             imagine.EditValue = My.Resources._16xp_png_48
@@ -45,7 +45,7 @@ Public Class MyFrm_HtmlMsgBox
         Dim rnd As Integer
         Dim appo As String = ""
         appo = "</br><div style = ""font-family: 'Courier New', Courier, monospace; font-size: x-small;"">"
-        If msgboxbutton = 16 Then
+        If msgboxbutton = MsgBoxStyle.Critical Then
             ' The prompt is inserted without encoding, so any HTML in it is rendered, and a
             ' Nothing prompt throws here.
             appo &= String.Format("<p style=""color:#FF0000"">Trouble: {0}</p></br>", Prompt.ToString)
