@@ -35,7 +35,7 @@ Public Class MyFrm_HtmlMsgBox
         ' Centers the button panel once, using the current form width. For example, width 1200 and
         ' panel 285 give Int(915 / 2) = 457, so Left becomes 465.
         Dim i As Integer = CInt(Int((Width - PanelButtons.Width) / 2))
-        PanelButtons.Left = i + 8
+        PanelButtons.Left = i + Prompt_LEFT
         Me.Text = CStr(Title)
         Dim msgboxbutton As Integer = Buttons And MsgBoxStyle.Critical
         'imagine

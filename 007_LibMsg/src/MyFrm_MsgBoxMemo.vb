@@ -33,7 +33,7 @@ Public Class MyFrm_MsgBoxMemo
         ' 1100 wide gives (1100 - 285) / 2 = 407.5, Int floors that to 407, and Left becomes 415.
         ' The panel does not move if the form is resized later.
         Dim xLeft As Integer = Int((Width - PanelButtons.Width) / 2)
-        PanelButtons.Left = xLeft + 8
+        PanelButtons.Left = xLeft + Prompt_LEFT
         ' CStr turns Nothing into an empty string. An object it cannot convert throws
         ' InvalidCastException. The same applies to Prompt below.
         Text = CStr(Title)
