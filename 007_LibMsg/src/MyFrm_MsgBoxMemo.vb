@@ -25,7 +25,7 @@ Public Class MyFrm_MsgBoxMemo
     Private Const Prompt_LEFT As Integer = 8
     Private Const BOTTOMMARGIN As Integer = 45
 
-    Public Sub New(Prompt As Object, Optional Buttons As MsgBoxStyle = 0, Optional Title As Object = "Message for you", Optional Timeout As Integer = 0)
+    Public Sub New(Prompt As Object, Optional Buttons As MsgBoxStyle = MsgBoxStyle.OkOnly, Optional Title As Object = "Message for you", Optional Timeout As Integer = 0)
         AutoScaleMode = AutoScaleMode.Dpi
         InitializeComponent()
         AutoScaleMode = AutoScaleMode.Dpi

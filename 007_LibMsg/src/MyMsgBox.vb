@@ -18,7 +18,7 @@ Public Class MyMsgBox
     ''' <param name="ParentForm">Ventana padre de la llamada</param>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Public Function MsgBox(ByVal Prompt As Object, Optional ByVal Buttons As MsgBoxStyle = 0, Optional ByVal Title As Object = "Message for you", Optional ByVal TimeoutMiliseconds As Integer = 0, Optional ParentForm As Form = Nothing) As MsgBoxResult
+    Public Function MsgBox(ByVal Prompt As Object, Optional ByVal Buttons As MsgBoxStyle = MsgBoxStyle.OkOnly, Optional ByVal Title As Object = "Message for you", Optional ByVal TimeoutMiliseconds As Integer = 0, Optional ParentForm As Form = Nothing) As MsgBoxResult
 
         ' Owner rule: use the given ParentForm, else the active form, else no owner. A disposed
         ' form cannot own a dialog, so in that case the dialog opens without an owner.
@@ -56,7 +56,7 @@ Public Class MyMsgBox
     ''' <param name="ParentForm">Ventana padre de la llamada</param>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Public Function MsgBoxMemo(ByVal Prompt As Object, Optional ByVal Buttons As MsgBoxStyle = 0, Optional ByVal Title As Object = "Message for you", Optional ByVal TimeoutMiliseconds As Integer = 0, Optional ParentForm As Form = Nothing) As MsgBoxResult
+    Public Function MsgBoxMemo(ByVal Prompt As Object, Optional ByVal Buttons As MsgBoxStyle = MsgBoxStyle.OkOnly, Optional ByVal Title As Object = "Message for you", Optional ByVal TimeoutMiliseconds As Integer = 0, Optional ParentForm As Form = Nothing) As MsgBoxResult
 
         Dim frmMsgBox As New MyFrm_MsgBoxMemo(Prompt, Buttons, Title, TimeoutMiliseconds)
         If ParentForm IsNot Nothing Then
@@ -90,7 +90,7 @@ Public Class MyMsgBox
     ''' <param name="ParentForm">Ventana padre de la llamada</param>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Public Function MsgHtmlBox(ByVal Prompt As Object, Optional ByVal Buttons As MsgBoxStyle = 0, Optional ByVal Title As Object = "Message for you", Optional ByVal TimeoutMiliseconds As Integer = 0, Optional ParentForm As Form = Nothing) As MsgBoxResult
+    Public Function MsgHtmlBox(ByVal Prompt As Object, Optional ByVal Buttons As MsgBoxStyle = MsgBoxStyle.OkOnly, Optional ByVal Title As Object = "Message for you", Optional ByVal TimeoutMiliseconds As Integer = 0, Optional ParentForm As Form = Nothing) As MsgBoxResult
 
         Dim frmMsgBox As New MyFrm_HtmlMsgBox(Prompt, Buttons, Title, TimeoutMiliseconds)
         If ParentForm IsNot Nothing Then
