@@ -332,8 +332,8 @@ Partial Public Class ucMediaPlanImportFromExcel
                                 Else
                                     Try
                                         Dim myAllTime As String() = mWSheet.Cells(i, dicList(colname) - 1).Value.TextValue.Split("-"c)
-                                        _newRow(colname) = CStr(myAllTime(0))
-                                        _newRow("EndTime".ToLower) = CStr(myAllTime(1))
+                                        _newRow(colname) = myAllTime(0)
+                                        _newRow("EndTime".ToLower) = myAllTime(1)
                                     Catch ex As Exception
                                         _newRow("hasissues") = True
                                         _newRow("issues") &= String.Format("'{0}' - wrong value; ", colname)
@@ -476,7 +476,7 @@ Partial Public Class ucMediaPlanImportFromExcel
                                 If Not mWSheet.Cells(i, dicList(colname) - 1).Value.IsEmpty Then
                                     If mWSheet.Cells(i, dicList(colname) - 1).Value.IsText Then
                                         Try
-                                            _newRow(colname) = CStr(mWSheet.Cells(i, dicList(colname) - 1).Value.TextValue)
+                                            _newRow(colname) = mWSheet.Cells(i, dicList(colname) - 1).Value.TextValue
                                         Catch ex As Exception
                                             _newRow("hasissues") = True
                                             _newRow("issues") &= String.Format("'{0}' - wrong value; ", colname)
