@@ -92,7 +92,7 @@ Public Class ucAdvertiser
 
         ' Only role 2 may choose any agency. Every other role is pinned to its own agency, which
         ' overrides both mCyId and the stored value.
-        If oUser.u_role_id = 2 Then
+        If oUser.u_role_id = UserRoles.Admin Then
             UcSelectCompany.IsReadOnly = mReadonly
         Else
             UcSelectCompany.EditValue = oUser.u_cy_id

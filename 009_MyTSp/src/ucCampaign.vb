@@ -85,7 +85,7 @@ Public Class ucCampaign
         cmb_cmp_Status.ReadOnly = mReadonly
         ' Only role 2 may pick the agency. Every other role is forced to its own agency,
         ' overriding both mCyId and the stored value, and the selector is locked.
-        If oUser.u_role_id = 2 Then
+        If oUser.u_role_id = UserRoles.Admin Then
 
             UcSelectCompany.IsReadOnly = mReadonly
         Else
