@@ -113,8 +113,8 @@ Partial Public Class ucMediaPlanImportFromExcel
                         Dim res_ = DBConnectorMsSQL.forMediaPlan.MediaPlan_UpdateInfo_API(oUser.mAPIroot, mpi_id)
                         res = res_.Result
 
-                        Dim filee = txtFile.Text
-                        res = DBConnectorMsSQL.forMediaPlan.MediaPlan_Actions_Insert_API(oUser.mAPIroot, mpi_id, mpc_id, oUseru_ID, oUseraid_name, "first import", filee, notesText).Result
+                        Dim filePath = txtFile.Text
+                        res = DBConnectorMsSQL.forMediaPlan.MediaPlan_Actions_Insert_API(oUser.mAPIroot, mpi_id, mpc_id, oUseru_ID, oUseraid_name, "first import", filePath, notesText).Result
 
 
                     ElseIf (mRgUpdateOptions = 0) Then
@@ -135,8 +135,8 @@ Partial Public Class ucMediaPlanImportFromExcel
                         Dim res_ = DBConnectorMsSQL.forMediaPlan.MediaPlan_UpdateInfo_API(oUser.mAPIroot, mpi_id)
                         res = res_.Result
 
-                        Dim filee = txtFile.Text
-                        res = DBConnectorMsSQL.forMediaPlan.MediaPlan_Actions_Insert_API(oUser.mAPIroot, mpi_id, mpc_id, oUseru_ID, oUseraid_name, "import - Add", filee, notesText).Result
+                        Dim filePath = txtFile.Text
+                        res = DBConnectorMsSQL.forMediaPlan.MediaPlan_Actions_Insert_API(oUser.mAPIroot, mpi_id, mpc_id, oUseru_ID, oUseraid_name, "import - Add", filePath, notesText).Result
 
                     Else
                         '' ------------------------------------------------------------------------------------
@@ -159,10 +159,10 @@ Partial Public Class ucMediaPlanImportFromExcel
                         SetWaitDialogCaption("finalize...")
                         Dim res_ = DBConnectorMsSQL.forMediaPlan.MediaPlan_UpdateInfo_API(oUser.mAPIroot, mpi_id)
                         res = res_.Result
-                        Dim dofile = txtFile.Text
+                        Dim filePath = txtFile.Text
                         ' The log text carries the replace date as day.month.year, unlike the
                         ' month-first dates in the JSON view.
-                        res = DBConnectorMsSQL.forMediaPlan.MediaPlan_Actions_Insert_API(oUser.mAPIroot, mpi_id, mpc_id, oUseru_ID, oUseraid_name, $"import - Replace with  {Convert.ToDateTime(AvalDate).ToString("dd.MM.yyyy")}", dofile, notesText).Result
+                        res = DBConnectorMsSQL.forMediaPlan.MediaPlan_Actions_Insert_API(oUser.mAPIroot, mpi_id, mpc_id, oUseru_ID, oUseraid_name, $"import - Replace with  {Convert.ToDateTime(AvalDate).ToString("dd.MM.yyyy")}", filePath, notesText).Result
 
                     End If
 
@@ -189,35 +189,35 @@ Partial Public Class ucMediaPlanImportFromExcel
                 obj.mediaplan = New List(Of clsJSON_mediaplan)
                 ' With no sheet loaded, nothing is shown.
                 If Not mDTmediaplan Is Nothing Then
-                    Dim baai As clsJSON_mediaplan
+                    Dim mpItem As clsJSON_mediaplan
                     For Each row As DataRow In mDTmediaplan.Rows
-                        baai = New clsJSON_mediaplan
+                        mpItem = New clsJSON_mediaplan
                         ' Month-first format. A DBNull in Date throws here and is reported by the
                         ' catch below, so no JSON is shown.
-                        baai.mpDate = CType(row("Date"), Date).ToString("MM/dd/yyyy")
-                        baai.mpBroadcast_id = IsNull(row("broadcast_id"), "").ToString.Trim
-                        baai.mpStartTime = IsNull(row("StartTime"), "").ToString.Trim
-                        baai.mpEndTime = IsNull(row("EndTime"), "").ToString.Trim
-                        baai.mpSpotName = IsNull(row("SpotName"), "").ToString.Trim
+                        mpItem.mpDate = CType(row("Date"), Date).ToString("MM/dd/yyyy")
+                        mpItem.mpBroadcast_id = IsNull(row("broadcast_id"), "").ToString.Trim
+                        mpItem.mpStartTime = IsNull(row("StartTime"), "").ToString.Trim
+                        mpItem.mpEndTime = IsNull(row("EndTime"), "").ToString.Trim
+                        mpItem.mpSpotName = IsNull(row("SpotName"), "").ToString.Trim
                         ' Missing numeric and flag cells become 0, and missing text cells become
                         ' "".
-                        baai.mpSpotDuration = IsNull(row("SpotDuration"), 0)
-                        baai.mpSpotCode = IsNull(row("SpotCode"), "").ToString.Trim
-                        baai.mpBuyingRtg = IsNull(row("BuyingRtg"), 0)
-                        baai.mpBuyingGRP = IsNull(row("BuyingGRP"), 0)
-                        baai.mpRtg = IsNull(row("Rtg"), 0)
-                        baai.mpTRP = IsNull(row("TRP"), 0)
-                        baai.mpPositionInBreak = IsNull(row("PositionInBreak"), 0)
-                        baai.mpTail = IsNull(row("Tail"), 0)
-                        baai.mpTailNotes = IsNull(row("TailNotes"), "").ToString.Trim
-                        baai.mpChooseBreak = IsNull(row("ChooseBreak"), 0)
-                        baai.mpSoloSpot = IsNull(row("SoloSpot"), 0)
-                        baai.mpSplitScreen = IsNull(row("SplitScreen"), 0)
-                        baai.mpGraphicInsertion = IsNull(row("GraphicInsertion"), 0)
-                        baai.mpNonPremiumProg = IsNull(row("NonPremiumProg"), 0)
-                        baai.mpSourceID = IsNull(row("SourceID"), "").ToString.Trim
-                        baai.mpNotes = IsNull(row("Notes"), "").ToString.Trim
-                        obj.mediaplan.Add(baai)
+                        mpItem.mpSpotDuration = IsNull(row("SpotDuration"), 0)
+                        mpItem.mpSpotCode = IsNull(row("SpotCode"), "").ToString.Trim
+                        mpItem.mpBuyingRtg = IsNull(row("BuyingRtg"), 0)
+                        mpItem.mpBuyingGRP = IsNull(row("BuyingGRP"), 0)
+                        mpItem.mpRtg = IsNull(row("Rtg"), 0)
+                        mpItem.mpTRP = IsNull(row("TRP"), 0)
+                        mpItem.mpPositionInBreak = IsNull(row("PositionInBreak"), 0)
+                        mpItem.mpTail = IsNull(row("Tail"), 0)
+                        mpItem.mpTailNotes = IsNull(row("TailNotes"), "").ToString.Trim
+                        mpItem.mpChooseBreak = IsNull(row("ChooseBreak"), 0)
+                        mpItem.mpSoloSpot = IsNull(row("SoloSpot"), 0)
+                        mpItem.mpSplitScreen = IsNull(row("SplitScreen"), 0)
+                        mpItem.mpGraphicInsertion = IsNull(row("GraphicInsertion"), 0)
+                        mpItem.mpNonPremiumProg = IsNull(row("NonPremiumProg"), 0)
+                        mpItem.mpSourceID = IsNull(row("SourceID"), "").ToString.Trim
+                        mpItem.mpNotes = IsNull(row("Notes"), "").ToString.Trim
+                        obj.mediaplan.Add(mpItem)
                     Next
 
                     ' Ids come from EditValue and names from the displayed text of each selector.
