@@ -44,8 +44,8 @@ Partial Public Class ucConvertMPGridToList
     ' Set the style for specified record appearance.
     Private Sub VGridControl1_RecordCellStyle(ByVal sender As Object, ByVal e As DevExpress.XtraVerticalGrid.Events.GetCustomRowCellStyleEventArgs) Handles VGridControl1.RecordCellStyle
         If arColors.Count > 0 Then
-            Dim ix = CType(e, DevExpress.XtraVerticalGrid.Events.RowCellEventArgs).RecordIndex
-            Dim fn As String = CType(e, DevExpress.XtraVerticalGrid.Events.RowEventArgs).Row.Properties.FieldName
+            Dim ix = e.RecordIndex
+            Dim fn As String = e.Row.Properties.FieldName
 
             ' Colour a grid cell only under the same condition used for the spreadsheet column, so
             ' both highlights stay in step.

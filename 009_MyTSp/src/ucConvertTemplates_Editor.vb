@@ -526,9 +526,9 @@ Public Class ucConvertTemplates_Editor
                     CR = CType(Me.SpreadsheetControl1.Document.Worksheets.ActiveWorksheet.Cells, CellRange)(CR.RowIndex + i, CR.ColumnIndex)
 
                     mHour = MyTSpLibObj.Utils.ModuleUtils.Random_Integer(6, 22)
-                    CType(CR, CellRange).Value = TimeValue($"{mHour}:00:00")
-                    CType(CR, CellRange).NumberFormat = "hh:mm"
-                    CType(CR, CellRange).Alignment.Horizontal = SpreadsheetHorizontalAlignment.Center
+                    CR.Value = TimeValue($"{mHour}:00:00")
+                    CR.NumberFormat = "hh:mm"
+                    CR.Alignment.Horizontal = SpreadsheetHorizontalAlignment.Center
                     ' The column caption goes in the row above the data, once, on the first pass,
                     ' and only when that row exists.
                     If CR.RowIndex > 0 And i = 0 Then
@@ -549,9 +549,9 @@ Public Class ucConvertTemplates_Editor
                     ' The end time reuses mHour from the StartTime block of the same pass, so each
                     ' sample row ends one hour after it starts. If StartTime is unmapped, mHour
                     ' keeps the previous pass's value, or 0 on the first pass.
-                    CType(CR, CellRange).Value = TimeValue($"{mHour + 1}:00:00")
-                    CType(CR, CellRange).NumberFormat = "hh:mm"
-                    CType(CR, CellRange).Alignment.Horizontal = SpreadsheetHorizontalAlignment.Center
+                    CR.Value = TimeValue($"{mHour + 1}:00:00")
+                    CR.NumberFormat = "hh:mm"
+                    CR.Alignment.Horizontal = SpreadsheetHorizontalAlignment.Center
                     If CR.RowIndex > 0 And i = 0 Then
                         CType(CType(Me.SpreadsheetControl1.Document.Worksheets.ActiveWorksheet.Cells, CellRange)(CR.RowIndex - 1, CR.ColumnIndex), CellRange).Value = "EndTime"
                         CType(CType(Me.SpreadsheetControl1.Document.Worksheets.ActiveWorksheet.Cells, CellRange)(CR.RowIndex - 1, CR.ColumnIndex), CellRange).Alignment.Horizontal = SpreadsheetHorizontalAlignment.Center
@@ -563,7 +563,7 @@ Public Class ucConvertTemplates_Editor
                 CR = ExcelGetCell("Program")
                 If CR IsNot Nothing Then
                     CR = CType(Me.SpreadsheetControl1.Document.Worksheets.ActiveWorksheet.Cells, CellRange)(CR.RowIndex + i, CR.ColumnIndex)
-                    CType(CR, CellRange).Value = $"Program {i + 1}"
+                    CR.Value = $"Program {i + 1}"
                     If CR.RowIndex > 0 And i = 0 Then
                         CType(CType(Me.SpreadsheetControl1.Document.Worksheets.ActiveWorksheet.Cells, CellRange)(CR.RowIndex - 1, CR.ColumnIndex), CellRange).Value = "Program"
                         CType(CType(Me.SpreadsheetControl1.Document.Worksheets.ActiveWorksheet.Cells, CellRange)(CR.RowIndex - 1, CR.ColumnIndex), CellRange).Alignment.Horizontal = SpreadsheetHorizontalAlignment.Center
@@ -579,8 +579,8 @@ Public Class ucConvertTemplates_Editor
 
                     ' The integer is divided by 10 to give one decimal place. For example, 17
                     ' becomes 1.7.
-                    CType(CR, CellRange).Value = Convert.ToDecimal(MyTSpLibObj.Utils.ModuleUtils.Random_Integer(1, 24)) / 10
-                    CType(CR, CellRange).Alignment.Horizontal = SpreadsheetHorizontalAlignment.Center
+                    CR.Value = Convert.ToDecimal(MyTSpLibObj.Utils.ModuleUtils.Random_Integer(1, 24)) / 10
+                    CR.Alignment.Horizontal = SpreadsheetHorizontalAlignment.Center
                     If CR.RowIndex > 0 And i = 0 Then
                         CType(CType(Me.SpreadsheetControl1.Document.Worksheets.ActiveWorksheet.Cells, CellRange)(CR.RowIndex - 1, CR.ColumnIndex), CellRange).Value = "BuyingRtg"
                         CType(CType(Me.SpreadsheetControl1.Document.Worksheets.ActiveWorksheet.Cells, CellRange)(CR.RowIndex - 1, CR.ColumnIndex), CellRange).Alignment.Horizontal = SpreadsheetHorizontalAlignment.Center
@@ -592,8 +592,8 @@ Public Class ucConvertTemplates_Editor
                 CR = ExcelGetCell("BuyingGRP")
                 If CR IsNot Nothing Then
                     CR = CType(Me.SpreadsheetControl1.Document.Worksheets.ActiveWorksheet.Cells, CellRange)(CR.RowIndex + i, CR.ColumnIndex)
-                    CType(CR, CellRange).Value = Convert.ToDecimal(MyTSpLibObj.Utils.ModuleUtils.Random_Integer(1, 24)) / 10
-                    CType(CR, CellRange).Alignment.Horizontal = SpreadsheetHorizontalAlignment.Center
+                    CR.Value = Convert.ToDecimal(MyTSpLibObj.Utils.ModuleUtils.Random_Integer(1, 24)) / 10
+                    CR.Alignment.Horizontal = SpreadsheetHorizontalAlignment.Center
                     If CR.RowIndex > 0 And i = 0 Then
                         CType(CType(Me.SpreadsheetControl1.Document.Worksheets.ActiveWorksheet.Cells, CellRange)(CR.RowIndex - 1, CR.ColumnIndex), CellRange).Value = "BuyingGRP"
                         CType(CType(Me.SpreadsheetControl1.Document.Worksheets.ActiveWorksheet.Cells, CellRange)(CR.RowIndex - 1, CR.ColumnIndex), CellRange).Alignment.Horizontal = SpreadsheetHorizontalAlignment.Center
@@ -605,8 +605,8 @@ Public Class ucConvertTemplates_Editor
                 CR = ExcelGetCell("Rtg")
                 If CR IsNot Nothing Then
                     CR = CType(Me.SpreadsheetControl1.Document.Worksheets.ActiveWorksheet.Cells, CellRange)(CR.RowIndex + i, CR.ColumnIndex)
-                    CType(CR, CellRange).Value = Convert.ToDecimal(MyTSpLibObj.Utils.ModuleUtils.Random_Integer(1, 24)) / 10
-                    CType(CR, CellRange).Alignment.Horizontal = SpreadsheetHorizontalAlignment.Center
+                    CR.Value = Convert.ToDecimal(MyTSpLibObj.Utils.ModuleUtils.Random_Integer(1, 24)) / 10
+                    CR.Alignment.Horizontal = SpreadsheetHorizontalAlignment.Center
                     If CR.RowIndex > 0 And i = 0 Then
                         CType(CType(Me.SpreadsheetControl1.Document.Worksheets.ActiveWorksheet.Cells, CellRange)(CR.RowIndex - 1, CR.ColumnIndex), CellRange).Value = "Rtg"
                         CType(CType(Me.SpreadsheetControl1.Document.Worksheets.ActiveWorksheet.Cells, CellRange)(CR.RowIndex - 1, CR.ColumnIndex), CellRange).Alignment.Horizontal = SpreadsheetHorizontalAlignment.Center
@@ -618,8 +618,8 @@ Public Class ucConvertTemplates_Editor
                 CR = ExcelGetCell("TRP")
                 If CR IsNot Nothing Then
                     CR = CType(Me.SpreadsheetControl1.Document.Worksheets.ActiveWorksheet.Cells, CellRange)(CR.RowIndex + i, CR.ColumnIndex)
-                    CType(CR, CellRange).Value = Convert.ToDecimal(MyTSpLibObj.Utils.ModuleUtils.Random_Integer(1, 24)) / 10
-                    CType(CR, CellRange).Alignment.Horizontal = SpreadsheetHorizontalAlignment.Center
+                    CR.Value = Convert.ToDecimal(MyTSpLibObj.Utils.ModuleUtils.Random_Integer(1, 24)) / 10
+                    CR.Alignment.Horizontal = SpreadsheetHorizontalAlignment.Center
                     If CR.RowIndex > 0 And i = 0 Then
                         CType(CType(Me.SpreadsheetControl1.Document.Worksheets.ActiveWorksheet.Cells, CellRange)(CR.RowIndex - 1, CR.ColumnIndex), CellRange).Value = "TRP"
                         CType(CType(Me.SpreadsheetControl1.Document.Worksheets.ActiveWorksheet.Cells, CellRange)(CR.RowIndex - 1, CR.ColumnIndex), CellRange).Alignment.Horizontal = SpreadsheetHorizontalAlignment.Center
@@ -659,7 +659,7 @@ Public Class ucConvertTemplates_Editor
                         dayResults = mArrayUtilities.GetRandomSelection(1, dayIncludes)
                         ' Chr(65 + n) turns offset 0, 1 or 2 from dayIncludes into "A", "B" or
                         ' "C".
-                        CType(CR, CellRange).Value = Chr(65 + dayResults(0))
+                        CR.Value = Chr(65 + dayResults(0))
 
 
                     Next
