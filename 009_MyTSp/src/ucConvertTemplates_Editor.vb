@@ -454,7 +454,7 @@ Public Class ucConvertTemplates_Editor
             ' value of 4 returns the cell at row index 1, column index 3 (D2).
             iColWS = IsNull(mDTsettings.Rows(0)(mFieldName), -1) - 1
             If iColWS >= 0 Then
-                CR = CType(Me.SpreadsheetControl1.Document.Worksheets.ActiveWorksheet.Cells, CellRange)(iRow1st, iColWS)
+                CR = Me.SpreadsheetControl1.Document.Worksheets.ActiveWorksheet.Cells(iRow1st, iColWS)
             End If
             Me.SpreadsheetControl1.Refresh()
         Catch ex As Exception
@@ -523,7 +523,7 @@ Public Class ucConvertTemplates_Editor
                 ' plus i, so sample rows 2 to 5 are filled.
                 CR = ExcelGetCell("StartTime")
                 If CR IsNot Nothing Then
-                    CR = CType(Me.SpreadsheetControl1.Document.Worksheets.ActiveWorksheet.Cells, CellRange)(CR.RowIndex + i, CR.ColumnIndex)
+                    CR = Me.SpreadsheetControl1.Document.Worksheets.ActiveWorksheet.Cells(CR.RowIndex + i, CR.ColumnIndex)
 
                     mHour = MyTSpLibObj.Utils.ModuleUtils.Random_Integer(6, 22)
                     CR.Value = TimeValue($"{mHour}:00:00")
@@ -532,8 +532,8 @@ Public Class ucConvertTemplates_Editor
                     ' The column caption goes in the row above the data, once, on the first pass,
                     ' and only when that row exists.
                     If CR.RowIndex > 0 And i = 0 Then
-                        CType(CType(Me.SpreadsheetControl1.Document.Worksheets.ActiveWorksheet.Cells, CellRange)(CR.RowIndex - 1, CR.ColumnIndex), CellRange).Value = "StartTime"
-                        CType(CType(Me.SpreadsheetControl1.Document.Worksheets.ActiveWorksheet.Cells, CellRange)(CR.RowIndex - 1, CR.ColumnIndex), CellRange).Alignment.Horizontal = SpreadsheetHorizontalAlignment.Center
+                        Me.SpreadsheetControl1.Document.Worksheets.ActiveWorksheet.Cells(CR.RowIndex - 1, CR.ColumnIndex).Value = "StartTime"
+                        Me.SpreadsheetControl1.Document.Worksheets.ActiveWorksheet.Cells(CR.RowIndex - 1, CR.ColumnIndex).Alignment.Horizontal = SpreadsheetHorizontalAlignment.Center
                     End If
                     ' maxRowWithVal ends up as the row written in this pass. It stays
                     ' Integer.MinValue if no sample field is mapped, and the date block is skipped
@@ -545,7 +545,7 @@ Public Class ucConvertTemplates_Editor
 
                 CR = ExcelGetCell("EndTime")
                 If CR IsNot Nothing Then
-                    CR = CType(Me.SpreadsheetControl1.Document.Worksheets.ActiveWorksheet.Cells, CellRange)(CR.RowIndex + i, CR.ColumnIndex)
+                    CR = Me.SpreadsheetControl1.Document.Worksheets.ActiveWorksheet.Cells(CR.RowIndex + i, CR.ColumnIndex)
                     ' The end time reuses mHour from the StartTime block of the same pass, so each
                     ' sample row ends one hour after it starts. If StartTime is unmapped, mHour
                     ' keeps the previous pass's value, or 0 on the first pass.
@@ -553,8 +553,8 @@ Public Class ucConvertTemplates_Editor
                     CR.NumberFormat = "hh:mm"
                     CR.Alignment.Horizontal = SpreadsheetHorizontalAlignment.Center
                     If CR.RowIndex > 0 And i = 0 Then
-                        CType(CType(Me.SpreadsheetControl1.Document.Worksheets.ActiveWorksheet.Cells, CellRange)(CR.RowIndex - 1, CR.ColumnIndex), CellRange).Value = "EndTime"
-                        CType(CType(Me.SpreadsheetControl1.Document.Worksheets.ActiveWorksheet.Cells, CellRange)(CR.RowIndex - 1, CR.ColumnIndex), CellRange).Alignment.Horizontal = SpreadsheetHorizontalAlignment.Center
+                        Me.SpreadsheetControl1.Document.Worksheets.ActiveWorksheet.Cells(CR.RowIndex - 1, CR.ColumnIndex).Value = "EndTime"
+                        Me.SpreadsheetControl1.Document.Worksheets.ActiveWorksheet.Cells(CR.RowIndex - 1, CR.ColumnIndex).Alignment.Horizontal = SpreadsheetHorizontalAlignment.Center
                     End If
                     maxColWith = Math.Max(maxColWith, CR.ColumnIndex)
                     maxRowWithVal = Math.Max(maxRowWithVal, CR.RowIndex)
@@ -562,11 +562,11 @@ Public Class ucConvertTemplates_Editor
 
                 CR = ExcelGetCell("Program")
                 If CR IsNot Nothing Then
-                    CR = CType(Me.SpreadsheetControl1.Document.Worksheets.ActiveWorksheet.Cells, CellRange)(CR.RowIndex + i, CR.ColumnIndex)
+                    CR = Me.SpreadsheetControl1.Document.Worksheets.ActiveWorksheet.Cells(CR.RowIndex + i, CR.ColumnIndex)
                     CR.Value = $"Program {i + 1}"
                     If CR.RowIndex > 0 And i = 0 Then
-                        CType(CType(Me.SpreadsheetControl1.Document.Worksheets.ActiveWorksheet.Cells, CellRange)(CR.RowIndex - 1, CR.ColumnIndex), CellRange).Value = "Program"
-                        CType(CType(Me.SpreadsheetControl1.Document.Worksheets.ActiveWorksheet.Cells, CellRange)(CR.RowIndex - 1, CR.ColumnIndex), CellRange).Alignment.Horizontal = SpreadsheetHorizontalAlignment.Center
+                        Me.SpreadsheetControl1.Document.Worksheets.ActiveWorksheet.Cells(CR.RowIndex - 1, CR.ColumnIndex).Value = "Program"
+                        Me.SpreadsheetControl1.Document.Worksheets.ActiveWorksheet.Cells(CR.RowIndex - 1, CR.ColumnIndex).Alignment.Horizontal = SpreadsheetHorizontalAlignment.Center
                     End If
                     maxColWith = Math.Max(maxColWith, CR.ColumnIndex)
                     maxRowWithVal = Math.Max(maxRowWithVal, CR.RowIndex)
@@ -575,15 +575,15 @@ Public Class ucConvertTemplates_Editor
 
                 CR = ExcelGetCell("BuyingRtg")
                 If CR IsNot Nothing Then
-                    CR = CType(Me.SpreadsheetControl1.Document.Worksheets.ActiveWorksheet.Cells, CellRange)(CR.RowIndex + i, CR.ColumnIndex)
+                    CR = Me.SpreadsheetControl1.Document.Worksheets.ActiveWorksheet.Cells(CR.RowIndex + i, CR.ColumnIndex)
 
                     ' The integer is divided by 10 to give one decimal place. For example, 17
                     ' becomes 1.7.
                     CR.Value = Convert.ToDecimal(MyTSpLibObj.Utils.ModuleUtils.Random_Integer(1, 24)) / 10
                     CR.Alignment.Horizontal = SpreadsheetHorizontalAlignment.Center
                     If CR.RowIndex > 0 And i = 0 Then
-                        CType(CType(Me.SpreadsheetControl1.Document.Worksheets.ActiveWorksheet.Cells, CellRange)(CR.RowIndex - 1, CR.ColumnIndex), CellRange).Value = "BuyingRtg"
-                        CType(CType(Me.SpreadsheetControl1.Document.Worksheets.ActiveWorksheet.Cells, CellRange)(CR.RowIndex - 1, CR.ColumnIndex), CellRange).Alignment.Horizontal = SpreadsheetHorizontalAlignment.Center
+                        Me.SpreadsheetControl1.Document.Worksheets.ActiveWorksheet.Cells(CR.RowIndex - 1, CR.ColumnIndex).Value = "BuyingRtg"
+                        Me.SpreadsheetControl1.Document.Worksheets.ActiveWorksheet.Cells(CR.RowIndex - 1, CR.ColumnIndex).Alignment.Horizontal = SpreadsheetHorizontalAlignment.Center
                     End If
                     maxColWith = Math.Max(maxColWith, CR.ColumnIndex)
                     maxRowWithVal = Math.Max(maxRowWithVal, CR.RowIndex)
@@ -591,12 +591,12 @@ Public Class ucConvertTemplates_Editor
 
                 CR = ExcelGetCell("BuyingGRP")
                 If CR IsNot Nothing Then
-                    CR = CType(Me.SpreadsheetControl1.Document.Worksheets.ActiveWorksheet.Cells, CellRange)(CR.RowIndex + i, CR.ColumnIndex)
+                    CR = Me.SpreadsheetControl1.Document.Worksheets.ActiveWorksheet.Cells(CR.RowIndex + i, CR.ColumnIndex)
                     CR.Value = Convert.ToDecimal(MyTSpLibObj.Utils.ModuleUtils.Random_Integer(1, 24)) / 10
                     CR.Alignment.Horizontal = SpreadsheetHorizontalAlignment.Center
                     If CR.RowIndex > 0 And i = 0 Then
-                        CType(CType(Me.SpreadsheetControl1.Document.Worksheets.ActiveWorksheet.Cells, CellRange)(CR.RowIndex - 1, CR.ColumnIndex), CellRange).Value = "BuyingGRP"
-                        CType(CType(Me.SpreadsheetControl1.Document.Worksheets.ActiveWorksheet.Cells, CellRange)(CR.RowIndex - 1, CR.ColumnIndex), CellRange).Alignment.Horizontal = SpreadsheetHorizontalAlignment.Center
+                        Me.SpreadsheetControl1.Document.Worksheets.ActiveWorksheet.Cells(CR.RowIndex - 1, CR.ColumnIndex).Value = "BuyingGRP"
+                        Me.SpreadsheetControl1.Document.Worksheets.ActiveWorksheet.Cells(CR.RowIndex - 1, CR.ColumnIndex).Alignment.Horizontal = SpreadsheetHorizontalAlignment.Center
                     End If
                     maxColWith = Math.Max(maxColWith, CR.ColumnIndex)
                     maxRowWithVal = Math.Max(maxRowWithVal, CR.RowIndex)
@@ -604,12 +604,12 @@ Public Class ucConvertTemplates_Editor
 
                 CR = ExcelGetCell("Rtg")
                 If CR IsNot Nothing Then
-                    CR = CType(Me.SpreadsheetControl1.Document.Worksheets.ActiveWorksheet.Cells, CellRange)(CR.RowIndex + i, CR.ColumnIndex)
+                    CR = Me.SpreadsheetControl1.Document.Worksheets.ActiveWorksheet.Cells(CR.RowIndex + i, CR.ColumnIndex)
                     CR.Value = Convert.ToDecimal(MyTSpLibObj.Utils.ModuleUtils.Random_Integer(1, 24)) / 10
                     CR.Alignment.Horizontal = SpreadsheetHorizontalAlignment.Center
                     If CR.RowIndex > 0 And i = 0 Then
-                        CType(CType(Me.SpreadsheetControl1.Document.Worksheets.ActiveWorksheet.Cells, CellRange)(CR.RowIndex - 1, CR.ColumnIndex), CellRange).Value = "Rtg"
-                        CType(CType(Me.SpreadsheetControl1.Document.Worksheets.ActiveWorksheet.Cells, CellRange)(CR.RowIndex - 1, CR.ColumnIndex), CellRange).Alignment.Horizontal = SpreadsheetHorizontalAlignment.Center
+                        Me.SpreadsheetControl1.Document.Worksheets.ActiveWorksheet.Cells(CR.RowIndex - 1, CR.ColumnIndex).Value = "Rtg"
+                        Me.SpreadsheetControl1.Document.Worksheets.ActiveWorksheet.Cells(CR.RowIndex - 1, CR.ColumnIndex).Alignment.Horizontal = SpreadsheetHorizontalAlignment.Center
                     End If
                     maxColWith = Math.Max(maxColWith, CR.ColumnIndex)
                     maxRowWithVal = Math.Max(maxRowWithVal, CR.RowIndex)
@@ -617,12 +617,12 @@ Public Class ucConvertTemplates_Editor
 
                 CR = ExcelGetCell("TRP")
                 If CR IsNot Nothing Then
-                    CR = CType(Me.SpreadsheetControl1.Document.Worksheets.ActiveWorksheet.Cells, CellRange)(CR.RowIndex + i, CR.ColumnIndex)
+                    CR = Me.SpreadsheetControl1.Document.Worksheets.ActiveWorksheet.Cells(CR.RowIndex + i, CR.ColumnIndex)
                     CR.Value = Convert.ToDecimal(MyTSpLibObj.Utils.ModuleUtils.Random_Integer(1, 24)) / 10
                     CR.Alignment.Horizontal = SpreadsheetHorizontalAlignment.Center
                     If CR.RowIndex > 0 And i = 0 Then
-                        CType(CType(Me.SpreadsheetControl1.Document.Worksheets.ActiveWorksheet.Cells, CellRange)(CR.RowIndex - 1, CR.ColumnIndex), CellRange).Value = "TRP"
-                        CType(CType(Me.SpreadsheetControl1.Document.Worksheets.ActiveWorksheet.Cells, CellRange)(CR.RowIndex - 1, CR.ColumnIndex), CellRange).Alignment.Horizontal = SpreadsheetHorizontalAlignment.Center
+                        Me.SpreadsheetControl1.Document.Worksheets.ActiveWorksheet.Cells(CR.RowIndex - 1, CR.ColumnIndex).Value = "TRP"
+                        Me.SpreadsheetControl1.Document.Worksheets.ActiveWorksheet.Cells(CR.RowIndex - 1, CR.ColumnIndex).Alignment.Horizontal = SpreadsheetHorizontalAlignment.Center
                     End If
                     maxColWith = Math.Max(maxColWith, CR.ColumnIndex)
                     maxRowWithVal = Math.Max(maxRowWithVal, CR.RowIndex)
@@ -639,12 +639,12 @@ Public Class ucConvertTemplates_Editor
                     ' in createSelection. The header dates are written only on the first pass, and
                     ' only when there is a row above.
                     For j As Integer = 0 To 10
-                        CType(CType(Me.SpreadsheetControl1.Document.Worksheets.ActiveWorksheet.Cells, CellRange)(hRow, hColDate + j), CellRange).Alignment.Horizontal = SpreadsheetHorizontalAlignment.Center
+                        Me.SpreadsheetControl1.Document.Worksheets.ActiveWorksheet.Cells(hRow, hColDate + j).Alignment.Horizontal = SpreadsheetHorizontalAlignment.Center
 
                         If hRow > 0 And i = 0 Then
-                            CType(CType(Me.SpreadsheetControl1.Document.Worksheets.ActiveWorksheet.Cells, CellRange)(hRow - 1, hColDate + j), CellRange).Value = Today.AddDays(j)
-                            CType(CType(Me.SpreadsheetControl1.Document.Worksheets.ActiveWorksheet.Cells, CellRange)(hRow - 1, hColDate + j), CellRange).NumberFormat = "dd.MM"
-                            CType(CType(Me.SpreadsheetControl1.Document.Worksheets.ActiveWorksheet.Cells, CellRange)(hRow - 1, hColDate + j), CellRange).Alignment.Horizontal = SpreadsheetHorizontalAlignment.Center
+                            Me.SpreadsheetControl1.Document.Worksheets.ActiveWorksheet.Cells(hRow - 1, hColDate + j).Value = Today.AddDays(j)
+                            Me.SpreadsheetControl1.Document.Worksheets.ActiveWorksheet.Cells(hRow - 1, hColDate + j).NumberFormat = "dd.MM"
+                            Me.SpreadsheetControl1.Document.Worksheets.ActiveWorksheet.Cells(hRow - 1, hColDate + j).Alignment.Horizontal = SpreadsheetHorizontalAlignment.Center
                         End If
                     Next
 
@@ -652,7 +652,7 @@ Public Class ucConvertTemplates_Editor
                     ' sample row.
                     resultSelected = mArrayUtilities.GetRandomSelection(4, createSelection)
                     For Ind As Integer = 0 To resultSelected.Count - 1
-                        CR = CType(Me.SpreadsheetControl1.Document.Worksheets.ActiveWorksheet.Cells, CellRange)(hRow, CInt((hColDate + resultSelected(Ind))))
+                        CR = Me.SpreadsheetControl1.Document.Worksheets.ActiveWorksheet.Cells(hRow, CInt((hColDate + resultSelected(Ind))))
 
 
 
