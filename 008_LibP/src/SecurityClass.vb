@@ -68,9 +68,9 @@ Public Class SecurityClass
         ' Hash the password with SHA256
         passwordBytes = SHA256.Create().ComputeHash(passwordBytes)
 
-        Dim kkl = GetSaltSize(passwordBytes)
+        Dim saltSize = GetSaltSize(passwordBytes)
 
-        Dim saltbytes = GetRandomBytes(kkl)
+        Dim saltbytes = GetRandomBytes(saltSize)
 
         Dim bytesWithSalt = New Byte(saltbytes.Length + bytesToBeEncrypted.Length - 1) {}
         For i As Integer = 0 To saltbytes.Length - 1
@@ -94,11 +94,11 @@ Public Class SecurityClass
         Dim bytes As Byte() = AES_Decrypt(bytesToBeDecrypted, passwordBytes)
         If bytes IsNot Nothing Then
 
-            Dim kkl = GetSaltSize(passwordBytes)
+            Dim saltSize = GetSaltSize(passwordBytes)
 
-            Dim results = New Byte(bytes.Length - kkl - 1) {}
-            For i As Integer = kkl To bytes.Length - 1
-                results(i - kkl) = bytes(i)
+            Dim results = New Byte(bytes.Length - saltSize - 1) {}
+            For i As Integer = saltSize To bytes.Length - 1
+                results(i - saltSize) = bytes(i)
             Next
 
             Return Encoding.UTF8.GetString(results)
