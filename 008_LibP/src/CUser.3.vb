@@ -657,8 +657,8 @@ Partial Public Class CUser
         Dim vDec As Integer
         Dim sDe As String
         Dim i As Int16
-        Dim nppp As Integer
-        Dim rmmm As Integer
+        Dim nQuotient As Integer
+        Dim nRemainder As Integer
 
         cB3 = ""
         sDe = ""
@@ -672,15 +672,15 @@ Partial Public Class CUser
             Dim vDecc As Integer
             vDecc = vDec
             While True
-                nppp = Int(vDecc / 3)
-                rmmm = vDecc Mod 3
+                nQuotient = Int(vDecc / 3)
+                nRemainder = vDecc Mod 3
 
-                cB3 &= rmmm
-                If nppp < 3 Then
-                    cB3 &= nppp
+                cB3 &= nRemainder
+                If nQuotient < 3 Then
+                    cB3 &= nQuotient
                     Exit While
                 Else
-                    vDecc = nppp
+                    vDecc = nQuotient
                 End If
             End While
             Dim arPpp() As Char
