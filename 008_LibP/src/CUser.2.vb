@@ -136,10 +136,10 @@ Partial Public Class CUser
                 mADauthenticated = False
                 mAD = r.Item("set_AD").ToString.Trim
                 mADinitialpath = r.Item("set_ADpath").ToString.Trim
-                mAtuhentication = r.Item("dbu_auth")
+                mAuthentication = r.Item("dbu_auth")
 
                 ' Mode 0 means no sign-in method is set, so every login for that user is refused.
-                If mAtuhentication = 0 Then
+                If mAuthentication = 0 Then
                     MyMsgBox("Login failed. Authentication not set", MsgBoxStyle.Critical)
                     mConn.Close()
                     Return False
@@ -148,18 +148,18 @@ Partial Public Class CUser
                 ' Mode 2 is directory only, and any directory failure or a missing directory path
                 ' rejects the login. Mode 3 tries the directory first. If that fails, or no path
                 ' is set, it falls through to the local password check below.
-                If mAtuhentication = 2 Or mAtuhentication = 3 Then
+                If mAuthentication = 2 Or mAuthentication = 3 Then
                     If mAD <> "" Then
                         Dim ad As New MyLibAD.clsAD
                         If mAD = "LDAP://directory.example" Then mAD = "LDAP://dc01.directory.example"
                         mADauthenticated = ad.IsAuthenticated(cUName, cUPass, mAD, True)
-                        If mAtuhentication = 2 And Not mADauthenticated Then
+                        If mAuthentication = 2 And Not mADauthenticated Then
                             MyMsgBox("Login failed!!!!", MsgBoxStyle.Critical)
                             mConn.Close()
                             Return False
                         End If
                     Else
-                        If mAtuhentication = 2 Then
+                        If mAuthentication = 2 Then
                             MyMsgBox("Login failed!!!! No AD defined.", MsgBoxStyle.Critical)
                             mConn.Close()
                             Return False
@@ -170,7 +170,7 @@ Partial Public Class CUser
                 ' A directory success skips the local password check and the bad-count reset
                 ' entirely. Only modes 1 and 3 reach the local check.
                 If mADauthenticated = False Then
-                    If mAtuhentication = 1 Or mAtuhentication = 3 Then
+                    If mAuthentication = 1 Or mAuthentication = 3 Then
 
                         ' An empty stored password is rejected outright and no attempt is counted.
                         If r.Item("dbu_passw").ToString.Trim.Length > 0 Then

@@ -83,7 +83,7 @@ Partial Public Class CUser
                     Else
                         mUIsSysadmin = False
                     End If
-                    mAtuhentication = .Item("dbu_auth")
+                    mAuthentication = .Item("dbu_auth")
 
                     _uUseSkins = .Item("dbu_useskin")
 

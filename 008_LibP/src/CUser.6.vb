@@ -62,7 +62,7 @@ Partial Public Class CUser
     ''' <summary>dbu_auth as GetUserData read it: 1 database password, 2 directory, 3 either (frmUserInfo shows it).</summary>
     Friend ReadOnly Property Authentication As Integer
         Get
-            Return mAtuhentication
+            Return mAuthentication
         End Get
     End Property
 
@@ -695,18 +695,18 @@ Partial Public Class CUser
                                     '2=DB + AD only - input *AD crq* - NERECOMANDAT! (prevederi AD la SSO)
                                     '3=DB + AD - input anything
 
-                                    mAtuhentication = drDIS.Item("dbu_auth") '0,1,2,3
+                                    mAuthentication = drDIS.Item("dbu_auth") '0,1,2,3
 
                                     'Active DIrectory 
 
-                                    If mAtuhentication = 0 Then
+                                    If mAuthentication = 0 Then
                                         MyMsgBox("Login failed. Authentication not set", MsgBoxStyle.Critical, , 0)
                                         mConn.Close()
                                         LoggIn = False
                                         Exit While
                                     End If
 
-                                    If mAtuhentication = 2 Or mAtuhentication = 3 Then
+                                    If mAuthentication = 2 Or mAuthentication = 3 Then
                                         If mAD <> "" Then
                                             ''''''''checkingAD
                                             Dim AD As New MyLibAD.clsAD()
@@ -717,7 +717,7 @@ Partial Public Class CUser
                                             mADauthenticated = AD.IsAuthenticated(mULogginName, ADpassword, mAD, False)
                                             'END ACTIVE DIRECTORY AUTHENTICATION FOR MODULE
                                             If Not mADauthenticated Then
-                                                If mAtuhentication = 2 Then
+                                                If mAuthentication = 2 Then
                                                     MyMsgBox("Login failed!!!! (pAD)", MsgBoxStyle.Critical, , 0)
                                                     mConn.Close()
                                                     LoggIn = False
@@ -725,7 +725,7 @@ Partial Public Class CUser
                                                 End If
                                             End If
                                         Else
-                                            If mAtuhentication = 2 Then
+                                            If mAuthentication = 2 Then
                                                 MyMsgBox("Login failed!!!! No AD defined.", MsgBoxStyle.Critical, , 0)
                                                 mConn.Close()
                                                 LoggIn = False
@@ -734,7 +734,7 @@ Partial Public Class CUser
                                         End If
                                     End If
                                     If mADauthenticated = False Then
-                                        If mAtuhentication = 1 Or mAtuhentication = 3 Then
+                                        If mAuthentication = 1 Or mAuthentication = 3 Then
                                             If drDIS.Item("dbu_passw").ToString.Trim.Length > 0 Then
                                                 If UPassword = drDIS.Item("dbu_passw").ToString.Trim Then
                                                     'succes

@@ -56,7 +56,7 @@ Partial Public Class CUser
 
 
     Private mADauthenticated As Boolean
-    Private mAtuhentication As Integer
+    Private mAuthentication As Integer
 
     Public Event Eroare As EroareEventHandler
     Public Event OnTimerMessage As OnTimerMessageEventHandler
