@@ -1554,14 +1554,10 @@ Public Class CUser
         Return FFormatDecTo4(vDec)
     End Function
     Private Function FFormatB3To8(ByVal cB3 As String) As String
-        Dim residi As Integer
-        residi = 8
-        Return cB3.PadLeft(residi, "0")
+        Return cB3.PadLeft(8, "0")
     End Function
     Private Function FFormatDecTo4(ByVal vDec As Integer) As String
-        Dim residi As Integer
-        residi = 4
-        Return vDec.ToString.PadLeft(residi, "0")
+        Return vDec.ToString.PadLeft(4, "0")
     End Function
     Private Function FAccAND(ByVal cAccC As String, ByVal cAccP As String) As String
         cAccC = cAccC.PadLeft(8, "0")
