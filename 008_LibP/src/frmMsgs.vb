@@ -262,7 +262,7 @@ Optional ByVal Timeout As Integer = 0) As MsgBoxResult
         If Title Is Nothing Then
             Title = "Message"
         End If
-        MyMsgBox = CType(oMyMsgBox.MsgBox(Prompt, Buttons, Title, Timeout, Nothing), MsgBoxResult)
+        MyMsgBox = oMyMsgBox.MsgBox(Prompt, Buttons, Title, Timeout, Nothing)
     End Function
 
     Function MyErrorBox(ByVal ex As SqlException) As MsgBoxResult

@@ -1530,7 +1530,7 @@ Public Class CUser
             Dim vQ, vR As Integer
             vQ = vDec
             Do
-                vR = CInt(vQ) Mod 3
+                vR = vQ Mod 3
                 mRez = mRez & vR
                 vQ = Int(vQ / 3)
                 If vQ < 3 Then
