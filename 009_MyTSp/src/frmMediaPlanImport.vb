@@ -51,7 +51,7 @@ Public Class frmMediaPlanImport
         Me.Close()
     End Sub
 
-    Private Sub OnCloseFinish_OnCloseCancel() Handles UcMediaPlanImport1.OnCloseFinish
+    Private Sub UcMediaPlanImport1_OnCloseFinish() Handles UcMediaPlanImport1.OnCloseFinish
         Me.Close()
 
     End Sub
