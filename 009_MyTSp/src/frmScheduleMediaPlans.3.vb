@@ -376,11 +376,11 @@ Partial Public Class frmScheduleMediaPlans
     ''' </summary>
     Private Sub PopulateFilters(list As CheckedListBoxControl, Optional bClearSelection As Boolean = False)
         If list Is Nothing Then
-            Dim checkedVlues As New ArrayList
-            PopulateFiler_X(lst_Media, lst_Channels, lst_Advertisers, lst_Campaigns, "m_name", "ch_name", "cl_name", "pr_name", checkedVlues)
-            PopulateFiler_X(lst_Channels, lst_Media, lst_Advertisers, lst_Campaigns, "ch_name", "m_name", "cl_name", "pr_name", checkedVlues)
-            PopulateFiler_X(lst_Advertisers, lst_Media, lst_Channels, lst_Campaigns, "cl_name", "m_name", "ch_name", "pr_name", checkedVlues)
-            PopulateFiler_X(lst_Campaigns, lst_Advertisers, lst_Media, lst_Channels, "pr_name", "cl_name", "m_name", "ch_name", checkedVlues)
+            Dim checkedValues As New ArrayList
+            PopulateFiler_X(lst_Media, lst_Channels, lst_Advertisers, lst_Campaigns, "m_name", "ch_name", "cl_name", "pr_name", checkedValues)
+            PopulateFiler_X(lst_Channels, lst_Media, lst_Advertisers, lst_Campaigns, "ch_name", "m_name", "cl_name", "pr_name", checkedValues)
+            PopulateFiler_X(lst_Advertisers, lst_Media, lst_Channels, lst_Campaigns, "cl_name", "m_name", "ch_name", "pr_name", checkedValues)
+            PopulateFiler_X(lst_Campaigns, lst_Advertisers, lst_Media, lst_Channels, "pr_name", "cl_name", "m_name", "ch_name", checkedValues)
         Else
             Dim I As Integer
             Dim mCheckedItemCollection As DevExpress.XtraEditors.BaseCheckedListBoxControl.CheckedItemCollection
