@@ -101,7 +101,7 @@ Partial Public Class frmSchedule
 
               Dim mObject = Newtonsoft.Json.JsonConvert.DeserializeObject(Of clsScheduleReplace)(mStr)
               If mObject IsNot Nothing Then
-                Dim mReplaceDictionary As clsScheduleReplace = CType(mObject, clsScheduleReplace)
+                Dim mReplaceDictionary As clsScheduleReplace = mObject
                 PopulateScheduleReplaceTree(mReplaceDictionary)
                 TreeListReplace.ExpandAll()
                 TreeListReplace.BestFitColumns()
@@ -178,7 +178,7 @@ Partial Public Class frmSchedule
 
           Dim mObject = Newtonsoft.Json.JsonConvert.DeserializeObject(Of clsScheduleInventory)(mStr)
           If mObject IsNot Nothing Then
-            mDay = CType(mObject, clsScheduleInventory)
+            mDay = mObject
             isPresentInDB = True
           Else
             Dim ms = 0

@@ -169,7 +169,7 @@ Partial Public Class frmScheduleMediaPlans
                 ' members.
                 .Series(0).ValueDataMembers.AddRange(New String() {"sch_ID_Count"})
                 .SeriesSorting = DevExpress.XtraCharts.SortingMode.Ascending
-                CType(CType(xChartCtrl.Diagram, XYDiagram).AxisX.Label, DevExpress.XtraCharts.AxisLabel).EnableAntialiasing = DefaultBoolean.True
+                CType(xChartCtrl.Diagram, XYDiagram).AxisX.Label.EnableAntialiasing = DefaultBoolean.True
 
                 With CType(xChartCtrl.Diagram, XYDiagram).AxisY
                     .AutoScaleBreaks.Enabled = True
@@ -196,8 +196,8 @@ Partial Public Class frmScheduleMediaPlans
                 .SeriesTemplate.ValueDataMembers.AddRange(New String() {"sch_ID_Count"})
                 .SeriesSorting = DevExpress.XtraCharts.SortingMode.Ascending
                 With CType(xChartCtrl.Diagram, XYDiagram).AxisX
-                    CType(.Label, DevExpress.XtraCharts.AxisLabel).Visible = False
-                    CType(.Label, DevExpress.XtraCharts.AxisLabel).EnableAntialiasing = DefaultBoolean.True
+                    .Label.Visible = False
+                    .Label.EnableAntialiasing = DefaultBoolean.True
 
                 End With
                 With CType(xChartCtrl.Diagram, XYDiagram).AxisY

@@ -154,7 +154,7 @@ Public Class frmUsersLogLogInOut
 
     Private Sub barRefresh_ItemClick(sender As Object, e As ItemClickEventArgs) Handles barRefresh.ItemClick
         ' Refresh remembers the focused user so it can be selected again.
-        Dim mRow As DataRow = CType(GridView_users, GridView).GetDataRow(GridView_users.FocusedRowHandle)
+        Dim mRow As DataRow = GridView_users.GetDataRow(GridView_users.FocusedRowHandle)
         If Not mRow Is Nothing Then
             Populate(CInt(mRow.Item("ulog_u_id")))
         Else
