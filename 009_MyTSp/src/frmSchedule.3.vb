@@ -101,8 +101,7 @@ Partial Public Class frmSchedule
 
               Dim mObject = Newtonsoft.Json.JsonConvert.DeserializeObject(Of clsScheduleReplace)(mStr)
               If mObject IsNot Nothing Then
-                Dim mReplaceDictionary As clsScheduleReplace = mObject
-                PopulateScheduleReplaceTree(mReplaceDictionary)
+                PopulateScheduleReplaceTree(mObject)
                 TreeListReplace.ExpandAll()
                 TreeListReplace.BestFitColumns()
                 Dim ms = 0
