@@ -37,7 +37,7 @@ Public Class frmMediaPlans
 
 		' Users whose role id is not 2 are fixed to their own agency. The advertiser and campaign
 		' lists are narrowed to it before the Populate calls below.
-		If MainModule.oUser.u_role_id <> 2 Then
+		If MainModule.oUser.u_role_id <> UserRoles.Admin Then
 			Me.UcSelectCompany.IsReadOnly = True
 
 			Me.UcSelectCampaigns.ForCompany = MainModule.oUser.u_cy_id
@@ -49,7 +49,7 @@ Public Class frmMediaPlans
 		Me.UcSelectCampaigns.Populate("0")
 		Me.UcSelectAdvertisers.Populate("0")
 
-		If MainModule.oUser.u_role_id <> 2 Then
+		If MainModule.oUser.u_role_id <> UserRoles.Admin Then
 			Me.UcSelectCompany.EditValue = MainModule.oUser.u_cy_id
 		End If
 

@@ -201,14 +201,14 @@ Partial Public Class frmSchedule
         UcSelectCompany.oUser = oUser
         ' Only role 2 may pick another company. Every other role gets a read-only selector and no
         ' agency panel.
-        If oUser.u_role_id <> 2 Then
+        If oUser.u_role_id <> UserRoles.Admin Then
             UcSelectCompany.IsReadOnly = True
             PanelControl_Agency.Visible = False
         End If
         UcSelectCompany.Populate("0")
         ' This is set after Populate, so the user's own company is chosen from the list that was
         ' just filled.
-        If oUser.u_role_id <> 2 Then UcSelectCompany.EditValue = oUser.u_cy_id 'reset value
+        If oUser.u_role_id <> UserRoles.Admin Then UcSelectCompany.EditValue = oUser.u_cy_id 'reset value
 
         SetMenuItems()
 

@@ -76,7 +76,7 @@ Partial Public Class frmScheduleMediaPlans
         UcSelectCompany.Populate("0")
         ' Only role 2 may choose an agency. Everyone else is fixed to their own company, so the
         ' agency panel and agency column carry no information.
-        If MainModule.oUser.u_role_id <> 2 Then
+        If MainModule.oUser.u_role_id <> UserRoles.Admin Then
             UcSelectCompany.EditValue = MainModule.oUser.u_cy_id
             UcSelectCompany.IsReadOnly = True
             PanelControl_Agency.Visible = False

@@ -19,13 +19,13 @@ Public Class frmScheduleStatistics
         UcSelectCompany.oUser = oUser
         ' Only role 2 may pick the agency. Every other user is fixed to their own company, and the
         ' selector panel is hidden.
-        If oUser.u_role_id <> 2 Then
+        If oUser.u_role_id <> UserRoles.Admin Then
             UcSelectCompany.IsReadOnly = True
             PanelControlAgency.Visible = False
         End If
 
         UcSelectCompany.Populate("0")
-        If oUser.u_role_id <> 2 Then
+        If oUser.u_role_id <> UserRoles.Admin Then
             UcSelectCompany.EditValue = oUser.u_cy_id
         End If
 

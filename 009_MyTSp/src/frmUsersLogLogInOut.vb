@@ -34,7 +34,7 @@ Public Class frmUsersLogLogInOut
         Populate()
         ' Role 2 sees users grouped by company. Grouping is set after Populate so the data is
         ' already bound.
-        If oUser.u_role_id = 2 Then
+        If oUser.u_role_id = UserRoles.Admin Then
             GridView_users.OptionsView.ShowGroupPanel = True
             GridView_users.Columns("cy_name").GroupIndex = 0
             GridView_users.ExpandAllGroups()
@@ -82,7 +82,7 @@ Public Class frmUsersLogLogInOut
             param.Direction = ParameterDirection.Input
             ' Role 2, or a single user (m_u_id not 0), sends 0. Otherwise the current user's
             ' company is sent.
-            If oUser.u_role_id = 2 Then
+            If oUser.u_role_id = UserRoles.Admin Then
                 param.Value = 0
             Else
                 If m_u_id = 0 Then 'Toti utilizatorii firmei
