@@ -94,7 +94,7 @@ Partial Public Class frmSchedule
             Dim mStr As String = ""
             ' The last argument 0 asks for the replacement suggestions. PopulateInventory calls
             ' the same API with 1 to get the inventory state.
-            Dim ar = forIntegration.ScheduleReplace_GetOne_API(oUser.mAPIroot, oUser.u_cy_id, oUser.u_ID, mSelDateTicks, CInt(mSelChannelID), 0)
+            Dim ar = forIntegration.ScheduleReplace_GetOne_API(oUser.mAPIroot, oUser.u_cy_id, oUser.u_ID, mSelDateTicks, CInt(mSelChannelID), enmRequests.Replace)
             mStr = CStr(ar.Result)
             If mStr <> "" Then
               mStr = DecodeJSON(mStr)
@@ -170,7 +170,7 @@ Partial Public Class frmSchedule
         'get inventory status
 
         Dim mStr As String = ""
-        Dim ar = forIntegration.ScheduleReplace_GetOne_API(oUser.mAPIroot, oUser.u_cy_id, oUser.u_ID, mSelDateTicks, CInt(mSelChannelID), 1)
+        Dim ar = forIntegration.ScheduleReplace_GetOne_API(oUser.mAPIroot, oUser.u_cy_id, oUser.u_ID, mSelDateTicks, CInt(mSelChannelID), enmRequests.Inventory)
         mStr = CStr(ar.Result)
         If mStr <> "" Then
           mStr = DecodeJSON(mStr)

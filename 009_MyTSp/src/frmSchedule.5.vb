@@ -554,9 +554,9 @@ Partial Public Class frmSchedule
     ''' <summary>Stores the requests of the day (what 0), or deletes them when none is left, and shows them again.</summary>
     Private Sub SaveReplacements()
         If mReplace.replace_items.Count = 0 Then
-            forIntegration.ScheduleReplace_Delete_API(oUser.mAPIroot, oUser.u_cy_id, oUser.u_ID, mSelDateTicks, CInt(mSelChannelID), 0)
+            forIntegration.ScheduleReplace_Delete_API(oUser.mAPIroot, oUser.u_cy_id, oUser.u_ID, mSelDateTicks, CInt(mSelChannelID), enmRequests.Replace)
         Else
-            forIntegration.ScheduleReplace_Update_API(oUser.mAPIroot, oUser.u_cy_id, oUser.u_ID, mSelDateTicks, CInt(mSelChannelID), Newtonsoft.Json.JsonConvert.SerializeObject(mReplace), 0)
+            forIntegration.ScheduleReplace_Update_API(oUser.mAPIroot, oUser.u_cy_id, oUser.u_ID, mSelDateTicks, CInt(mSelChannelID), Newtonsoft.Json.JsonConvert.SerializeObject(mReplace), enmRequests.Replace)
         End If
         NeedSaveReplacements = False
         TreeListReplace.ClearNodes()
