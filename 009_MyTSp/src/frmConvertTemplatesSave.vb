@@ -15,7 +15,7 @@ Public Class frmConvertTemplatesSave
         obData = _obData
     End Sub
 
-    Private Sub frmConvertTemplates_Save_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmConvertTemplatesSave_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         SetEditControls()
 
 
