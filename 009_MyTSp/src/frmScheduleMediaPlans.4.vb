@@ -291,8 +291,8 @@ Partial Public Class frmScheduleMediaPlans
                 ChartControl_Summary_NrSpots.Series.Item(2).Visible = True
                 ChartControl_Summary_NrSpots.Series.Item(3).Visible = True
 
-                CType(ChartControl_Summary_NrSpots.Titles.Item(0), DockableTitle).Visibility = DevExpress.Utils.DefaultBoolean.[True]
-                CType(ChartControl_Summary_NrSpots.Titles.Item(1), Title).Text = String.Format("Advertisers on '{0}'", caption)
+                ChartControl_Summary_NrSpots.Titles.Item(0).Visibility = DevExpress.Utils.DefaultBoolean.[True]
+                ChartControl_Summary_NrSpots.Titles.Item(1).Text = String.Format("Advertisers on '{0}'", caption)
                 ' Clearing the pattern shows advertiser names as they are, rather than the pattern
                 ' the date level may have left.
                 CType(ChartControl_Summary_NrSpots.Diagram, DevExpress.XtraCharts.XYDiagram).AxisX.Label.TextPattern = Nothing
@@ -332,10 +332,10 @@ Partial Public Class frmScheduleMediaPlans
                         ChannelCaption = ChartString_In.Replace("[ch_name] = ", "").Replace("and [cm_asrunh] <> 0L", "")
                     End If
 
-                    CType(ChartControl_Summary_NrSpots.Titles.Item(0), DockableTitle).Visibility = DevExpress.Utils.DefaultBoolean.[True]
-                    CType(ChartControl_Summary_NrSpots.Titles.Item(1), DockableTitle).Visibility = DevExpress.Utils.DefaultBoolean.[False]
-                    CType(ChartControl_Summary_NrSpots.Titles.Item(2), Title).Text = String.Format("{0} on {1}", caption, ChannelCaption)
-                    CType(ChartControl_Summary_NrSpots.Titles.Item(2), DockableTitle).Visibility = DevExpress.Utils.DefaultBoolean.[True]
+                    ChartControl_Summary_NrSpots.Titles.Item(0).Visibility = DevExpress.Utils.DefaultBoolean.[True]
+                    ChartControl_Summary_NrSpots.Titles.Item(1).Visibility = DevExpress.Utils.DefaultBoolean.[False]
+                    ChartControl_Summary_NrSpots.Titles.Item(2).Text = String.Format("{0} on {1}", caption, ChannelCaption)
+                    ChartControl_Summary_NrSpots.Titles.Item(2).Visibility = DevExpress.Utils.DefaultBoolean.[True]
                     ChartControl_Summary_NrSpots.Series.Item(4).Visible = True
                     ChartControl_Summary_NrSpots.Series.Item(5).Visible = True
                     Dim myDiagram As XYDiagram = CType(ChartControl_Summary_NrSpots.Diagram, XYDiagram)
@@ -362,8 +362,8 @@ Partial Public Class frmScheduleMediaPlans
                 ChartControl_Summary_NrSpots.CrosshairOptions.GroupHeaderPattern = "{A}"
                 ChartControl_Summary_NrSpots.Series.Item(2).Visible = False
                 ChartControl_Summary_NrSpots.Series.Item(3).Visible = False
-                CType(t, DockableTitle).Visibility = DevExpress.Utils.DefaultBoolean.[False]
-                CType(ChartControl_Summary_NrSpots.Titles.Item(1), Title).Text = "Channels"
+                t.Visibility = DevExpress.Utils.DefaultBoolean.[False]
+                ChartControl_Summary_NrSpots.Titles.Item(1).Text = "Channels"
 
                 rgSummaryChartView.Enabled = True
                 lblClickDrillDown.BackColor = System.Drawing.Color.Navy
@@ -383,8 +383,8 @@ Partial Public Class frmScheduleMediaPlans
                 ChartControl_Summary_NrSpots.CrosshairOptions.GroupHeaderPattern = "{A}"
                 ChartControl_Summary_NrSpots.Series.Item(4).Visible = False
                 ChartControl_Summary_NrSpots.Series.Item(5).Visible = False
-                CType(ChartControl_Summary_NrSpots.Titles.Item(1), DockableTitle).Visibility = DevExpress.Utils.DefaultBoolean.[True]
-                CType(ChartControl_Summary_NrSpots.Titles.Item(2), DockableTitle).Visibility = DevExpress.Utils.DefaultBoolean.[False]
+                ChartControl_Summary_NrSpots.Titles.Item(1).Visibility = DevExpress.Utils.DefaultBoolean.[True]
+                ChartControl_Summary_NrSpots.Titles.Item(2).Visibility = DevExpress.Utils.DefaultBoolean.[False]
 
                 lblClickDrillDown.BackColor = System.Drawing.Color.Navy
 
@@ -416,8 +416,8 @@ Partial Public Class frmScheduleMediaPlans
                 ChartControl_Summary_GRPs.Series.Item(1).Visible = True
                 ChartControl_Summary_GRPs.Series.Item(1).FilterString = String.Format("[ch_name] = '{0}'", caption.Replace("'", "''"))
 
-                CType(ChartControl_Summary_GRPs.Titles.Item(0), DockableTitle).Visibility = DevExpress.Utils.DefaultBoolean.[True]
-                CType(ChartControl_Summary_GRPs.Titles.Item(1), Title).Text = String.Format("Advertisers on '{0}'", caption)
+                ChartControl_Summary_GRPs.Titles.Item(0).Visibility = DevExpress.Utils.DefaultBoolean.[True]
+                ChartControl_Summary_GRPs.Titles.Item(1).Text = String.Format("Advertisers on '{0}'", caption)
                 Call AutoZoom(ChartControl_Summary_GRPs)
             Else
                 If ChartControl_Summary_GRPs.Series(1).Visible = True Then
@@ -437,10 +437,10 @@ Partial Public Class frmScheduleMediaPlans
                     ChartControl_Summary_GRPs.Series.Item(2).Visible = True
                     ChartControl_Summary_GRPs.Series.Item(2).FilterString = String.Format("{0} And [cl_name] = '{1}'", ChartString_In, caption.Replace("'", "''"))
 
-                    CType(ChartControl_Summary_GRPs.Titles.Item(0), DockableTitle).Visibility = DevExpress.Utils.DefaultBoolean.[True]
-                    CType(ChartControl_Summary_GRPs.Titles.Item(1), DockableTitle).Visibility = DevExpress.Utils.DefaultBoolean.[False]
-                    CType(ChartControl_Summary_GRPs.Titles.Item(2), Title).Text = String.Format("{0} on {1}", caption, ChannelCaption)
-                    CType(ChartControl_Summary_GRPs.Titles.Item(2), DockableTitle).Visibility = DevExpress.Utils.DefaultBoolean.[True]
+                    ChartControl_Summary_GRPs.Titles.Item(0).Visibility = DevExpress.Utils.DefaultBoolean.[True]
+                    ChartControl_Summary_GRPs.Titles.Item(1).Visibility = DevExpress.Utils.DefaultBoolean.[False]
+                    ChartControl_Summary_GRPs.Titles.Item(2).Text = String.Format("{0} on {1}", caption, ChannelCaption)
+                    ChartControl_Summary_GRPs.Titles.Item(2).Visibility = DevExpress.Utils.DefaultBoolean.[True]
                     lblClickDrillDown.BackColor = System.Drawing.Color.Silver
 
                 End If
@@ -452,8 +452,8 @@ Partial Public Class frmScheduleMediaPlans
             If ChartControl_Summary_GRPs.Series(1).Visible = True Then
                 ChartControl_Summary_GRPs.Series.Item(0).Visible = True
                 ChartControl_Summary_GRPs.Series.Item(1).Visible = False
-                CType(t, DockableTitle).Visibility = DevExpress.Utils.DefaultBoolean.[False]
-                CType(ChartControl_Summary_GRPs.Titles.Item(1), Title).Text = "Channels"
+                t.Visibility = DevExpress.Utils.DefaultBoolean.[False]
+                ChartControl_Summary_GRPs.Titles.Item(1).Text = "Channels"
                 rgSummaryChartView.Enabled = True
                 lblClickDrillDown.BackColor = System.Drawing.Color.Navy
             Else
@@ -466,8 +466,8 @@ Partial Public Class frmScheduleMediaPlans
                 xD.VisualRange.AutoSideMargins = False
                 xD.VisualRange.SideMarginsValue = 0.6
                 ChartControl_Summary_GRPs.Series.Item(2).Visible = False
-                CType(ChartControl_Summary_GRPs.Titles.Item(1), DockableTitle).Visibility = DevExpress.Utils.DefaultBoolean.[True]
-                CType(ChartControl_Summary_GRPs.Titles.Item(2), DockableTitle).Visibility = DevExpress.Utils.DefaultBoolean.[False]
+                ChartControl_Summary_GRPs.Titles.Item(1).Visibility = DevExpress.Utils.DefaultBoolean.[True]
+                ChartControl_Summary_GRPs.Titles.Item(2).Visibility = DevExpress.Utils.DefaultBoolean.[False]
 
                 lblClickDrillDown.BackColor = System.Drawing.Color.Navy
 

@@ -233,7 +233,7 @@ Partial Public Class frmScheduleMediaPlans
             ' The diagram must be an XYDiagram2D and Series(0) must use a stacked bar view, or
             ' the casts below fail.
             Dim controlCoordinates As ControlCoordinates = TryCast(chartControl1.Diagram, XYDiagram2D).DiagramToPoint(chartControl1.Series(0).Points(0).Argument, chartControl1.Series(0).Points(0).Values(0))
-            chartControlPixelWidthOfBarWidth = Math.Abs((TryCast(chartControl1.Diagram, XYDiagram2D).DiagramToPoint(chartControl1.Series(0).Points(1).Argument, chartControl1.Series(0).Points(1).Values(0)).Point.X - controlCoordinates.Point.X) * CType(CType(chartControl1.Series(0).View, StackedBarSeriesView), BarSeriesView).BarWidth)
+            chartControlPixelWidthOfBarWidth = Math.Abs((TryCast(chartControl1.Diagram, XYDiagram2D).DiagramToPoint(chartControl1.Series(0).Points(1).Argument, chartControl1.Series(0).Points(1).Values(0)).Point.X - controlCoordinates.Point.X) * CType(chartControl1.Series(0).View, StackedBarSeriesView).BarWidth)
         Else
             chartControlPixelWidthOfBarWidth = 0
         End If
