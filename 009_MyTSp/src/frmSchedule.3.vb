@@ -94,15 +94,14 @@ Partial Public Class frmSchedule
             Dim mStr As String = ""
             ' The last argument 0 asks for the replacement suggestions. PopulateInventory calls
             ' the same API with 1 to get the inventory state.
-            Dim ar = forIntegration.ScheduleReplace_GetOne_API(oUser.mAPIroot, oUser.u_cy_id, oUser.u_ID, mSelDateTicks, CInt(mSelChannelID), 0)
+            Dim ar = forIntegration.ScheduleReplace_GetOne_API(oUser.mAPIroot, oUser.u_cy_id, oUser.u_ID, mSelDateTicks, CInt(mSelChannelID), enmRequests.Replace)
             mStr = CStr(ar.Result)
             If mStr <> "" Then
               mStr = DecodeJSON(mStr)
 
               Dim mObject = Newtonsoft.Json.JsonConvert.DeserializeObject(Of clsScheduleReplace)(mStr)
               If mObject IsNot Nothing Then
-                Dim mReplaceDictionary As clsScheduleReplace = CType(mObject, clsScheduleReplace)
-                PopulateScheduleReplaceTree(mReplaceDictionary)
+                PopulateScheduleReplaceTree(mObject)
                 TreeListReplace.ExpandAll()
                 TreeListReplace.BestFitColumns()
                 Dim ms = 0
@@ -171,14 +170,14 @@ Partial Public Class frmSchedule
         'get inventory status
 
         Dim mStr As String = ""
-        Dim ar = forIntegration.ScheduleReplace_GetOne_API(oUser.mAPIroot, oUser.u_cy_id, oUser.u_ID, mSelDateTicks, CInt(mSelChannelID), 1)
+        Dim ar = forIntegration.ScheduleReplace_GetOne_API(oUser.mAPIroot, oUser.u_cy_id, oUser.u_ID, mSelDateTicks, CInt(mSelChannelID), enmRequests.Inventory)
         mStr = CStr(ar.Result)
         If mStr <> "" Then
           mStr = DecodeJSON(mStr)
 
           Dim mObject = Newtonsoft.Json.JsonConvert.DeserializeObject(Of clsScheduleInventory)(mStr)
           If mObject IsNot Nothing Then
-            mDay = CType(mObject, clsScheduleInventory)
+            mDay = mObject
             isPresentInDB = True
           Else
             Dim ms = 0
