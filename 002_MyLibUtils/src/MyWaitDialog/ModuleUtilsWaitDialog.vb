@@ -59,13 +59,13 @@ Namespace MyWaitDialog
         ''' </summary>
         Sub CloseWaitDialog()
             If (Not dlg Is Nothing) AndAlso (TypeOf dlg Is LibMsg.Utils.WaitDialogForm) Then
-                CType(dlg, LibMsg.Utils.WaitDialogForm).Close()
-                CType(dlg, LibMsg.Utils.WaitDialogForm).Dispose()
+                dlg.Close()
+                dlg.Dispose()
                 dlg = Nothing
             End If
             If (Not dlgB Is Nothing) AndAlso (TypeOf dlgB Is LibMsg.Utils.WaitDialogFormB) Then
-                CType(dlgB, LibMsg.Utils.WaitDialogFormB).Close()
-                CType(dlgB, LibMsg.Utils.WaitDialogFormB).Dispose()
+                dlgB.Close()
+                dlgB.Dispose()
                 dlgB = Nothing
             End If
         End Sub
@@ -75,29 +75,29 @@ Namespace MyWaitDialog
         ''' </summary>
         Sub SetWaitDialogCaption(ByVal fcaption As String)
             If (Not dlg Is Nothing) AndAlso (TypeOf dlg Is LibMsg.Utils.WaitDialogForm) Then
-                CType(dlg, LibMsg.Utils.WaitDialogForm).Caption = fcaption
+                dlg.Caption = fcaption
             End If
             If (Not dlgB Is Nothing) AndAlso (TypeOf dlgB Is LibMsg.Utils.WaitDialogFormB) Then
-                CType(dlgB, LibMsg.Utils.WaitDialogFormB).Caption = fcaption
+                dlgB.Caption = fcaption
             End If
         End Sub
         Sub SetWaitDialogTitle(ByVal ftitle As String)
             If (Not dlg Is Nothing) AndAlso (TypeOf dlg Is LibMsg.Utils.WaitDialogForm) Then
-                CType(dlg, LibMsg.Utils.WaitDialogForm).Title = ftitle
+                dlg.Title = ftitle
             End If
             If (Not dlgB Is Nothing) AndAlso (TypeOf dlgB Is LibMsg.Utils.WaitDialogFormB) Then
-                CType(dlgB, LibMsg.Utils.WaitDialogFormB).Title = ftitle
+                dlgB.Title = ftitle
             End If
         End Sub
 
         Sub SetProgressWaitDialog(ByVal fprogress As Double)
             If (Not dlg Is Nothing) AndAlso (TypeOf dlg Is LibMsg.Utils.WaitDialogForm) Then
-                CType(dlg, LibMsg.Utils.WaitDialogForm).Progress = fprogress
+                dlg.Progress = fprogress
             End If
             If (Not dlgB Is Nothing) AndAlso (TypeOf dlgB Is LibMsg.Utils.WaitDialogFormB) Then
                 ' CInt rounds to the nearest integer with ties to even, so 2.5 becomes 2 and 3.5
                 ' becomes 4. The total is always passed as 0.
-                CType(dlgB, LibMsg.Utils.WaitDialogFormB).ShowProgress(CInt(fprogress), 0)
+                dlgB.ShowProgress(CInt(fprogress), 0)
             End If
         End Sub
 
@@ -117,7 +117,7 @@ Namespace MyWaitDialog
         ''' </summary>
         Sub SetProgressWaitDialog(ByVal fprogress As Integer, ByVal fprogressTotal As Integer)
             If (Not dlgB Is Nothing) AndAlso (TypeOf dlgB Is LibMsg.Utils.WaitDialogFormB) Then
-                CType(dlgB, LibMsg.Utils.WaitDialogFormB).ShowProgress(fprogress, fprogressTotal)
+                dlgB.ShowProgress(fprogress, fprogressTotal)
             End If
         End Sub
 
