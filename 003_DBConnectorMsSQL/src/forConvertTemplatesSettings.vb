@@ -166,7 +166,7 @@ Public Module forConvertTemplatesSettings
     ''' clsConvertTemplatesSettings and returned as Result.
     ''' </summary>
     Public Function ConvertTemplates_Settings_InsertUpdate_API(ByVal apiRoot As String, ByVal mWhat As String, ByVal mAddNew As Boolean, ByVal obParams As MyTSpAPInetFobjects.ConvertTemplatesSettings.clsConvertTemplatesSettings) As forIntegration.clsActionResult
-        Dim _err As New forIntegration.clsActionResult
+        Dim oActionResult As New forIntegration.clsActionResult
         Dim _key As String = "ConvertTemplates_Settings_InsertUpdate_API"
 
         If IsDBNullOrNothingOrEmpty(apiRoot) = False Then
@@ -180,13 +180,13 @@ Public Module forConvertTemplatesSettings
                 ' mAddNew True posts to "ConvertTemplatesSettings/Insert", and with False to
                 ' "ConvertTemplatesSettings/Update".
                 If mAddNew = True Then
-                    _err = _api.apiPOST($"{mWhat}/{"Insert"}", ojMsg)
+                    oActionResult = _api.apiPOST($"{mWhat}/{"Insert"}", ojMsg)
                 Else
-                    _err = _api.apiPOST($"{mWhat}/{"Update"}", ojMsg)
+                    oActionResult = _api.apiPOST($"{mWhat}/{"Update"}", ojMsg)
                 End If
 
-                If _err.hasError = False Then
-                    mapiResult = IsNull(_err.Result, "")
+                If oActionResult.hasError = False Then
+                    mapiResult = IsNull(oActionResult.Result, "")
                     If mapiResult <> "" Then
                         mapiResult = _api.FormatJSONresponse(mapiResult)
                         ' If this outer parse fails, the outer Catch reports the exception text
@@ -200,47 +200,47 @@ Public Module forConvertTemplatesSettings
                                 ' On success, hasError, ErrorNr and ErrorMessage keep the values
                                 ' from apiPOST. Only Result is replaced.
                                 obj = Newtonsoft.Json.JsonConvert.DeserializeObject(Of MyTSpAPInetFobjects.ConvertTemplatesSettings.clsConvertTemplatesSettings)(_actionResult.Result.ToString)
-                                _err.Result = obj
+                                oActionResult.Result = obj
                             Else
                                 ' A failure reported by the service is passed through field by
                                 ' field, so callers see the service's own number and message.
-                                _err.Result = _actionResult.Result
-                                _err.hasError = _actionResult.hasError
-                                _err.ErrorNr = _actionResult.ErrorNr
-                                _err.ErrorMessage = _actionResult.ErrorMessage
+                                oActionResult.Result = _actionResult.Result
+                                oActionResult.hasError = _actionResult.hasError
+                                oActionResult.ErrorNr = _actionResult.ErrorNr
+                                oActionResult.ErrorMessage = _actionResult.ErrorMessage
                             End If
                         Catch ex1 As Exception
-                            _err.Result = Nothing
-                            _err.hasError = True
-                            _err.ErrorNr = -9
+                            oActionResult.Result = Nothing
+                            oActionResult.hasError = True
+                            oActionResult.ErrorNr = -9
                             ' The message is the formatted reply text, not the exception, so the
                             ' raw service answer can be inspected.
-                            _err.ErrorMessage = mapiResult
-                            Return _err
+                            oActionResult.ErrorMessage = mapiResult
+                            Return oActionResult
                         End Try
                     Else
                         ' Unlike the other functions, an empty body here counts as an error.
-                        _err.Result = Nothing
-                        _err.hasError = True
+                        oActionResult.Result = Nothing
+                        oActionResult.hasError = True
                     End If
                 Else
-                    _err.Result = Nothing
-                    _err.hasError = True
+                    oActionResult.Result = Nothing
+                    oActionResult.hasError = True
                 End If
             Catch ex As Exception
-                _err.Result = Nothing
-                _err.hasError = True
-                _err.ErrorNr = -9
-                _err.ErrorMessage = String.Format("E_{2}: {1}", vbCrLf, ex.ToString, _key)
+                oActionResult.Result = Nothing
+                oActionResult.hasError = True
+                oActionResult.ErrorNr = -9
+                oActionResult.ErrorMessage = String.Format("E_{2}: {1}", vbCrLf, ex.ToString, _key)
             End Try
         Else
-            _err.Result = Nothing
-            _err.hasError = True
-            _err.ErrorNr = -9
-            _err.ErrorMessage = String.Format("E_{2}: {1}", vbCrLf, "apiRoot missing", _key)
+            oActionResult.Result = Nothing
+            oActionResult.hasError = True
+            oActionResult.ErrorNr = -9
+            oActionResult.ErrorMessage = String.Format("E_{2}: {1}", vbCrLf, "apiRoot missing", _key)
         End If
 
-        Return _err
+        Return oActionResult
     End Function
 
     ''' <summary>
