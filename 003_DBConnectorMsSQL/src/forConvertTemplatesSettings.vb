@@ -180,9 +180,9 @@ Public Module forConvertTemplatesSettings
                 ' mAddNew True posts to "ConvertTemplatesSettings/Insert", and with False to
                 ' "ConvertTemplatesSettings/Update".
                 If mAddNew = True Then
-                    oActionResult = _api.apiPOST($"{mWhat}/{"Insert"}", ojMsg)
+                    oActionResult = _api.apiPOST($"{mWhat}/Insert", ojMsg)
                 Else
-                    oActionResult = _api.apiPOST($"{mWhat}/{"Update"}", ojMsg)
+                    oActionResult = _api.apiPOST($"{mWhat}/Update", ojMsg)
                 End If
 
                 If oActionResult.hasError = False Then
