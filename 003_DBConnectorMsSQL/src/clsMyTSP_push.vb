@@ -615,7 +615,7 @@ Public Class clsMyTSP_push
                         EndLocal.Subtract(t1)
 
                         Dim tB As Date = Now
-                        Dim totalzxc As TimeSpan = New Date(DateEnd).Subtract(New Date(DateStart))
+                        Dim dateRange As TimeSpan = New Date(DateEnd).Subtract(New Date(DateStart))
                         Dim mToday As Date = Today
                         Dim mFrom As Date = Today
                         If mFrom.Ticks < DateStart Then mFrom = New Date(DateStart)
@@ -973,7 +973,7 @@ Public Class clsMyTSP_push
         Dim mStart As Date
         Dim mEnd As Date
         mEnd = New Date(DateEnd)
-        Dim totalzxc As TimeSpan = mEnd.Subtract(New Date(DateStart))
+        Dim dateRange As TimeSpan = mEnd.Subtract(New Date(DateStart))
         Dim mToday As Date = Today
         Dim mFrom As Date = Today
         If mFrom.Ticks < DateStart Then mFrom = New Date(DateStart)
@@ -983,7 +983,7 @@ Public Class clsMyTSP_push
         If _ch_MyTSp_link_id > 0 Then
             Dim _DateStart As Date
             ' Inclusive: start and end on the same day give one call.
-            For dix As Int32 = 0 To CInt(totalzxc.TotalDays)
+            For dix As Int32 = 0 To CInt(dateRange.TotalDays)
                 mStart = New Date(DateStart)
                 _DateStart = mStart.AddDays(dix)
 
@@ -1349,7 +1349,7 @@ Public Class clsMyTSP_push
 
             Dim taggedTotal As TimeSpan = Now.Subtract(tablTails)
 
-            Dim totallll As TimeSpan = Now.Subtract(mStartThis)
+            Dim totalDuration As TimeSpan = Now.Subtract(mStartThis)
 
         Catch myExSQL As Exception
             myTblViews = Nothing
