@@ -1734,7 +1734,7 @@ Public Class clsMyTSP_push
     ''' </summary>
     Private Function FrmToHM(vFrm As Int32) As String 'hh:mm
         Dim retVal As String = ""
-        Dim FrmTOtmp As Int32 = Int((CInt(vFrm) / 25) / 60)
+        Dim FrmTOtmp As Int32 = Int((vFrm / 25) / 60)
         Dim TempM As Int32 = FrmTOtmp Mod 60
         Dim TempH As Int32 = Int((FrmTOtmp - TempM) / 60)
         retVal = String.Format("{0}:{1}", TempH.ToString.Trim.PadLeft(2, "0"), TempM.ToString.Trim.PadLeft(2, "0"))
@@ -1747,7 +1747,7 @@ Public Class clsMyTSP_push
     ''' </summary>
     Public Function FrmToTC(vFrm As Int32) As String
         Dim TcF As Int32 = vFrm Mod 25
-        Dim TempS As Int32 = Int((CInt(vFrm) - TcF) / 25)
+        Dim TempS As Int32 = Int((vFrm - TcF) / 25)
         Dim TempM As Int32 = TempS Mod 60
         Dim TempH As Int32 = Int((TempS - TempM) / 60)
         TempS = TempH Mod 60
