@@ -454,7 +454,7 @@ Public Class ucDateEx
     End Sub
 
 
-    Private Sub txtDateStart_ButtonPressed(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles txtDate.ButtonPressed
+    Private Sub txtDate_ButtonPressed(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles txtDate.ButtonPressed
         ' Indexes match the designer button order. Index 0, Clear, is left to the editor.
         Select Case e.Button.Index
             Case 1

@@ -368,7 +368,7 @@ Public Property ShowAllEnabled() As Boolean
         End If
     End Sub
 
-    Private Sub ucClientSelect_Resize(sender As Object, e As EventArgs) Handles MyBase.Resize
+    Private Sub ucSelect01_Resize(sender As Object, e As EventArgs) Handles MyBase.Resize
         ' Keeps the editor as wide as the control and locks the control to the editor's height.
         GridLookUpEdit1.Width = Me.Width
         Me.Height = GridLookUpEdit1.Height
