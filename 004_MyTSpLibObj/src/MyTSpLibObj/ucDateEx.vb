@@ -572,7 +572,7 @@ Public Class ucDateEx
             Try
                 ' Without a custom tooltip, a format hint is built on each request.
                 If _ToolTip Is Nothing Then
-                    info = New ToolTipControlInfo(txtDate, GetlHintText())
+                    info = New ToolTipControlInfo(txtDate, GetHintText())
                     info.ToolTipType = ToolTipType.SuperTip
                     info.SuperTip = GetHintSuperToolTip()
                 Else
@@ -587,7 +587,7 @@ Public Class ucDateEx
             End Try
         End If
     End Sub
-    Private Function GetlHintText() As String
+    Private Function GetHintText() As String
         Try
             ' {0} is the line break, so the formats fill {1} and {2}.
             Return String.Format("Display format: {1}{0}Edit format: {2}", vbCrLf, DateDispalyFormat, DateEditFormat)
