@@ -577,7 +577,7 @@ Public Property ShowAllEnabled() As Boolean
             ' Matches on "fID" even when fcolID names another column. Text is compared after
             ' trimming. Only the rows visible in the current view are searched, so the match is
             ' within the loaded active or disabled list. Returns Nothing when no row matches.
-            If mDS.Tables("Tabela").DefaultView(i).Item("fID").ToString.Trim = mID.ToString().Trim Then
+            If mDS.Tables("Tabela").DefaultView(i).Item("fID").ToString.Trim = mID.Trim Then
                 GetFieldValue = mDS.Tables("Tabela").DefaultView(i).Item(mFieldName)
                 Exit For
             End If
