@@ -101,6 +101,10 @@ Public Class FieldsIBindingListRecords
     Protected Overrides Sub OnRemoveComplete(ByVal index As Integer, ByVal value As Object)
         OnListChanged(New ListChangedEventArgs(ListChangedType.ItemDeleted, index))
     End Sub
+    Protected Overrides Sub OnClearComplete()
+        MyBase.OnClearComplete()
+        OnListChanged(New ListChangedEventArgs(ListChangedType.Reset, -1))
+    End Sub
     Protected Overrides Sub OnInsertComplete(ByVal index As Integer, ByVal value As Object)
         MyBase.OnInsertComplete(index, value)
         OnListChanged(New ListChangedEventArgs(ListChangedType.ItemAdded, index))
