@@ -106,6 +106,8 @@ Public Class clsVerifyVAT
     ''' </summary>
     Public Function CheckCUI(ByVal mCUI As String) As Boolean
         mError = ""
+        _cUI_Format = False
+        _cUI_Firma = False
         MyLibUtils.MyWaitDialog.CreateWaitDialog("working...", "Verify VAT number")
         Try
             If ParseCUI(mCUI) Then
@@ -197,10 +199,9 @@ Public Class clsVerifyVAT
                 mCUIstring = mCUI.Substring(0, iNoNumeric).ToUpper()
                 mCUInumeric = mCUI.Substring(iNoNumeric)
                 Dim bOK As Boolean = True
-                ' Each pass tests the whole remainder from position I, so the first pass already
-                ' covers the full numeric part.
+                ' Each pass tests one character, so only the digits 0 to 9 are accepted.
                 For I As Integer = 0 To mCUInumeric.Length - 1
-                    If Not IsNumeric(mCUInumeric.Substring(I)) Then
+                    If mCUInumeric(I) < "0"c OrElse mCUInumeric(I) > "9"c Then
                         bOK = False
                         Exit For
                     End If
@@ -299,18 +300,19 @@ Public Class clsVerifyVAT
 
         Try
             Using objClient As New WebClient()
-                'save the data to a stream
-                Dim receiver As Stream = objClient.OpenRead(sURL)
-                'read the website's response
-                Dim sr As New StreamReader(receiver)
-                sResult = sr.ReadToEnd()
-
                 'return values
                 _companyName = ""
-                ' The name, address and VAT fields are cleared only after the page has been read,
-                ' so a failed request leaves their previous values.
+                ' The name, address and VAT fields are cleared before the request, so a failed
+                ' request leaves them empty.
                 _companyAddress = ""
                 _companyVAT = ""
+                'save the data to a stream
+                Using receiver As Stream = objClient.OpenRead(sURL)
+                    'read the website's response
+                    Using sr As New StreamReader(receiver)
+                        sResult = sr.ReadToEnd()
+                    End Using
+                End Using
                 'parse html return page
                 Dim mStart, mEnd As Integer
                 ' Later searches are limited to the response table, so matching labels elsewhere
