@@ -80,6 +80,7 @@ Public Class ucFolderBrowser
             ' StartDir, so this check rejects it instead of storing it.
             If [Enum].IsDefined(Value.[GetType](), Value) Then
                 m_StartUpDirectory = Value
+                ExpTree1.StartUpDirectory = CType(CInt(Value), ExpTree.StartDir)
                 ' Raised on every accepted set, even when the value is unchanged.
                 RaiseEvent StartUpDirectoryChanged(Value)
             Else
