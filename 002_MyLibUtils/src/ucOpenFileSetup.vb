@@ -263,10 +263,10 @@ Partial Public Class ucOpenFileSetup
 
         If Me.UcOpenFile1.HasFileName Then
 
-            Me.OpenFile(UcOpenFile1.FileName)
-
-            'raise event
-            RaiseEvent FileOpened()
+            If Me.OpenFile(UcOpenFile1.FileName) Then
+                'raise event
+                RaiseEvent FileOpened()
+            End If
 
         End If
 
@@ -504,6 +504,8 @@ Partial Public Class ucOpenFileSetup
     End Sub
     Private Sub cmdColHeaderInFirstRow_Click(sender As Object, e As EventArgs) Handles cmdColHeaderInFirstRow.Click
 
+        If Me.mDSfromfile Is Nothing OrElse Me.mDSfromfile.Tables.Count <= SheetNr Then Exit Sub
+
         ' Row 0 is used as header text, so an empty sheet is left unchanged.
         If Me.mDSfromfile.Tables(SheetNr).Rows.Count > 0 Then
 
@@ -735,11 +737,11 @@ Partial Public Class ucOpenFileSetup
 
             For i As Integer = 0 To Me.FieldsCollection.Count - 1
 
-                ' A name containing a single quote ends the literal in this filter expression.
+                ' Single quotes in the name are doubled so the filter literal stays intact.
                 ' FieldsCollection and the Fields table are filled together in AddField, so every
                 ' name should have a row; if not, DefaultView(0) throws and the error is shown
                 ' below.
-                Me.mDSfields.Tables("Fields").DefaultView.RowFilter = String.Format("FieldLocal = '{0}'", Me.FieldsCollection.Item(i).Name)
+                Me.mDSfields.Tables("Fields").DefaultView.RowFilter = String.Format("FieldLocal = '{0}'", Me.FieldsCollection.Item(i).Name.Replace("'", "''"))
                 If Me.mDSfields.Tables("Fields").DefaultView(0)("FieldFileNrCol").ToString.Trim <> "" Then
                     ' Val turns the stored string into the column number, e.g. "3" becomes 3.
                     Me.FieldsCollection.Item(i).ColumnNr = Val(Me.mDSfields.Tables("Fields").DefaultView(0)("FieldFileNrCol"))
