@@ -14,11 +14,11 @@ Public Module FunctiiGen
     ''' and 7.5 gives "07:05".
     ''' </summary>
     Function ParseTime(ByVal intime As Double) As String
-        Dim s As String = intime.ToString
+        Dim s As String = intime.ToString(System.Globalization.CultureInfo.InvariantCulture)
         Dim h As String = ""
         Dim m As String = ""
-        ' ToString follows the current culture, so this branch runs only when that culture writes
-        ' a "." separator.
+        ' ToString uses the invariant culture, which always writes a "." separator, so this branch
+        ' runs only for whole numbers.
         If s.IndexOf(".") = -1 Then
             h = s.PadLeft(2, "0"c)
             m = "00"
