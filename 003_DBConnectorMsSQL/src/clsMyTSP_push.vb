@@ -32,7 +32,7 @@ Public Class clsMyTSP_push
     Public Event OnUpdate_PushToMyTSp(sender As clsMyTSP_push, mMessage As String, mProgress As Double)
 
     ''' <summary>
-    ''' Set after the task starts and cleared by the task when it ends.
+    ''' Set before the task starts and cleared by the task when it ends.
     ''' </summary>
     Public TaskIsRunning As Boolean = False
 
@@ -135,8 +135,8 @@ Public Class clsMyTSP_push
                 If mTimestamp <> "" Then
                     ' Produces "<now>: APP.ERROR: <message>". {3} supplies the single space after
                     ' each colon.
-                    mMsgLogInfo = String.Format("{0}:{3}{1}:{3}{2}", Now, "APP.ERROR", myExSQL.Message, " ")
-                    LogInfo(mTimestamp, "ERROR", mProcedureRun, "MyTSp_UniqueID", mMsgLogInfo, mainPathLog)
+                    Dim mLogMsg As String = String.Format("{0}:{3}{1}:{3}{2}", Now, "APP.ERROR", myExSQL.Message, " ")
+                    LogInfo(mTimestamp, "ERROR", mProcedureRun, "MyTSp_UniqueID", mLogMsg, mainPathLog)
                 End If
             Catch ex As Exception
 
@@ -185,8 +185,8 @@ Public Class clsMyTSP_push
                                         ' one day.
                                         RunPushToMyTSp(mConnectString, apiRoot, mUniqueID, mWithPrice, mWithPriceIndex, mWithIgnLg, mDate, mDate, _ChIDs, Check_md_date, _dpi_webTSstatus, _dpi_webTSfreezedDateTime, _withInventory, dbuID, mProcedureRun, mTimestamp, mainPathLog)
                                     End Sub)
-        Task.Start()
         TaskIsRunning = True
+        Task.Start()
 
     End Sub
 
@@ -215,8 +215,8 @@ Public Class clsMyTSP_push
         Dim Task As Task = New Task(Sub()
                                         RunPushToMyTSp(mConnectString, apiRoot, mUniqueID, mWithPrice, mWithPriceIndex, mWithIgnLg, DateStart, DateEnd, ChIDs, Check_md_date, _dpi_webTSstatus, _dpi_webTSfreezedDateTime, withInventory, dbuID, mProcedureRun, mTimestamp, mainPathLog)
                                     End Sub)
-        Task.Start()
         TaskIsRunning = True
+        Task.Start()
 
     End Sub
 
@@ -486,6 +486,7 @@ Public Class clsMyTSP_push
                             mDSscheduleDealPremium = PushToMyTSp_GetDealPremium(mConnectString, DateStart, DateEnd, _ChID.chID, mProcedureRun, mTimestamp, mainPathLog)
                         End If
                         StartStep = StartStep + 1
+                        mDSscheduleProgSoldOut = New DataSet
                         ' Inventory is fetched only when the range reaches today, and only from
                         ' max(start, today) on. Past sold-out data is never read.
                         If _withInventory And New Date(DateEnd) >= Today Then
@@ -909,8 +910,8 @@ Public Class clsMyTSP_push
         Catch myExSQL As Exception
             ' Any exception makes the final result -99, whatever earlier channels reported.
             res = -99
+            mMsgLogInfo = String.Format("{0}:{3}{1}:{3}{2}", Now, "APP.ERROR", myExSQL.Message, " ")
             If mTimestamp <> "" Then
-                mMsgLogInfo = String.Format("{0}:{3}{1}:{3}{2}", Now, "APP.ERROR", myExSQL.Message, " ")
                 LogInfo(mTimestamp, "ERROR", mProcedureRun, "RunPushToMyTSp", mMsgLogInfo, mainPathLog)
             End If
 
@@ -947,8 +948,8 @@ Public Class clsMyTSP_push
         Dim Task As Task = New Task(Sub()
                                         RunPushToMyTSpDaysStatus(mConnectString, apiRoot, DateStart, DateEnd, ChID, dpi_webTSstatus, dpi_webTSfreezedDateTime, dbuID, mProcedureRun, mTimestamp, mainPathLog)
                                     End Sub)
-        Task.Start()
         TaskIsRunning = True
+        Task.Start()
 
     End Sub
 
@@ -980,25 +981,28 @@ Public Class clsMyTSP_push
 
         Dim _ch_MyTSp_link_id As Int32 = GetChannel_MyTSp_link_id(mConnectString, ChID, mProcedureRun, mTimestamp, mainPathLog)
 
-        If _ch_MyTSp_link_id > 0 Then
-            Dim _DateStart As Date
-            ' Inclusive: start and end on the same day give one call.
-            For dix As Int32 = 0 To CInt(dateRange.TotalDays)
-                mStart = New Date(DateStart)
-                _DateStart = mStart.AddDays(dix)
+        Try
+            If _ch_MyTSp_link_id > 0 Then
+                Dim _DateStart As Date
+                ' Inclusive: start and end on the same day give one call.
+                For dix As Int32 = 0 To CInt(dateRange.TotalDays)
+                    mStart = New Date(DateStart)
+                    _DateStart = mStart.AddDays(dix)
 
-                ' The Int64 result is converted to Int32, so the value must fit in Int32.
-                resDeletePrice = Convert.ToInt64(forIntegration.DaysStatus_Set_API(apiRoot, _ch_MyTSp_link_id, _DateStart.Ticks, dpi_webTSstatus, dpi_webTSfreezedDateTime).Result)
-                If resDeletePrice > 0 Then
-                    Dim dParam As String = ""
-                    MyTSpLogAction(mConnectString, dpi_webTSstatus, dpi_webTSfreezedDateTime, DateStart, DateEnd, ChID, dParam, dbuID, mProcedureRun, mTimestamp, mainPathLog)
-                End If
-            Next
-        End If
+                    ' The Int64 result is converted to Int32, so the value must fit in Int32.
+                    resDeletePrice = Convert.ToInt64(forIntegration.DaysStatus_Set_API(apiRoot, _ch_MyTSp_link_id, _DateStart.Ticks, dpi_webTSstatus, dpi_webTSfreezedDateTime).Result)
+                    If resDeletePrice > 0 Then
+                        Dim dParam As String = ""
+                        MyTSpLogAction(mConnectString, dpi_webTSstatus, dpi_webTSfreezedDateTime, DateStart, DateEnd, ChID, dParam, dbuID, mProcedureRun, mTimestamp, mainPathLog)
+                    End If
+                Next
+            End If
 
 
-        TaskIsRunning = False
-        RaiseEvent OnEnd_PushToMyTSp(Me, resDeletePrice)
+        Finally
+            TaskIsRunning = False
+            RaiseEvent OnEnd_PushToMyTSp(Me, resDeletePrice)
+        End Try
     End Sub
 
     ''' <summary>
@@ -1018,8 +1022,8 @@ Public Class clsMyTSP_push
         Dim Task As Task = New Task(Sub()
                                         RunPushToMyTSpDeleteChDate(mConnectString, apiRoot, ChID, ChName, mDate, dbuID, mProcedureRun, mTimestamp, mainPathLog)
                                     End Sub)
-        Task.Start()
         TaskIsRunning = True
+        Task.Start()
     End Sub
     ''' <summary>
     ''' Deletes the remote schedule for the day first. The day status is deleted only after that
@@ -1037,31 +1041,34 @@ Public Class clsMyTSP_push
         Dim resDelete As Int32 = 0
 
         Dim _ch_MyTSp_link_id As Int32
-        Dim _ChID_format As String = forIntegration.FormatID(MyTSp_UniqueID(mConnectString, mProcedureRun, mTimestamp, mainPathLog), ChID)
+        Try
+            Dim _ChID_format As String = forIntegration.FormatID(MyTSp_UniqueID(mConnectString, mProcedureRun, mTimestamp, mainPathLog), ChID)
 
-        RaiseEvent OnUpdate_PushToMyTSp(Me, String.Format("delete {0} day from MyTSp...", ChName), (50))
-        resDelete = forIntegration.Schedule_DeleteChDate_API(apiRoot, _ChID_format, mDate).Result
+            RaiseEvent OnUpdate_PushToMyTSp(Me, String.Format("delete {0} day from MyTSp...", ChName), (50))
+            resDelete = forIntegration.Schedule_DeleteChDate_API(apiRoot, _ChID_format, mDate).Result
 
-        If resDelete > 0 Then
-            _ch_MyTSp_link_id = GetChannel_MyTSp_link_id(mConnectString, ChID, mProcedureRun, mTimestamp, mainPathLog)
-            If _ch_MyTSp_link_id > 0 Then
-                RaiseEvent OnUpdate_PushToMyTSp(Me, String.Format("delete {0} day status from MyTSp...", ChName), (100))
-                Dim ds = forIntegration.DaysStatus_DeleteChDate_API(apiRoot, _ch_MyTSp_link_id, mDate)
-                ' A positive status result is added to the schedule count. Zero or less replaces
-                ' it, so the caller sees the status failure.
-                If ds.Result > 0 Then
-                    resDelete = resDelete + ds.Result
-                Else
-                    resDelete = ds.Result
+            If resDelete > 0 Then
+                _ch_MyTSp_link_id = GetChannel_MyTSp_link_id(mConnectString, ChID, mProcedureRun, mTimestamp, mainPathLog)
+                If _ch_MyTSp_link_id > 0 Then
+                    RaiseEvent OnUpdate_PushToMyTSp(Me, String.Format("delete {0} day status from MyTSp...", ChName), (100))
+                    Dim ds = forIntegration.DaysStatus_DeleteChDate_API(apiRoot, _ch_MyTSp_link_id, mDate)
+                    ' A positive status result is added to the schedule count. Zero or less replaces
+                    ' it, so the caller sees the status failure.
+                    If ds.Result > 0 Then
+                        resDelete = resDelete + ds.Result
+                    Else
+                        resDelete = ds.Result
+                    End If
+                    Dim dParam As String = ""
+                    ' -1 and 0 are written as action and open-till values for this delete.
+                    MyTSpLogAction(mConnectString, -1, 0, mDate, mDate, ChID, dParam, dbuID, mProcedureRun, mTimestamp, mainPathLog)
                 End If
-                Dim dParam As String = ""
-                ' -1 and 0 are written as action and open-till values for this delete.
-                MyTSpLogAction(mConnectString, -1, 0, mDate, mDate, ChID, dParam, dbuID, mProcedureRun, mTimestamp, mainPathLog)
             End If
-        End If
 
-        TaskIsRunning = False
-        RaiseEvent OnEnd_PushToMyTSp(Me, resDelete)
+        Finally
+            TaskIsRunning = False
+            RaiseEvent OnEnd_PushToMyTSp(Me, resDelete)
+        End Try
 
         Return resDelete
     End Function
