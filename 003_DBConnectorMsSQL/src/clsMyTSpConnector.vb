@@ -103,7 +103,7 @@ Public Class clsMyTSpConnector
         GETtoken = New clsActionResult
 
         'Declare a request object.
-        Dim request As HttpWebRequest = CType(WebRequest.Create(String.Format("{0}/{1}", apiUrl, api) & String.Format("?username={0}&password={1}", username, password)), HttpWebRequest)
+        Dim request As HttpWebRequest = CType(WebRequest.Create(String.Format("{0}/{1}", apiUrl, api) & String.Format("?username={0}&password={1}", Uri.EscapeDataString(username), Uri.EscapeDataString(password))), HttpWebRequest)
 
         'Define request validation method.
         request.Method = "GET"
@@ -125,6 +125,7 @@ Public Class clsMyTSpConnector
             GETtoken.hasError = True
             GETtoken.ErrorNr = -9
             GETtoken.ErrorMessage = webEx.ToString
+            If webEx.Response IsNot Nothing Then webEx.Response.Close()
         End Try
     End Function
 
@@ -180,10 +181,12 @@ Public Class clsMyTSpConnector
                     ' all (timeout, DNS), ends the call at once with -9.
                     If webEx.Response IsNot Nothing AndAlso CType(webEx.Response, HttpWebResponse).StatusCode = HttpStatusCode.Unauthorized Then
                         nrReTries += 1
+                        webEx.Response.Close()
                     Else
                         apiGET.hasError = True
                         apiGET.ErrorNr = -9
                         apiGET.ErrorMessage = webEx.ToString
+                        If webEx.Response IsNot Nothing Then webEx.Response.Close()
                         Exit Function
                     End If
                 End Try
@@ -235,9 +238,9 @@ Public Class clsMyTSpConnector
                     ' two bytes.
                     request.ContentLength = toSend.Length
                     ' The body must be written and closed before GetResponse sends the request.
-                    Dim requestStream As Stream = request.GetRequestStream()
-                    requestStream.Write(toSend, 0, toSend.Length)
-                    requestStream.Close()
+                    Using requestStream As Stream = request.GetRequestStream()
+                        requestStream.Write(toSend, 0, toSend.Length)
+                    End Using
 
                     Try
                         'Get response  
@@ -255,10 +258,12 @@ Public Class clsMyTSpConnector
                     Catch webEx As WebException
                         If webEx.Response IsNot Nothing AndAlso CType(webEx.Response, HttpWebResponse).StatusCode = HttpStatusCode.Unauthorized Then
                             nrReTries += 1
+                            webEx.Response.Close()
                         Else
                             apiPOST.hasError = True
                             apiPOST.ErrorNr = -9
                             apiPOST.ErrorMessage = webEx.ToString
+                            If webEx.Response IsNot Nothing Then webEx.Response.Close()
                             Exit Function
                         End If
 
@@ -332,10 +337,12 @@ Public Class clsMyTSpConnector
                 Catch webEx As WebException
                     If webEx.Response IsNot Nothing AndAlso CType(webEx.Response, HttpWebResponse).StatusCode = HttpStatusCode.Unauthorized Then
                         nrReTries += 1
+                        webEx.Response.Close()
                     Else
                         apiDELETE.hasError = True
                         apiDELETE.ErrorNr = -9
                         apiDELETE.ErrorMessage = webEx.ToString
+                        If webEx.Response IsNot Nothing Then webEx.Response.Close()
                         Exit Function
                     End If
                 End Try
