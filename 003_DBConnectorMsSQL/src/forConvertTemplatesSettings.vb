@@ -259,8 +259,8 @@ Public Module forConvertTemplatesSettings
                 Dim ds As DataSet
                 Dim _api As New clsMyTSpConnector(apiRoot)
 
-                ' The name travels in the query string as given, and the request body is empty.
-                oActionResult = _api.apiPOST($"ConvertTemplatesSettings/CheckName?mParams={m_ctgl_name}", "")
+                ' The name travels URL-encoded in the query string, and the request body is empty.
+                oActionResult = _api.apiPOST($"ConvertTemplatesSettings/CheckName?mParams={System.Uri.EscapeDataString(If(m_ctgl_name, ""))}", "")
 
                 If oActionResult.hasError = False Then
                     mapiResult = IsNull(oActionResult.Result, "")
