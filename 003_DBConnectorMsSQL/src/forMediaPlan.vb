@@ -194,7 +194,7 @@ Public Module forMediaPlan
                 Dim tmpRezApi As forIntegration.clsActionResult
                 Dim MyTSpComm As New clsMyTSpConnector(apiRoot)
                 ' The parameters go into the query string of a GET request.
-                Dim strvalsGET As String = String.Format("mpi_id={0}&mpc_id={1}&received_by={2}", mpi_id, mpc_id, received_by)
+                Dim strvalsGET As String = String.Format("mpi_id={0}&mpc_id={1}&received_by={2}", mpi_id, mpc_id, Uri.EscapeDataString(CStr(IsNull(received_by, ""))))
                 tmpRezApi = MyTSpComm.apiGET("MediaPlan/UpdateStatus_received", strvalsGET)
                 oRez = tmpRezApi
 
@@ -473,10 +473,10 @@ Public Module forMediaPlan
                                 Dim spSlot As String = String.Format("{0}-{1}", FunctiiGen.ParseTime(CDbl(rowDt.Item("mp_starttime"))), FunctiiGen.ParseTime(CDbl(rowDt.Item("mp_endtime"))))
                                 Dim spProgram As String = rowDt.Item("mp_program")
 
-                                ' Apostrophes are removed from the program inside the filter
+                                ' Apostrophes in the program are doubled inside the filter
                                 ' because the value sits between single quotes in the filter
                                 ' expression. The stored program cell keeps the original text.
-                                tmpDT.Tables(0).DefaultView.RowFilter = String.Format("timeslot = '{0}' and program = '{1}'", spSlot, spProgram.Replace("'", ""))
+                                tmpDT.Tables(0).DefaultView.RowFilter = String.Format("timeslot = '{0}' and program = '{1}'", spSlot, spProgram.Replace("'", "''"))
                                 ' No grid row exists yet for this slot and program, so one is
                                 ' started with a count of 1 for the spot's day.
                                 If tmpDT.Tables(0).DefaultView.Count = 0 Then
@@ -1557,6 +1557,7 @@ Public Module forMediaPlan
             mCommand.Dispose()
             oDa.Dispose()
             oDs.Dispose()
+            myConnection.Dispose()
         End Try
 
         Return tmpValue
