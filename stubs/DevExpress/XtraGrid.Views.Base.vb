@@ -122,6 +122,13 @@ Namespace DevExpress.XtraGrid.Views.Base
         ''' <summary>A column's visibility or caption changed by code.</summary>
         Protected Friend Overridable Sub OnColumnChanged(ByVal column As DevExpress.XtraGrid.Columns.GridColumn)
         End Sub
+        ''' <summary>The view's own filter. This grid filters rows only through its DataView's RowFilter, so it holds none.</summary>
+        Public ReadOnly Property ActiveFilter As New ViewFilter
+    End Class
+
+    Public Class ViewFilter
+        Public Sub Clear()
+        End Sub
     End Class
 
 End Namespace

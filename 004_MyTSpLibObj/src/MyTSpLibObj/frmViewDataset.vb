@@ -37,6 +37,7 @@ Public Class frmViewDataset
 
     Private Sub SimpleButton2_Click(sender As Object, e As EventArgs) Handles SimpleButton2.Click
         CType(GridControl1.DataSource, DataTable).DefaultView.RowFilter = ""
+        GridView1.ActiveFilter.Clear()
 
     End Sub
 
