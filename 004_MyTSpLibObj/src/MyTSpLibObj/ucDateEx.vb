@@ -61,11 +61,11 @@ Public Class ucDateEx
             Try
                 Dim _edit As Boolean
 
-                If IsNothing(txtDate.EditValue) And value = Nothing Then
+                If IsNothing(txtDate.EditValue) And (IsNothing(value) OrElse value = Nothing) Then
                     _edit = False
-                ElseIf IsNothing(txtDate.EditValue) And value <> Nothing Then
+                ElseIf IsNothing(txtDate.EditValue) And Not (IsNothing(value) OrElse value = Nothing) Then
                     _edit = True
-                ElseIf Not IsNothing(txtDate.EditValue) And value = Nothing Then
+                ElseIf Not IsNothing(txtDate.EditValue) And (IsNothing(value) OrElse value = Nothing) Then
                     _edit = True
                 ElseIf txtDate.EditValue <> value Then
                     _edit = True
@@ -519,9 +519,9 @@ Public Class ucDateEx
         If Not CaptionVisible Then
             txtDate.Top = 0
             txtDate.Left = _indent
-            ' With the caption hidden, the editor takes the control's full width, starting at the
-            ' indent.
-            txtDate.Width = Me.Width
+            ' With the caption hidden, the editor takes the control's width from the indent to the
+            ' right edge.
+            txtDate.Width = Me.Width - _indent
             Me.Height = txtDate.Height
         Else
             If CaptionPosition = ModuleUtils.enmDockTopLeft.Left Then
