@@ -324,8 +324,8 @@ Public Class ucDropDownSelect
 
             GridControl1.Enabled = _enabled
             chkStatus.Enabled = _enabled
-            lblSelectAll.Visible = Not _enabled
-            lblSelectNone.Visible = Not _enabled
+            lblSelectAll.Visible = _enabled AndAlso mMultipleSelect
+            lblSelectNone.Visible = _enabled AndAlso mMultipleSelect
         End Set
     End Property
     Public Property EnableAppearanceOddRow() As Boolean
@@ -667,7 +667,7 @@ Public Class ucDropDownSelect
     Public Sub SortByExtra()
         GridView1.ClearSorting()
         GridView1.Columns("fSel").SortOrder = ColumnSortOrder.Descending
-        GridView1.Columns("fExtra").SortOrder = ColumnSortOrder.Ascending
+        colExtra.SortOrder = ColumnSortOrder.Ascending
         GridView1.Columns("fName").SortOrder = ColumnSortOrder.Ascending
         Try
             GridView1.FocusedRowHandle = 0
