@@ -335,11 +335,11 @@ Public Class ucPeriodEx
                 ' was set.
                 _separator = False
                 ' Height covers both editors plus one gap. Each editor takes the full width less
-                ' Space.
+                ' its Left and Space.
                 Height = UcDateExStart.Height + _space + UcDateExEnd.Height
                 UcDateExEnd.Left = UcDateExStart.Left
                 UcDateExEnd.Top = UcDateExStart.Top + UcDateExStart.Height + _space
-                UcDateExStart.Width = Width - _space
+                UcDateExStart.Width = Width - UcDateExStart.Left - _space
                 UcDateExEnd.Width = UcDateExStart.Width
             End If
             lblSeparator.Visible = _separator
