@@ -18,6 +18,7 @@ Public Class LibINI
                     oINI.LoadFile(mINIfile)
                     ReadINIfile()
                 Catch ex As Exception
+                    Throw
                 End Try
             Else
                 mINIfile = Nothing
@@ -103,9 +104,8 @@ Public Class LibINI
     End Sub
 
     ''' <summary>
-    ''' Returns 0 when Server, DataBase, TR and UpdateDir all exist in Setup, and -2 at the first
-    ''' missing key. That key's field becomes empty and the keys after it keep their earlier values,
-    ''' so with no Server key TR stays TV.
+    ''' Returns 0 when Server, DataBase, TR and UpdateDir all exist in Setup, and -2 when any is
+    ''' missing. A missing key's field becomes empty and the remaining keys are still read.
     ''' </summary>
     Public Function ReadINIfile() As Integer
         Dim Res As Integer = 0
@@ -118,7 +118,7 @@ Public Class LibINI
             mServer = oKey.Value.Trim
         Else
             mServer = ""
-            Return -2
+            Res = -2
         End If
         'DataBase name
         oKey = Nothing
@@ -127,7 +127,7 @@ Public Class LibINI
             mDataBase = oKey.Value.Trim
         Else
             mDataBase = ""
-            Return -2
+            Res = -2
         End If
         'TR
         oKey = Nothing
@@ -136,7 +136,7 @@ Public Class LibINI
             mTR = oKey.Value.Trim
         Else
             mTR = ""
-            Return -2
+            Res = -2
         End If
         'Update Directory
         oKey = Nothing
@@ -145,7 +145,7 @@ Public Class LibINI
             mUpdateDir = oKey.Value.Trim
         Else
             mUpdateDir = ""
-            Return -2
+            Res = -2
         End If
         Return Res
     End Function
