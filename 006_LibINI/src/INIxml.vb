@@ -146,6 +146,7 @@ Public Class LibINIxml
                     mServer = Sections(i).Server
                     mDataBase = Sections(i).DataBase
                     mUpdClientPath = Sections(i).UpdClientPath
+                    mUpdAdminPath = Sections(i).UpdAdminPath
                     Exit For
                 End If
             Next
@@ -170,6 +171,7 @@ Public Class LibINIxml
             xmlDoc.AppendChild(xmlDoc.CreateProcessingInstruction("xml", "version='1.0' encoding='UTF-8'"))
             createRootNode()
             xmlDoc.Save(INIfile)
+            Return True
 
         Catch ex As Exception
             MsgBox(ex.ToString)
@@ -187,7 +189,7 @@ Public Class LibINIxml
             loopNodes(oElmntRoot)
 
         Catch ex As Exception
-            MsgBox(ex.ToString)
+            Throw
         End Try
     End Sub
 
