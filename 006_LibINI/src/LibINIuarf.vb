@@ -28,6 +28,7 @@ Public Class LibINIuarf
                     oINI.LoadFile(mINIfile)
                     ReadINIfile()
                 Catch ex As Exception
+                    Throw
                 End Try
             End If
         End Set
@@ -146,9 +147,9 @@ Public Class LibINIuarf
     End Sub
 
     ''' <summary>
-    ''' Same contract as LibINI.ReadINIfile, for the User Access Request Form section. It returns 0
-    ''' when all eight keys exist and -2 at the first missing one. Fields after that key keep the
-    ''' values they had.
+    ''' Reads the User Access Request Form section. It returns 0 when all eight keys exist and -2
+    ''' when any is missing. A missing key sets its field to an empty string and the remaining
+    ''' keys are still read.
     ''' </summary>
     Public Function ReadINIfile() As Integer
         Dim Res As Integer = 0
@@ -159,7 +160,7 @@ Public Class LibINIuarf
             mRequestorPosition = oKey.Value.Trim
         Else
             mRequestorPosition = ""
-            Return -2
+            Res = -2
         End If
 
         oKey = Nothing
@@ -168,7 +169,7 @@ Public Class LibINIuarf
             mRequestorDepartment = oKey.Value.Trim
         Else
             mRequestorDepartment = ""
-            Return -2
+            Res = -2
         End If
         'LS Position name
         oKey = Nothing
@@ -177,7 +178,7 @@ Public Class LibINIuarf
             mLS_Position = oKey.Value.Trim
         Else
             mLS_Position = ""
-            Return -2
+            Res = -2
         End If
         'LS Nume name
         oKey = Nothing
@@ -186,7 +187,7 @@ Public Class LibINIuarf
             mLS_Nume = oKey.Value.Trim
         Else
             mLS_Nume = ""
-            Return -2
+            Res = -2
         End If
 
         'SO Position name
@@ -196,7 +197,7 @@ Public Class LibINIuarf
             mSO_Position = oKey.Value.Trim
         Else
             mSO_Position = ""
-            Return -2
+            Res = -2
         End If
         'SO Nume name
         oKey = Nothing
@@ -205,7 +206,7 @@ Public Class LibINIuarf
             mSO_Nume = oKey.Value.Trim
         Else
             mSO_Nume = ""
-            Return -2
+            Res = -2
         End If
 
         'SA Position name
@@ -215,7 +216,7 @@ Public Class LibINIuarf
             mSA_Position = oKey.Value.Trim
         Else
             mSA_Position = ""
-            Return -2
+            Res = -2
         End If
         'SA Nume name
         oKey = Nothing
@@ -224,7 +225,7 @@ Public Class LibINIuarf
             mSA_Nume = oKey.Value.Trim
         Else
             mSA_Nume = ""
-            Return -2
+            Res = -2
         End If
 
         Return Res
