@@ -5,7 +5,7 @@ Imports System.Security.Cryptography
 
 Public Class MyFrm_MsgBox
 
-    Private mDialogResult As DialogResult = DialogResult.OK
+    Private mDialogResult As DialogResult = DialogResult.Cancel
     Private res_btnL As MsgBoxResult
 
     Private res_btnM As MsgBoxResult
@@ -273,6 +273,8 @@ Public Class MyFrm_MsgBox
             Me.btnM.Visible = True
             Me.AcceptButton = Me.btnM
             Me.CancelButton = Me.btnM
+            Me.res_btnM = MsgBoxResult.Ok
+            Me.mDialogResult = DialogResult.OK
         End If
 
 
@@ -296,8 +298,9 @@ Public Class MyFrm_MsgBox
     Private Function BothBoundsRandoms(seed As Integer, lower As Integer, upper As Integer) As Integer
 
         Dim rnbr() As Byte = New Byte(3) {}
-        Dim rCSP1 = New RNGCryptoServiceProvider()
-        rCSP1.GetBytes(rnbr)
+        Using rCSP1 As New RNGCryptoServiceProvider()
+            rCSP1.GetBytes(rnbr)
+        End Using
         Dim iseed1 = New Random(BitConverter.ToInt32(rnbr, 0))
         Return iseed1.Next(lower, upper + 1)
 
@@ -347,7 +350,7 @@ Public Class MyFrm_MsgBox
     ''' <summary>
     ''' Overloads hides the base method, so a call through a Form reference reaches the base version
     ''' instead. Only this overload sets TopMost. Closing by the title bar leaves mDialogResult at
-    ''' OK.
+    ''' Cancel, or at OK when only the Ok button is shown.
     ''' </summary>
     Public Overloads Function ShowDialog() As DialogResult
         Me.TopMost = True
