@@ -9,10 +9,11 @@ Imports System.Security.Cryptography
 Public Class MyFrm_MsgBoxMemo
 
     ''' <summary>
-    ''' ShowDialog returns this field, not the base DialogResult. It stays OK when the form closes
-    ''' without a button or the timer, such as through the title-bar close box or Alt+F4.
+    ''' ShowDialog returns this field, not the base DialogResult. It stays Cancel, or OK when only
+    ''' the Ok button is shown, when the form closes without a button or the timer, such as through
+    ''' the title-bar close box or Alt+F4.
     ''' </summary>
-    Private mDialogResult As DialogResult = DialogResult.OK
+    Private mDialogResult As DialogResult = DialogResult.Cancel
     ''' <summary>
     ''' These hold the answer for each button and for the timeout. A button that no style block sets
     ''' keeps the enum's zero value.
@@ -128,7 +129,7 @@ Public Class MyFrm_MsgBoxMemo
             End Select
             '------------------------
         End If
-        If (Buttons And MsgBoxStyle.Question) = MsgBoxStyle.Question Then
+        If (Buttons And MsgBoxStyle.Exclamation) = MsgBoxStyle.Question Then
             imagine.EditValue = My.Resources._32xp_png_48            '----------------------------
         End If
 
@@ -274,6 +275,8 @@ Public Class MyFrm_MsgBoxMemo
             btnM.Visible = True
             AcceptButton = btnM
             CancelButton = btnM
+            res_btnM = MsgBoxResult.Ok
+            mDialogResult = DialogResult.OK
         End If
 
         ' Timeout is in milliseconds, so 5000 closes the form after 5 seconds with res_Defa. A
@@ -291,8 +294,9 @@ Public Class MyFrm_MsgBoxMemo
         Dim randBytes(3) As Byte
         ' Seeding Random from four crypto bytes means dialogs created within the same clock tick
         ' do not share a time-based seed. Negative seeds are accepted.
-        Dim provider As New RNGCryptoServiceProvider()
-        provider.GetBytes(randBytes)
+        Using provider As New RNGCryptoServiceProvider()
+            provider.GetBytes(randBytes)
+        End Using
 
         Dim value As Integer = BitConverter.ToInt32(randBytes, 0)
         Dim rand2 As New Random(value)
