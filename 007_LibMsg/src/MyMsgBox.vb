@@ -22,7 +22,7 @@ Public Class MyMsgBox
 
         ' Owner rule: use the given ParentForm, else the active form, else no owner. A disposed
         ' form cannot own a dialog, so in that case the dialog opens without an owner.
-        Dim frmMsgBox As New MyFrm_MsgBox(Prompt, Buttons, Title, TimeoutMiliseconds)
+        Using frmMsgBox As New MyFrm_MsgBox(Prompt, Buttons, Title, TimeoutMiliseconds)
         If ParentForm IsNot Nothing Then
             If Not ParentForm.IsDisposed Then
                 Return frmMsgBox.ShowDialog(ParentForm)
@@ -44,6 +44,7 @@ Public Class MyMsgBox
 
             Return frmMsgBox.ShowDialog()
         End If
+        End Using
     End Function
 
 
@@ -58,7 +59,7 @@ Public Class MyMsgBox
     ''' <remarks></remarks>
     Public Function MsgBoxMemo(ByVal Prompt As Object, Optional ByVal Buttons As MsgBoxStyle = MsgBoxStyle.OkOnly, Optional ByVal Title As Object = "Message for you", Optional ByVal TimeoutMiliseconds As Integer = 0, Optional ParentForm As Form = Nothing) As MsgBoxResult
 
-        Dim frmMsgBox As New MyFrm_MsgBoxMemo(Prompt, Buttons, Title, TimeoutMiliseconds)
+        Using frmMsgBox As New MyFrm_MsgBoxMemo(Prompt, Buttons, Title, TimeoutMiliseconds)
         If ParentForm IsNot Nothing Then
             If Not ParentForm.IsDisposed Then
                 Return frmMsgBox.ShowDialog(ParentForm)
@@ -78,6 +79,7 @@ Public Class MyMsgBox
 
             Return frmMsgBox.ShowDialog()
         End If
+        End Using
     End Function
 
 
@@ -92,7 +94,7 @@ Public Class MyMsgBox
     ''' <remarks></remarks>
     Public Function MsgHtmlBox(ByVal Prompt As Object, Optional ByVal Buttons As MsgBoxStyle = MsgBoxStyle.OkOnly, Optional ByVal Title As Object = "Message for you", Optional ByVal TimeoutMiliseconds As Integer = 0, Optional ParentForm As Form = Nothing) As MsgBoxResult
 
-        Dim frmMsgBox As New MyFrm_HtmlMsgBox(Prompt, Buttons, Title, TimeoutMiliseconds)
+        Using frmMsgBox As New MyFrm_HtmlMsgBox(Prompt, Buttons, Title, TimeoutMiliseconds)
         If ParentForm IsNot Nothing Then
             If Not ParentForm.IsDisposed Then
                 Return frmMsgBox.ShowDialog(ParentForm)
@@ -112,6 +114,7 @@ Public Class MyMsgBox
 
             Return frmMsgBox.ShowDialog()
         End If
+        End Using
     End Function
 
 
@@ -184,9 +187,10 @@ Public Class MyMsgBox
         End If
 
         ' Unlike the MsgBox variants, the error dialog is shown without an owner window.
-        Dim msg As New MyFrm_Error(ErrorShortDescription, ErrorHtmlDescription, TimeoutMiliseconds)
+        Using msg As New MyFrm_Error(ErrorShortDescription, ErrorHtmlDescription, TimeoutMiliseconds)
 
         Return msg.ShowDialog()
+        End Using
     End Function
 
 
@@ -258,9 +262,10 @@ Public Class MyMsgBox
         End If
 
         ' Shown without an owner window, as in the other overload.
-        Dim msg As New MyFrm_Error(ErrorShortDescription, ErrorHtmlDescription, TimeoutMiliseconds)
+        Using msg As New MyFrm_Error(ErrorShortDescription, ErrorHtmlDescription, TimeoutMiliseconds)
 
         Return msg.ShowDialog()
+        End Using
     End Function
 
 End Class
