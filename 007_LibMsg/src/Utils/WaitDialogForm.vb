@@ -22,6 +22,7 @@ Public Class WaitDialogForm
     Private _progress As Double
     Private m_boldFont As Font = Nothing
     Private m_font As Font = Nothing
+    Private m_imageStream As System.IO.Stream = Nothing
 
 
     Public Sub New()
@@ -96,7 +97,8 @@ Public Class WaitDialogForm
 
         ' The name must match the embedded resource's manifest name exactly, or no image stream is
         ' found.
-        pic.Image = Image.FromStream(System.Reflection.Assembly.GetExecutingAssembly().GetManifestResourceStream("LibMsg.wait.gif"))
+        m_imageStream = System.Reflection.Assembly.GetExecutingAssembly().GetManifestResourceStream("LibMsg.wait.gif")
+        pic.Image = Image.FromStream(m_imageStream)
 
         MyBase.Controls.Add(pic)
 
@@ -201,7 +203,7 @@ Public Class WaitDialogForm
 
 
     Private Sub WaitDialogPaint(ByVal sender As Object, ByVal e As PaintEventArgs)
-        Dim rect As Rectangle = e.ClipRectangle
+        Dim rect As Rectangle = ClientRectangle
         Dim cache As New GraphicsCache(e)
 
         Using sf As New StringFormat()
@@ -229,12 +231,20 @@ Public Class WaitDialogForm
     End Sub
 
     ''' <summary>
-    ''' Drops the image and fonts. The font properties recreate them if a paint still happens
+    ''' Disposes and drops the image, its stream and the fonts. The font properties recreate them if a paint still happens
     ''' afterwards.
     ''' </summary>
     Protected Overrides Sub OnClosing(ByVal e As CancelEventArgs)
+        Dim img As Image = pic.Image
         pic.Image = Nothing
+        If img IsNot Nothing Then img.Dispose()
+        If m_imageStream IsNot Nothing Then
+            m_imageStream.Dispose()
+            m_imageStream = Nothing
+        End If
+        If m_boldFont IsNot Nothing Then m_boldFont.Dispose()
         m_boldFont = Nothing
+        If m_font IsNot Nothing Then m_font.Dispose()
         m_font = Nothing
 
 
