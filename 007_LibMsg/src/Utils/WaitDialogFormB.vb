@@ -10,6 +10,7 @@ Public Class WaitDialogFormB
     Dim m_caption As String
     Dim m_title As String
     Dim m_showgraph As Boolean = False
+    Dim m_waitStream As System.IO.Stream = Nothing
     Private fprogressTotal_old As Integer = 0
 
     Sub New(caption As String)
@@ -47,21 +48,21 @@ Public Class WaitDialogFormB
                 End If
             End If
 
-            ' The tests compare totals strictly, and each component is a remainder within its
+            ' The day, hour and minute tests include the whole unit, and each component is a remainder within its
             ' unit. For example 90 minutes falls in the hours branch as "1h30m0s".
-            If mret.mTimeSpan.TotalDays > 1 Then
+            If mret.mTimeSpan.TotalDays >= 1 Then
                 If _withMilliseconds Then
                     mret.mTimeSpanFormated = String.Format("{0}d{1}h{2}m{3}s.{4:n0}ms", mret.mTimeSpan.Days, mret.mTimeSpan.Hours, mret.mTimeSpan.Minutes, mret.mTimeSpan.Seconds, mret.mTimeSpan.Milliseconds)
                 Else
                     mret.mTimeSpanFormated = String.Format("{0}d{1}h{2}m{3}s", mret.mTimeSpan.Days, mret.mTimeSpan.Hours, mret.mTimeSpan.Minutes, mret.mTimeSpan.Seconds)
                 End If
-            ElseIf mret.mTimeSpan.TotalHours > 1 Then
+            ElseIf mret.mTimeSpan.TotalHours >= 1 Then
                 If _withMilliseconds Then
                     mret.mTimeSpanFormated = String.Format("{0}h{1}m{2}s.{3:n0}ms", mret.mTimeSpan.Hours, mret.mTimeSpan.Minutes, mret.mTimeSpan.Seconds, mret.mTimeSpan.Milliseconds)
                 Else
                     mret.mTimeSpanFormated = String.Format("{0}h{1}m{2}s", mret.mTimeSpan.Hours, mret.mTimeSpan.Minutes, mret.mTimeSpan.Seconds)
                 End If
-            ElseIf mret.mTimeSpan.TotalMinutes > 1 Then
+            ElseIf mret.mTimeSpan.TotalMinutes >= 1 Then
                 If _withMilliseconds Then
                     mret.mTimeSpanFormated = String.Format("{0}m{1}s.{2:n0}ms", mret.mTimeSpan.Minutes, mret.mTimeSpan.Seconds, mret.mTimeSpan.Milliseconds)
                 Else
@@ -132,7 +133,7 @@ Public Class WaitDialogFormB
         ProgressBarControl1.Visible = showprogress
 
 
-        ' Load repeats this sizing and the icon setup when Show runs below.
+        ' Load repeats this sizing when Show runs below, and sets the icon only if it is still missing.
         If m_showgraph Then
             Height = PanelControl_main.Height + PanelControl_graph.Height
         Else
@@ -147,7 +148,8 @@ Public Class WaitDialogFormB
         pic.Location = New Point(8, PanelControl_main.Height / 2 - 16)
         ' GetManifestResourceStream returns Nothing when the name does not match an embedded
         ' resource exactly, and FromStream then throws.
-        pic.Image = System.Drawing.Image.FromStream(System.Reflection.Assembly.GetExecutingAssembly().GetManifestResourceStream("LibMsg.wait.gif"))
+        m_waitStream = System.Reflection.Assembly.GetExecutingAssembly().GetManifestResourceStream("LibMsg.wait.gif")
+        pic.Image = System.Drawing.Image.FromStream(m_waitStream)
 
         mDS = Nothing
 
@@ -190,7 +192,10 @@ Public Class WaitDialogFormB
 
         pic.Size = New Size(16, 16)
         pic.Location = New Point(8, PanelControl_main.Height / 2 - 16)
-        pic.Image = System.Drawing.Image.FromStream(System.Reflection.Assembly.GetExecutingAssembly().GetManifestResourceStream("LibMsg.wait.gif"))
+        If pic.Image Is Nothing Then
+            m_waitStream = System.Reflection.Assembly.GetExecutingAssembly().GetManifestResourceStream("LibMsg.wait.gif")
+            pic.Image = System.Drawing.Image.FromStream(m_waitStream)
+        End If
 
 
     End Sub
@@ -239,7 +244,7 @@ Public Class WaitDialogFormB
 
     'Painting
     Private Sub WaitDialogPaint(sender As Object, e As PaintEventArgs)
-        Dim r As Rectangle = e.ClipRectangle
+        Dim r As Rectangle = PanelControl_main.ClientRectangle
         Dim cache As New DevExpress.Utils.Drawing.GraphicsCache(e)
         Using sf As New StringFormat()
             Dim B As Brush = cache.GetSolidBrush(DevExpress.LookAndFeel.LookAndFeelHelper.GetSystemColor(LookAndFeel, SystemColors.WindowText))
@@ -250,7 +255,7 @@ Public Class WaitDialogFormB
 
             r.X = r.X + 30
             r.Width = r.Width - 30
-            ' With a 101-pixel clip area the band is 34 high and starts at 17. The caption then
+            ' With a 101-pixel panel the band is 34 high and starts at 17. The caption then
             ' starts at 17 + 34 + 5 = 56.
             r.Height = (r.Height / 3)
             r.Y = r.Y + r.Height / 2
@@ -263,8 +268,14 @@ Public Class WaitDialogFormB
     End Sub
 
     Protected Overrides Sub OnClosing(e As CancelEventArgs)
+        Dim img As System.Drawing.Image = pic.Image
         pic.Image = Nothing
+        If img IsNot Nothing Then img.Dispose()
+        If m_waitStream IsNot Nothing Then m_waitStream.Dispose()
+        m_waitStream = Nothing
+        If m_boldFont IsNot Nothing Then m_boldFont.Dispose()
         m_boldFont = Nothing
+        If m_font IsNot Nothing Then m_font.Dispose()
         m_font = Nothing
         MyBase.OnClosing(e)
     End Sub
@@ -311,8 +322,6 @@ Public Class WaitDialogFormB
         If fprogress <= 1 Then
             mStartAt = Now
         End If
-
-        fprogressTotal_old = fprogressTotal
 
         Dim dprogressBar As New showprogressBarDelegate(AddressOf showprogressBar)
         Dim dprogressChart As New showprogressChartDelegate(AddressOf showprogressChart)
@@ -377,6 +386,7 @@ Public Class WaitDialogFormB
             ChartControl1.DataSource = mDS
 
         End If
+        fprogressTotal_old = fprogressTotal
 
 
         Dim mtxtRest As String = ""
