@@ -125,7 +125,7 @@ Public Class WaitDialogFormProgress
 	End Property
 
 	Private Sub WaitDialogPaint(sender As Object, e As PaintEventArgs)
-		Dim r As Rectangle = e.ClipRectangle
+		Dim r As Rectangle = ClientRectangle
 		Dim cache = New GraphicsCache(e)
 		Using sf = New StringFormat()
 			Dim textBrush As Brush = cache.GetSolidBrush(LookAndFeelHelper.GetSystemColor(LookAndFeel, SystemColors.WindowText))
@@ -140,8 +140,8 @@ Public Class WaitDialogFormProgress
 			End If
 			r.X += 30
 			r.Width -= 30
-			' Title and caption each take a third of the painted height, starting half a band
-			' down. Example: for a full 70-high repaint, bands are 23 high, at Y 12 and Y 35.
+			' Title and caption each take a third of the client height, starting half a band
+			' down. Example: for a 70-high client area, bands are 23 high, at Y 12 and Y 35.
 			r.Height = CInt(r.Height / 3)
 			r.Y = CInt(r.Y + r.Height / 2)
 			e.Graphics.DrawString(title, BoldFont, textBrush, r, sf)
@@ -155,7 +155,9 @@ Public Class WaitDialogFormProgress
 
 	Protected Overrides Sub OnClosing(e As System.ComponentModel.CancelEventArgs)
 		pic.Image = Nothing
+		If m_boldFont IsNot Nothing Then m_boldFont.Dispose()
 		m_boldFont = Nothing
+		If m_font IsNot Nothing Then m_font.Dispose()
 		m_font = Nothing
 		MyBase.OnClosing(e)
 	End Sub
