@@ -282,6 +282,7 @@ Partial Public Class CUser
                 merrorMessages = sqlexc.ToString
                 MyErrorBox(sqlexc)
                 RaiseEvent Eroare()
+                Exit While
             End Try
         End While
 
@@ -362,6 +363,7 @@ Partial Public Class CUser
                         Else
                             nChannels = nChP
                         End If
+                        Exit While
 
                     Else
                         ' A phased parent with a concrete mode ends the walk. Its mode 2 keeps
@@ -382,10 +384,12 @@ Partial Public Class CUser
                 merrorMessages = sqlexc.ToString
                 MyErrorBox(sqlexc)
                 RaiseEvent Eroare()
+                Exit While
             Catch ex As Exception
                 merrorMessages = ex.ToString
                 MyErrorBox(ex)
                 RaiseEvent Eroare()
+                Exit While
             End Try
         End While
 
