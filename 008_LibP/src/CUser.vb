@@ -384,6 +384,8 @@ Partial Class CUser
             mWeekdaysDisplayFormat = False
         End If
 
+        Return True
+
     End Function
 
     ''' <summary>
@@ -599,6 +601,8 @@ Partial Class CUser
         ' mCultureInfo becomes "" when nothing is stored or the read fails.
         mCultureInfo = Read_CultureInfoSettings("CultureInfo", "CultureInfo")
 
+        Return True
+
     End Function
 
     Private Function Read_CultureInfoSettings(ByVal _aria As String, ByVal _setare As String) As String
@@ -636,7 +640,11 @@ Partial Class CUser
             If IsDatasetUsableAndTableIndexWithRecords(dsData, 0) Then
                 With dsData.Tables(0).Rows(0)
                     ' Only the first row of the first table is read.
-                    cResult = .Item("valoare")
+                    If .Item("valoare") Is DBNull.Value Then
+                        cResult = ""
+                    Else
+                        cResult = .Item("valoare")
+                    End If
                 End With
             Else
                 cResult = ""
@@ -663,7 +671,7 @@ Partial Class CUser
 
     Public Function WriteCultureInfoSettings() As Boolean
 
-        Write_CultureInfoSettings("CultureInfo", "CultureInfo", mCultureInfo)
+        Return Write_CultureInfoSettings("CultureInfo", "CultureInfo", mCultureInfo)
 
     End Function
 
