@@ -505,6 +505,7 @@ Partial Public Class CUser
         mConn = New SqlConnection 'create connection
 
         cApplication = mString 'set the name of the application to connect
+        isInTeste = _isInTeste
 
 
     End Sub
@@ -976,6 +977,8 @@ Partial Public Class CUser
 
             LastLoginSet(mULogginName)
         Catch ex As Exception
+            merrorMessages = ex.ToString
+            MyErrorBox(ex)
             LoggIn = False
         Finally
             oDAinsDIS.Dispose()
