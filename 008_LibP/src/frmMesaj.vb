@@ -129,7 +129,7 @@ Public Class frmMesaj
             With dbAdapter
                 .SelectCommand = cmd
                 .Fill(uList)
-                mbResult = True
+                mbResult = False
                 Dim i As Integer = 0 'user counter
                 If Not uList Is Nothing Then
                     If uList.Tables.Count > 0 Then
@@ -145,7 +145,7 @@ Public Class frmMesaj
                             Else
                                 arUsersList(0, i) = "-No LoginName-"
                             End If
-                            arUsersList(1, i) = dr("dbu_nume")
+                            arUsersList(1, i) = dr("dbu_nume").ToString()
                             arUsersList(2, i) = dr("dbu_ID")
 
                             i = i + 1
@@ -221,6 +221,7 @@ Public Class frmMesaj
             ' listed user again appends it again, and sending then writes one row per occurrence.
             Me.txtTo.Text = Trim(Me.txtTo.Text) & IIf(Trim(Me.txtTo.Text) = "", "", ", ") & arUsersList(0, frmsearch.nSel)
         End If
+        frmsearch.Dispose()
     End Sub
     Public Sub SetTextTo()
         ' Unlike the Load handler, this returns quietly when no list is set.
@@ -255,9 +256,9 @@ Public Class frmMesaj
                 Try
                     ' cn must already be open; ExecuteNonQuery does not open it.
                     cmd.ExecuteNonQuery()
-                    ' mbResult reflects only the last insert; earlier failures are shown in a box
+                    ' mbResult stays False after any failed insert; failures are shown in a box
                     ' but do not stop the loop.
-                    mbResult = True
+                    mbResult = (i = 0 OrElse mbResult)
                 Catch ex As SqlClient.SqlException
                     mbResult = False
                     MyErrorBox(ex)
@@ -278,7 +279,7 @@ Public Class frmMesaj
                 cmd.CommandTimeout = 60
                 Try
                     cmd.ExecuteNonQuery()
-                    mbResult = True
+                    mbResult = (i = 0 OrElse mbResult)
                 Catch ex As SqlClient.SqlException
                     mbResult = False
                     MyErrorBox(ex)
