@@ -85,6 +85,8 @@ Public Class frmMsgs
 
                     Case "quickmessage"
                         cMesaj = String.Format("{0}{0}From: {1}{0}Posted at: {2}", vbCrLf, drMsg.Item("msg_from"), CStr(drMsg.Item("msg_when")))
+                    Case Else
+                        cMesaj = ""
                 End Select
 
                 ' ReDim Preserve can only grow the last dimension, so each message is a column.
@@ -103,20 +105,24 @@ Public Class frmMsgs
             If nr > 0 Then
                 'sterg alerta si quickmessage din tabelul de alerte
                 Dim dr As Object
-                ' Every row is deleted before any event is raised. If a delete throws, the catch
-                ' runs and no event is raised for this batch.
-                For z = 0 To aMsg.GetLength(1) - 2
-                    Dim strDelAlr As String = String.Format("delete from [{0}] where msg_id = {1}", ctrlMsg, aMsg(0, CInt(z)))
-                    Using cmdDelAlert As New SqlCommand(strDelAlr, Me.oCUser.Conn)
-                        cmdDelAlert.CommandType = CommandType.Text
-                        cmdDelAlert.CommandTimeout = 60
-                        dr = cmdDelAlert.ExecuteNonQuery()
-                    End Using
-                Next
-
-                For z = 0 To aMsg.GetLength(1) - 2
-                    RaiseEvent OnMessage(CType(aMsg(1, z), String), CType(aMsg(2, z), String), 0, 0, 0, CType(aMsg(3, z), String))
-                Next
+                ' Every row is deleted before any event is raised. If a delete throws, events are
+                ' raised for the rows already deleted and then the catch runs.
+                Dim nDel As Integer = 0
+                Try
+                    For z = 0 To aMsg.GetLength(1) - 2
+                        Dim strDelAlr As String = String.Format("delete from [{0}] where msg_id = {1}", ctrlMsg, aMsg(0, CInt(z)))
+                        Using cmdDelAlert As New SqlCommand(strDelAlr, Me.oCUser.Conn)
+                            cmdDelAlert.CommandType = CommandType.Text
+                            cmdDelAlert.CommandTimeout = 60
+                            dr = cmdDelAlert.ExecuteNonQuery()
+                        End Using
+                        nDel += 1
+                    Next
+                Finally
+                    For z = 0 To nDel - 1
+                        RaiseEvent OnMessage(CType(aMsg(1, z), String), CType(aMsg(2, z), String), 0, 0, 0, CType(aMsg(3, z), String))
+                    Next
+                End Try
             End If
         Catch exc As SqlException
             ' For these three numbers, Exit Sub skips the count query and leaves TimerMessages
@@ -126,8 +132,9 @@ Public Class frmMsgs
                 Exit Sub
             Else
                 ' MyErrorBox re-enables the timers itself. The count query below still runs
-                ' afterwards.
+                ' afterwards, unless logout was forced.
                 MyErrorBox(exc)
+                If Not Me.TimerMessages.Enabled Then Exit Sub
             End If
         Finally
             odaDate.Dispose()
@@ -161,6 +168,7 @@ Public Class frmMsgs
                 Exit Sub
             Else
                 MyErrorBox(exc)
+                If Not Me.TimerMessages.Enabled Then Exit Sub
             End If
         Finally
             cmdMsgsNo.Dispose()
@@ -230,12 +238,13 @@ Public Class frmMsgs
                 Next
             End If
         Catch exc As SqlException
-            ' There is no Exit Sub here, so TimerSystem is re-armed below even after a forced
-            ' logout.
+            ' After a forced logout, Exit Sub leaves TimerSystem disabled.
             If exc.Number = 6005 Or exc.Number = 232 Or exc.Number = 109 Then
                 RaiseEvent OnMessage("system", "ForceLoggout", 0, 0, 0, "")
+                Exit Sub
             Else
                 MyErrorBox(exc)
+                If Not Me.TimerSystem.Enabled Then Exit Sub
             End If
         Finally
             odaDate.Dispose()
@@ -252,6 +261,7 @@ Public Class frmMsgs
             ReadSystemMessages()
         Catch exc As Exception
             Dim z As Object = 0
+            Me.TimerSystem.Enabled = True
         End Try
     End Sub
 
