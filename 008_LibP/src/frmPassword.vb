@@ -225,6 +225,7 @@ Public Class frmPassword
                 "ErrNumber: " & ex.Errors(i).Number & vbCrLf
             Next i
             ErrorProvider1.SetError(cmdOk, strMsg)
+            coUser.MyMsgBox("Password history could not be updated." & vbCrLf & strMsg, MsgBoxStyle.Exclamation, "Change Password")
         Finally
             coCommand.Dispose()
         End Try
