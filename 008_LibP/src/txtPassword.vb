@@ -132,6 +132,7 @@ Public Class txtPassword
                 dsHist.Dispose()
                 da.Dispose()
                 mycomtst.Dispose()
+                myconn.Dispose()
             End Try
 
         Else
@@ -157,7 +158,7 @@ Public Class txtPassword
             ' Reset drops the previous "Hist" table so that a repeated call refills it instead of
             ' appending rows.
             dsUP.Reset()
-            Dim ix As Integer = 0
+            Dim ix As Integer = lenarHistory
             Dim cMesajx As String = ""
             Dim savecom As String
 
@@ -182,6 +183,8 @@ Public Class txtPassword
             Catch ex As SqlException
                 ReadHistoryInDataView = mydvUP
                 RaiseEvent passError(ParseError(ex))
+            Finally
+                myconn.Dispose()
             End Try
 
         Else
@@ -263,7 +266,7 @@ Public Class txtPassword
                             digcase = dr.Item("pp_digit")
                             ' Trim only removes spaces at the ends of the list. A space inside it
                             ' stays forbidden.
-                            strNoi = Trim(dr.Item("pp_sirNot"))
+                            strNoi = Trim(dr.Item("pp_sirNot").ToString)
                             minhist = dr.Item("pp_nrhist")
                             ' maxdays only appears in the tooltip text. CheckValid never tests
                             ' password age.
@@ -299,6 +302,7 @@ Public Class txtPassword
             daPP.Dispose()
             dsPP.Dispose()
             mycom.Dispose()
+            myconn.Dispose()
         End Try
         cMesaj = ""
         cMesaj = cMesaj + "Password must heave at least " & minlen.ToString.Trim & " chars." & vbCrLf
@@ -509,6 +513,7 @@ Public Class txtPassword
             RaiseEvent passError("Password not confirmed!")
 
         End If
+        frm.Dispose()
     End Function
     ''' <summary>
     ''' This builds the same policy tooltip as CheckValid without validating, so the policy can be
@@ -551,7 +556,7 @@ Public Class txtPassword
                             lwrcase = dr.Item("pp_lower")
                             uprcase = dr.Item("pp_upper")
                             digcase = dr.Item("pp_digit")
-                            strNoi = Trim(dr.Item("pp_sirNot"))
+                            strNoi = Trim(dr.Item("pp_sirNot").ToString)
                             minhist = dr.Item("pp_nrhist")
                             maxdays = dr.Item("pp_changedays")
 
@@ -583,6 +588,7 @@ Public Class txtPassword
             daPP.Dispose()
             dsPP.Dispose()
             mycom.Dispose()
+            myconn.Dispose()
         End Try
 
         cMesaj = ""
