@@ -66,7 +66,7 @@ Partial Class frmViewImportMediaPlanTemplate
         '
         'SaveFileDialogTemplate
         '
-        Me.SaveFileDialogTemplate.Filter = "Excel|*xlsx"
+        Me.SaveFileDialogTemplate.Filter = "Excel|*.xlsx"
         '
         'frmViewImportMediaPlanTemplate
         '
