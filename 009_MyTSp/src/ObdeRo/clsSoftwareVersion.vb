@@ -271,7 +271,9 @@ Public Class clsSoftwareVersion
                 End Using
             Catch ex As System.Net.WebException
                 If Not ex.Response Is Nothing Then
-                    If CType(ex.Response, System.Net.HttpWebResponse).StatusCode = Net.HttpStatusCode.Unauthorized Then
+                    Dim statusCode As Net.HttpStatusCode = CType(ex.Response, System.Net.HttpWebResponse).StatusCode
+                    ex.Response.Close()
+                    If statusCode = Net.HttpStatusCode.Unauthorized Then
                         nrTries += 1
                     Else
                         result.hasError = True
@@ -359,16 +361,16 @@ Public Class clsSoftwareVersion
                     v_lc = result.AssemblyVersion.Split(splitChar, StringSplitOptions.None)
                     v_ol = retver.version_app.Split(splitChar, StringSplitOptions.None)
 
-                    If v_ol(0) > v_lc(0) Then
+                    If Val(v_ol(0)) > Val(v_lc(0)) Then
                         result.hasUpdate = True
-                    Else
-                        If v_ol(1) > v_lc(1) Then
+                    ElseIf Val(v_ol(0)) = Val(v_lc(0)) Then
+                        If Val(v_ol(1)) > Val(v_lc(1)) Then
                             result.hasUpdate = True
-                        Else
-                            If v_ol(2) > v_lc(2) Then
+                        ElseIf Val(v_ol(1)) = Val(v_lc(1)) Then
+                            If Val(v_ol(2)) > Val(v_lc(2)) Then
                                 result.hasUpdate = True
-                            Else
-                                If v_ol(3) > v_lc(3) Then
+                            ElseIf Val(v_ol(2)) = Val(v_lc(2)) Then
+                                If Val(v_ol(3)) > Val(v_lc(3)) Then
                                     result.hasUpdate = True
                                 End If
                             End If
