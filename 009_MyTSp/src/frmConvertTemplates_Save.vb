@@ -67,7 +67,9 @@ Public Class frmConvertTemplates_Save
         Dim ms = New System.IO.MemoryStream()
         Dim bmpPhoto = New Bitmap(PictureEdit1.Image)
         bmpPhoto.Save(ms, System.Drawing.Imaging.ImageFormat.Bmp)
-        Dim bmpBytes As Byte() = ms.GetBuffer()
+        Dim bmpBytes As Byte() = ms.ToArray()
+        bmpPhoto.Dispose()
+        ms.Dispose()
         obData.ctgl_image.aValue = bmpBytes
 
         obData.ctgl_created_u_id.aValue = oUser.u_ID
@@ -148,7 +150,9 @@ Public Class frmConvertTemplates_Save
                 Dim ms = New System.IO.MemoryStream()
                 Dim bmpPhoto = New Bitmap(PictureEdit1.Image)
                 bmpPhoto.Save(ms, System.Drawing.Imaging.ImageFormat.Bmp)
-                Dim bmpBytes As Byte() = ms.GetBuffer()
+                Dim bmpBytes As Byte() = ms.ToArray()
+                bmpPhoto.Dispose()
+                ms.Dispose()
                 obj.ctgl_image.aValue = bmpBytes
             End If
 
