@@ -193,6 +193,7 @@ Public Class frmMediaPlans
 			cnnProv.Close()
 
 		Catch ex As Exception
+			MyMsgBox(ex.Message, vbCritical)
 			dsMain = Nothing
 		Finally
 			daMain.Dispose()
@@ -232,6 +233,7 @@ Public Class frmMediaPlans
 			cnnProv.Close()
 
 		Catch ex As Exception
+			MyMsgBox(ex.Message, vbCritical)
 			dsMain = Nothing
 		Finally
 			daMain.Dispose()
@@ -286,6 +288,8 @@ Public Class frmMediaPlans
 					If IsDatasetUsableAndTableIndex(mDSactions, 0) Then
 						Me.GridControl_actions.DataSource = mDSactions.Tables(0)
 						Me.GridView_actions.BestFitColumns()
+					Else
+						Me.GridControl_actions.DataSource = Nothing
 					End If
 				End If
 			End If
@@ -308,6 +312,8 @@ Public Class frmMediaPlans
 						If IsDatasetUsableAndTableIndex(mDSactions, 0) Then
 							Me.GridControl_actions.DataSource = mDSactions.Tables(0)
 							Me.GridView_actions.BestFitColumns()
+						Else
+							Me.GridControl_actions.DataSource = Nothing
 						End If
 					End If
 				End If
