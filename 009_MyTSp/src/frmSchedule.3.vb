@@ -90,7 +90,7 @@ Partial Public Class frmSchedule
         ' Suggestions are fetched only while the tree is empty. They are fetched only for a future
         ' date or a day with status 1 or 2.
         If TreeListReplace.Nodes.Count = 0 Then
-          If New Date(mSelDateTicks) > Today Or mDayStatus.Status = 1 Or mDayStatus.Status = 2 Then
+          If Not IsDBNullOrNothingOrEmpty(mSelChannelID) AndAlso (New Date(mSelDateTicks) > Today Or mDayStatus.Status = 1 Or mDayStatus.Status = 2) Then
             Dim mStr As String = ""
             ' The last argument 0 asks for the replacement suggestions. PopulateInventory calls
             ' the same API with 1 to get the inventory state.
@@ -243,10 +243,11 @@ Partial Public Class frmSchedule
         mDSinventory.Tables(0).DefaultView.RowFilter = "(what = 'P' AND so_delta >= 10) OR what = 'S'"
         mDSinventory.Tables(0).DefaultView.Sort = "so_dpp_hmin, so_dpp_prog"
 
+        Dim isFirstLoad As Boolean = IsDBNullOrNothingOrEmpty(TreeList_Inventory.DataSource)
         TreeList_Inventory.DataSource = mDSinventory.Tables(0).DefaultView
         TreeList_Inventory.ExpandAll()
 
-        If IsDBNullOrNothingOrEmpty(TreeList_Inventory.DataSource) Then
+        If isFirstLoad Then
           TreeList_Inventory.Columns("so_dpp_prog").Width = 200
           For Each mColumn As TreeListColumn In TreeList_Inventory.Columns
             If mColumn.FieldName <> "so_dpp_prog" Then
