@@ -999,7 +999,7 @@ Partial Class frmScheduleMediaPlans
         Me.GridColumn12.MinWidth = 30
         Me.GridColumn12.Name = "GridColumn12"
         Me.GridColumn12.UnboundDataType = GetType(Integer)
-        Me.GridColumn12.UnboundExpression = "DateDiffDay([MPdateMax], Today())"
+        Me.GridColumn12.UnboundExpression = "DateDiffDay(Today(), [MPdateMax])"
         Me.GridColumn12.Visible = True
         Me.GridColumn12.VisibleIndex = 15
         Me.GridColumn12.Width = 112
