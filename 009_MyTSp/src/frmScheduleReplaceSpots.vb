@@ -236,6 +236,17 @@ Public Class frmScheduleReplaceSpots
         If info.InRow OrElse info.InRowCell Then
             dr = view.GetDataRow(info.RowHandle)
             If Not dr Is Nothing Then
+                If Not IsDBNullOrNothingOrEmpty(dr.Item("cm_ID")) Then
+                    Dim mRF As String = mDS.Tables(0).DefaultView.RowFilter
+                    GridView_schedule.BeginDataUpdate()
+                    mDS.Tables(0).DefaultView.RowFilter = String.Format("cm_ID = '{0}'", dr.Item("cm_ID"))
+                    If mDS.Tables(0).DefaultView.Count > 0 Then
+                        mDS.Tables(0).DefaultView(0).Item("replaced") = 0
+                        mDS.Tables(0).AcceptChanges()
+                    End If
+                    mDS.Tables(0).DefaultView.RowFilter = mRF
+                    GridView_schedule.EndDataUpdate()
+                End If
                 mSecondsReplace -= dr.Item("MPsplg")
                 mDTSpotsReplace.Rows.Remove(dr)
                 UpdateInfo()
