@@ -12,6 +12,7 @@ Public Class frmScheduleStatistics
     Private isLoading As Boolean
     Private mDS As DataSet, mDSadv As DataSet, mDScmp As DataSet
     Private arChannels As ArrayList
+    Private mChNameArea As PivotArea? = Nothing
 
     Private Sub frmScheduleStatistics_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         isLoading = True
@@ -67,7 +68,11 @@ Public Class frmScheduleStatistics
             ' With one channel every row has the same channel name, so that field is moved to the
             ' filter area.
             If arChannels.Count = 1 Then
+                If field_ch_name.Area <> PivotArea.FilterArea Then mChNameArea = field_ch_name.Area
                 field_ch_name.Area = PivotArea.FilterArea
+            ElseIf mChNameArea.HasValue Then
+                field_ch_name.Area = mChNameArea.Value
+                mChNameArea = Nothing
             End If
             Me.PivotGridControl_summary.BestFitRowArea()
             Me.PanelControlData.Visible = True
@@ -159,7 +164,11 @@ Public Class frmScheduleStatistics
             Next
 
             cn.Close()
+            If dayStatusEr.Count > 0 Then
+                ModuleUtilsMsgBox.MyMsgBox("Days left out (closed):" & vbCrLf & String.Join(vbCrLf, dayStatusEr.Keys), MsgBoxStyle.Exclamation)
+            End If
         Catch ex As Exception
+            MyErrorBox(ex, 0)
             CurrentDS = Nothing
         Finally
             da.Dispose()
