@@ -165,9 +165,9 @@ Public Class frmScheduleTextForEmail
             Dim PasswordFromConfig As String = ConfigurationManager.AppSettings("Password")
             Dim emailFunctions As New clsFunctiiEmail(oUser.mAPIroot, emailFromConfig, emailPortFromConfig, emailBypassServerValidationFromConfig, SenderEmailidFromConfig, PasswordFromConfig)
             emailFunctions.SendEmail(txtTo.EditValue, CC, "sender@company.example", mSubject, mBody)
-            MyMsgBox("Email sent", MsgBoxStyle.Critical)
+            MyMsgBox("Email sent", MsgBoxStyle.Information)
         Catch ex As Exception
-            Dim a As Integer = 1
+            MyMsgBox("Email not sent: " & ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
 
