@@ -116,9 +116,6 @@ Public Class frmUserSetStatusRole
 
         Try
             ' update the status and the Role
-            mUser_Role = CType(cmb_u_Role.EditValue, Integer)
-            mUser_Status = CType(cmb_u_Status.EditValue, Integer)
-
             cn.ConnectionString = MainModule.oUser.mConnectString
             cn.Open()
 
@@ -143,11 +140,15 @@ Public Class frmUserSetStatusRole
 
             cmd.ExecuteNonQuery()
             cn.Close()
+
+            mUser_Role = CType(cmb_u_Role.EditValue, Integer)
+            mUser_Status = CType(cmb_u_Status.EditValue, Integer)
             Me.DialogResult = DialogResult.OK
 
         Catch ex As Exception
 
             MyLibUtils.MyMsgBox.ModuleUtilsMsgBox.MyErrorBox(ex, 0)
+            Return
 
         Finally
 
