@@ -47,7 +47,9 @@ Public Class frmUsersLogLogInOut
     End Sub
 
     Private Sub Populate(Optional ByVal mSel As Integer = 0)
-        mDS = GetUsersLog()
+        Dim newDS As DataSet = GetUsersLog()
+        If newDS Is Nothing Then Return
+        mDS = newDS
         GridControl_users.DataSource = mDS.Tables(0)
         GridView_users.BestFitColumns()
         GridView_details.BestFitColumns()
@@ -102,6 +104,7 @@ Public Class frmUsersLogLogInOut
                 Ds.Relations.Add("Details", Ds.Tables(0).Columns("ulog_u_id"), Ds.Tables(1).Columns("ulog_u_id"))
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
             Ds = Nothing
         Finally
             Cmd.Dispose()
@@ -130,13 +133,11 @@ Public Class frmUsersLogLogInOut
                         Dim mTimeSpend As TimeSpan = CType(r.Item("ulog_cr_date"), Date).Subtract(CType(mRow.Item("ulog_cr_date"), Date))
                         ' Drops the fractional seconds of the TimeSpan text, e.g.
                         ' "02:15:30.1234567" becomes "02:15:30".
-                        Dim t() As String = mTimeSpend.ToString.Split(".")
-                        If t.Length > 1 Then barLoggTime.Caption = String.Format("Spent time: {0}", t(0)) Else barLoggTime.Caption = String.Format("Spent time: {0}", mTimeSpend.ToString)
+                        barLoggTime.Caption = String.Format("Spent time: {0}", New TimeSpan(mTimeSpend.Days, mTimeSpend.Hours, mTimeSpend.Minutes, mTimeSpend.Seconds).ToString)
                         barLoggTime.Visibility = BarItemVisibility.Always
                     ElseIf mRow.Item("ulog_inout") = 2 Then
                         Dim mTimeSpend As TimeSpan = CType(mRow.Item("ulog_cr_date"), Date).Subtract(CType(r.Item("ulog_cr_date"), Date))
-                        Dim t() As String = mTimeSpend.ToString.Split(".")
-                        If t.Length > 1 Then barLoggTime.Caption = String.Format("Spent time: {0}", t(0)) Else barLoggTime.Caption = String.Format("Spent time: {0}", mTimeSpend.ToString)
+                        barLoggTime.Caption = String.Format("Spent time: {0}", New TimeSpan(mTimeSpend.Days, mTimeSpend.Hours, mTimeSpend.Minutes, mTimeSpend.Seconds).ToString)
                         barLoggTime.Visibility = BarItemVisibility.Always
                     Else
                         barLoggTime.Caption = ""
