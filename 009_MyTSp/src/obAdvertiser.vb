@@ -55,6 +55,7 @@ Public Class obAdvertiser
     ''' <returns></returns>
     Public Function ReadData() As Integer
         mConn.Open()
+        Try
         Dim cmd1 As New SqlClient.SqlCommand(mprcView, mConn)
         cmd1.CommandType = CommandType.StoredProcedure
         Dim p01_m_id As SqlClient.SqlParameter = cmd1.Parameters.Add("@m_ID", System.Data.SqlDbType.Int)
@@ -84,8 +85,10 @@ Public Class obAdvertiser
         End While
         dr1.Close() : dr1.Dispose()
         cmd1.Dispose()
-        mConn.Close()
         ReadData = n
+        Finally
+            mConn.Close()
+        End Try
         ' SetMarker runs even when no row came back (n = 0), so the values then held become the
         ' baseline for IsDataChanged.
         SetMarker()
@@ -95,6 +98,7 @@ Public Class obAdvertiser
     '''</summary>
     Private Function ReadDataAgain()
         mConn.Open()
+        Try
         Dim cmd1 As New SqlClient.SqlCommand(mprcView, mConn)
         cmd1.CommandType = CommandType.StoredProcedure
         Dim p01_m_id As SqlClient.SqlParameter = cmd1.Parameters.Add("@m_ID", System.Data.SqlDbType.Int)
@@ -120,8 +124,10 @@ Public Class obAdvertiser
         End While
         dr1.Close() : dr1.Dispose()
         cmd1.Dispose()
-        mConn.Close()
         ReadDataAgain = n
+        Finally
+            mConn.Close()
+        End Try
     End Function
     Public Function SaveData(Optional ByVal m_AddNew As Boolean = False) As Boolean
         ' A False from ValidateData stops the save before any connection is opened.
