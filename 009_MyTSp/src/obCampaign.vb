@@ -79,6 +79,7 @@ Public Class obCampaign
         ' Open throws if the connection is already open, so calls on one instance must not
         ' overlap.
         mConn.Open()
+        Try
 
         Dim cmd1 As New SqlCommand(mprcView, mConn)
         cmd1.CommandType = CommandType.StoredProcedure
@@ -112,8 +113,10 @@ Public Class obCampaign
         dr1.Dispose()
         cmd1.Dispose()
 
-        mConn.Close()
         ReadData = n
+        Finally
+            mConn.Close()
+        End Try
         SetMarker()
 
     End Function
@@ -126,6 +129,7 @@ Public Class obCampaign
     Private Function ReadDataAgain()
 
         mConn.Open()
+        Try
 
         Dim cmd1 As New SqlCommand(mprcView, mConn)
         cmd1.CommandType = CommandType.StoredProcedure
@@ -160,9 +164,10 @@ Public Class obCampaign
         dr1.Dispose()
         cmd1.Dispose()
 
-        mConn.Close()
-
         ReadDataAgain = n
+        Finally
+            mConn.Close()
+        End Try
     End Function
 
     Public Function SaveData(Optional m_AddNew As Boolean = False) As Boolean
