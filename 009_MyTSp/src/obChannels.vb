@@ -125,6 +125,7 @@ Public Class obChannels
         ' fields hold row one. 0 means the record no longer exists, and callers treat that as
         ' deleted.
         Me.mConn.Open()
+        Try
 
         Dim cmd1 As New SqlCommand(Me.mprcView, Me.mConn)
         cmd1.CommandType = CommandType.StoredProcedure
@@ -159,9 +160,10 @@ Public Class obChannels
         dr1.Dispose()
         cmd1.Dispose()
 
-        Me.mConn.Close()
-
         stat = ndx
+        Finally
+            Me.mConn.Close()
+        End Try
         ' Resets the change markers of all fields after loading, so the freshly read values are
         ' the baseline for IsDataChanged.
         Me.SetMarker()
@@ -183,6 +185,7 @@ Public Class obChannels
         Dim stat As Object
 
         Me.mConn.Open()
+        Try
         Dim cmd1 As New SqlCommand(Me.mprcView, Me.mConn)
         cmd1.CommandType = CommandType.StoredProcedure
 
@@ -214,9 +217,10 @@ Public Class obChannels
         dr1.Dispose()
         cmd1.Dispose()
 
-        Me.mConn.Close()
-
         stat = ndx
+        Finally
+            Me.mConn.Close()
+        End Try
 
         Return stat
 
