@@ -57,6 +57,7 @@ Public Class obCompany
     ''' </summary>
     Public Function ReadData() As Integer
         mConn.Open()
+        Try
 
         Dim cm1 As New SqlClient.SqlCommand(mprcView, mConn)
         cm1.CommandType = CommandType.StoredProcedure
@@ -84,9 +85,11 @@ Public Class obCompany
         reader.Close()
         reader.Dispose()
         cm1.Dispose()
-        mConn.Close()
-
         ReadData = n
+        Finally
+            mConn.Close()
+        End Try
+
         ' Runs even when no row was read, so the current values become the new baseline either
         ' way.
         SetMarker()
@@ -99,6 +102,7 @@ Public Class obCompany
     ''' </summary>
     Private Function ReadDataAgain()
         mConn.Open()
+        Try
 
         Dim cm1 As New SqlClient.SqlCommand(mprcView, mConn)
         cm1.CommandType = CommandType.StoredProcedure
@@ -126,9 +130,11 @@ Public Class obCompany
         reader.Close()
         reader.Dispose()
         cm1.Dispose()
-        mConn.Close()
-
         ReadDataAgain = n
+        Finally
+            mConn.Close()
+        End Try
+
 
     End Function
     ''' <summary>
