@@ -85,6 +85,7 @@ Public Class obMedia
         ' m_id must hold the wanted id before ReadData is called. Its construction default is 0.
         prmObj.Value = m_id.aValue
         '
+        Try
         'Read record into datareader
         rd = cmd.ExecuteReader(CommandBehavior.Default)
         '
@@ -107,8 +108,10 @@ Public Class obMedia
         rd.Close()
         rd.Dispose()
         cmd.Dispose()
+        Finally
         'close connection
         mConn.Close()
+        End Try
         '
         ReadData = i
         '
@@ -139,6 +142,7 @@ Public Class obMedia
         prmObj.Direction = ParameterDirection.Input
         prmObj.Value = m_id.aValue
         '
+        Try
         'Read record into datareader
         rd = cmd.ExecuteReader(CommandBehavior.Default)
         '
@@ -158,8 +162,10 @@ Public Class obMedia
         rd.Close()
         rd.Dispose()
         cmd.Dispose()
+        Finally
         'close connection
         mConn.Close()
+        End Try
         '
         ReadDataAgain = i
         '
