@@ -62,6 +62,7 @@ Public Class ob_sys_Users
     End Sub
     Public Function ReadData() As Integer
         mConn.Open()
+        Try
         Dim mcmd As New SqlClient.SqlCommand(mprcView, mConn)
         mcmd.CommandType = CommandType.StoredProcedure
 
@@ -96,12 +97,15 @@ Public Class ob_sys_Users
         mDR.Close()
         mDR.Dispose()
         mcmd.Dispose()
-        mConn.Close()
         ReadData = mCount
+        Finally
+            mConn.Close()
+        End Try
         SetMarker()
     End Function
     Private Function ReadDataAgain()
         mConn.Open()
+        Try
         Dim mcmd As New SqlClient.SqlCommand(mprcView, mConn)
         mcmd.CommandType = CommandType.StoredProcedure
 
@@ -136,8 +140,10 @@ Public Class ob_sys_Users
         mDR.Close()
         mDR.Dispose()
         mcmd.Dispose()
-        mConn.Close()
         ReadDataAgain = mCount
+        Finally
+            mConn.Close()
+        End Try
     End Function
     Public Function SaveData(Optional ByVal m_AddNew As Boolean = False) As Boolean
         If Not ValidateData() Then
