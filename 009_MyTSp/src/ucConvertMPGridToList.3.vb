@@ -95,7 +95,7 @@ Partial Public Class ucConvertMPGridToList
                     If Not chkUseTemplate.Checked Then
                         xCellRange = xWS.GetUsedRange
                     Else
-                        Dim strRange As String = mDTsettings.Rows(0)("Range")
+                        Dim strRange As String = Convert.ToString(mDTsettings.Rows(0)("Range"))
                         If Not IsDBNullOrNothingOrEmpty(strRange) Then
                             Dim mySeparator(0) As String
                             mySeparator(0) = ";"
@@ -110,6 +110,11 @@ Partial Public Class ucConvertMPGridToList
                         End If
                     End If
 
+                    If xCellRange Is Nothing Then
+                        iResults.HasError = True
+                        iResults.Message = If(iResults.Message = "", "", iResults.Message & " | ") & "<b>Range setting is missing or invalid.</b>"
+                        Return iResults
+                    End If
                     Dim vNRows As Object = xCellRange.RowCount
                     Dim vNCols As Object = xCellRange.ColumnCount
 
@@ -409,7 +414,7 @@ Partial Public Class ucConvertMPGridToList
                     ' gives one airing per non-blank part. "N*CODE" gives N airings of CODE. Any
                     ' other text is taken whole as one code. A cell holding both "+" and "*" is
                     ' flagged. Issues flagged in this region are written to mDTmp rows after
-                    ' hasError was taken, so they never set iResults.HasError.
+                    ' hasError was taken, so the rows are checked again after the region.
                     Dim currID As Integer = 0
 
                     Dim currID2 As Integer = 0
@@ -420,12 +425,12 @@ Partial Public Class ucConvertMPGridToList
                             If strSpots <> "" Then
                                 If strSpots.IndexOf("+") <> -1 Then
                                     If strSpots.IndexOf("*") = -1 Then
-                                        ' Parts are checked trimmed but stored untrimmed. "A + B"
-                                        ' therefore yields the codes "A " and " B", which newSpots
-                                        ' keeps apart from "A".
+                                        ' Parts are checked and stored trimmed. "A + B"
+                                        ' therefore yields the codes "A" and "B".
                                         Dim mySpots() As String = strSpots.Split("+")
                                         For iSpot As Integer = 0 To mySpots.Length - 1
                                             If mySpots(iSpot).Trim <> "" Then
+                                                mySpots(iSpot) = mySpots(iSpot).Trim
                                                 Dim newRow As DataRow = mDTmpl.NewRow
                                                 ' currID runs on across every row and date, so
                                                 ' mDTmpl ids are 1..n in the order the airings were
@@ -470,8 +475,9 @@ Partial Public Class ucConvertMPGridToList
                                         ' an Integer; surrounding spaces are allowed. "3*A" gives
                                         ' three airings of A. A count of 0 or below runs the loop
                                         ' zero times, so no airing and no issue are produced. The
-                                        ' code part is stored untrimmed.
+                                        ' code part is stored trimmed.
                                         If mySpots.Length = 2 Then
+                                            mySpots(1) = mySpots(1).Trim
                                             Dim iVal As Integer = 0
                                             If Integer.TryParse(mySpots(0), iVal) Then
                                                 If Not IsDBNullOrNothingOrEmpty(mySpots(1)) Then
@@ -548,6 +554,13 @@ Partial Public Class ucConvertMPGridToList
                         newRow("SpotDuration") = 30
                         mDTspots.Rows.Add(newRow)
                     Next
+                    For Each rowChk As DataRow In mDTmp.Rows
+                        If Not hasError AndAlso CBool(rowChk("hasissues")) Then
+                            hasError = True
+                            iResults.HasError = True
+                            iResults.Message = String.Format("<span style=""color:#F00;"">There are errors in file's fields!</span>| {0}", iResults.Message)
+                        End If
+                    Next
 #End Region
 
                 End If
@@ -555,9 +568,10 @@ Partial Public Class ucConvertMPGridToList
             End If
 
         Catch ex As Exception
-            ' After any exception the error box is shown and iResults is returned as it stands.
-            ' HasError may still be False, and the tables keep whatever rows were added before the
+            ' After any exception the error box is shown and iResults is returned with HasError
+            ' set, and the tables keep whatever rows were added before the
             ' failure.
+            iResults.HasError = True
             MyErrorBox(ex, 0)
         End Try
         Return iResults
