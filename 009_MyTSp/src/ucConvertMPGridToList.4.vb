@@ -121,7 +121,7 @@ Partial Public Class ucConvertMPGridToList
                         rUsed = cSheet.GetUsedRange()
                     Else
                         'get Range
-                        Dim rng As String = mDTsettings.Rows(0).Item("Range")
+                        Dim rng As String = Convert.ToString(mDTsettings.Rows(0).Item("Range"))
                         If Not IsDBNullOrNothingOrEmpty(rng) Then
                             'decode range;- format starts at 0
                             'A1:B5 => 0; 0; 4; 1
@@ -285,8 +285,14 @@ Partial Public Class ucConvertMPGridToList
                                     End Try
                                 Else
                                     If cSheet.Cells(r, idx.Item(FieldName) - 1).Value.IsText Then
-                                        Dim tmp As String = Convert.ToInt32(cSheet.Cells(r, idx.Item(FieldName) - 1).Value.TextValue)
-                                        newRow.Item(FieldName) = tmp
+                                        Try
+                                            Dim tmp As String = Convert.ToInt32(cSheet.Cells(r, idx.Item(FieldName) - 1).Value.TextValue)
+                                            newRow.Item(FieldName) = tmp
+                                        Catch ex As Exception
+                                            newRow.Item("hasissues") = True
+                                            newRow.Item("issues") += String.Format("'{0}' - wrong value; ", FieldName)
+                                            newRow.Item("errors") += String.Format("'{0}' - Error: {1}; ", FieldName, ex.ToString)
+                                        End Try
                                     Else
                                         newRow.Item("hasissues") = True
                                         newRow.Item("issues") += String.Format("'{0}' - wrong format; mandatory; ", FieldName)
@@ -647,7 +653,7 @@ Partial Public Class ucConvertMPGridToList
                         mDTmpl.Rows.Add(newRow)
 
                         'add spot code
-                        If Not LstSpotCode.Contains(currow.Item("Code")) Then
+                        If Not IsDBNullOrNothingOrEmpty(currow.Item("Code")) AndAlso Not LstSpotCode.Contains(currow.Item("Code")) Then
                             LstSpotCode.Add(currow.Item("Code"))
                         End If
                     Next
@@ -672,8 +678,9 @@ Partial Public Class ucConvertMPGridToList
             End If
 
         Catch ex As Exception
-            ' After an exception the partly filled tables remain. HasError keeps whatever value it
-            ' had reached, which may still be False.
+            ' After an exception the partly filled tables remain. HasError is set so the caller
+            ' does not go on with them.
+            ReturnObj.HasError = True
             MyLibUtils.MyMsgBox.ModuleUtilsMsgBox.MyErrorBox(ex, 0)
         End Try
 
