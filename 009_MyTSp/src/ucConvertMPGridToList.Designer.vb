@@ -1076,7 +1076,7 @@ Partial Class ucConvertMPGridToList
         Me.GridColumn7.AppearanceHeader.Options.UseTextOptions = True
         Me.GridColumn7.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
         Me.GridColumn7.Caption = "Issues"
-        Me.GridColumn7.FieldNameSortGroup = "issues"
+        Me.GridColumn7.FieldName = "issues"
         Me.GridColumn7.MinWidth = 30
         Me.GridColumn7.Name = "GridColumn7"
         Me.GridColumn7.Visible = True
@@ -1858,7 +1858,7 @@ Partial Class ucConvertMPGridToList
         '
         'SaveFileDialogTemplate
         '
-        Me.SaveFileDialogTemplate.Filter = "Excel|*xlsx"
+        Me.SaveFileDialogTemplate.Filter = "Excel|*.xlsx"
         '
         'OpenFileDialog1
         '
