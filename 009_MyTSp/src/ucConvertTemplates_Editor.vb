@@ -351,7 +351,7 @@ Public Class ucConvertTemplates_Editor
                     VGridControl1.SetCellValue(VGridControl1.FocusedRow, 0, mRange)
                     VGridControl1.PostEditor()
                 ElseIf IsNull(e.Button.Tag, "") = "select" Then
-                    Dim mValue As String = mDTsettings.Rows(0)(mFieldName)
+                    Dim mValue As String = IsNull(mDTsettings.Rows(0)(mFieldName), "")
                     If Not IsDBNullOrNothingOrEmpty(mValue) Then
                         Dim worksheet As Worksheet = Me.SpreadsheetControl1.ActiveWorksheet
                         Dim stringArray As String() = mValue.Split(New String() {";"}, StringSplitOptions.None)
@@ -628,7 +628,7 @@ Public Class ucConvertTemplates_Editor
                     maxRowWithVal = Math.Max(maxRowWithVal, CR.RowIndex)
                 End If
 
-                If maxRowWithVal <> Integer.MinValue Then
+                If maxRowWithVal <> Integer.MinValue AndAlso IsNull(mDTsettings.Rows(0)("Date1st"), -1) > 0 Then
                     Dim hRow As Integer = maxRowWithVal
                     Dim hColDate As Integer = maxColWith + 1
                     ' The date block always starts at the Date1st column, converted from 1-based
