@@ -151,6 +151,7 @@ Partial Public Class ucMediaPlan
 
 
         Catch ex As Exception
+            MyLibUtils.MyMsgBox.ModuleUtilsMsgBox.MyMsgBox(ex.Message, MsgBoxStyle.OkOnly Or MsgBoxStyle.Critical)
             Return -9
         End Try
     End Function
@@ -448,8 +449,8 @@ Partial Public Class ucMediaPlan
                     GridView_mediaplan.BeginDataUpdate()
 
                     ' The media plan grid is bound to this table, so this filter also narrows the
-                    ' grid's rows; it is cleared again before EndDataUpdate so the grid shows all
-                    ' rows afterwards.
+                    ' grid's rows; the previous filter is restored before EndDataUpdate.
+                    Dim oldFilter As String = mDSmp.Tables(0).DefaultView.RowFilter
                     mDSmp.Tables(0).DefaultView.RowFilter = String.Format("mp_spotcode = '{0}'", mp_spotcode.Replace("'", "''"))
 
                     ' Only name, duration and broadcast id are changed, not mp_spotcode, so every
@@ -459,7 +460,7 @@ Partial Public Class ucMediaPlan
                         mDSmp.Tables(0).DefaultView.Item(i)("mp_spotduration") = nSpotDuration
                         mDSmp.Tables(0).DefaultView.Item(i)("mp_broadcast_id") = nbroadcast_ID
                     Next
-                    mDSmp.Tables(0).DefaultView.RowFilter = ""
+                    mDSmp.Tables(0).DefaultView.RowFilter = oldFilter
                     GridView_mediaplan.EndDataUpdate()
                     GridView_spots.BestFitColumns()
                 Else
