@@ -36,7 +36,8 @@ Partial Public Class ucMediaPlan
                     GridView_mediaplan.BeginDataUpdate()
                     ' Every plan entry of this spot takes the new broadcast_id, not just the
                     ' focused spot row. The filter selects them by the spot code saved before the
-                    ' dialog, and it is cleared right after.
+                    ' dialog, and the previous filter is restored right after.
+                    Dim oldFilter As String = mDSmp.Tables(0).DefaultView.RowFilter
                     mDSmp.Tables(0).DefaultView.RowFilter = String.Format("mp_spotcode = '{0}'", oldSpotcode)
                     ' Safe to edit rows while looping over the view: the filter is on mp_spotcode
                     ' and only mp_broadcast_id changes, so no row leaves the view and Count stays
@@ -44,7 +45,7 @@ Partial Public Class ucMediaPlan
                     For i = 0 To mDSmp.Tables(0).DefaultView.Count - 1
                         mDSmp.Tables(0).DefaultView(i).Item("mp_broadcast_id") = _newBC_id
                     Next i
-                    mDSmp.Tables(0).DefaultView.RowFilter = ""
+                    mDSmp.Tables(0).DefaultView.RowFilter = oldFilter
                     GridView_mediaplan.EndDataUpdate()
                     '
                     GridView_spots.BestFitColumns()
@@ -83,7 +84,7 @@ Partial Public Class ucMediaPlan
             If selRow IsNot Nothing Then
                 minDate = selRow("mp_date")
             End If
-        Else
+        ElseIf GridView_mediaplan.SelectedRowsCount > 1 Then
             ' Mai multea linii
             Dim selrowHandles() As Integer = GridView_mediaplan.GetSelectedRows
             Dim r As DataRow
@@ -116,7 +117,7 @@ Partial Public Class ucMediaPlan
 
         filterStr = String.Format("mp_date >= '{0}' AND mp_date <= '{1}'", txtDeleteFrom.DateTime, txtDeleteTo.DateTime)
         oCnt = mDSmp.Tables(0).Compute("COUNT(mp_id)", filterStr)
-        If Not MyLibUtils.MyFunctions.IsDBNullOrNothing(oCnt) Then
+        If Not MyLibUtils.MyFunctions.IsDBNullOrNothing(oCnt) AndAlso CInt(oCnt) > 0 Then
             ' Any answer but No goes ahead.
             If MyLibUtils.MyMsgBox.MyMsgBox(String.Format("Delete {0} entries?" + vbCrLf + "ATTENTION: if you delete all items, the media plan will be deleted!", oCnt), MsgBoxStyle.YesNo + MsgBoxStyle.Question) <> MsgBoxResult.No Then
                 PopupControlContainerDeleteBetween.HidePopup()
