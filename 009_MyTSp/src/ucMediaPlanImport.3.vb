@@ -62,15 +62,14 @@ Partial Public Class ucMediaPlanImport
                     generic_list.Add(ws.Cells(0, i).Value.TextValue.ToLower)
                     ' Keys are lowercase, so header matching ignores case. Dictionary.Add throws
                     ' on a repeated key. Two headers that become equal after removing spaces and
-                    ' lowercasing, or a second non-text header cell, end the whole import in the
-                    ' outer Catch with an ERROR message.
+                    ' lowercasing end the whole import in the outer Catch with an ERROR message.
                     generic_headers.Add(ws.Cells(0, i).Value.TextValue.ToLower, i)
                 Else
                     ' Only text cells count as headers. A number, date or blank still gets an
                     ' entry so the column is counted, but under a name none of the fields below
                     ' look up.
                     generic_list.Add("wrong value")
-                    generic_headers.Add("wrong value", i)
+                    generic_headers.Add(String.Format("wrong value {0}", i), i)
                 End If
 
             Next
