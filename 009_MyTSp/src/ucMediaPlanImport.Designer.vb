@@ -1247,7 +1247,7 @@ Partial Class ucMediaPlanImport
         Me.GridColumn7.AppearanceHeader.Options.UseTextOptions = True
         Me.GridColumn7.AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Center
         Me.GridColumn7.Caption = "Issues"
-        Me.GridColumn7.FieldNameSortGroup = "issues"
+        Me.GridColumn7.FieldName = "issues"
         Me.GridColumn7.MinWidth = 30
         Me.GridColumn7.Name = "GridColumn7"
         Me.GridColumn7.Visible = True
@@ -1501,7 +1501,7 @@ Partial Class ucMediaPlanImport
         '
         'SaveFileDialogTemplate
         '
-        Me.SaveFileDialogTemplate.Filter = "Excel|*xlsx"
+        Me.SaveFileDialogTemplate.Filter = "Excel|*.xlsx"
         '
         'ucMediaPlanImport
         '

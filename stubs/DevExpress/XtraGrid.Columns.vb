@@ -99,7 +99,6 @@ Namespace DevExpress.XtraGrid.Columns
         Public Property AbsoluteIndex As Integer
         Public Property SortOrder As DevExpress.Data.ColumnSortOrder
         Public Property ToolTip As String = ""
-        Public Property FieldNameSortGroup As String = ""
         ''' <summary>Set for a column whose values the view asks of CustomUnboundColumnData (the data source has no such field).</summary>
         Public Property UnboundDataType As Type
         Public Property UnboundExpression As String = ""
