@@ -16,7 +16,7 @@ Partial Public Class ucMediaPlanImportFromExcel
     ''' day cell into spot rows in mDTmediaplan, and lists the distinct spots in mDSspots
     ''' "wrkSpots" and mDSspotlistCtr. Message parts are HTML-marked and joined with " | ".
     ''' HasError is set for missing mandatory columns or any flagged row. An exception is shown
-    ''' through MyErrorBox and the partial result is still returned.
+    ''' through MyErrorBox and the partial result is still returned, with HasError set.
     ''' </summary>
     Private Function WorkOnGrid() As clsWizardResults
         Dim wrkResults As New clsWizardResults
@@ -119,7 +119,7 @@ Partial Public Class ucMediaPlanImportFromExcel
                     Dim workSheet As Worksheet = SpreadsheetControl0.ActiveWorksheet
                     Dim mRng As CellRange = Nothing
                     Dim mRange As String
-                    mRange = mDTsettings.Rows(0).Item("Range")
+                    mRange = Convert.ToString(mDTsettings.Rows(0).Item("Range"))
                     If Functii.IsDBNullOrNothingOrEmpty(mRange) = False Then
                         Dim splitted() As String = mRange.Split(New String() {";"}, StringSplitOptions.None) 'In C# (and VB.NET) we have to use new in order to use a inline Array
                         If splitted.Length = 4 Then
@@ -134,6 +134,16 @@ Partial Public Class ucMediaPlanImportFromExcel
 
                     ' mRng is only set when Range splits into exactly four parts. Everything
                     ' from here on reads it.
+                    If mRng Is Nothing Then
+                        wrkResults.HasError = True
+                        If wrkResults.Message = "" Then
+                            wrkResults.Message &= String.Format("{0}<b>Range setting is not valid:</b> {1}", "", mRange)
+                        Else
+                            wrkResults.Message &= String.Format("{0}<b>Range setting is not valid:</b> {1}", " | ", mRange)
+                        End If
+                        Update_spid()
+                        Return wrkResults
+                    End If
                     Dim RowCount As Object = mRng.RowCount
                     Dim ColumnCount As Object = mRng.ColumnCount
 
@@ -950,6 +960,7 @@ Partial Public Class ucMediaPlanImportFromExcel
             ' read with errors.
             Update_spid()
         Catch ex As Exception
+            wrkResults.HasError = True
             MyErrorBox(ex, 0)
         Finally
             ' Guarded because an exception may come before mDSspotlistCtr has a first table.
