@@ -106,7 +106,7 @@ Partial Public Class ucMediaPlanImportFromExcel
 
                     Dim myRange As CellRange = Nothing
                     Dim myOffsetStartRow As Integer = 0
-                    Dim myRangeSt As String = mDTsettings.Rows(0).Item("Range")
+                    Dim myRangeSt As String = Convert.ToString(mDTsettings.Rows(0).Item("Range"))
 
                     If Not IsDBNullOrNothingOrEmpty(myRangeSt) Then
                         Dim separators As String() = {";"}
@@ -123,7 +123,16 @@ Partial Public Class ucMediaPlanImportFromExcel
                         End If
                     End If
 
-
+                    If myRange Is Nothing Then
+                        myWC.HasError = True
+                        If myWC.Message = "" Then
+                            myWC.Message &= String.Format("{0}<b>Range setting is not valid:</b> {1}", "", myRangeSt)
+                        Else
+                            myWC.Message &= String.Format("{0}<b>Range setting is not valid:</b> {1}", " | ", myRangeSt)
+                        End If
+                        Update_spid()
+                        Return myWC
+                    End If
                     Dim intRows = myRange.RowCount
                     Dim intColumns = myRange.ColumnCount
 
@@ -203,6 +212,8 @@ Partial Public Class ucMediaPlanImportFromExcel
                                         ' the user presses OK. Its keys are the raw cell values
                                         ' and its values are what the main loop writes instead.
                                         myPIBdict = myFrm.dicPositionInBreak
+                                    Else
+                                        myPIBdict = New Dictionary(Of String, String)
                                     End If
                                 Finally
                                     If myFrm IsNot Nothing Then
@@ -568,11 +579,11 @@ Partial Public Class ucMediaPlanImportFromExcel
                                 If Not mWSheet.Cells(i, dicList(colname) - 1).Value.IsEmpty Then
                                     If mWSheet.Cells(i, dicList(colname) - 1).Value.IsText Then
                                         Try
-                                            strPositionInBreak = mWSheet.Cells(i, dicList(colname) - 1).Value.TextValue
+                                            strPositionInBreak = mWSheet.Cells(i, dicList(colname) - 1).Value.TextValue.Trim
 
-                                            ' The lookup uses the untrimmed cell value against
+                                            ' The lookup uses the trimmed cell value, matching the
                                             ' keys that were trimmed in the first pass. A value
-                                            ' with no translation is kept as written and then
+                                            ' with no translation is kept trimmed and then
                                             ' checked by CheckPiB.
                                             If myPIBdict.ContainsKey(strPositionInBreak) Then
                                                 _newRow(colname) = myPIBdict(strPositionInBreak)
@@ -840,7 +851,7 @@ Partial Public Class ucMediaPlanImportFromExcel
                                 Dim foundSP As KeyValuePair(Of Integer, clsSpotList) = CheckSpot(DefinedSpots, newSL)
                                 If foundSP.Value Is Nothing Then
                                     intSpotCount = intSpotCount + 1
-                                    newDRm.Item("SpotCode") = Chr(65 + intSpotCount - 1)
+                                    newDRm.Item("SpotCode") = SpotLetterCode(intSpotCount)
                                     newSL.Code = newDRm.Item("SpotCode")
                                     DefinedSpots.Add(intSpotCount, newSL)
                                 Else
@@ -987,6 +998,7 @@ Partial Public Class ucMediaPlanImportFromExcel
             Update_spid()
 
         Catch ex As Exception
+            myWC.HasError = True
             MyErrorBox(ex, 0)
         Finally
             Functii.CloseWaitDialog()
@@ -999,6 +1011,16 @@ Partial Public Class ucMediaPlanImportFromExcel
 
         Return myWC
 
+    End Function
+
+    Private Function SpotLetterCode(ByVal intIndex As Integer) As String
+        Dim strCode As String = ""
+        Do While intIndex > 0
+            intIndex -= 1
+            strCode = Chr(65 + (intIndex Mod 26)) & strCode
+            intIndex \= 26
+        Loop
+        Return strCode
     End Function
 
 End Class
