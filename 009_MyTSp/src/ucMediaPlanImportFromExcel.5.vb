@@ -78,9 +78,9 @@ Partial Public Class ucMediaPlanImportFromExcel
             charCurrent = mChrs(i)
             ' The first character may not be 0. Later characters may be any digit.
             If i = 0 Then
-                mFoundNumbers = "1,2,3,4,5,6,7,8,9"
+                mFoundNumbers = "123456789"
             Else
-                mFoundNumbers = "0,1,2,3,4,5,6,7,8,9"
+                mFoundNumbers = "0123456789"
             End If
             If Not mFoundNumbers.IndexOf(charCurrent.ToString) <> -1 Then
                 Exit For
