@@ -104,6 +104,7 @@ Partial Public Class ucMediaPlanImportFromExcel
                             Select Case mMediaPlanType_WorkMode
                             End Select
                         Else
+                            Throw New Exception("Save items returned " & oResult.Result.ToString())
 
                         End If
 
@@ -126,6 +127,7 @@ Partial Public Class ucMediaPlanImportFromExcel
                             Select Case mMediaPlanType_WorkMode
                             End Select
                         Else
+                            Throw New Exception("Save items returned " & oResult.Result.ToString())
 
                         End If
 
@@ -145,6 +147,7 @@ Partial Public Class ucMediaPlanImportFromExcel
                         ' entry from AvalDate. The insert below then adds the whole sheet again.
                         oResult = DBConnectorMsSQL.forMediaPlan.MediaPlan_Items_DeleteOrMarkAsDeleted_API(oUser.mAPIroot, mpc_id, oUseru_ID, oUseraid_name, Convert.ToDateTime(AvalDate))
                         If oResult.Result < 0 Then
+                            Throw New Exception("Delete entries returned " & oResult.Result.ToString())
 
                         End If
                         SetWaitDialogCaption("Save items")
@@ -153,6 +156,7 @@ Partial Public Class ucMediaPlanImportFromExcel
                             Select Case mMediaPlanType_WorkMode
                             End Select
                         Else
+                            Throw New Exception("Save items returned " & oResult.Result.ToString())
 
                         End If
 
