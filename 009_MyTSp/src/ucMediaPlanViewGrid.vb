@@ -19,12 +19,15 @@ Public Class ucMediaPlanViewGrid
             GridControl_MPV.DataSource = mDS.Tables(0)
 
             GridView_MPV.BeginDataUpdate()
-            ' Clearing first drops the previous plan's columns, and their summaries, before the
-            ' new table's columns are built.
-            GridView_MPV.Columns.Clear()
-            GridView_MPV.PopulateColumns(mDS.Tables(0))
-            Format_gridMediaPlanGrid(GridView_MPV)
-            GridView_MPV.EndDataUpdate()
+            Try
+                ' Clearing first drops the previous plan's columns, and their summaries, before the
+                ' new table's columns are built.
+                GridView_MPV.Columns.Clear()
+                GridView_MPV.PopulateColumns(mDS.Tables(0))
+                Format_gridMediaPlanGrid(GridView_MPV)
+            Finally
+                GridView_MPV.EndDataUpdate()
+            End Try
 
         Catch ex As Exception
             MyLibUtils.MyMsgBox.MyErrorBox(ex, 0)
