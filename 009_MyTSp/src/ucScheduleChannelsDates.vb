@@ -31,6 +31,7 @@ Public Class ucScheduleChannelsDates
                 Return
             End If
             TimerChannelsDates.Interval = value * 1000
+            TimerChannelsDatesEnabled = True
         End Set
     End Property
 
@@ -374,7 +375,7 @@ Public Class ucScheduleChannelsDates
             If Not IsDBNullOrNothing(cmbChannels.EditValue) Then cmbChannelsEditValue = cmbChannels.EditValue
             If Not IsDBNullOrNothing(cmbMedia.EditValue) Then cmbMediaEditValue = cmbMedia.EditValue
             If Not IsDBNullOrNothing(txtDate.EditValue) Then txtDateEditValueTicks = txtDate.DateTime.Ticks
-            BackgroundWorkerChannelsDates.RunWorkerAsync()
+            If Not BackgroundWorkerChannelsDates.IsBusy Then BackgroundWorkerChannelsDates.RunWorkerAsync()
             ' Runs on the UI thread while the worker fetches the available days.
             PopulateOlderSchedule()
         End If
@@ -423,12 +424,14 @@ Public Class ucScheduleChannelsDates
     End Sub
     Private Sub BackgroundWorkerSchedule_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorkerChannelsDates.DoWork
         Dim worker As System.ComponentModel.BackgroundWorker = CType(sender, System.ComponentModel.BackgroundWorker)
-        Dim m_dr As DataRow = GridView_ChannelsDates.GetDataRow(GridView_ChannelsDates.FocusedRowHandle)
-        If Not m_dr Is Nothing Then
-            mLast_ch_id_cm_date = m_dr.Item("ch_id_cm_date")
-        Else
-            mLast_ch_id_cm_date = ""
-        End If
+        Me.Invoke(New MethodInvoker(Sub()
+                                        Dim m_dr As DataRow = GridView_ChannelsDates.GetDataRow(GridView_ChannelsDates.FocusedRowHandle)
+                                        If Not m_dr Is Nothing Then
+                                            mLast_ch_id_cm_date = m_dr.Item("ch_id_cm_date")
+                                        Else
+                                            mLast_ch_id_cm_date = ""
+                                        End If
+                                    End Sub))
         e.Result = PopulateAvailabeSchedule(worker, e)
     End Sub
 
@@ -477,7 +480,7 @@ Public Class ucScheduleChannelsDates
     Private arOlderDatesAvailable As New ArrayList
     Private Sub cmbChannels_EditValueChanged(sender As Object, e As EventArgs) Handles cmbChannels.EditValueChanged
         arOlderDatesAvailable = New ArrayList
-        If Not IsDBNullOrNothingOrEmpty(cmbChannels.EditValue) Then
+        If Not IsDBNullOrNothingOrEmpty(cmbChannels.EditValue) AndAlso IsDatasetUsableAndTableIndex(mDSolderschedule, 0) Then
             ' This RowFilter stays on the older table's DefaultView until the channel changes
             ' again.
             mDSolderschedule.Tables(0).DefaultView.RowFilter = String.Format("ch_id = {0}", cmbChannels.EditValue)
