@@ -286,7 +286,11 @@ Public Class ucUser
             cmb_u_Role.EditValue = 1  'customerPreregistration
             Me.cmb_u_Role.Enabled = False
         Else
-            cmb_u_Role.EditValue = 4    'admin staff
+            If Not mAddNew Then
+                If cmb_u_Role.EditValue = 1 Then cmb_u_Role.EditValue = If(obData.u_role.aValue = 1, 4, obData.u_role.aValue)
+            Else
+                cmb_u_Role.EditValue = 4    'admin staff
+            End If
             cmb_u_Role.Enabled = True
         End If
     End Sub
