@@ -31,6 +31,8 @@ Public Class clsPasswordPolicy
     Public pp_locktimes As Integer
     Public sirPaswordPolicy As String
     Private mAPIroot As String
+    Private mLoaded As Boolean = False
+    Private mGetRetry As Boolean = False
 
 
     ''' <summary>
@@ -52,6 +54,12 @@ Public Class clsPasswordPolicy
         Dim mInclude As Boolean
         Dim mText As String
         Dim mContor As Integer
+
+        If Not mLoaded Then
+            mRet.Result = -1
+            mRet.Message = "Password policy could not be loaded!"
+            Return mRet
+        End If
 
         '--daca nu e specificata parola-> reject
         If mPassword Is Nothing Or mPassword Is DBNull.Value Then
@@ -155,6 +163,7 @@ Public Class clsPasswordPolicy
         Dim tmp As clsActionResult
         Dim mdt As DataSet = Nothing
         Try
+            mLoaded = False
             tmp = Get_PasswordPolicy_API(mAPIroot)
             If Not tmp.hasError Then
                 mdt = tmp.Result
@@ -173,7 +182,7 @@ Public Class clsPasswordPolicy
                 pp_lower = dr("pp_lower")
                 pp_minlength = dr("pp_minlength")
                 pp_nrhist = dr("pp_nrhist")
-                pp_sirNot = dr("pp_sirNot")
+                pp_sirNot = If(IsDBNull(dr("pp_sirNot")), "", CStr(dr("pp_sirNot")))
                 ' The stored value uses the tokens |backslash| and |quote| for \ and ". They must
                 ' be decoded before the string is used as the forbidden set.
                 pp_sirNot = pp_sirNot.Replace("|backslash|", "\").Replace("|quote|", """")
@@ -187,11 +196,19 @@ Public Class clsPasswordPolicy
                 sirPaswordPolicy += "Password must contain at least " & pp_digit.ToString.Trim & " digit(s) [0...9]." & vbNewLine
                 sirPaswordPolicy += "Pasword can't contain " & Trim(pp_sirNot) & " or blanks." & vbNewLine
                 sirPaswordPolicy += "Pasword must be changed after " & pp_changedays.ToString.Trim & " days." & vbNewLine
+                mLoaded = True
             Else
-                ' Defaults are created on the service side, and the method calls itself again so
+                ' Defaults are created on the service side, and the method calls itself again once so
                 ' the fields come from the stored row.
-                PasswordPolicy_InsertDefaultValues()
-                PasswordPolicy_Get()
+                If Not mGetRetry Then
+                    mGetRetry = True
+                    Try
+                        PasswordPolicy_InsertDefaultValues()
+                        PasswordPolicy_Get()
+                    Finally
+                        mGetRetry = False
+                    End Try
+                End If
             End If
 
             mResult = 1
@@ -216,7 +233,7 @@ Public Class clsPasswordPolicy
                 mResult = -1
             End If
 
-            mResult = 1
+            If mResult <> -1 Then mResult = 1
         Catch ex As Exception
             mResult = -999
         End Try
