@@ -48,7 +48,7 @@ Public Module CompareNames
         Dim sirImp() As String = {".", ",", "!", "?", "-", "+", "'", """", "(", ")", "#", "_"} '--simboluri ce trebuie inlocuite cu " "
 
         ' Lowercasing happens first, so only the lowercase diacritic entries can still match.
-        mResult = mValue.Trim.ToLower
+        mResult = If(mValue, "").Trim.ToLower
         '--caracere speciale---trebuie inlocuite, deocamdata nu gasesc optiunea
         Dim SirDia As String() = {"î", "ă", "â", "ş", "ţ", "Î", "Ă", "Â", "Ş", "Ţ"}
         Dim SirSDia As String() = {"i", "a", "a", "s", "t", "I", "A", "A", "S", "T"}
@@ -124,8 +124,8 @@ Public Module CompareNames
         End If
 
         Dim mMatchWords As Decimal = 0
-        ' Every equal pair of words is counted, so a repeated word adds more than once. Example:
-        ' "ana ana" against "ana maria" gives 2 matches.
+        ' Each word is matched at most once, so a repeated word adds only as often as it appears in
+        ' both names. Example: "ana ana" against "ana maria" gives 1 match.
         If sir_2.Length >= sir_1.Length Then
             For i = 0 To sir_2.Length - 1
                 Dim SirA1 As String = sir_2(i)
@@ -134,6 +134,8 @@ Public Module CompareNames
                     Dim SirA2 As String = sir_1(j)
                     If SirA1.ToUpper.Trim = SirA2.ToUpper.Trim Then
                         mMatchWords += 1
+                        sir_1(j) = ""
+                        Exit For
                     End If
                 Next
             Next
@@ -145,6 +147,8 @@ Public Module CompareNames
                     Dim sirA2 As String = sir_2(j)
                     If SirA1.ToUpper.Trim = sirA2.ToUpper.Trim Then
                         mMatchWords += 1
+                        sir_2(j) = ""
+                        Exit For
                     End If
                 Next
             Next
