@@ -255,12 +255,13 @@ Public Class frmLogin
     Private Function ResetPasswordGetCode(mUser As String) As String
         Dim mCode As String = ""
 
-        If ResetPasswordCheckUser(mUser) = 1 Then
+        Dim chkUser As Integer = ResetPasswordCheckUser(mUser)
+        If chkUser = 1 Then
             Do
                 mCode = KeyGenerator.GenerateKey(6, "", "", False).ToUpper()
             Loop Until ResetPasswordCheckCode(mUser, mCode, True) <= 0
 
-        Else
+        ElseIf chkUser <> -9 Then
             MyMsgBox("You are not a user for this application. Regiter first.")
             mCode = ""
         End If
@@ -306,6 +307,7 @@ Public Class frmLogin
 
         Catch ex As Exception
             ret = -9
+            MyErrorBox(ex)
         Finally
             da.Dispose()
             cmd.Dispose()
@@ -368,6 +370,7 @@ Public Class frmLogin
 
         Catch ex As Exception
             ret = -9
+            MyErrorBox(ex)
         Finally
             da.Dispose()
             cmd.Dispose()
@@ -879,7 +882,7 @@ Public Class frmLogin
             End If
         ElseIf chck = -1 Then
             MyMsgBox("Code is expired! Re-send new one!", MsgBoxStyle.Critical)
-        Else
+        ElseIf chck <> -9 Then
             MyMsgBox("Wrong Code!", MsgBoxStyle.Critical)
         End If
     End Sub
