@@ -24,8 +24,8 @@ Public Class frmMesaj
     Private mbResult As Boolean
 
     ''' <summary>
-    ''' GetUsersList also sets this after a successful user load, so it can read True before
-    ''' anything is sent.
+    ''' GetUsersList clears this after a successful user load, so it reads False until
+    ''' something is sent.
     ''' </summary>
     ReadOnly Property bResult As Boolean
         Get
@@ -124,7 +124,7 @@ Public Class frmMesaj
         Try
             da.SelectCommand = cmd
             da.Fill(ds)
-            mbResult = True
+            mbResult = False
             Dim n As Int32 = 0
             If Not ds Is Nothing Then
                 If ds.Tables.Count > 0 Then
@@ -135,7 +135,7 @@ Public Class frmMesaj
                         Else
                             arUsersList(0, n) = "-No LoginName-"
                         End If
-                        arUsersList(1, n) = CType(dr("dbu_nume"), String)
+                        arUsersList(1, n) = dr("dbu_nume").ToString()
                         arUsersList(2, n) = CType(dr("dbu_ID"), String)
                         n = n + 1
                     Next
@@ -195,6 +195,7 @@ Public Class frmMesaj
         If oUsers.nSel >= 0 Then
             txtTo.Text = Trim(txtTo.Text) + IIf(Trim(txtTo.Text) = "", "", ", ") & arUsersList(0, oUsers.nSel)
         End If
+        oUsers.Dispose()
     End Sub
     Public Sub SetTextTo()
         ' Unlike Load, this accepts a Nothing toUsLoggin and then leaves txtTo unchanged.
@@ -209,7 +210,7 @@ Public Class frmMesaj
     Private Sub tbbSend_ItemClick(sender As Object, e As ItemClickEventArgs) Handles tbbSend.ItemClick
         If MsgType = "message" Then
             ParseText(txtTo.Text)
-            For u As Int32 = 0 To artoUsLoggin.GetLength(0) - 2
+            For u As Int32 = 0 To If(artoUsLoggin Is Nothing, -1, artoUsLoggin.GetLength(0) - 2)
                 Dim cmd As SqlCommand
                 cmd = New SqlCommand("insert into sys_Messages (msg_toUser, msg_toCookie, msg_toUID, msg_fromUser, msg_fromCookie, msg_fromUID, msg_mesaj, msg_text, msg_type, msg_urgent)" +
                                      " values (@toUser, @toCookie, @toUID, @fromUser, @fromCookie, @fromUID, @mesaj, @text, @type, @urgent)", cn)
@@ -229,9 +230,9 @@ Public Class frmMesaj
                 cmd.CommandTimeout = 60
                 Try
                     cmd.ExecuteNonQuery()
-                    ' mbResult is overwritten for each recipient, so after the loop it reflects
-                    ' only the last insert.
-                    mbResult = True
+                    ' mbResult stays False after any failed insert, so after the loop it is True
+                    ' only if every insert succeeded.
+                    mbResult = (u = 0 OrElse mbResult)
                 Catch ex As SqlException
                     mbResult = False
                     MyErrorBox(ex, 0)
@@ -254,7 +255,7 @@ Public Class frmMesaj
                 cmd.CommandTimeout = 60
                 Try
                     cmd.ExecuteNonQuery()
-                    mbResult = True
+                    mbResult = (u = 0 OrElse mbResult)
                 Catch ex As SqlException
                     mbResult = False
                     MyErrorBox(ex, 0)
