@@ -65,6 +65,7 @@ Public Class frmMsgs
                     Case "quickmessage"
                         cMsgText = String.Format(vbCrLf & vbCrLf & "From: {0}" & vbCrLf & "Posted at: {1}", oDRV("msg_from"), CStr(oDRV("msg_when")))
                     Case Else
+                        cMsgText = ""
                 End Select
 
                 ' The array always keeps one spare trailing column, so the loops below stop at
@@ -78,21 +79,26 @@ Public Class frmMsgs
 
             Next
 
-            ' Every row is deleted before any event is raised, so if a delete throws, this batch
-            ' raises no events.
+            ' Every row is deleted before any event is raised. If a delete throws, events are
+            ' raised for the rows already deleted and then the catch runs.
             If vIdMsgIndex > 0 Then
-                For iRows = 0 To vIdMsgs.GetLength(1) - 2
-                    Dim sCommand As String
-                    sCommand = String.Format("delete from [{0}] where msg_id = {1}", cMsgsTbl, vIdMsgs(0, iRows))
-                    Using cmdUpd As New SqlClient.SqlCommand(sCommand, oCUser.Conn)
-                        cmdUpd.CommandType = CommandType.Text
-                        cmdUpd.CommandTimeout = 60
-                        cmdUpd.ExecuteNonQuery()
-                    End Using
-                Next
-                For iRows = 0 To vIdMsgs.GetLength(1) - 2
-                    RaiseEvent OnMessage(vIdMsgs(1, iRows), vIdMsgs(2, iRows), 0, 0, 0, vIdMsgs(3, iRows))
-                Next
+                Dim nDeleted As Integer = 0
+                Try
+                    For iRows = 0 To vIdMsgs.GetLength(1) - 2
+                        Dim sCommand As String
+                        sCommand = String.Format("delete from [{0}] where msg_id = {1}", cMsgsTbl, vIdMsgs(0, iRows))
+                        Using cmdUpd As New SqlClient.SqlCommand(sCommand, oCUser.Conn)
+                            cmdUpd.CommandType = CommandType.Text
+                            cmdUpd.CommandTimeout = 60
+                            cmdUpd.ExecuteNonQuery()
+                        End Using
+                        nDeleted += 1
+                    Next
+                Finally
+                    For iRows = 0 To nDeleted - 1
+                        RaiseEvent OnMessage(vIdMsgs(1, iRows), vIdMsgs(2, iRows), 0, 0, 0, vIdMsgs(3, iRows))
+                    Next
+                End Try
             End If
         Catch ex As SqlClient.SqlException
             ' These error numbers raise the logout event and return early, so TimerMessages stays
@@ -190,6 +196,7 @@ Public Class frmMsgs
         Catch ex As SqlClient.SqlException
             If ex.Number = 6005 Or ex.Number = 232 Or ex.Number = 109 Then
                 RaiseEvent OnMessage("system", "ForceLoggout", 0, 0, 0, "")
+                Return
             Else
                 MyErrorBox(ex, 0)
             End If
@@ -197,7 +204,7 @@ Public Class frmMsgs
             oAd.Dispose()
             ds.Dispose()
         End Try
-        ' System polling restarts even after the logout error numbers, 1001 ms later.
+        ' System polling restarts 1001 ms later, except after the logout error numbers.
         TimerSystem.Enabled = True
     End Sub
 
@@ -206,6 +213,7 @@ Public Class frmMsgs
             TimerSystem.Enabled = False
             ReadSystemMessages()
         Catch ex As Exception
+            TimerSystem.Enabled = True
         End Try
     End Sub
 
