@@ -6,9 +6,9 @@ Public Class MyFrm_HtmlMsgBox
 
     ''' <summary>
     ''' ShowDialog returns this value, so a close that does not go through a button or the timer
-    ''' (the title-bar X, for example) reports OK.
+    ''' (the title-bar X, for example) reports Cancel, or OK when only the Ok button is shown.
     ''' </summary>
-    Private mDialogResult As DialogResult = DialogResult.OK
+    Private mDialogResult As DialogResult = DialogResult.Cancel
     Private res_btnL As MsgBoxResult
     Private res_btnM As MsgBoxResult
     Private res_btnR As MsgBoxResult
@@ -242,6 +242,8 @@ Public Class MyFrm_HtmlMsgBox
             ' Enter and Escape both click the single Ok button.
             MyBase.AcceptButton = btnM
             MyBase.CancelButton = btnM
+            res_btnM = OK
+            mDialogResult = DialogResult.OK
         End If
         If Timeout > 0 Then
             ' Interval is in milliseconds: 5000 closes the dialog after five seconds with
@@ -258,7 +260,9 @@ Public Class MyFrm_HtmlMsgBox
     ''' </summary>
     Private Function BothBoundsRandoms(ByVal seed As Integer, ByVal lower As Integer, ByVal upper As Integer) As Integer
         Dim rnd As Byte() = New Byte(3) {}
-        Call New Security.Cryptography.RNGCryptoServiceProvider().GetBytes(rnd)
+        Using provider As New Security.Cryptography.RNGCryptoServiceProvider()
+            provider.GetBytes(rnd)
+        End Using
 
         Dim iSeed As Integer = BitConverter.ToInt32(rnd, 0)
 
