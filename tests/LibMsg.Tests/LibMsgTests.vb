@@ -9,6 +9,25 @@ Public Class LibMsgTests
     End Sub
 
     <Fact>
+    Public Sub Message_box_closed_by_its_title_bar_answers_Cancel()
+        ' Closes the dialog as the title-bar close box does, once it is open.
+        Dim t As New Timer With {.Interval = 300}
+        AddHandler t.Tick, Sub()
+                               For Each frm As Form In Application.OpenForms
+                                   If TypeOf frm Is Global.LibMsg.MyFrm_MsgBox Then
+                                       t.Stop()
+                                       frm.Close()
+                                       Return
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        Dim r = New Global.LibMsg.MyMsgBox().MsgBox("Delete the schedule?", MsgBoxStyle.OkCancel, "Test")
+        t.Stop()
+        Assert.Equal(MsgBoxResult.Cancel, r)
+    End Sub
+
+    <Fact>
     Public Sub Error_box_saves_its_details_after_a_time_stamp_line()
         Dim dir = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "libmsg-" & Guid.NewGuid().ToString("N"))).FullName
         Using f As New Global.LibMsg.MyFrm_Error("Connection failed", "ErrSource: test")
