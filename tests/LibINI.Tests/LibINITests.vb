@@ -69,4 +69,17 @@ Public Class LibINITests
         Assert.Contains("[User Access Request Form]", IO.File.ReadAllText(p))
     End Sub
 
+    <Fact>
+    Public Sub User_access_request_settings_keep_the_stored_keys_after_a_missing_first_one()
+        Dim p = TempFile("[User Access Request Form]" & vbCrLf & "RequestorDepartment=Sales" & vbCrLf & "LS_Position=Director" & vbCrLf & "LS_Nume=Ana Pop" & vbCrLf &
+                         "SO_Position=Officer" & vbCrLf & "SO_Nume=Ion Popa" & vbCrLf & "SA_Position=Admin" & vbCrLf & "SA_Nume=Dan Ionescu" & vbCrLf)
+        Dim w As New Global.LibINI.LibINIuarf(p)
+        w.RequestorPosition = "Sales manager"
+        Dim r As New Global.LibINI.LibINIuarf(p)
+        Assert.Equal(0, r.ReadINIfile())
+        Assert.Equal("Sales manager", r.RequestorPosition)
+        Assert.Equal("Sales", r.RequestorDepartment)
+        Assert.Equal("Dan Ionescu", r.SA_Nume)
+    End Sub
+
 End Class
