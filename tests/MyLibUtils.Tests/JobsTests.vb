@@ -171,6 +171,15 @@ Public Class JobsTests
     End Sub
 
     <Fact>
+    Public Sub CheckCUI_of_text_without_a_number_after_a_valid_check_fails_both_checks()
+        Dim v As New clsVerifyVAT
+        Assert.True(v.CheckCUI("RO12345674"))
+        Assert.False(v.CheckCUI("RO"))
+        Assert.False(v.CUI_Format)
+        Assert.False(v.CUI_Firma)
+    End Sub
+
+    <Fact>
     Public Sub CheckCUI_VAT_looks_a_number_without_prefix_up_as_Romanian()
         Dim v As New clsVerifyVAT
         Assert.True(v.CheckCUI_VAT("18547290"))
