@@ -43,12 +43,11 @@ Partial Public Class ucConvertMPGridToList
             If mWS_Current.Cells(0, i).Value.IsText Then
                 lstColsName.Add(mWS_Current.Cells(0, i).Value.TextValue.ToLower)
                 ' The stored indexes are 1-based (i + 1). Header names must be unique after
-                ' lower-casing, because Dictionary.Add throws on a repeated key. This includes a
-                ' second empty or non-text header, which is also added as "wrong value".
+                ' lower-casing, because Dictionary.Add throws on a repeated key.
                 dicColsNameIndex.Add(mWS_Current.Cells(0, i).Value.TextValue.ToLower, i + 1)
             ElseIf Not mWS_Current.Cells(0, i).Value.IsDateTime Then
                 lstColsName.Add("wrong value")
-                dicColsNameIndex.Add("wrong value", i + 1)
+                dicColsNameIndex.Add(String.Format("wrong value {0}", i + 1), i + 1)
             End If
         Next
         Return bResult
@@ -65,7 +64,7 @@ Partial Public Class ucConvertMPGridToList
                 dicColsNameIndex.Add(mWS_Current.Cells(0, i).Value.TextValue.ToLower, i + 1)
             ElseIf Not mWS_Current.Cells(0, i).Value.IsDateTime Then
                 lstColsName.Add("wrong value")
-                dicColsNameIndex.Add("wrong value", i + 1)
+                dicColsNameIndex.Add(String.Format("wrong value {0}", i + 1), i + 1)
             End If
         Next
         Return bResult
