@@ -164,7 +164,8 @@ Partial Public Class ucMediaPlanImport
                 r = DBConnectorMsSQL.forMediaPlan.MediaPlan_Channels_Insert_API(api, mpi_id, chId, oUser.u_ID)
                 mpc_id = CLng(IsNull(r.Result, 0))
             ElseIf CInt(rgUpdateOptions.EditValue) = 1 Then
-                DBConnectorMsSQL.forMediaPlan.MediaPlan_Items_DeleteOrMarkAsDeleted_API(api, mpc_id, oUser.u_ID, oUser.ULogginName, txtUpdateOptionsDate.DateTime)
+                r = DBConnectorMsSQL.forMediaPlan.MediaPlan_Items_DeleteOrMarkAsDeleted_API(api, mpc_id, oUser.u_ID, oUser.ULogginName, txtUpdateOptionsDate.DateTime)
+                If CLng(IsNull(r.Result, 0)) < 0 Then Throw New Exception("Delete entries returned " & r.Result.ToString())
                 action = $"import - Replace with  {txtUpdateOptionsDate.DateTime:dd.MM.yyyy}"
                 marker = "A"
             Else
