@@ -298,6 +298,43 @@ End Class
 Partial Public Class StartTests
 
     <Fact>
+    Public Sub The_standard_list_wizard_passes_over_columns_without_a_header()
+        RunAlone(NameOf(StandardListWizardUnnamedColumns))
+    End Sub
+
+    ''' <summary>Two columns right of the header with no name (one blank, one with a remark) are left out; the rows import.</summary>
+    Public Sub StandardListWizardUnnamedColumns()
+        LogInNewUser()
+        Dim p = NewPlanParties()
+        Dim wb As New Workbook
+        wb.LoadDocument(Template("media_plan_import_template_example.xlsx"))
+        Dim ws = wb.Worksheets.ActiveWorksheet
+        ws.Cells(1, ws.GetUsedRange().ColumnCount + 1).Value = CellValue.FromObject("call the station first")
+        Dim file As String = Path.Combine(Path.GetTempPath(), String.Format("unnamed_columns_{0}.xlsx", Date.Now.Ticks))
+        wb.SaveDocument(file)
+        Dim f As New frmMediaPlanImport(file)
+        Drive(Function()
+                  f.Show()
+                  Dim uc = Find(f, "ucMediaPlanImport")
+                  Dim wiz = CType(Find(uc, "WizardControl1"), DevExpress.XtraWizard.WizardControl)
+                  wiz.PerformNext()
+                  wiz.PerformNext()
+                  Find(uc, "UcSelectAdvertiser").EditValue = p(0)
+                  Find(uc, "UcSelectCampaign").EditValue = p(1)
+                  Find(uc, "UcSelectChannel").EditValue = p(2)
+                  wiz.PerformNext()
+                  wiz.PerformFinish()
+                  Return True
+              End Function, New List(Of String))
+        Dim mpc = Exec("SELECT mpc_id FROM MediaPlans_channels INNER JOIN MediaPlans ON mpi_id = mpc_mpi_id WHERE mpi_adv_id = @p0", p(0))
+        Assert.NotNull(mpc)
+        Assert.Equal("A,B,A", Items(CLng(mpc), "mp_spotcode"))
+    End Sub
+End Class
+
+Partial Public Class StartTests
+
+    <Fact>
     Public Sub The_wizard_saves_a_grid_mapped_by_hand_as_a_template_over_it_and_gets_it_for_a_second_file()
         RunAlone(NameOf(WizardSavesTemplate))
     End Sub
