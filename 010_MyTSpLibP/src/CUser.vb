@@ -350,7 +350,7 @@ Public Class CUser
             cmd.SelectCommand = sComm
             cmd.Fill(MyODS)
             If IsDatasetUsableAndTableIndexWithRecords(MyODS, 0) Then
-                Return MyODS.Tables(0).Rows(0)("valoare")
+                Return MyODS.Tables(0).Rows(0)("valoare").ToString
             Else
                 Return ""
             End If
@@ -370,8 +370,7 @@ Public Class CUser
     End Function
 
     Public Function WriteCultureInfoSettings() As Boolean
-        Write_CultureInfoSettings("CultureInfo", "CultureInfo", mCultureInfo)
-        Return True
+        Return Write_CultureInfoSettings("CultureInfo", "CultureInfo", mCultureInfo)
     End Function
 
     Private Function Write_CultureInfoSettings(ByVal _aria As String, ByVal _setare As String, ByVal _valoare As String) As Boolean
