@@ -952,6 +952,8 @@ Public Class CUser
 
             LoggIn = re
         Catch ex As Exception
+            merrorMessages = ex.ToString
+            MyErrorBox(ex)
             LoggIn = False
         Finally
             badDS.Dispose()
