@@ -160,6 +160,11 @@ Public Class HostTests
     End Sub
 
     <Fact>
+    Public Sub A_role_that_passes_nothing_down_cuts_off_the_channels_of_the_roles_above()
+        RunAlone(NameOf(ChannelsCutOffByRole))
+    End Sub
+
+    <Fact>
     Public Sub The_default_channel_picked_is_stored()
         RunAlone(NameOf(DefaultChannel))
     End Sub
@@ -350,6 +355,18 @@ Public Class HostTests
         Assert.False(dan.FillActualChannelsRights(2, CUser.nLvlINSERT))
         Assert.False(dan.AccessAllChanels)
         Assert.Equal(1, CInt(Exec("SELECT count(*) FROM ""##C_usr-dan"" WHERE uch_acc = 1")))
+    End Sub
+
+    Public Sub ChannelsCutOffByRole()
+        Dim uName As String = "cut" & Date.Now.Ticks
+        ' A role that is not phased, inheriting its channels from "sales" (phased, its own channel list)
+        Exec("INSERT INTO sys_dbUsers (dbu_ID, dbu_nume, dbu_functie, dbu_isrole, dbu_isuser, dbu_acc, dbu_acc2, dbu_channels, dbu_auth, dbu_phased, dbu_pID) VALUES (@p0, @p0, 'Cut-off role', 1, 0, '3280', '3280', 2, 1, 0, 'role-sales')",
+             "role-" & uName)
+        Exec("INSERT INTO sys_dbUsers (dbu_ID, dbu_nume, dbu_functie, dbu_passw, dbu_acc, dbu_acc2, dbu_channels, dbu_pID) VALUES (@p0, @p0, 'Cut-off test', @p1, '3280', '3280', 2, @p2)",
+             uName, Hash("Cut#Pass2024"), "role-" & uName)
+        Dim u As CUser = LogIn(uName, "Cut#Pass2024")
+        ' His inherit stops at the role, which passes nothing down: mode 0, not the channels of "sales"
+        Assert.Equal(0, u.dbu_channels)
     End Sub
 
     Public Sub DefaultChannel()
