@@ -2,7 +2,7 @@ Imports MyTSp
 Imports Xunit
 
 ''' <summary>
-''' The main form's Accounts menu: a user added through the user editor (ucUser) logs in; the status /
+''' The main form's Accounts menu: a user added through the user editor (ucUser) logs in, and one unlocked there keeps the role; the status /
 ''' role dialog reports a failed save as not done; the version check at start (ObdeRo.clsSoftwareVersion) against
 ''' the update site's page and the second catalog.
 ''' </summary>
@@ -11,6 +11,11 @@ Partial Public Class StartTests
     <Fact>
     Public Sub A_user_added_in_the_user_editor_logs_in()
         RunAlone(NameOf(UserAddedLogsIn))
+    End Sub
+
+    <Fact>
+    Public Sub A_company_administrator_unlocked_in_the_user_editor_keeps_the_role()
+        RunAlone(NameOf(UnlockedKeepsRole))
     End Sub
 
     <Fact>
@@ -65,6 +70,22 @@ Partial Public Class StartTests
             Answering(Of frmMain)(Sub() Click(f, "cmdSave"), messages, Nothing)
             Assert.True(f.IsDisposed)
         End Using
+    End Sub
+
+    Public Sub UnlockedKeepsRole()
+        LogInNewUser(2)
+        Dim login As String = String.Format("locked{0}@company.example", Date.Now.Ticks)
+        Exec("INSERT INTO sys_Users (u_login, u_password, u_phone, u_role, u_status, u_cy_id) VALUES (@p0, 'x', '0721 234 567', 3, -3, 1)", login)
+        Dim id As Integer = CInt(Exec("SELECT u_id FROM sys_Users WHERE u_login = @p0", login))
+        Dim messages As New List(Of String)
+        Using f As New Form()
+            f.Controls.Add(New ucUser(False, id, False))
+            f.Show()
+            Find(f, "cmb_u_Status").EditValue = 1 ' active again
+            Answering(Of frmMain)(Sub() Click(f, "cmdSave"), messages, Nothing)
+        End Using
+        Assert.Empty(messages)
+        Assert.Equal("1 3", CStr(Exec("SELECT u_status || ' ' || u_role FROM sys_Users WHERE u_id = @p0", id)))
     End Sub
 
     Public Sub SetStatusRoleFails()
