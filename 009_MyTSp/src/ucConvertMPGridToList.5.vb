@@ -296,7 +296,7 @@ Partial Public Class ucConvertMPGridToList
                     VGridControl1.SetCellValue(VGridControl1.FocusedRow, 0, mStr)
                     VGridControl1.PostEditor()
                 ElseIf Functii.IsNull(e.Button.Tag, "") = "select" Then
-                    Dim mStr As String = mDTsettings.Rows(0).Item(mField)
+                    Dim mStr As String = Functii.IsNull(mDTsettings.Rows(0).Item(mField), "")
                     If Not Functii.IsDBNullOrNothingOrEmpty(mStr) Then
                         Dim mWS_Current As Worksheet = SpreadsheetControl1.ActiveWorksheet
                         Dim arStr() As String = mStr.Split(New String() {";"}, StringSplitOptions.None)
