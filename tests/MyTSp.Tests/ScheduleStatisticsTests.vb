@@ -110,7 +110,19 @@ Partial Public Class StartTests
             Dim channels = Find(f, "UcDropDownSelect1")
             Assert.True(channels.SelectItemByID(CStr(a)) AndAlso channels.SelectItemByID(CStr(b)))
             Member(f, "barShowRowTotals").Checked = True
-            Click(f, "cmdShow")
+            ' The closed day is named in a box.
+            Dim messages As New List(Of String)
+            Using t As New Timer With {.Interval = 300}
+                AddHandler t.Tick, Sub()
+                                       For Each m In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Visible AndAlso x.Modal).ToList()
+                                           messages.Add(String.Join(" ", AllTexts(m)))
+                                           m.Close()
+                                       Next
+                                   End Sub
+                t.Start()
+                Click(f, "cmdShow")
+            End Using
+            Assert.Contains(messages, Function(m) m.Contains(String.Format("{0} - {1:dd.MM.yyyy}", names(1), day.AddDays(1))))
             Dim pivot As DataGridView = Find(f, "PivotGridControl_summary")
             ' The channel rows' totals of the "Nr" (spot count) column.
             Dim nr As Integer = pivot.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.HeaderText.EndsWith("Nr")).Index
