@@ -16,6 +16,11 @@ Partial Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub A_grid_cell_mixing_plus_and_star_is_flagged_and_codes_around_a_plus_are_trimmed()
+        RunAlone(NameOf(ConvertGridMixedCell))
+    End Sub
+
+    <Fact>
     Public Sub A_saved_grid_template_maps_a_second_file()
         RunAlone(NameOf(ConvertWithTemplate))
     End Sub
@@ -129,6 +134,16 @@ Partial Public Class StartTests
         Dim mpc = CLng(Exec("SELECT mpc_id FROM MediaPlans_channels INNER JOIN MediaPlans ON mpi_id = mpc_mpi_id WHERE mpi_adv_id = @p0", p(0)))
         Assert.Equal("2025-03-03 A,2025-03-04 A,2025-03-04 B,2025-03-04 A,2025-03-04 A,2025-03-04 A,2025-03-05 B",
                      Items(mpc, "substr(mp_date, 1, 10) || ' ' || mp_spotcode"))
+    End Sub
+
+    ''' <summary>A day cell "A + B" gives the codes A and B; a cell "2*A+B" gives no airing and is reported.</summary>
+    Public Sub ConvertGridMixedCell()
+        LogInNewUser()
+        Dim file = Sheet({"StartTime", "EndTime", "Program", New Date(2025, 3, 3), New Date(2025, 3, 4)},
+                         {"20:00", "20:30", "News", "A + B", "2*A+B"})
+        Dim uc = RunConverter(file, Sub(c) CType(Find(c, "txtColDateNr"), DevExpress.XtraEditors.SpinEdit).Value = 4, New List(Of String))
+        Assert.Equal("A,B", Column(uc, "GridControl_GetData_Spots", "spotcode"))
+        Assert.Contains("There are errors in file's fields!", CType(Find(uc, "htmlGetDataMessage"), DevExpress.XtraEditors.HtmlContentControl).HtmlTemplate.Template)
     End Sub
 
     ''' <summary>A list read by its header row (as the converter's example), its times written as text.</summary>
