@@ -23,27 +23,27 @@ Public Class MyMsgBox
         ' Owner rule: use the given ParentForm, else the active form, else no owner. A disposed
         ' form cannot own a dialog, so in that case the dialog opens without an owner.
         Using frmMsgBox As New MyFrm_MsgBox(Prompt, Buttons, Title, TimeoutMiliseconds)
-        If ParentForm IsNot Nothing Then
-            If Not ParentForm.IsDisposed Then
-                Return frmMsgBox.ShowDialog(ParentForm)
-            Else
-                Return frmMsgBox.ShowDialog()
-            End If
-        Else
-            ' Form.ActiveForm is Nothing when no form of this application is active. The dialog
-            ' then falls through to the ownerless call below.
-            Dim fActive As Object = Form.ActiveForm
-
-            If fActive IsNot Nothing Then
-                If fActive.IsDisposed = False Then
-                    Return frmMsgBox.ShowDialog(fActive)
+            If ParentForm IsNot Nothing Then
+                If Not ParentForm.IsDisposed Then
+                    Return frmMsgBox.ShowDialog(ParentForm)
                 Else
                     Return frmMsgBox.ShowDialog()
                 End If
-            End If
+            Else
+                ' Form.ActiveForm is Nothing when no form of this application is active. The dialog
+                ' then falls through to the ownerless call below.
+                Dim fActive As Object = Form.ActiveForm
 
-            Return frmMsgBox.ShowDialog()
-        End If
+                If fActive IsNot Nothing Then
+                    If fActive.IsDisposed = False Then
+                        Return frmMsgBox.ShowDialog(fActive)
+                    Else
+                        Return frmMsgBox.ShowDialog()
+                    End If
+                End If
+
+                Return frmMsgBox.ShowDialog()
+            End If
         End Using
     End Function
 
@@ -60,25 +60,25 @@ Public Class MyMsgBox
     Public Function MsgBoxMemo(ByVal Prompt As Object, Optional ByVal Buttons As MsgBoxStyle = MsgBoxStyle.OkOnly, Optional ByVal Title As Object = "Message for you", Optional ByVal TimeoutMiliseconds As Integer = 0, Optional ParentForm As Form = Nothing) As MsgBoxResult
 
         Using frmMsgBox As New MyFrm_MsgBoxMemo(Prompt, Buttons, Title, TimeoutMiliseconds)
-        If ParentForm IsNot Nothing Then
-            If Not ParentForm.IsDisposed Then
-                Return frmMsgBox.ShowDialog(ParentForm)
-            Else
-                Return frmMsgBox.ShowDialog()
-            End If
-        Else
-            Dim fActive As Object = Form.ActiveForm
-
-            If fActive IsNot Nothing Then
-                If fActive.IsDisposed = False Then
-                    Return frmMsgBox.ShowDialog(fActive)
+            If ParentForm IsNot Nothing Then
+                If Not ParentForm.IsDisposed Then
+                    Return frmMsgBox.ShowDialog(ParentForm)
                 Else
                     Return frmMsgBox.ShowDialog()
                 End If
-            End If
+            Else
+                Dim fActive As Object = Form.ActiveForm
 
-            Return frmMsgBox.ShowDialog()
-        End If
+                If fActive IsNot Nothing Then
+                    If fActive.IsDisposed = False Then
+                        Return frmMsgBox.ShowDialog(fActive)
+                    Else
+                        Return frmMsgBox.ShowDialog()
+                    End If
+                End If
+
+                Return frmMsgBox.ShowDialog()
+            End If
         End Using
     End Function
 
@@ -95,25 +95,25 @@ Public Class MyMsgBox
     Public Function MsgHtmlBox(ByVal Prompt As Object, Optional ByVal Buttons As MsgBoxStyle = MsgBoxStyle.OkOnly, Optional ByVal Title As Object = "Message for you", Optional ByVal TimeoutMiliseconds As Integer = 0, Optional ParentForm As Form = Nothing) As MsgBoxResult
 
         Using frmMsgBox As New MyFrm_HtmlMsgBox(Prompt, Buttons, Title, TimeoutMiliseconds)
-        If ParentForm IsNot Nothing Then
-            If Not ParentForm.IsDisposed Then
-                Return frmMsgBox.ShowDialog(ParentForm)
-            Else
-                Return frmMsgBox.ShowDialog()
-            End If
-        Else
-            Dim fActive As Object = Form.ActiveForm
-
-            If fActive IsNot Nothing Then
-                If fActive.IsDisposed = False Then
-                    Return frmMsgBox.ShowDialog(fActive)
+            If ParentForm IsNot Nothing Then
+                If Not ParentForm.IsDisposed Then
+                    Return frmMsgBox.ShowDialog(ParentForm)
                 Else
                     Return frmMsgBox.ShowDialog()
                 End If
-            End If
+            Else
+                Dim fActive As Object = Form.ActiveForm
 
-            Return frmMsgBox.ShowDialog()
-        End If
+                If fActive IsNot Nothing Then
+                    If fActive.IsDisposed = False Then
+                        Return frmMsgBox.ShowDialog(fActive)
+                    Else
+                        Return frmMsgBox.ShowDialog()
+                    End If
+                End If
+
+                Return frmMsgBox.ShowDialog()
+            End If
         End Using
     End Function
 
@@ -189,7 +189,7 @@ Public Class MyMsgBox
         ' Unlike the MsgBox variants, the error dialog is shown without an owner window.
         Using msg As New MyFrm_Error(ErrorShortDescription, ErrorHtmlDescription, TimeoutMiliseconds)
 
-        Return msg.ShowDialog()
+            Return msg.ShowDialog()
         End Using
     End Function
 
@@ -264,7 +264,7 @@ Public Class MyMsgBox
         ' Shown without an owner window, as in the other overload.
         Using msg As New MyFrm_Error(ErrorShortDescription, ErrorHtmlDescription, TimeoutMiliseconds)
 
-        Return msg.ShowDialog()
+            Return msg.ShowDialog()
         End Using
     End Function
 

@@ -56,36 +56,36 @@ Public Class obAdvertiser
     Public Function ReadData() As Integer
         mConn.Open()
         Try
-        Dim cmd1 As New SqlClient.SqlCommand(mprcView, mConn)
-        cmd1.CommandType = CommandType.StoredProcedure
-        Dim p01_m_id As SqlClient.SqlParameter = cmd1.Parameters.Add("@m_ID", System.Data.SqlDbType.Int)
-        p01_m_id.Direction = ParameterDirection.Input
-        ' adv_id must already hold the wanted id. With no match the properties keep their previous
-        ' values and 0 is returned.
-        p01_m_id.Value = adv_id.aValue
-        Dim dr1 As SqlClient.SqlDataReader = cmd1.ExecuteReader(CommandBehavior.Default)
-        Dim n As Integer = 0
-        ' Only the first row is copied into the properties, but every row is counted, so a result
-        ' above 1 means the procedure returned more than one row for this id.
-        While dr1.Read
-            If n = 0 Then
-                adv_id.aValue = dr1.Item("adv_id")
-                adv_cy_id.aValue = dr1.Item("adv_cy_id")
-                adv_name.aValue = dr1.Item("adv_name")
-                ' ToString turns a DBNull into an empty string before trimming. The other columns
-                ' are assigned as read, DBNull included.
-                adv_cui.aValue = dr1.Item("adv_cui").ToString.Trim
-                adv_link_id.aValue = dr1.Item("adv_link_id").ToString.Trim
-                adv_status.aValue = dr1.Item("adv_status")
-                adv_cr_date.aValue = dr1.Item("adv_cr_date")
-                adv_md_date.aValue = dr1.Item("adv_md_date")
+            Dim cmd1 As New SqlClient.SqlCommand(mprcView, mConn)
+            cmd1.CommandType = CommandType.StoredProcedure
+            Dim p01_m_id As SqlClient.SqlParameter = cmd1.Parameters.Add("@m_ID", System.Data.SqlDbType.Int)
+            p01_m_id.Direction = ParameterDirection.Input
+            ' adv_id must already hold the wanted id. With no match the properties keep their previous
+            ' values and 0 is returned.
+            p01_m_id.Value = adv_id.aValue
+            Dim dr1 As SqlClient.SqlDataReader = cmd1.ExecuteReader(CommandBehavior.Default)
+            Dim n As Integer = 0
+            ' Only the first row is copied into the properties, but every row is counted, so a result
+            ' above 1 means the procedure returned more than one row for this id.
+            While dr1.Read
+                If n = 0 Then
+                    adv_id.aValue = dr1.Item("adv_id")
+                    adv_cy_id.aValue = dr1.Item("adv_cy_id")
+                    adv_name.aValue = dr1.Item("adv_name")
+                    ' ToString turns a DBNull into an empty string before trimming. The other columns
+                    ' are assigned as read, DBNull included.
+                    adv_cui.aValue = dr1.Item("adv_cui").ToString.Trim
+                    adv_link_id.aValue = dr1.Item("adv_link_id").ToString.Trim
+                    adv_status.aValue = dr1.Item("adv_status")
+                    adv_cr_date.aValue = dr1.Item("adv_cr_date")
+                    adv_md_date.aValue = dr1.Item("adv_md_date")
 
-            End If
-            n += 1
-        End While
-        dr1.Close() : dr1.Dispose()
-        cmd1.Dispose()
-        ReadData = n
+                End If
+                n += 1
+            End While
+            dr1.Close() : dr1.Dispose()
+            cmd1.Dispose()
+            ReadData = n
         Finally
             mConn.Close()
         End Try
@@ -99,32 +99,32 @@ Public Class obAdvertiser
     Private Function ReadDataAgain()
         mConn.Open()
         Try
-        Dim cmd1 As New SqlClient.SqlCommand(mprcView, mConn)
-        cmd1.CommandType = CommandType.StoredProcedure
-        Dim p01_m_id As SqlClient.SqlParameter = cmd1.Parameters.Add("@m_ID", System.Data.SqlDbType.Int)
-        p01_m_id.Direction = ParameterDirection.Input
-        p01_m_id.Value = adv_id.aValue
-        Dim dr1 As SqlClient.SqlDataReader = cmd1.ExecuteReader(CommandBehavior.Default)
-        Dim n As Integer = 0
-        While dr1.Read
-            If n = 0 Then
-                ' Only sValue is written here, and aValue keeps the user's edits. The trims on
-                ' adv_cui and adv_link_id match ReadData, so both sides are read the same way.
-                adv_id.sValue = dr1.Item("adv_id")
-                adv_cy_id.sValue = dr1.Item("adv_cy_id")
-                adv_name.sValue = dr1.Item("adv_name")
-                adv_cui.sValue = dr1.Item("adv_cui").ToString.Trim
-                adv_link_id.sValue = dr1.Item("adv_link_id").ToString.Trim
-                adv_status.sValue = dr1.Item("adv_status")
-                adv_cr_date.sValue = dr1.Item("adv_cr_date")
-                adv_md_date.sValue = dr1.Item("adv_md_date")
+            Dim cmd1 As New SqlClient.SqlCommand(mprcView, mConn)
+            cmd1.CommandType = CommandType.StoredProcedure
+            Dim p01_m_id As SqlClient.SqlParameter = cmd1.Parameters.Add("@m_ID", System.Data.SqlDbType.Int)
+            p01_m_id.Direction = ParameterDirection.Input
+            p01_m_id.Value = adv_id.aValue
+            Dim dr1 As SqlClient.SqlDataReader = cmd1.ExecuteReader(CommandBehavior.Default)
+            Dim n As Integer = 0
+            While dr1.Read
+                If n = 0 Then
+                    ' Only sValue is written here, and aValue keeps the user's edits. The trims on
+                    ' adv_cui and adv_link_id match ReadData, so both sides are read the same way.
+                    adv_id.sValue = dr1.Item("adv_id")
+                    adv_cy_id.sValue = dr1.Item("adv_cy_id")
+                    adv_name.sValue = dr1.Item("adv_name")
+                    adv_cui.sValue = dr1.Item("adv_cui").ToString.Trim
+                    adv_link_id.sValue = dr1.Item("adv_link_id").ToString.Trim
+                    adv_status.sValue = dr1.Item("adv_status")
+                    adv_cr_date.sValue = dr1.Item("adv_cr_date")
+                    adv_md_date.sValue = dr1.Item("adv_md_date")
 
-            End If
-            n += 1
-        End While
-        dr1.Close() : dr1.Dispose()
-        cmd1.Dispose()
-        ReadDataAgain = n
+                End If
+                n += 1
+            End While
+            dr1.Close() : dr1.Dispose()
+            cmd1.Dispose()
+            ReadDataAgain = n
         Finally
             mConn.Close()
         End Try

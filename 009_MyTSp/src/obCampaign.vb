@@ -81,39 +81,39 @@ Public Class obCampaign
         mConn.Open()
         Try
 
-        Dim cmd1 As New SqlCommand(mprcView, mConn)
-        cmd1.CommandType = CommandType.StoredProcedure
+            Dim cmd1 As New SqlCommand(mprcView, mConn)
+            cmd1.CommandType = CommandType.StoredProcedure
 
-        Dim prmObj As SqlParameter
-        prmObj = cmd1.Parameters.Add("@m_ID", SqlDbType.Int)
-        prmObj.Direction = ParameterDirection.Input
-        prmObj.Value = cmp_id.aValue
+            Dim prmObj As SqlParameter
+            prmObj = cmd1.Parameters.Add("@m_ID", SqlDbType.Int)
+            prmObj.Direction = ParameterDirection.Input
+            prmObj.Value = cmp_id.aValue
 
-        Dim dr1 As SqlDataReader
-        dr1 = cmd1.ExecuteReader(CommandBehavior.Default)
+            Dim dr1 As SqlDataReader
+            dr1 = cmd1.ExecuteReader(CommandBehavior.Default)
 
-        Dim n As Integer = 0
-        Do While dr1.Read()
-            If n = 0 Then
-                cmp_id.aValue = dr1("cmp_id")
-                cmp_cy_id.aValue = dr1("cmp_cy_id")
-                cmp_name.aValue = dr1("cmp_name")
-                ' ToString turns a NULL column into an empty string before trimming. The other
-                ' columns are stored exactly as read, including DBNull.
-                cmp_cui.aValue = dr1("cmp_cui").ToString.Trim
-                cmp_link_id.aValue = dr1("cmp_link_id").ToString.Trim
-                cmp_status.aValue = dr1("cmp_status")
-                cmp_cr_date.aValue = dr1("cmp_cr_date")
-                cmp_md_date.aValue = dr1("cmp_md_date")
-            End If
-            n = n + 1
-        Loop
+            Dim n As Integer = 0
+            Do While dr1.Read()
+                If n = 0 Then
+                    cmp_id.aValue = dr1("cmp_id")
+                    cmp_cy_id.aValue = dr1("cmp_cy_id")
+                    cmp_name.aValue = dr1("cmp_name")
+                    ' ToString turns a NULL column into an empty string before trimming. The other
+                    ' columns are stored exactly as read, including DBNull.
+                    cmp_cui.aValue = dr1("cmp_cui").ToString.Trim
+                    cmp_link_id.aValue = dr1("cmp_link_id").ToString.Trim
+                    cmp_status.aValue = dr1("cmp_status")
+                    cmp_cr_date.aValue = dr1("cmp_cr_date")
+                    cmp_md_date.aValue = dr1("cmp_md_date")
+                End If
+                n = n + 1
+            Loop
 
-        dr1.Close()
-        dr1.Dispose()
-        cmd1.Dispose()
+            dr1.Close()
+            dr1.Dispose()
+            cmd1.Dispose()
 
-        ReadData = n
+            ReadData = n
         Finally
             mConn.Close()
         End Try
@@ -131,40 +131,40 @@ Public Class obCampaign
         mConn.Open()
         Try
 
-        Dim cmd1 As New SqlCommand(mprcView, mConn)
-        cmd1.CommandType = CommandType.StoredProcedure
+            Dim cmd1 As New SqlCommand(mprcView, mConn)
+            cmd1.CommandType = CommandType.StoredProcedure
 
-        Dim prmObj As SqlParameter
-        prmObj = cmd1.Parameters.Add("@m_ID", SqlDbType.Int)
-        prmObj.Direction = ParameterDirection.Input
-        prmObj.Value = cmp_id.aValue
+            Dim prmObj As SqlParameter
+            prmObj = cmd1.Parameters.Add("@m_ID", SqlDbType.Int)
+            prmObj.Direction = ParameterDirection.Input
+            prmObj.Value = cmp_id.aValue
 
-        Dim dr1 As SqlDataReader
-        dr1 = cmd1.ExecuteReader(CommandBehavior.Default)
+            Dim dr1 As SqlDataReader
+            dr1 = cmd1.ExecuteReader(CommandBehavior.Default)
 
-        Dim n As Integer = 0
-        Do While dr1.Read()
-            If n = 0 Then
-                cmp_id.sValue = dr1("cmp_id")
-                cmp_cy_id.sValue = dr1("cmp_cy_id")
-                cmp_name.sValue = dr1("cmp_name")
-                ' Keep these conversions identical to ReadData so that both reads produce the same
-                ' value for the same row.
-                cmp_cui.sValue = dr1("cmp_cui").ToString.Trim
-                cmp_link_id.sValue = dr1("cmp_link_id").ToString.Trim
-                cmp_status.sValue = dr1("cmp_status")
-                cmp_cr_date.sValue = dr1("cmp_cr_date")
-                cmp_md_date.sValue = dr1("cmp_md_date")
-            End If
-            n = n + 1
+            Dim n As Integer = 0
+            Do While dr1.Read()
+                If n = 0 Then
+                    cmp_id.sValue = dr1("cmp_id")
+                    cmp_cy_id.sValue = dr1("cmp_cy_id")
+                    cmp_name.sValue = dr1("cmp_name")
+                    ' Keep these conversions identical to ReadData so that both reads produce the same
+                    ' value for the same row.
+                    cmp_cui.sValue = dr1("cmp_cui").ToString.Trim
+                    cmp_link_id.sValue = dr1("cmp_link_id").ToString.Trim
+                    cmp_status.sValue = dr1("cmp_status")
+                    cmp_cr_date.sValue = dr1("cmp_cr_date")
+                    cmp_md_date.sValue = dr1("cmp_md_date")
+                End If
+                n = n + 1
 
-        Loop
+            Loop
 
-        dr1.Close()
-        dr1.Dispose()
-        cmd1.Dispose()
+            dr1.Close()
+            dr1.Dispose()
+            cmd1.Dispose()
 
-        ReadDataAgain = n
+            ReadDataAgain = n
         Finally
             mConn.Close()
         End Try

@@ -127,40 +127,40 @@ Public Class obChannels
         Me.mConn.Open()
         Try
 
-        Dim cmd1 As New SqlCommand(Me.mprcView, Me.mConn)
-        cmd1.CommandType = CommandType.StoredProcedure
+            Dim cmd1 As New SqlCommand(Me.mprcView, Me.mConn)
+            cmd1.CommandType = CommandType.StoredProcedure
 
-        ' input
-        Dim ipar1 As SqlParameter = cmd1.Parameters.Add("@m_ID", SqlDbType.Int)
-        ipar1.Direction = ParameterDirection.Input
-        ipar1.Value = Me.ch_id.aValue
+            ' input
+            Dim ipar1 As SqlParameter = cmd1.Parameters.Add("@m_ID", SqlDbType.Int)
+            ipar1.Direction = ParameterDirection.Input
+            ipar1.Value = Me.ch_id.aValue
 
-        Dim dr1 As SqlDataReader
-        dr1 = cmd1.ExecuteReader(CommandBehavior.Default)
-        Dim ndx As Integer = 0
+            Dim dr1 As SqlDataReader
+            dr1 = cmd1.ExecuteReader(CommandBehavior.Default)
+            Dim ndx As Integer = 0
 
-        While dr1.Read
-            If ndx = 0 Then
+            While dr1.Read
+                If ndx = 0 Then
 
-                Me.ch_id.aValue = dr1("ch_id")
-                ' Trimmed here and in ReadDataAgain the same way, so the two reads of one row
-                ' compare equal.
-                Me.ch_name.aValue = dr1("ch_name").ToString.Trim
-                Me.ch_status.aValue = dr1("ch_status")
-                Me.ch_m_id.aValue = dr1("ch_m_id")
-                Me.ch_link_id.aValue = dr1("ch_link_id").ToString.Trim
-                Me.ch_cr_date.aValue = dr1("ch_cr_date")
-                Me.ch_md_date.aValue = dr1("ch_md_date")
+                    Me.ch_id.aValue = dr1("ch_id")
+                    ' Trimmed here and in ReadDataAgain the same way, so the two reads of one row
+                    ' compare equal.
+                    Me.ch_name.aValue = dr1("ch_name").ToString.Trim
+                    Me.ch_status.aValue = dr1("ch_status")
+                    Me.ch_m_id.aValue = dr1("ch_m_id")
+                    Me.ch_link_id.aValue = dr1("ch_link_id").ToString.Trim
+                    Me.ch_cr_date.aValue = dr1("ch_cr_date")
+                    Me.ch_md_date.aValue = dr1("ch_md_date")
 
-            End If
-            ndx = ndx + 1
-        End While
+                End If
+                ndx = ndx + 1
+            End While
 
-        dr1.Close()
-        dr1.Dispose()
-        cmd1.Dispose()
+            dr1.Close()
+            dr1.Dispose()
+            cmd1.Dispose()
 
-        stat = ndx
+            stat = ndx
         Finally
             Me.mConn.Close()
         End Try
@@ -186,38 +186,38 @@ Public Class obChannels
 
         Me.mConn.Open()
         Try
-        Dim cmd1 As New SqlCommand(Me.mprcView, Me.mConn)
-        cmd1.CommandType = CommandType.StoredProcedure
+            Dim cmd1 As New SqlCommand(Me.mprcView, Me.mConn)
+            cmd1.CommandType = CommandType.StoredProcedure
 
-        ' input
-        Dim ipar1 As SqlParameter = cmd1.Parameters.Add("@m_ID", SqlDbType.Int)
-        ipar1.Direction = ParameterDirection.Input
-        ipar1.Value = Me.ch_id.aValue
+            ' input
+            Dim ipar1 As SqlParameter = cmd1.Parameters.Add("@m_ID", SqlDbType.Int)
+            ipar1.Direction = ParameterDirection.Input
+            ipar1.Value = Me.ch_id.aValue
 
-        Dim dr1 As SqlDataReader
-        dr1 = cmd1.ExecuteReader(CommandBehavior.Default)
-        Dim ndx As Integer = 0
+            Dim dr1 As SqlDataReader
+            dr1 = cmd1.ExecuteReader(CommandBehavior.Default)
+            Dim ndx As Integer = 0
 
-        While dr1.Read
-            If ndx = 0 Then
+            While dr1.Read
+                If ndx = 0 Then
 
-                Me.ch_id.sValue = dr1("ch_id")
-                Me.ch_name.sValue = dr1("ch_name").ToString.Trim
-                Me.ch_status.sValue = dr1("ch_status")
-                Me.ch_m_id.sValue = dr1("ch_m_id")
-                Me.ch_link_id.sValue = dr1("ch_link_id").ToString.Trim
-                Me.ch_cr_date.sValue = dr1("ch_cr_date")
-                Me.ch_md_date.sValue = dr1("ch_md_date")
+                    Me.ch_id.sValue = dr1("ch_id")
+                    Me.ch_name.sValue = dr1("ch_name").ToString.Trim
+                    Me.ch_status.sValue = dr1("ch_status")
+                    Me.ch_m_id.sValue = dr1("ch_m_id")
+                    Me.ch_link_id.sValue = dr1("ch_link_id").ToString.Trim
+                    Me.ch_cr_date.sValue = dr1("ch_cr_date")
+                    Me.ch_md_date.sValue = dr1("ch_md_date")
 
-            End If
-            ndx = ndx + 1
-        End While
+                End If
+                ndx = ndx + 1
+            End While
 
-        dr1.Close()
-        dr1.Dispose()
-        cmd1.Dispose()
+            dr1.Close()
+            dr1.Dispose()
+            cmd1.Dispose()
 
-        stat = ndx
+            stat = ndx
         Finally
             Me.mConn.Close()
         End Try

@@ -59,33 +59,33 @@ Public Class obCompany
         mConn.Open()
         Try
 
-        Dim cm1 As New SqlClient.SqlCommand(mprcView, mConn)
-        cm1.CommandType = CommandType.StoredProcedure
+            Dim cm1 As New SqlClient.SqlCommand(mprcView, mConn)
+            cm1.CommandType = CommandType.StoredProcedure
 
 
-        Dim par As SqlClient.SqlParameter = cm1.Parameters.Add("@m_ID", SqlDbType.Int)
-        par.Direction = ParameterDirection.Input
-        par.Value = cy_id.aValue
+            Dim par As SqlClient.SqlParameter = cm1.Parameters.Add("@m_ID", SqlDbType.Int)
+            par.Direction = ParameterDirection.Input
+            par.Value = cy_id.aValue
 
-        Dim reader As SqlClient.SqlDataReader = cm1.ExecuteReader(CommandBehavior.Default)
-        Dim n As Integer = 0
-        While reader.Read()
-            If n = 0 Then
-                cy_id.aValue = reader.Item("cy_id")
-                cy_name.aValue = reader.Item("cy_name")
-                cy_cr_date.aValue = reader.Item("cy_cr_date")
-                cy_md_date.aValue = reader.Item("cy_md_date")
-                cy_status.aValue = reader.Item("cy_status")
-                cy_defa.aValue = reader.Item("cy_defa")
-                cy_shallow.aValue = reader.Item("cy_shallow")
+            Dim reader As SqlClient.SqlDataReader = cm1.ExecuteReader(CommandBehavior.Default)
+            Dim n As Integer = 0
+            While reader.Read()
+                If n = 0 Then
+                    cy_id.aValue = reader.Item("cy_id")
+                    cy_name.aValue = reader.Item("cy_name")
+                    cy_cr_date.aValue = reader.Item("cy_cr_date")
+                    cy_md_date.aValue = reader.Item("cy_md_date")
+                    cy_status.aValue = reader.Item("cy_status")
+                    cy_defa.aValue = reader.Item("cy_defa")
+                    cy_shallow.aValue = reader.Item("cy_shallow")
 
-            End If
-            n += 1
-        End While
-        reader.Close()
-        reader.Dispose()
-        cm1.Dispose()
-        ReadData = n
+                End If
+                n += 1
+            End While
+            reader.Close()
+            reader.Dispose()
+            cm1.Dispose()
+            ReadData = n
         Finally
             mConn.Close()
         End Try
@@ -104,33 +104,33 @@ Public Class obCompany
         mConn.Open()
         Try
 
-        Dim cm1 As New SqlClient.SqlCommand(mprcView, mConn)
-        cm1.CommandType = CommandType.StoredProcedure
+            Dim cm1 As New SqlClient.SqlCommand(mprcView, mConn)
+            cm1.CommandType = CommandType.StoredProcedure
 
 
-        Dim par As SqlClient.SqlParameter = cm1.Parameters.Add("@m_ID", SqlDbType.Int)
-        par.Direction = ParameterDirection.Input
-        par.Value = cy_id.aValue
+            Dim par As SqlClient.SqlParameter = cm1.Parameters.Add("@m_ID", SqlDbType.Int)
+            par.Direction = ParameterDirection.Input
+            par.Value = cy_id.aValue
 
-        Dim reader As SqlClient.SqlDataReader = cm1.ExecuteReader(CommandBehavior.Default)
-        Dim n As Integer = 0
-        While reader.Read()
-            If n = 0 Then
-                cy_id.sValue = reader.Item("cy_id")
-                cy_name.sValue = reader.Item("cy_name")
-                cy_cr_date.sValue = reader.Item("cy_cr_date")
-                cy_md_date.sValue = reader.Item("cy_md_date")
-                cy_status.sValue = reader.Item("cy_status")
-                cy_defa.sValue = reader.Item("cy_defa")
-                cy_shallow.sValue = reader.Item("cy_shallow")
+            Dim reader As SqlClient.SqlDataReader = cm1.ExecuteReader(CommandBehavior.Default)
+            Dim n As Integer = 0
+            While reader.Read()
+                If n = 0 Then
+                    cy_id.sValue = reader.Item("cy_id")
+                    cy_name.sValue = reader.Item("cy_name")
+                    cy_cr_date.sValue = reader.Item("cy_cr_date")
+                    cy_md_date.sValue = reader.Item("cy_md_date")
+                    cy_status.sValue = reader.Item("cy_status")
+                    cy_defa.sValue = reader.Item("cy_defa")
+                    cy_shallow.sValue = reader.Item("cy_shallow")
 
-            End If
-            n += 1
-        End While
-        reader.Close()
-        reader.Dispose()
-        cm1.Dispose()
-        ReadDataAgain = n
+                End If
+                n += 1
+            End While
+            reader.Close()
+            reader.Dispose()
+            cm1.Dispose()
+            ReadDataAgain = n
         Finally
             mConn.Close()
         End Try

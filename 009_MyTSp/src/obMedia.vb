@@ -86,28 +86,28 @@ Public Class obMedia
         prmObj.Value = m_id.aValue
         '
         Try
-        'Read record into datareader
-        rd = cmd.ExecuteReader(CommandBehavior.Default)
-        '
-        'Store values from data reader in properties
-        i = 0
-        ' Only the first row is copied into the properties. Any further rows are counted but
-        ' ignored. A count of 0 is what the callers take to mean the record was deleted on the
-        ' server.
-        Do While (rd.Read())
-            If i = 0 Then
-                m_id.aValue = rd.Item("m_id")
-                m_name.aValue = rd.Item("m_name")
-                m_cr_date.aValue = rd.Item("m_cr_date")
-                m_md_date.aValue = rd.Item("m_md_date")
-                m_status.aValue = rd.Item("m_status")
-            End If
-            i = i + 1
-        Loop
-        'Close reader and connection
-        rd.Close()
-        rd.Dispose()
-        cmd.Dispose()
+            'Read record into datareader
+            rd = cmd.ExecuteReader(CommandBehavior.Default)
+            '
+            'Store values from data reader in properties
+            i = 0
+            ' Only the first row is copied into the properties. Any further rows are counted but
+            ' ignored. A count of 0 is what the callers take to mean the record was deleted on the
+            ' server.
+            Do While (rd.Read())
+                If i = 0 Then
+                    m_id.aValue = rd.Item("m_id")
+                    m_name.aValue = rd.Item("m_name")
+                    m_cr_date.aValue = rd.Item("m_cr_date")
+                    m_md_date.aValue = rd.Item("m_md_date")
+                    m_status.aValue = rd.Item("m_status")
+                End If
+                i = i + 1
+            Loop
+            'Close reader and connection
+            rd.Close()
+            rd.Dispose()
+            cmd.Dispose()
         Finally
         'close connection
         mConn.Close()
@@ -143,25 +143,25 @@ Public Class obMedia
         prmObj.Value = m_id.aValue
         '
         Try
-        'Read record into datareader
-        rd = cmd.ExecuteReader(CommandBehavior.Default)
-        '
-        'Store server values from data reader in properties
-        i = 0
-        Do While (rd.Read())
-            If i = 0 Then
-                m_id.sValue = rd.Item("m_id")
-                m_name.sValue = rd.Item("m_name")
-                m_cr_date.sValue = rd.Item("m_cr_date")
-                m_md_date.sValue = rd.Item("m_md_date")
-                m_status.sValue = rd.Item("m_status")
-            End If
-            i = i + 1
-        Loop
-        'Close reader and connection
-        rd.Close()
-        rd.Dispose()
-        cmd.Dispose()
+            'Read record into datareader
+            rd = cmd.ExecuteReader(CommandBehavior.Default)
+            '
+            'Store server values from data reader in properties
+            i = 0
+            Do While (rd.Read())
+                If i = 0 Then
+                    m_id.sValue = rd.Item("m_id")
+                    m_name.sValue = rd.Item("m_name")
+                    m_cr_date.sValue = rd.Item("m_cr_date")
+                    m_md_date.sValue = rd.Item("m_md_date")
+                    m_status.sValue = rd.Item("m_status")
+                End If
+                i = i + 1
+            Loop
+            'Close reader and connection
+            rd.Close()
+            rd.Dispose()
+            cmd.Dispose()
         Finally
         'close connection
         mConn.Close()

@@ -63,41 +63,41 @@ Public Class ob_sys_Users
     Public Function ReadData() As Integer
         mConn.Open()
         Try
-        Dim mcmd As New SqlClient.SqlCommand(mprcView, mConn)
-        mcmd.CommandType = CommandType.StoredProcedure
+            Dim mcmd As New SqlClient.SqlCommand(mprcView, mConn)
+            mcmd.CommandType = CommandType.StoredProcedure
 
-        Dim mParam As SqlClient.SqlParameter
-        mParam = mcmd.Parameters.Add("@m_ID", SqlDbType.Int)
-        mParam.Direction = ParameterDirection.Input
-        mParam.Value = u_id.aValue
+            Dim mParam As SqlClient.SqlParameter
+            mParam = mcmd.Parameters.Add("@m_ID", SqlDbType.Int)
+            mParam.Direction = ParameterDirection.Input
+            mParam.Value = u_id.aValue
 
-        Dim mDR As SqlClient.SqlDataReader
-        mDR = mcmd.ExecuteReader(CommandBehavior.Default)
-        Dim mCount As Integer = 0
-        Do While mDR.Read
-            If mCount = 0 Then
-                u_id.aValue = mDR.Item("u_id") '' ID;int(Auto Increment)
-                u_login.aValue = mDR.Item("u_login").ToString().Trim() '' Login;varchar
-                u_password.aValue = mDR.Item("u_password").ToString().Trim() '' Password;varchar
-                u_first_name.aValue = mDR.Item("u_first_name") '' First Name;nvarchar
-                u_last_name.aValue = mDR.Item("u_last_name") '' Last Name;nvarchar
-                u_phone.aValue = mDR.Item("u_phone").ToString().Trim() '' Phone No;varchar
-                u_role.aValue = mDR.Item("u_role") '' Role;int
-                u_status.aValue = mDR.Item("u_status") '' Status;int
-                u_cr_date.aValue = mDR.Item("u_cr_date") '' Create Date;datetime
-                u_md_date.aValue = mDR.Item("u_md_date") '' Modify Date;datetime
-                u_cy_id.aValue = mDR.Item("u_cy_id") '' Country Code;int
-                u_theme.aValue = mDR.Item("u_theme").ToString().Trim() '' Theme;varchar
-                u_cy_reg.aValue = mDR.Item("u_cy_reg") '' Country Code;nvarchar
-                u_badcount.aValue = mDR.Item("u_badcount") '' Bad Count;int
-                u_usetheme.aValue = mDR.Item("u_usetheme") '' Use Theme;bit
-            End If
-            mCount += 1
-        Loop
-        mDR.Close()
-        mDR.Dispose()
-        mcmd.Dispose()
-        ReadData = mCount
+            Dim mDR As SqlClient.SqlDataReader
+            mDR = mcmd.ExecuteReader(CommandBehavior.Default)
+            Dim mCount As Integer = 0
+            Do While mDR.Read
+                If mCount = 0 Then
+                    u_id.aValue = mDR.Item("u_id") '' ID;int(Auto Increment)
+                    u_login.aValue = mDR.Item("u_login").ToString().Trim() '' Login;varchar
+                    u_password.aValue = mDR.Item("u_password").ToString().Trim() '' Password;varchar
+                    u_first_name.aValue = mDR.Item("u_first_name") '' First Name;nvarchar
+                    u_last_name.aValue = mDR.Item("u_last_name") '' Last Name;nvarchar
+                    u_phone.aValue = mDR.Item("u_phone").ToString().Trim() '' Phone No;varchar
+                    u_role.aValue = mDR.Item("u_role") '' Role;int
+                    u_status.aValue = mDR.Item("u_status") '' Status;int
+                    u_cr_date.aValue = mDR.Item("u_cr_date") '' Create Date;datetime
+                    u_md_date.aValue = mDR.Item("u_md_date") '' Modify Date;datetime
+                    u_cy_id.aValue = mDR.Item("u_cy_id") '' Country Code;int
+                    u_theme.aValue = mDR.Item("u_theme").ToString().Trim() '' Theme;varchar
+                    u_cy_reg.aValue = mDR.Item("u_cy_reg") '' Country Code;nvarchar
+                    u_badcount.aValue = mDR.Item("u_badcount") '' Bad Count;int
+                    u_usetheme.aValue = mDR.Item("u_usetheme") '' Use Theme;bit
+                End If
+                mCount += 1
+            Loop
+            mDR.Close()
+            mDR.Dispose()
+            mcmd.Dispose()
+            ReadData = mCount
         Finally
             mConn.Close()
         End Try
@@ -106,41 +106,41 @@ Public Class ob_sys_Users
     Private Function ReadDataAgain()
         mConn.Open()
         Try
-        Dim mcmd As New SqlClient.SqlCommand(mprcView, mConn)
-        mcmd.CommandType = CommandType.StoredProcedure
+            Dim mcmd As New SqlClient.SqlCommand(mprcView, mConn)
+            mcmd.CommandType = CommandType.StoredProcedure
 
-        Dim mParam As SqlClient.SqlParameter
-        mParam = mcmd.Parameters.Add("@m_ID", SqlDbType.Int)
-        mParam.Direction = ParameterDirection.Input
-        mParam.Value = u_id.aValue
+            Dim mParam As SqlClient.SqlParameter
+            mParam = mcmd.Parameters.Add("@m_ID", SqlDbType.Int)
+            mParam.Direction = ParameterDirection.Input
+            mParam.Value = u_id.aValue
 
-        Dim mDR As SqlClient.SqlDataReader
-        mDR = mcmd.ExecuteReader(CommandBehavior.Default)
-        Dim mCount As Integer = 0
-        Do While mDR.Read
-            If mCount = 0 Then
-                u_id.sValue = mDR.Item("u_id") '' ID;int(Auto Increment)
-                u_login.sValue = mDR.Item("u_login").ToString().Trim() '' Login;varchar
-                u_password.sValue = mDR.Item("u_password").ToString().Trim() '' Password;varchar
-                u_first_name.sValue = mDR.Item("u_first_name") '' First Name;nvarchar
-                u_last_name.sValue = mDR.Item("u_last_name") '' Last Name;nvarchar
-                u_phone.sValue = mDR.Item("u_phone").ToString().Trim() '' Phone No;varchar
-                u_role.sValue = mDR.Item("u_role") '' Role;int
-                u_status.sValue = mDR.Item("u_status") '' Status;int
-                u_cr_date.sValue = mDR.Item("u_cr_date") '' Create Date;datetime
-                u_md_date.sValue = mDR.Item("u_md_date") '' Modify Date;datetime
-                u_cy_id.sValue = mDR.Item("u_cy_id") '' Country Code;int
-                u_theme.sValue = mDR.Item("u_theme").ToString().Trim() '' Theme;varchar
-                u_cy_reg.sValue = mDR.Item("u_cy_reg") '' Country Code;nvarchar
-                u_badcount.sValue = mDR.Item("u_badcount") '' Bad Count;int
-                u_usetheme.sValue = mDR.Item("u_usetheme") '' Use Theme;bit
-            End If
-            mCount += 1
-        Loop
-        mDR.Close()
-        mDR.Dispose()
-        mcmd.Dispose()
-        ReadDataAgain = mCount
+            Dim mDR As SqlClient.SqlDataReader
+            mDR = mcmd.ExecuteReader(CommandBehavior.Default)
+            Dim mCount As Integer = 0
+            Do While mDR.Read
+                If mCount = 0 Then
+                    u_id.sValue = mDR.Item("u_id") '' ID;int(Auto Increment)
+                    u_login.sValue = mDR.Item("u_login").ToString().Trim() '' Login;varchar
+                    u_password.sValue = mDR.Item("u_password").ToString().Trim() '' Password;varchar
+                    u_first_name.sValue = mDR.Item("u_first_name") '' First Name;nvarchar
+                    u_last_name.sValue = mDR.Item("u_last_name") '' Last Name;nvarchar
+                    u_phone.sValue = mDR.Item("u_phone").ToString().Trim() '' Phone No;varchar
+                    u_role.sValue = mDR.Item("u_role") '' Role;int
+                    u_status.sValue = mDR.Item("u_status") '' Status;int
+                    u_cr_date.sValue = mDR.Item("u_cr_date") '' Create Date;datetime
+                    u_md_date.sValue = mDR.Item("u_md_date") '' Modify Date;datetime
+                    u_cy_id.sValue = mDR.Item("u_cy_id") '' Country Code;int
+                    u_theme.sValue = mDR.Item("u_theme").ToString().Trim() '' Theme;varchar
+                    u_cy_reg.sValue = mDR.Item("u_cy_reg") '' Country Code;nvarchar
+                    u_badcount.sValue = mDR.Item("u_badcount") '' Bad Count;int
+                    u_usetheme.sValue = mDR.Item("u_usetheme") '' Use Theme;bit
+                End If
+                mCount += 1
+            Loop
+            mDR.Close()
+            mDR.Dispose()
+            mcmd.Dispose()
+            ReadDataAgain = mCount
         Finally
             mConn.Close()
         End Try
