@@ -109,8 +109,8 @@ Public Class obMedia
             rd.Dispose()
             cmd.Dispose()
         Finally
-        'close connection
-        mConn.Close()
+            'close connection
+            mConn.Close()
         End Try
         '
         ReadData = i
@@ -163,8 +163,8 @@ Public Class obMedia
             rd.Dispose()
             cmd.Dispose()
         Finally
-        'close connection
-        mConn.Close()
+            'close connection
+            mConn.Close()
         End Try
         '
         ReadDataAgain = i
