@@ -148,7 +148,6 @@ Public Class frmUserSetStatusRole
         Catch ex As Exception
 
             MyLibUtils.MyMsgBox.ModuleUtilsMsgBox.MyErrorBox(ex, 0)
-            Return
 
         Finally
 
