@@ -135,7 +135,6 @@ Public Class obCompany
             mConn.Close()
         End Try
 
-
     End Function
     ''' <summary>
     ''' Returns True only when the procedure reports at least one affected row. A caught
