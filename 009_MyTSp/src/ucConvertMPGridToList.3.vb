@@ -569,8 +569,7 @@ Partial Public Class ucConvertMPGridToList
 
         Catch ex As Exception
             ' After any exception the error box is shown and iResults is returned with HasError
-            ' set, and the tables keep whatever rows were added before the
-            ' failure.
+            ' set, and the tables keep whatever rows were added before the failure.
             iResults.HasError = True
             MyErrorBox(ex, 0)
         End Try
