@@ -209,7 +209,7 @@ Partial Public Class ucMediaPlanImportFromExcel
                                 Try
                                     If myFrm.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
                                         ' myPIBdict is replaced by the form's dictionary only when
-                                        ' the user presses OK. Its keys are the raw cell values
+                                        ' the user presses OK. Its keys are the trimmed cell values
                                         ' and its values are what the main loop writes instead.
                                         myPIBdict = myFrm.dicPositionInBreak
                                     Else
