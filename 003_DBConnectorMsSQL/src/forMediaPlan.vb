@@ -194,7 +194,7 @@ Public Module forMediaPlan
                 Dim tmpRezApi As forIntegration.clsActionResult
                 Dim MyTSpComm As New clsMyTSpConnector(apiRoot)
                 ' The parameters go into the query string of a GET request.
-                Dim strvalsGET As String = String.Format("mpi_id={0}&mpc_id={1}&received_by={2}", mpi_id, mpc_id, Uri.EscapeDataString(CStr(IsNull(received_by, ""))))
+                Dim strvalsGET As String = String.Format("mpi_id={0}&mpc_id={1}&received_by={2}", mpi_id, mpc_id, Uri.EscapeDataString(If(received_by, "")))
                 tmpRezApi = MyTSpComm.apiGET("MediaPlan/UpdateStatus_received", strvalsGET)
                 oRez = tmpRezApi
 
