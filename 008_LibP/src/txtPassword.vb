@@ -158,7 +158,7 @@ Public Class txtPassword
             ' Reset drops the previous "Hist" table so that a repeated call refills it instead of
             ' appending rows.
             dsUP.Reset()
-            Dim ix As Integer = lenarHistory
+            Dim ix As Integer = 0
             Dim cMesajx As String = ""
             Dim savecom As String
 
@@ -177,7 +177,6 @@ Public Class txtPassword
                 mydvUP = dsUP.Tables("Hist").DefaultView
 
                 myconn.Close()
-                lenarHistory = ix
                 Return mydvUP
 
             Catch ex As SqlException
