@@ -217,8 +217,8 @@ Public Class WaitDialogForm
                 ControlPaint.DrawBorder3D(e.Graphics, rect, Border3DStyle.RaisedInner)
             End If
             ' Text starts 30 px in, clear of the 16 px icon at x 8. The title takes a band one
-            ' third high, placed half a band down, and the caption takes the next band. On a full
-            ' repaint of 260x70 the band is 23, the title spans 12–35 and the caption 35–58.
+            ' third high, placed half a band down, and the caption takes the next band. For a
+            ' 260x70 client area the band is 23, the title spans 12–35 and the caption 35–58.
             rect.X += 30
             rect.Width -= 30
             rect.Height = CInt(rect.Height / 3)
@@ -231,8 +231,8 @@ Public Class WaitDialogForm
     End Sub
 
     ''' <summary>
-    ''' Disposes and drops the image, its stream and the fonts. The font properties recreate them if a paint still happens
-    ''' afterwards.
+    ''' Disposes and drops the image, its stream and the fonts. The font properties recreate the
+    ''' fonts if a paint still happens afterwards.
     ''' </summary>
     Protected Overrides Sub OnClosing(ByVal e As CancelEventArgs)
         Dim img As Image = pic.Image
