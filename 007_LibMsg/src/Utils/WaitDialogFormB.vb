@@ -48,8 +48,9 @@ Public Class WaitDialogFormB
                 End If
             End If
 
-            ' The day, hour and minute tests include the whole unit, and each component is a remainder within its
-            ' unit. For example 90 minutes falls in the hours branch as "1h30m0s".
+            ' The day, hour and minute tests include the whole unit, and each component is a
+            ' remainder within its unit. For example 90 minutes falls in the hours branch as
+            ' "1h30m0s".
             If mret.mTimeSpan.TotalDays >= 1 Then
                 If _withMilliseconds Then
                     mret.mTimeSpanFormated = String.Format("{0}d{1}h{2}m{3}s.{4:n0}ms", mret.mTimeSpan.Days, mret.mTimeSpan.Hours, mret.mTimeSpan.Minutes, mret.mTimeSpan.Seconds, mret.mTimeSpan.Milliseconds)
@@ -133,7 +134,8 @@ Public Class WaitDialogFormB
         ProgressBarControl1.Visible = showprogress
 
 
-        ' Load repeats this sizing when Show runs below, and sets the icon only if it is still missing.
+        ' Load repeats this sizing when Show runs below, and sets the icon only if it is still
+        ' missing.
         If m_showgraph Then
             Height = PanelControl_main.Height + PanelControl_graph.Height
         Else
