@@ -142,7 +142,7 @@ Public Class frmMsgs
         End Try
 
         ' If the count query fails with another error, the counts stay 0 and the event below still
-        ' reports them.
+        ' reports them, unless logout was forced.
         Dim retValue As Object
         Dim tmpNew, tmpRead, tmpNotRead As Integer
         Dim cmdMsgsNo As New SqlCommand("prcUsers_Cookies_Msg", Me.oCUser.Conn)
