@@ -61,11 +61,11 @@ Public Class ucDateEx
             Try
                 Dim _edit As Boolean
 
-                If IsNothing(txtDate.EditValue) And (IsNothing(value) OrElse value = Nothing) Then
+                If IsNothing(txtDate.EditValue) And (IsDBNull(value) OrElse value = Nothing) Then
                     _edit = False
-                ElseIf IsNothing(txtDate.EditValue) And Not (IsNothing(value) OrElse value = Nothing) Then
+                ElseIf IsNothing(txtDate.EditValue) And Not (IsDBNull(value) OrElse value = Nothing) Then
                     _edit = True
-                ElseIf Not IsNothing(txtDate.EditValue) And (IsNothing(value) OrElse value = Nothing) Then
+                ElseIf Not IsNothing(txtDate.EditValue) And (IsDBNull(value) OrElse value = Nothing) Then
                     _edit = True
                 ElseIf txtDate.EditValue <> value Then
                     _edit = True
