@@ -133,29 +133,31 @@ Public Class frmScheduleReplaceSpots
     End Sub
     Private Sub ribeRemove_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles ribeRemove.ButtonClick
         Dim row As DataRow = GridView_SpotsReplace.GetDataRow(GridView_SpotsReplace.FocusedRowHandle)
-        If Not row Is Nothing Then
-            If Not IsDBNullOrNothingOrEmpty(row.Item("cm_ID")) Then
-                Dim mRF As String = mDS.Tables(0).DefaultView.RowFilter
-                ' Data updates are batched so the grid does not redraw while the temporary filter
-                ' is in place.
-                GridView_schedule.BeginDataUpdate()
-                ' The picked schedule row has replaced = 2 and is hidden by the usual filter, so
-                ' the filter is briefly switched to its cm_ID to reach it and set it back to 0.
-                mDS.Tables(0).DefaultView.RowFilter = String.Format("cm_ID = '{0}'", row.Item("cm_ID"))
-                If mDS.Tables(0).DefaultView.Count > 0 Then
-                    mDS.Tables(0).DefaultView(0).Item("replaced") = 0
-                    mDS.Tables(0).AcceptChanges()
-                End If
-                ' Restoring the saved filter brings the row, now replaced = 0, back into the
-                ' schedule grid.
-                mDS.Tables(0).DefaultView.RowFilter = mRF
-                GridView_schedule.EndDataUpdate()
+        If Not row Is Nothing Then RemovePicked(row)
+    End Sub
+    ''' <summary>Takes a picked spot off the replace list and shows its schedule row again.</summary>
+    Private Sub RemovePicked(ByVal row As DataRow)
+        If Not IsDBNullOrNothingOrEmpty(row.Item("cm_ID")) Then
+            Dim mRF As String = mDS.Tables(0).DefaultView.RowFilter
+            ' Data updates are batched so the grid does not redraw while the temporary filter
+            ' is in place.
+            GridView_schedule.BeginDataUpdate()
+            ' The picked schedule row has replaced = 2 and is hidden by the usual filter, so
+            ' the filter is briefly switched to its cm_ID to reach it and set it back to 0.
+            mDS.Tables(0).DefaultView.RowFilter = String.Format("cm_ID = '{0}'", row.Item("cm_ID"))
+            If mDS.Tables(0).DefaultView.Count > 0 Then
+                mDS.Tables(0).DefaultView(0).Item("replaced") = 0
+                mDS.Tables(0).AcceptChanges()
             End If
-            ' The length is read while the row is still in the table.
-            mSecondsReplace -= row.Item("MPsplg")
-            mDTSpotsReplace.Rows.Remove(row)
-            UpdateInfo()
+            ' Restoring the saved filter brings the row, now replaced = 0, back into the
+            ' schedule grid.
+            mDS.Tables(0).DefaultView.RowFilter = mRF
+            GridView_schedule.EndDataUpdate()
         End If
+        ' The length is read while the row is still in the table.
+        mSecondsReplace -= row.Item("MPsplg")
+        mDTSpotsReplace.Rows.Remove(row)
+        UpdateInfo()
     End Sub
     Private Sub UpdateInfo()
         ' With nothing picked the plain target is shown and Replace stays off.
@@ -235,22 +237,7 @@ Public Class frmScheduleReplaceSpots
 
         If info.InRow OrElse info.InRowCell Then
             dr = view.GetDataRow(info.RowHandle)
-            If Not dr Is Nothing Then
-                If Not IsDBNullOrNothingOrEmpty(dr.Item("cm_ID")) Then
-                    Dim mRF As String = mDS.Tables(0).DefaultView.RowFilter
-                    GridView_schedule.BeginDataUpdate()
-                    mDS.Tables(0).DefaultView.RowFilter = String.Format("cm_ID = '{0}'", dr.Item("cm_ID"))
-                    If mDS.Tables(0).DefaultView.Count > 0 Then
-                        mDS.Tables(0).DefaultView(0).Item("replaced") = 0
-                        mDS.Tables(0).AcceptChanges()
-                    End If
-                    mDS.Tables(0).DefaultView.RowFilter = mRF
-                    GridView_schedule.EndDataUpdate()
-                End If
-                mSecondsReplace -= dr.Item("MPsplg")
-                mDTSpotsReplace.Rows.Remove(dr)
-                UpdateInfo()
-            End If
+            If Not dr Is Nothing Then RemovePicked(dr)
         End If
     End Sub
 End Class
