@@ -424,14 +424,6 @@ Public Class ucScheduleChannelsDates
     End Sub
     Private Sub BackgroundWorkerSchedule_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorkerChannelsDates.DoWork
         Dim worker As System.ComponentModel.BackgroundWorker = CType(sender, System.ComponentModel.BackgroundWorker)
-        Me.Invoke(New MethodInvoker(Sub()
-                                        Dim m_dr As DataRow = GridView_ChannelsDates.GetDataRow(GridView_ChannelsDates.FocusedRowHandle)
-                                        If Not m_dr Is Nothing Then
-                                            mLast_ch_id_cm_date = m_dr.Item("ch_id_cm_date")
-                                        Else
-                                            mLast_ch_id_cm_date = ""
-                                        End If
-                                    End Sub))
         e.Result = PopulateAvailabeSchedule(worker, e)
     End Sub
 
