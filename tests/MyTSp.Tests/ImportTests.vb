@@ -268,12 +268,8 @@ Partial Public Class StartTests
         RunAlone(NameOf(StandardListWizard))
     End Sub
 
-    ''' <summary>frmMediaPlanImport opened with a file (as the converter hands one on): read, header, finish.</summary>
-    Public Sub StandardListWizard()
-        LogInNewUser()
-        Dim p = NewPlanParties()
-        Dim file = Template("media_plan_import_template_example.xlsx")
-        Dim messages As New List(Of String)
+    ''' <summary>frmMediaPlanImport opened with a file (as the converter hands one on): read, header, the plan's parties and notes, finish.</summary>
+    Private Shared Sub RunStandardListWizard(ByVal file As String, ByVal p As Integer(), ByVal notes As String)
         Dim f As New frmMediaPlanImport(file)
         Drive(Function()
                   f.Show()
@@ -284,11 +280,18 @@ Partial Public Class StartTests
                   Find(uc, "UcSelectAdvertiser").EditValue = p(0)
                   Find(uc, "UcSelectCampaign").EditValue = p(1)
                   Find(uc, "UcSelectChannel").EditValue = p(2)
-                  Find(uc, "txtNotes").Text = "Week 51 plan"
+                  Find(uc, "txtNotes").Text = notes
                   wiz.PerformNext()
                   wiz.PerformFinish()
                   Return True
-              End Function, messages)
+              End Function, New List(Of String))
+    End Sub
+
+    Public Sub StandardListWizard()
+        LogInNewUser()
+        Dim p = NewPlanParties()
+        Dim file = Template("media_plan_import_template_example.xlsx")
+        RunStandardListWizard(file, p, "Week 51 plan")
         Dim mpc = CLng(Exec("SELECT mpc_id FROM MediaPlans_channels INNER JOIN MediaPlans ON mpi_id = mpc_mpi_id WHERE mpi_adv_id = @p0", p(0)))
         Assert.Equal("A,B,A", Items(mpc, "mp_spotcode"))
         Assert.Equal("Week 51 plan", Exec("SELECT mpa_notes FROM MediaPlans_actions WHERE mpa_mpc_id = @p0", mpc))
@@ -312,20 +315,7 @@ Partial Public Class StartTests
         ws.Cells(1, ws.GetUsedRange().ColumnCount + 1).Value = CellValue.FromObject("call the station first")
         Dim file As String = Path.Combine(Path.GetTempPath(), String.Format("unnamed_columns_{0}.xlsx", Date.Now.Ticks))
         wb.SaveDocument(file)
-        Dim f As New frmMediaPlanImport(file)
-        Drive(Function()
-                  f.Show()
-                  Dim uc = Find(f, "ucMediaPlanImport")
-                  Dim wiz = CType(Find(uc, "WizardControl1"), DevExpress.XtraWizard.WizardControl)
-                  wiz.PerformNext()
-                  wiz.PerformNext()
-                  Find(uc, "UcSelectAdvertiser").EditValue = p(0)
-                  Find(uc, "UcSelectCampaign").EditValue = p(1)
-                  Find(uc, "UcSelectChannel").EditValue = p(2)
-                  wiz.PerformNext()
-                  wiz.PerformFinish()
-                  Return True
-              End Function, New List(Of String))
+        RunStandardListWizard(file, p, "")
         Dim mpc = Exec("SELECT mpc_id FROM MediaPlans_channels INNER JOIN MediaPlans ON mpi_id = mpc_mpi_id WHERE mpi_adv_id = @p0", p(0))
         Assert.NotNull(mpc)
         Assert.Equal("A,B,A", Items(CLng(mpc), "mp_spotcode"))
