@@ -151,6 +151,10 @@ Partial Public Class StartTests
         Using g As New frmScheduleStatistics()
             g.Show()
             Assert.True(Member(g, "barShowRowTotals").Checked)
+            ' Show disabled lists channel B once it is disabled.
+            Exec("UPDATE tblChannels SET ch_status = 1 WHERE ch_ID = @p0", b)
+            Find(g, "chkStatus").Checked = True
+            Assert.True(Find(g, "UcDropDownSelect1").SelectItemByID(CStr(b)))
         End Using
     End Sub
 End Class

@@ -644,7 +644,7 @@ Public Class ucDropDownSelect
     ''' </summary>
     Private Sub chkStatus_CheckedChanged(sender As Object, e As EventArgs) Handles chkStatus.CheckedChanged
         SaveSelected()
-        Populate("0")
+        Populate(If(chkStatus.Checked, "1", "0"))
         RestoreSelected()
 
         GetSelectedItems()
