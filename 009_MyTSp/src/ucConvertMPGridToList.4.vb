@@ -140,9 +140,9 @@ Partial Public Class ucConvertMPGridToList
                         End If
                     End If
 
-                    ' rUsed is still Nothing when a template's Range is empty or does not split
-                    ' into exactly four parts. Reading RowCount then throws, and the outer Catch
-                    ' shows the error box.
+                    ' A template's Range that is empty or does not split into exactly four
+                    ' parts reads the whole used range.
+                    If rUsed Is Nothing Then rUsed = cSheet.GetUsedRange()
                     Dim RCount = rUsed.RowCount
                     Dim CCount = rUsed.ColumnCount
 

@@ -270,7 +270,7 @@ Partial Public Class ucConvertMPGridToList
         ElseIf Functii.IsNull(e.Button.Tag, "") = "delete" Then
             mDTsettings.Rows(0).Item(mField) = DBNull.Value
             txtMediaPlanRange.EditValue = DBNull.Value
-            VGridControl1.SetCellValue(VGridControl1.FocusedRow, 0, DBNull.Value)
+            VGridControl1.SetCellValue(rowRange, 0, DBNull.Value)
             VGridControl1.PostEditor()
         End If
     End Sub

@@ -91,10 +91,14 @@ Partial Public Class StartTests
                                       more?.Invoke(c)
                                       Dim sc = CType(Find(c, "SpreadsheetControl1"), DevExpress.XtraSpreadsheet.SpreadsheetControl)
                                       sc.ActiveWorksheet.SetSelectedRanges({sc.ActiveWorksheet.Range.FromLTRB(ltrb(0), ltrb(1), ltrb(2), ltrb(3))})
-                                      Dim range = CType(Find(c, "txtMediaPlanRange"), DevExpress.XtraEditors.ButtonEdit)
-                                      range.PerformClick(range.Properties.Buttons.Cast(Of DevExpress.XtraEditors.Controls.EditorButton).First(Function(b) CStr(b.Tag) = "get"))
+                                      RangeButton(c, "get")
                                   End Sub, messages, type)
     End Function
+
+    Private Shared Sub RangeButton(ByVal uc As Control, ByVal tag As String)
+        Dim range = CType(Find(uc, "txtMediaPlanRange"), DevExpress.XtraEditors.ButtonEdit)
+        range.PerformClick(range.Properties.Buttons.Cast(Of DevExpress.XtraEditors.Controls.EditorButton).First(Function(b) CStr(b.Tag) = tag))
+    End Sub
 
     Private Shared Function Column(ByVal uc As Control, ByVal grid As String, ByVal field As String) As String
         Dim dt = CType(CType(Find(uc, grid), DevExpress.XtraGrid.GridControl).DataSource, DataTable)
@@ -158,7 +162,10 @@ Partial Public Class StartTests
         Assert.Equal("20:30,22:00", Column(uc, "GridControl_GetData_MediaPlanList", "endtime"))
     End Sub
 
-    ''' <summary>A list template reading dates as text "dd.MM.yyyy" (Date Format "dd/MM/yyyy (string)", separator "."), the range picked on the sheet.</summary>
+    ''' <summary>
+    ''' A list template reading dates as text "dd.MM.yyyy" (Date Format "dd/MM/yyyy (string)", separator "."), the range picked on the sheet;
+    ''' the range box's delete leaves the focused start time field mapped.
+    ''' </summary>
     Public Sub ConvertListTextDates()
         Dim u = LogInNewUser()
         Dim map = FunctiiConvertMediaPlan.Init_mDTsettings_ConvertToList()
@@ -170,7 +177,14 @@ Partial Public Class StartTests
                          {"17.12.2026", "20:00", 30.0, "A"},
                          {"18.12.2026", "21:00", 20.0, "B"})
         Dim messages As New List(Of String)
-        Dim uc = RunWithTemplate(u, map, 1, file, {0, 1, 3, 2}, messages)
+        Dim uc = RunWithTemplate(u, map, 1, file, {0, 1, 3, 2}, messages,
+                                 Sub(c)
+                                     Dim vg = CType(Find(c, "VGridControl1"), DevExpress.XtraVerticalGrid.VGridControl)
+                                     Dim startTime = CType(c.GetType().GetProperty("rowStartTime_C", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(c), DevExpress.XtraVerticalGrid.Rows.BaseRow)
+                                     vg.FocusedRow = startTime
+                                     RangeButton(c, "delete")
+                                     Assert.Equal(2, CInt(vg.GetCellValue(startTime, 0)))
+                                 End Sub)
         Assert.Empty(messages)
         Assert.Equal("12-17,12-18", Column(uc, "GridControl_GetData_MediaPlanList", "date"))
         Assert.Equal("A,B", Column(uc, "GridControl_GetData_MediaPlanList", "spotcode"))
