@@ -102,8 +102,12 @@ Public Class ucUser
             If (oUser.u_role_id = 2 Or oUser.u_role_id = 3) And obData.u_role.aValue = 5 Then
                 LayoutControlItem_Password.Visibility = DevExpress.XtraLayout.Utils.LayoutVisibility.Always
                 txt_u_password.ReadOnly = True 'Password
-                Dim p As String = CStr(DeciptPassword(obData.u_password.aValue))
-                txt_u_password.EditValue = p
+                ' A password set before the role became 5 is a hash, which cannot be shown.
+                Try
+                    Dim p As String = CStr(DeciptPassword(obData.u_password.aValue))
+                    txt_u_password.EditValue = p
+                Catch ex As Security.Cryptography.CryptographicException
+                End Try
             Else
                 LayoutControlItem_Password.Visibility = DevExpress.XtraLayout.Utils.LayoutVisibility.Never
             End If

@@ -2,7 +2,7 @@ Imports MyTSp
 Imports Xunit
 
 ''' <summary>
-''' The main form's Accounts menu: a user added through the user editor (ucUser) logs in, and one unlocked there keeps the role; the status /
+''' The main form's Accounts menu: a user added through the user editor (ucUser) logs in, and one unlocked there keeps the role, one set to role 5 there opens again; the status /
 ''' role dialog reports a failed save as not done; the version check at start (ObdeRo.clsSoftwareVersion) against
 ''' the update site's page and the second catalog.
 ''' </summary>
@@ -16,6 +16,11 @@ Partial Public Class StartTests
     <Fact>
     Public Sub A_company_administrator_unlocked_in_the_user_editor_keeps_the_role()
         RunAlone(NameOf(UnlockedKeepsRole))
+    End Sub
+
+    <Fact>
+    Public Sub A_user_set_to_role_5_in_the_user_editor_opens_again()
+        RunAlone(NameOf(Role5OpensAgain))
     End Sub
 
     <Fact>
@@ -86,6 +91,28 @@ Partial Public Class StartTests
         End Using
         Assert.Empty(messages)
         Assert.Equal("1 3", CStr(Exec("SELECT u_status || ' ' || u_role FROM sys_Users WHERE u_id = @p0", id)))
+    End Sub
+
+    Public Sub Role5OpensAgain()
+        LogInNewUser(2)
+        Dim login As String = String.Format("role5{0}@company.example", Date.Now.Ticks)
+        Exec("INSERT INTO sys_Users (u_login, u_password, u_phone, u_role, u_status, u_cy_id) SELECT @p0, u_password, '0721 234 567', 4, 1, 1 FROM sys_Users WHERE u_login = 'admin'", login)
+        Dim id As Integer = CInt(Exec("SELECT u_id FROM sys_Users WHERE u_login = @p0", login))
+        Dim messages As New List(Of String)
+        Using f As New Form()
+            f.Controls.Add(New ucUser(False, id, False))
+            f.Show()
+            Find(f, "cmb_u_Role").EditValue = 5
+            Answering(Of frmMain)(Sub() Click(f, "cmdSave"), messages, Nothing)
+        End Using
+        Using f As New Form() ' opened again: its password is still the hash
+            f.Controls.Add(New ucUser(False, id, False))
+            f.Show()
+            Assert.Equal(CStr(id), Find(f, "txtID").Text) ' set after the password is shown
+            Assert.Equal("", Find(f, "txt_u_password").Text)
+        End Using
+        Assert.Empty(messages)
+        Assert.Equal(5, CInt(Exec("SELECT u_role FROM sys_Users WHERE u_id = @p0", id)))
     End Sub
 
     Public Sub SetStatusRoleFails()
