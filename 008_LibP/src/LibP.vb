@@ -164,7 +164,7 @@ Partial Public Class CUser
     End Function
 
     Public Function RunappNewsletterSubscription_Check(apiRoot As String, mApp As String, mCompany As String) As clsResponse
-        Dim response As clsResponse = CallAPI_appNewsletter(apiRoot, String.Format("s={0}&c={1}&a={2}", mApp, mCompany, "check"))
+        Dim response As clsResponse = CallAPI_appNewsletter(apiRoot, String.Format("s={0}&c={1}&a={2}", Uri.EscapeDataString(mApp), Uri.EscapeDataString(mCompany), "check"))
         RaiseEvent OnAppNewsletter("check", response.Result, response.Response)
         Return response
     End Function
@@ -177,7 +177,7 @@ Partial Public Class CUser
         tasks.Start()
     End Sub
     Public Function RunappNewsletterSubscription_Add(apiRoot As String, mApp As String, mEmail As String, mCompany As String) As clsResponse
-        Dim response As clsResponse = CallAPI_appNewsletter(apiRoot, String.Format("s={0}&e={1}&c={2}&a={3}", mApp, mEmail, mCompany, "add"))
+        Dim response As clsResponse = CallAPI_appNewsletter(apiRoot, String.Format("s={0}&e={1}&c={2}&a={3}", Uri.EscapeDataString(mApp), Uri.EscapeDataString(mEmail), Uri.EscapeDataString(mCompany), "add"))
         RaiseEvent OnAppNewsletter("add", response.Result, response.Response)
         Return response
     End Function
@@ -185,7 +185,7 @@ Partial Public Class CUser
         Dim myUrl As String = String.Format("{0}/api/appNewsletter.aspx", MyTS_apiRoot)
         Dim myCompany As Object = appNewsletter_Company()
         myCompany = String.Format("{0}|{1}", myCompany, dbu_ID)
-        Dim response As clsResponse = CallAPI_appNewsletter(myUrl, String.Format("s={0}&e={1}&c={2}&a={3}", mApp, mEmail, myCompany, "add"))
+        Dim response As clsResponse = CallAPI_appNewsletter(myUrl, String.Format("s={0}&e={1}&c={2}&a={3}", Uri.EscapeDataString(mApp), Uri.EscapeDataString(mEmail), Uri.EscapeDataString(myCompany), "add"))
         RaiseEvent OnAppNewsletter("add", response.Result, response.Response)
         Return response
     End Function
@@ -199,7 +199,7 @@ Partial Public Class CUser
     End Sub
 
     Public Function RunappNewsletterSubscription_Delete(apiRoot As String, mApp As String, mCompany As String) As clsResponse
-        Dim response As clsResponse = CallAPI_appNewsletter(apiRoot, String.Format("s={0}&c={1}&a={2}", mApp, mCompany, "delete"))
+        Dim response As clsResponse = CallAPI_appNewsletter(apiRoot, String.Format("s={0}&c={1}&a={2}", Uri.EscapeDataString(mApp), Uri.EscapeDataString(mCompany), "delete"))
         RaiseEvent OnAppNewsletter("delete", response.Result, response.Response)
         Return response
     End Function
