@@ -112,7 +112,7 @@ Partial Public Class CUser : Inherits Component
                         ' Without the dialog, nTimes > 0 allows nTimes retries after the first
                         ' call (nTimes = 2 gives at most three calls) and nTimes < 0 allows a
                         ' single call. With nTimes = 0 the loop ends only when LockIt returns a
-                        ' non-negative result, and nothing waits between calls.
+                        ' non-negative result. Each next call waits a second.
                         If nTimes > 0 Then
                             nCount += 1
 
@@ -125,6 +125,7 @@ Partial Public Class CUser : Inherits Component
                             Exit While
 
                         End If
+                        Threading.Thread.Sleep(1000)
                     End If
                 Else
                     Exit While

@@ -1664,6 +1664,7 @@ Public Class CUser
                         ElseIf nTimes < 0 Then
                             Exit Do
                         End If
+                        Threading.Thread.Sleep(1000) ' a second before the next LockIt
                     End If
 
                 End If

@@ -51,6 +51,10 @@ Partial Public Class MyTSpLibPTests
         ' Not asked (no lock dialog) and no retry.
         Assert.Equal(CUser.enumLock.LockOk, a.LockRecord(rec, "Exclusive", False, False, -1))
         Assert.Equal(CUser.enumLock.LockExclusive, b.LockRecord(rec, "Exclusive", False, False, -1))
+        ' Two tries more, each a second after the one before.
+        Dim watch = Stopwatch.StartNew()
+        Assert.Equal(CUser.enumLock.LockExclusive, b.LockRecord(rec, "Exclusive", False, False, 2))
+        Assert.True(watch.ElapsedMilliseconds >= 2000)
         Assert.Equal(CUser.enumLock.LockNotLocked, CType(b.UnLockRecord(rec), CUser.enumLock))
         Assert.Equal(0, a.UnLockRecord(rec))
         Assert.Equal(CUser.enumLock.LockOk, b.LockRecord(rec, "Exclusive", False, False, -1))
