@@ -185,12 +185,13 @@ Public Class frmMsgs
 
     Private Sub TimerMessages_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TimerMessages.Tick
         Try
-            ' An exception escaping ReadMessages lands in this catch and leaves the timer
-            ' disabled.
+            ' An exception escaping ReadMessages lands in this catch, which turns polling on
+            ' again.
             Me.TimerMessages.Enabled = False
             Me.ReadMessages()
         Catch exc As Exception
             Dim z As Object = 0
+            Me.TimerMessages.Enabled = True
         End Try
     End Sub
 

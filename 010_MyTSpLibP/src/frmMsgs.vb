@@ -149,10 +149,11 @@ Public Class frmMsgs
     Private Sub TimerMessages_Tick(sender As Object, e As EventArgs) Handles TimerMessages.Tick
         Try
             ' Turning the timer off first means the next tick cannot re-enter a slow read. An
-            ' exception escaping ReadMessages is swallowed and leaves polling off.
+            ' exception escaping ReadMessages is swallowed and polling goes on.
             TimerMessages.Enabled = False
             ReadMessages()
         Catch ex As Exception
+            TimerMessages.Enabled = True
         End Try
     End Sub
     ''' <summary>
