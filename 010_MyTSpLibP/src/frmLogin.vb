@@ -238,7 +238,7 @@ Public Class frmLogin
         If mCode <> "" Then
             If ResetPasswordInsertCode(mUser, mCode) = 1 Then
                 ret = 1
-                Dim obFunctiiEMail = New clsFunctiiEmail(mAPIroot, ConfigurationManager.AppSettings("Office365WebserivceURL"), CInt(ConfigurationManager.AppSettings("Office365WebserivcePort")), True, "noreply@mailer.example", "<SMTP_PASSWORD>")
+                Dim obFunctiiEMail = New clsFunctiiEmail(mAPIroot, ConfigurationManager.AppSettings("Office365WebserivceURL"), CInt(ConfigurationManager.AppSettings("Office365WebserivcePort")), True, ConfigurationManager.AppSettings("SenderEmailid"), ConfigurationManager.AppSettings("Password"))
                 obFunctiiEMail.SendEmail_PasswordResteCode(mUser, "noreply@mailer.example", mCode)
                 MyMsgBox($"You will receive by email a CODE to reset your password")
             Else
