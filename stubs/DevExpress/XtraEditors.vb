@@ -670,6 +670,7 @@ Namespace DevExpress.XtraEditors
         Protected Sub ShowDropDown(ByVal content As Control, Optional ByVal keep As Boolean = False)
             Dim home = content.Parent, drop As New PopupDropDown With {.Padding = Padding.Empty}, host As New ToolStripControlHost(content) With {.Margin = Padding.Empty, .AutoSize = False, .Size = content.Size}
             drop.Items.Add(host)
+            content.Location = Point.Empty ' Mono's host leaves the control where its form had it (a popup container placed at 4, 45 lost its bottom row)
             AddHandler drop.Closed, Sub() BeginInvoke(New MethodInvoker(Sub()
                                                                              If keep Then drop.Items.Remove(host) : GC.SuppressFinalize(host) : content.Visible = False : home?.Controls.Add(content)
                                                                              drop.Dispose()
