@@ -83,14 +83,19 @@ Partial Public Class StartTests
         Exec("INSERT INTO sys_Users (u_login, u_password, u_phone, u_role, u_status, u_cy_id) VALUES (@p0, 'x', '0721 234 567', 3, -3, 1)", login)
         Dim id As Integer = CInt(Exec("SELECT u_id FROM sys_Users WHERE u_login = @p0", login))
         Dim messages As New List(Of String)
+        SaveInEditor(id, "cmb_u_Status", 1, messages) ' active again
+        Assert.Empty(messages)
+        Assert.Equal("1 3", CStr(Exec("SELECT u_status || ' ' || u_role FROM sys_Users WHERE u_id = @p0", id)))
+    End Sub
+
+    ''' <summary>Opens user id in the user editor (ucUser), sets the combo to value and saves.</summary>
+    Private Shared Sub SaveInEditor(ByVal id As Integer, ByVal combo As String, ByVal value As Integer, ByVal messages As List(Of String))
         Using f As New Form()
             f.Controls.Add(New ucUser(False, id, False))
             f.Show()
-            Find(f, "cmb_u_Status").EditValue = 1 ' active again
+            Find(f, combo).EditValue = value
             Answering(Of frmMain)(Sub() Click(f, "cmdSave"), messages, Nothing)
         End Using
-        Assert.Empty(messages)
-        Assert.Equal("1 3", CStr(Exec("SELECT u_status || ' ' || u_role FROM sys_Users WHERE u_id = @p0", id)))
     End Sub
 
     Public Sub Role5OpensAgain()
@@ -99,12 +104,7 @@ Partial Public Class StartTests
         Exec("INSERT INTO sys_Users (u_login, u_password, u_phone, u_role, u_status, u_cy_id) SELECT @p0, u_password, '0721 234 567', 4, 1, 1 FROM sys_Users WHERE u_login = 'admin'", login)
         Dim id As Integer = CInt(Exec("SELECT u_id FROM sys_Users WHERE u_login = @p0", login))
         Dim messages As New List(Of String)
-        Using f As New Form()
-            f.Controls.Add(New ucUser(False, id, False))
-            f.Show()
-            Find(f, "cmb_u_Role").EditValue = 5
-            Answering(Of frmMain)(Sub() Click(f, "cmdSave"), messages, Nothing)
-        End Using
+        SaveInEditor(id, "cmb_u_Role", 5, messages)
         Using f As New Form() ' opened again: its password is still the hash
             f.Controls.Add(New ucUser(False, id, False))
             f.Show()
